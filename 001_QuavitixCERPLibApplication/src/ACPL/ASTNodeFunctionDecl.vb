@@ -1,0 +1,20 @@
+Namespace ACPL
+
+	''' <summary>
+	''' Declaration node whose body statements are kept as Children.
+	''' </summary>
+	Public Class ASTNodeFunctionDecl
+		Inherits ASTNodeCompound
+
+Public Property Identifier As String
+
+''' <summary>
+''' The body nodes are copied into Children; passing Nothing throws.
+''' </summary>
+Public Sub New(position As Integer, scope As String, identifier As String, nodes As List(Of ASTNode))
+    MyBase.New(position, scope)
+    Me.Children.AddRange(nodes)
+    Me.Identifier = identifier
+	End Sub
+End Class
+End Namespace

@@ -1,0 +1,79 @@
+Namespace ACPL
+Partial Class WinIDE
+    Inherits Quavitix.CERP.LibSystem.CERPWindowOffice2016Ex
+
+
+    Friend WithEvents CommandManager As Janus.Windows.UI.CommandBars.UICommandManager
+    Friend WithEvents BottomRebar1 As Janus.Windows.UI.CommandBars.UIRebar
+    Friend WithEvents CommandbarMenu As Janus.Windows.UI.CommandBars.UICommandBar
+    Friend WithEvents file1 As Janus.Windows.UI.CommandBars.UICommand
+    Friend WithEvents edit1 As Janus.Windows.UI.CommandBars.UICommand
+    Friend WithEvents view1 As Janus.Windows.UI.CommandBars.UICommand
+    Friend WithEvents run1 As Janus.Windows.UI.CommandBars.UICommand
+    Friend WithEvents CommandBarStandard As Janus.Windows.UI.CommandBars.UICommandBar
+    Friend WithEvents file As Janus.Windows.UI.CommandBars.UICommand
+    Friend WithEvents filenewprogram1 As Janus.Windows.UI.CommandBars.UICommand
+    Friend WithEvents Separator2 As Janus.Windows.UI.CommandBars.UICommand
+    Friend WithEvents filesave1 As Janus.Windows.UI.CommandBars.UICommand
+    Friend WithEvents filesaveall1 As Janus.Windows.UI.CommandBars.UICommand
+    Friend WithEvents filesaveas1 As Janus.Windows.UI.CommandBars.UICommand
+    Friend WithEvents Separator3 As Janus.Windows.UI.CommandBars.UICommand
+    Friend WithEvents fileclose1 As Janus.Windows.UI.CommandBars.UICommand
+    Friend WithEvents Separator4 As Janus.Windows.UI.CommandBars.UICommand
+    Friend WithEvents filequit1 As Janus.Windows.UI.CommandBars.UICommand
+    Friend WithEvents edit As Janus.Windows.UI.CommandBars.UICommand
+    Friend WithEvents view As Janus.Windows.UI.CommandBars.UICommand
+    Friend WithEvents run As Janus.Windows.UI.CommandBars.UICommand
+    Friend WithEvents filenew_client As Janus.Windows.UI.CommandBars.UICommand
+    Friend WithEvents fileopen_client As Janus.Windows.UI.CommandBars.UICommand
+    Friend WithEvents fileclose As Janus.Windows.UI.CommandBars.UICommand
+    Friend WithEvents filesave As Janus.Windows.UI.CommandBars.UICommand
+    Friend WithEvents filesaveall As Janus.Windows.UI.CommandBars.UICommand
+    Friend WithEvents filesaveas As Janus.Windows.UI.CommandBars.UICommand
+    Friend WithEvents filequit As Janus.Windows.UI.CommandBars.UICommand
+    Friend WithEvents TopRebar1 As Janus.Windows.UI.CommandBars.UIRebar
+    Friend WithEvents LeftRebar1 As Janus.Windows.UI.CommandBars.UIRebar
+    Friend WithEvents RightRebar1 As Janus.Windows.UI.CommandBars.UIRebar
+    Friend WithEvents PanelStatusGroup As Janus.Windows.UI.Dock.UIPanelGroup
+    Friend WithEvents PanelErrorlist As Janus.Windows.UI.Dock.UIPanel
+    Friend WithEvents PanelErrorlistContainer As Janus.Windows.UI.Dock.UIPanelInnerContainer
+    Friend WithEvents PanelOutput As Janus.Windows.UI.Dock.UIPanel
+    Friend WithEvents PanelOutputContainer As Janus.Windows.UI.Dock.UIPanelInnerContainer
+    Friend WithEvents treeObjectExplorer As Quavitix.CERP.LibControls.CERPTreeView
+    Friend WithEvents gridErrorList As Quavitix.CERP.LibControls.CERPGridEX
+    Friend WithEvents ShellOutput As Quavitix.CERP.LibControls.ShellControl.ShellControl
+    Friend WithEvents runprogram1 As Janus.Windows.UI.CommandBars.UICommand
+    Friend WithEvents runprogram As Janus.Windows.UI.CommandBars.UICommand
+    Friend WithEvents PanelInspectorMemory As Janus.Windows.UI.Dock.UIPanel
+    Friend WithEvents PanelInspectorMemoryContainer As Janus.Windows.UI.Dock.UIPanelInnerContainer
+    Friend WithEvents gridMemoryList As Quavitix.CERP.LibControls.CERPGridEX
+    Friend WithEvents PanelInspectorSymbols As Janus.Windows.UI.Dock.UIPanel
+    Friend WithEvents PanelInspectorSymbolsContainer As Janus.Windows.UI.Dock.UIPanelInnerContainer
+    Friend WithEvents gridSymbolsList As Quavitix.CERP.LibControls.CERPGridEX
+    Friend WithEvents ImageListObjectNodes As System.Windows.Forms.ImageList
+    Friend WithEvents runprogrambreak2 As Janus.Windows.UI.CommandBars.UICommand
+    Friend WithEvents runprogrambreak As Janus.Windows.UI.CommandBars.UICommand
+    Friend WithEvents filesave2 As Janus.Windows.UI.CommandBars.UICommand
+    Friend WithEvents Separator6 As Janus.Windows.UI.CommandBars.UICommand
+    Friend WithEvents editundo1 As Janus.Windows.UI.CommandBars.UICommand
+    Friend WithEvents editredo1 As Janus.Windows.UI.CommandBars.UICommand
+    Friend WithEvents editundo As Janus.Windows.UI.CommandBars.UICommand
+    Friend WithEvents editredo As Janus.Windows.UI.CommandBars.UICommand
+    Friend WithEvents editundo2 As Janus.Windows.UI.CommandBars.UICommand
+    Friend WithEvents editredo2 As Janus.Windows.UI.CommandBars.UICommand
+    Friend WithEvents filesaveall2 As Janus.Windows.UI.CommandBars.UICommand
+    Friend WithEvents Separator7 As Janus.Windows.UI.CommandBars.UICommand
+    Friend WithEvents Separator8 As Janus.Windows.UI.CommandBars.UICommand
+    Friend WithEvents editselectall1 As Janus.Windows.UI.CommandBars.UICommand
+    Friend WithEvents editselectall As Janus.Windows.UI.CommandBars.UICommand
+    Friend WithEvents Command0 As Janus.Windows.UI.CommandBars.UICommand
+    Friend WithEvents test1 As Janus.Windows.UI.CommandBars.UICommand
+    Friend WithEvents context As Janus.Windows.UI.CommandBars.UICommand
+    Friend WithEvents contextaddobject As Janus.Windows.UI.CommandBars.UICommand
+    Friend WithEvents testaddcurrentcontext_job1 As Janus.Windows.UI.CommandBars.UICommand
+    Friend WithEvents contextadd_job As Janus.Windows.UI.CommandBars.UICommand
+    Friend WithEvents contextadd_value As Janus.Windows.UI.CommandBars.UICommand
+    Friend WithEvents object_addidentifier As Janus.Windows.UI.CommandBars.UICommand
+    Friend WithEvents object_addgetobject As Janus.Windows.UI.CommandBars.UICommand
+End Class
+End Namespace

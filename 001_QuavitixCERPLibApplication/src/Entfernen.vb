@@ -1,0 +1,8 @@
+''' <summary>
+''' dieser Abschnitt ist obsolte
+''' </summary>
+''' <remarks></remarks>
+Public Class Entfernen
+
+
+End Class

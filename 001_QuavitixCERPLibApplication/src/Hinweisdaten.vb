@@ -1,0 +1,8 @@
+''' <summary>
+''' Dieser Abschnitt ist obsolte
+''' </summary>
+''' <remarks></remarks>
+Public Class Hinweisdaten
+
+
+End Class

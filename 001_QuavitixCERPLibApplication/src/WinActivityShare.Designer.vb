@@ -1,0 +1,218 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class WinActivityShare
+    Inherits Quavitix.CERP.LibSystem.CERPWindowOffice2016ExDialog_OKCancel
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(WinActivityShare))
+        Me.chkShareStaff = New Janus.Windows.EditControls.UICheckBox()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.chkShareCustomers = New Janus.Windows.EditControls.UICheckBox()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.chkShareApplicants = New Janus.Windows.EditControls.UICheckBox()
+        Me.Label3 = New System.Windows.Forms.Label()
+        Me.chkShareVendors = New Janus.Windows.EditControls.UICheckBox()
+        Me.Label4 = New System.Windows.Forms.Label()
+        CType(Me.PanelManager, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.PanelContentContainer.SuspendLayout()
+        Me.PanelTitleContainer.SuspendLayout()
+        CType(Me.PanelTitle, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.PanelTitle.SuspendLayout()
+        CType(Me.PanelContent, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.PanelContent.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'cmdOk
+        '
+        resources.ApplyResources(Me.cmdOk, "cmdOk")
+        '
+        'cmdCancel
+        '
+        resources.ApplyResources(Me.cmdCancel, "cmdCancel")
+        '
+        'PanelManager
+        '
+        Me.PanelManager.PanelPadding.Bottom = CType(resources.GetObject("PanelManager.PanelPadding.Bottom"), Integer)
+        Me.PanelManager.PanelPadding.Left = CType(resources.GetObject("PanelManager.PanelPadding.Left"), Integer)
+        Me.PanelManager.PanelPadding.Right = CType(resources.GetObject("PanelManager.PanelPadding.Right"), Integer)
+        Me.PanelManager.PanelPadding.Top = CType(resources.GetObject("PanelManager.PanelPadding.Top"), Integer)
+        '
+        'PanelTitle
+        '
+        Me.PanelTitle.Id = New System.Guid("8650bc58-5500-4ff7-ad25-e9d3712943ec")
+        '
+        'PanelManager_Panels
+        '
+        Me.PanelManager.Panels.Add(Me.PanelTitle)
+        '
+        'PanelContent
+        '
+        Me.PanelContent.Id = New System.Guid("1d5adb91-2e6d-4c89-a12c-1eb762bc74e8")
+        '
+        'PanelManager_Panels
+        '
+        Me.PanelManager.Panels.Add(Me.PanelContent)
+        '
+        'PanelManager
+        '
+        Me.PanelManager.BeginPanelInfo()
+        Me.PanelManager.AddDockPanelInfo(New System.Guid("1d5adb91-2e6d-4c89-a12c-1eb762bc74e8"), Janus.Windows.UI.Dock.PanelDockStyle.Fill, New System.Drawing.Size(543, 299), True)
+        Me.PanelManager.AddDockPanelInfo(New System.Guid("8650bc58-5500-4ff7-ad25-e9d3712943ec"), Janus.Windows.UI.Dock.PanelDockStyle.Top, New System.Drawing.Size(543, 48), True)
+        Me.PanelManager.AddFloatingPanelInfo(New System.Guid("1d5adb91-2e6d-4c89-a12c-1eb762bc74e8"), New System.Drawing.Point(-1, -1), New System.Drawing.Size(-1, -1), False)
+        Me.PanelManager.AddFloatingPanelInfo(New System.Guid("8650bc58-5500-4ff7-ad25-e9d3712943ec"), New System.Drawing.Point(-1, -1), New System.Drawing.Size(-1, -1), False)
+        Me.PanelManager.EndPanelInfo()
+        '
+        'PanelContentContainer
+        '
+        Me.PanelContentContainer.Controls.Add(Me.Label4)
+        Me.PanelContentContainer.Controls.Add(Me.Label2)
+        Me.PanelContentContainer.Controls.Add(Me.Label3)
+        Me.PanelContentContainer.Controls.Add(Me.Label1)
+        Me.PanelContentContainer.Controls.Add(Me.chkShareVendors)
+        Me.PanelContentContainer.Controls.Add(Me.chkShareCustomers)
+        Me.PanelContentContainer.Controls.Add(Me.chkShareApplicants)
+        Me.PanelContentContainer.Controls.Add(Me.chkShareStaff)
+        resources.ApplyResources(Me.PanelContentContainer, "PanelContentContainer")
+        Me.PanelContentContainer.Controls.SetChildIndex(Me.cmdCancel, 0)
+        Me.PanelContentContainer.Controls.SetChildIndex(Me.cmdOk, 0)
+        Me.PanelContentContainer.Controls.SetChildIndex(Me.chkShareStaff, 0)
+        Me.PanelContentContainer.Controls.SetChildIndex(Me.chkShareApplicants, 0)
+        Me.PanelContentContainer.Controls.SetChildIndex(Me.chkShareCustomers, 0)
+        Me.PanelContentContainer.Controls.SetChildIndex(Me.chkShareVendors, 0)
+        Me.PanelContentContainer.Controls.SetChildIndex(Me.Label1, 0)
+        Me.PanelContentContainer.Controls.SetChildIndex(Me.Label3, 0)
+        Me.PanelContentContainer.Controls.SetChildIndex(Me.Label2, 0)
+        Me.PanelContentContainer.Controls.SetChildIndex(Me.Label4, 0)
+        '
+        'PanelTitleContainer
+        '
+        resources.ApplyResources(Me.PanelTitleContainer, "PanelTitleContainer")
+        '
+        'PanelTitle
+        '
+        Me.PanelTitle.CaptionFormatStyle.Font = New System.Drawing.Font("Tahoma", 14.25!, System.Drawing.FontStyle.Bold)
+        Me.PanelTitle.CaptionFormatStyle.FontBold = Janus.Windows.UI.TriState.[True]
+        Me.PanelTitle.InnerContainerFormatStyle.BackColor = System.Drawing.Color.FromArgb(CType(CType(207, Byte), Integer), CType(CType(221, Byte), Integer), CType(CType(238, Byte), Integer))
+        Me.PanelTitle.InnerContainerFormatStyle.BackColorGradient = System.Drawing.Color.FromArgb(CType(CType(194, Byte), Integer), CType(CType(212, Byte), Integer), CType(CType(232, Byte), Integer))
+        Me.PanelTitle.InnerContainerFormatStyle.BackgroundGradientMode = Janus.Windows.UI.BackgroundGradientMode.ForwardDiagonal
+        resources.ApplyResources(Me.PanelTitle, "PanelTitle")
+        '
+        'PanelContent
+        '
+        Me.PanelContent.CaptionFormatStyle.Font = New System.Drawing.Font("Tahoma", 12.0!)
+        Me.PanelContent.CaptionFormatStyle.FontBold = Janus.Windows.UI.TriState.[True]
+        resources.ApplyResources(Me.PanelContent, "PanelContent")
+        '
+        'DialogCaption
+        '
+        resources.ApplyResources(Me.DialogCaption, "DialogCaption")
+        '
+        'DialogCaptionDescription
+        '
+        resources.ApplyResources(Me.DialogCaptionDescription, "DialogCaptionDescription")
+        '
+        'chkShareStaff
+        '
+        Me.chkShareStaff.BackColor = System.Drawing.Color.Transparent
+        resources.ApplyResources(Me.chkShareStaff, "chkShareStaff")
+        Me.chkShareStaff.Name = "chkShareStaff"
+        Me.chkShareStaff.VisualStyle = Janus.Windows.UI.VisualStyle.Office2010
+        '
+        'Label1
+        '
+        Me.Label1.BackColor = System.Drawing.Color.Transparent
+        resources.ApplyResources(Me.Label1, "Label1")
+        Me.Label1.Name = "Label1"
+        '
+        'chkShareCustomers
+        '
+        Me.chkShareCustomers.BackColor = System.Drawing.Color.Transparent
+        resources.ApplyResources(Me.chkShareCustomers, "chkShareContacts")
+        Me.chkShareCustomers.Name = "chkShareContacts"
+        Me.chkShareCustomers.VisualStyle = Janus.Windows.UI.VisualStyle.Office2010
+        '
+        'Label2
+        '
+        Me.Label2.BackColor = System.Drawing.Color.Transparent
+        resources.ApplyResources(Me.Label2, "Label2")
+        Me.Label2.Name = "Label2"
+        '
+        'chkShareApplicants
+        '
+        Me.chkShareApplicants.BackColor = System.Drawing.Color.Transparent
+        resources.ApplyResources(Me.chkShareApplicants, "chkShareApplicants")
+        Me.chkShareApplicants.Name = "chkShareApplicants"
+        Me.chkShareApplicants.VisualStyle = Janus.Windows.UI.VisualStyle.Office2010
+        '
+        'Label3
+        '
+        Me.Label3.BackColor = System.Drawing.Color.Transparent
+        resources.ApplyResources(Me.Label3, "Label3")
+        Me.Label3.Name = "Label3"
+        '
+        'chkShareVendors
+        '
+        Me.chkShareVendors.BackColor = System.Drawing.Color.Transparent
+        resources.ApplyResources(Me.chkShareVendors, "chkShareVendors")
+        Me.chkShareVendors.Name = "chkShareVendors"
+        Me.chkShareVendors.VisualStyle = Janus.Windows.UI.VisualStyle.Office2010
+        '
+        'Label4
+        '
+        Me.Label4.BackColor = System.Drawing.Color.Transparent
+        resources.ApplyResources(Me.Label4, "Label4")
+        Me.Label4.Name = "Label4"
+        '
+        'WinActivityShare
+        '
+        resources.ApplyResources(Me, "$this")
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.CaptionImage = CType(resources.GetObject("$this.CaptionImage"), System.Drawing.Image)
+        Me.HelpButtonMode = Quavitix.CERP.LibSystem.CERPWindowOffice2016Base.HelpButtonModes.Normal
+        Me.IsCaptionAreaIcon = True
+        Me.Name = "WinActivityShare"
+        Me.Controls.SetChildIndex(Me.PanelTitle, 0)
+        Me.Controls.SetChildIndex(Me.PanelContent, 0)
+        Me.Controls.SetChildIndex(Me.GadgetMaximize, 0)
+        Me.Controls.SetChildIndex(Me.GadgetClose, 0)
+        Me.Controls.SetChildIndex(Me.GadgetMinimize, 0)
+        Me.Controls.SetChildIndex(Me.GadgetHelp, 0)
+        CType(Me.PanelManager, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.PanelContentContainer.ResumeLayout(False)
+        Me.PanelTitleContainer.ResumeLayout(False)
+        Me.PanelTitleContainer.PerformLayout()
+        CType(Me.PanelTitle, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.PanelTitle.ResumeLayout(False)
+        CType(Me.PanelContent, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.PanelContent.ResumeLayout(False)
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents chkShareCustomers As Janus.Windows.EditControls.UICheckBox
+    Friend WithEvents chkShareStaff As Janus.Windows.EditControls.UICheckBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents chkShareVendors As Janus.Windows.EditControls.UICheckBox
+    Friend WithEvents chkShareApplicants As Janus.Windows.EditControls.UICheckBox
+
+End Class

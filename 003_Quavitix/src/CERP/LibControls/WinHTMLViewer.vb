@@ -1,0 +1,12 @@
+Namespace CERP.LibControls
+Public Class WinHTMLViewer
+    Inherits LibSystem.CERPDialog_OK
+
+    Sub New()
+        InitializeComponent()
+        ' Set after InitializeComponent so the localized resource string replaces any designer
+        ' caption.
+        Me.lblDialogCaption.Text = LibSystem.My.Resources.GlobalStrings.html_template
+    End Sub
+End Class
+End Namespace

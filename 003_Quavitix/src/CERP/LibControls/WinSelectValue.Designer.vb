@@ -1,0 +1,151 @@
+Namespace CERP.LibControls
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class WinSelectValue
+    Inherits Quavitix.CERP.LibSystem.CERPDialog_OKCancel
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(WinSelectValue))
+        Me.lblLabel = New System.Windows.Forms.Label()
+        Me.txtStringValue = New Janus.Windows.GridEX.EditControls.EditBox()
+        Me.txtNumericValue = New Janus.Windows.GridEX.EditControls.NumericEditBox()
+        CType(Me.PanelContent, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.PanelContent.SuspendLayout()
+        Me.PanelTitleContainer.SuspendLayout()
+        CType(Me.PanelTitle, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.PanelTitle.SuspendLayout()
+        CType(Me.PanelManager, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.PanelContentContainer.SuspendLayout()
+        CType(Me.PictureLogo, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'cmdCancel
+        '
+        resources.ApplyResources(Me.cmdCancel, "cmdCancel")
+        '
+        'cmdOk
+        '
+        resources.ApplyResources(Me.cmdOk, "cmdOk")
+        '
+        'PanelContent
+        '
+        Me.PanelContent.CaptionFormatStyle.Font = New System.Drawing.Font("Tahoma", 12.0!)
+        resources.ApplyResources(Me.PanelContent, "PanelContent")
+        '
+        'PanelTitleContainer
+        '
+        resources.ApplyResources(Me.PanelTitleContainer, "PanelTitleContainer")
+        '
+        'PanelTitle
+        '
+        Me.PanelTitle.InnerContainerFormatStyle.BackColor = System.Drawing.Color.FromArgb(CType(CType(207, Byte), Integer), CType(CType(221, Byte), Integer), CType(CType(238, Byte), Integer))
+        Me.PanelTitle.InnerContainerFormatStyle.BackColorGradient = System.Drawing.Color.FromArgb(CType(CType(194, Byte), Integer), CType(CType(212, Byte), Integer), CType(CType(232, Byte), Integer))
+        Me.PanelTitle.InnerContainerFormatStyle.BackgroundGradientMode = Janus.Windows.UI.BackgroundGradientMode.ForwardDiagonal
+        resources.ApplyResources(Me.PanelTitle, "PanelTitle")
+        '
+        'PanelManager
+        '
+        Me.PanelManager.PanelPadding.Bottom = CType(resources.GetObject("PanelManager.PanelPadding.Bottom"), Integer)
+        Me.PanelManager.PanelPadding.Left = CType(resources.GetObject("PanelManager.PanelPadding.Left"), Integer)
+        Me.PanelManager.PanelPadding.Right = CType(resources.GetObject("PanelManager.PanelPadding.Right"), Integer)
+        Me.PanelManager.PanelPadding.Top = CType(resources.GetObject("PanelManager.PanelPadding.Top"), Integer)
+        Me.PanelTitle.Id = New System.Guid("8650bc58-5500-4ff7-ad25-e9d3712943ec")
+        Me.PanelManager.Panels.Add(Me.PanelTitle)
+        Me.PanelContent.Id = New System.Guid("1d5adb91-2e6d-4c89-a12c-1eb762bc74e8")
+        Me.PanelManager.Panels.Add(Me.PanelContent)
+        Me.PanelManager.BeginPanelInfo()
+        Me.PanelManager.AddDockPanelInfo(New System.Guid("1d5adb91-2e6d-4c89-a12c-1eb762bc74e8"), Janus.Windows.UI.Dock.PanelDockStyle.Fill, New System.Drawing.Size(303, 107), True)
+        Me.PanelManager.AddDockPanelInfo(New System.Guid("8650bc58-5500-4ff7-ad25-e9d3712943ec"), Janus.Windows.UI.Dock.PanelDockStyle.Top, New System.Drawing.Size(303, 48), True)
+        Me.PanelManager.AddFloatingPanelInfo(New System.Guid("1d5adb91-2e6d-4c89-a12c-1eb762bc74e8"), New System.Drawing.Point(-1, -1), New System.Drawing.Size(-1, -1), False)
+        Me.PanelManager.AddFloatingPanelInfo(New System.Guid("8650bc58-5500-4ff7-ad25-e9d3712943ec"), New System.Drawing.Point(-1, -1), New System.Drawing.Size(-1, -1), False)
+        Me.PanelManager.EndPanelInfo()
+        '
+        'PanelContentContainer
+        '
+        Me.PanelContentContainer.Controls.Add(Me.txtNumericValue)
+        Me.PanelContentContainer.Controls.Add(Me.txtStringValue)
+        Me.PanelContentContainer.Controls.Add(Me.lblLabel)
+        resources.ApplyResources(Me.PanelContentContainer, "PanelContentContainer")
+        Me.PanelContentContainer.Controls.SetChildIndex(Me.lblLabel, 0)
+        Me.PanelContentContainer.Controls.SetChildIndex(Me.txtStringValue, 0)
+        Me.PanelContentContainer.Controls.SetChildIndex(Me.txtNumericValue, 0)
+        Me.PanelContentContainer.Controls.SetChildIndex(Me.cmdCancel, 0)
+        Me.PanelContentContainer.Controls.SetChildIndex(Me.cmdOk, 0)
+        '
+        'lblDialogCaption
+        '
+        resources.ApplyResources(Me.lblDialogCaption, "lblDialogCaption")
+        '
+        'PictureLogo
+        '
+        resources.ApplyResources(Me.PictureLogo, "PictureLogo")
+        '
+        'm_updatetimer
+        '
+        Me.m_updatetimer.Enabled = True
+        '
+        'lblLabel
+        '
+        resources.ApplyResources(Me.lblLabel, "lblLabel")
+        Me.lblLabel.BackColor = System.Drawing.Color.Transparent
+        Me.lblLabel.Name = "lblLabel"
+        '
+        'txtStringValue
+        '
+        resources.ApplyResources(Me.txtStringValue, "txtStringValue")
+        Me.txtStringValue.Name = "txtStringValue"
+        '
+        'txtNumericValue
+        '
+        resources.ApplyResources(Me.txtNumericValue, "txtNumericValue")
+        Me.txtNumericValue.Name = "txtNumericValue"
+        Me.txtNumericValue.Value = CType(0, Decimal)
+        '
+        'WinSelectValue
+        '
+        resources.ApplyResources(Me, "$this")
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.Caption = "Wert eingeben"
+        Me.CaptionImage = CType(resources.GetObject("$this.CaptionImage"), System.Drawing.Image)
+        Me.HelpButtonMode = Quavitix.CERP.LibSystem.CERPDialog.HelpButtonModes.none
+        Me.IsCaptionAreaIcon = True
+        Me.Name = "WinSelectValue"
+        Me.Controls.SetChildIndex(Me.PanelTitle, 0)
+        Me.Controls.SetChildIndex(Me.PanelContent, 0)
+        CType(Me.PanelContent, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.PanelContent.ResumeLayout(False)
+        Me.PanelTitleContainer.ResumeLayout(False)
+        Me.PanelTitleContainer.PerformLayout()
+        CType(Me.PanelTitle, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.PanelTitle.ResumeLayout(False)
+        CType(Me.PanelManager, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.PanelContentContainer.ResumeLayout(False)
+        Me.PanelContentContainer.PerformLayout()
+        CType(Me.PictureLogo, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents lblLabel As System.Windows.Forms.Label
+    Friend WithEvents txtStringValue As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents txtNumericValue As Janus.Windows.GridEX.EditControls.NumericEditBox
+
+End Class
+End Namespace

@@ -1,0 +1,133 @@
+Namespace CERP.LibControls
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class WinWebEditorPreviewHTML
+    Inherits Quavitix.CERP.LibSystem.CERPDialog
+
+    'Das Formular überschreibt den Löschvorgang, um die Komponentenliste zu bereinigen.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Wird vom Windows Form-Designer benötigt.
+    Private components As System.ComponentModel.IContainer
+
+    'Hinweis: Die folgende Prozedur ist für den Windows Form-Designer erforderlich.
+    'Das Bearbeiten ist mit dem Windows Form-Designer möglich.  
+    'Das Bearbeiten mit dem Code-Editor ist nicht möglich.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(WinWebEditorPreviewHTML))
+        Me.txtHTML = New Janus.Windows.GridEX.EditControls.EditBox
+        Me.cmdClose = New Janus.Windows.EditControls.UIButton
+        CType(Me.PanelContent, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.PanelContent.SuspendLayout()
+        Me.PanelTitleContainer.SuspendLayout()
+        CType(Me.PanelTitle, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.PanelTitle.SuspendLayout()
+        CType(Me.PanelManager, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.PanelContentContainer.SuspendLayout()
+        CType(Me.PictureLogo, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'PanelContent
+        '
+        Me.PanelContent.CaptionFormatStyle.Font = New System.Drawing.Font("Tahoma", 12.0!)
+        resources.ApplyResources(Me.PanelContent, "PanelContent")
+        '
+        'PanelTitleContainer
+        '
+        resources.ApplyResources(Me.PanelTitleContainer, "PanelTitleContainer")
+        '
+        'PanelTitle
+        '
+        Me.PanelTitle.InnerContainerFormatStyle.BackColor = System.Drawing.Color.FromArgb(CType(CType(207, Byte), Integer), CType(CType(221, Byte), Integer), CType(CType(238, Byte), Integer))
+        Me.PanelTitle.InnerContainerFormatStyle.BackColorGradient = System.Drawing.Color.FromArgb(CType(CType(194, Byte), Integer), CType(CType(212, Byte), Integer), CType(CType(232, Byte), Integer))
+        Me.PanelTitle.InnerContainerFormatStyle.BackgroundGradientMode = Janus.Windows.UI.BackgroundGradientMode.ForwardDiagonal
+        resources.ApplyResources(Me.PanelTitle, "PanelTitle")
+        '
+        'PanelManager
+        '
+        Me.PanelManager.PanelPadding.Bottom = CType(resources.GetObject("PanelManager.PanelPadding.Bottom"), Integer)
+        Me.PanelManager.PanelPadding.Left = CType(resources.GetObject("PanelManager.PanelPadding.Left"), Integer)
+        Me.PanelManager.PanelPadding.Right = CType(resources.GetObject("PanelManager.PanelPadding.Right"), Integer)
+        Me.PanelManager.PanelPadding.Top = CType(resources.GetObject("PanelManager.PanelPadding.Top"), Integer)
+        Me.PanelTitle.Id = New System.Guid("8650bc58-5500-4ff7-ad25-e9d3712943ec")
+        Me.PanelManager.Panels.Add(Me.PanelTitle)
+        Me.PanelContent.Id = New System.Guid("1d5adb91-2e6d-4c89-a12c-1eb762bc74e8")
+        Me.PanelManager.Panels.Add(Me.PanelContent)
+        Me.PanelManager.BeginPanelInfo()
+        Me.PanelManager.AddDockPanelInfo(New System.Guid("1d5adb91-2e6d-4c89-a12c-1eb762bc74e8"), Janus.Windows.UI.Dock.PanelDockStyle.Left, New System.Drawing.Size(487, 316), True)
+        Me.PanelManager.AddDockPanelInfo(New System.Guid("8650bc58-5500-4ff7-ad25-e9d3712943ec"), Janus.Windows.UI.Dock.PanelDockStyle.Top, New System.Drawing.Size(487, 48), True)
+        Me.PanelManager.AddFloatingPanelInfo(New System.Guid("1d5adb91-2e6d-4c89-a12c-1eb762bc74e8"), New System.Drawing.Point(-1, -1), New System.Drawing.Size(-1, -1), False)
+        Me.PanelManager.AddFloatingPanelInfo(New System.Guid("8650bc58-5500-4ff7-ad25-e9d3712943ec"), New System.Drawing.Point(-1, -1), New System.Drawing.Size(-1, -1), False)
+        Me.PanelManager.EndPanelInfo()
+        '
+        'PanelContentContainer
+        '
+        Me.PanelContentContainer.Controls.Add(Me.cmdClose)
+        Me.PanelContentContainer.Controls.Add(Me.txtHTML)
+        resources.ApplyResources(Me.PanelContentContainer, "PanelContentContainer")
+        '
+        'lblDialogCaption
+        '
+        resources.ApplyResources(Me.lblDialogCaption, "lblDialogCaption")
+        '
+        'PictureLogo
+        '
+        resources.ApplyResources(Me.PictureLogo, "PictureLogo")
+        '
+        'm_updatetimer
+        '
+        Me.m_updatetimer.Enabled = True
+        '
+        'txtHTML
+        '
+        resources.ApplyResources(Me.txtHTML, "txtHTML")
+        Me.txtHTML.Multiline = True
+        Me.txtHTML.Name = "txtHTML"
+        Me.txtHTML.ReadOnly = True
+        Me.txtHTML.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
+        Me.txtHTML.VisualStyle = Janus.Windows.GridEX.VisualStyle.Office2007
+        '
+        'cmdClose
+        '
+        Me.cmdClose.DialogResult = System.Windows.Forms.DialogResult.OK
+        Me.cmdClose.HighlightActiveButton = False
+        resources.ApplyResources(Me.cmdClose, "cmdClose")
+        Me.cmdClose.Name = "cmdClose"
+        '
+        'WinWebEditorPreviewHTML
+        '
+        Me.AcceptButton = Me.cmdClose
+        resources.ApplyResources(Me, "$this")
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.Caption = "HTML-Vorschau"
+        Me.CaptionImage = CType(resources.GetObject("$this.CaptionImage"), System.Drawing.Image)
+        Me.HelpButtonMode = Quavitix.CERP.LibSystem.CERPDialog.HelpButtonModes.None
+        Me.Name = "WinWebEditorPreviewHTML"
+        Me.Controls.SetChildIndex(Me.PanelTitle, 0)
+        Me.Controls.SetChildIndex(Me.PanelContent, 0)
+        CType(Me.PanelContent, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.PanelContent.ResumeLayout(False)
+        Me.PanelTitleContainer.ResumeLayout(False)
+        Me.PanelTitleContainer.PerformLayout()
+        CType(Me.PanelTitle, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.PanelTitle.ResumeLayout(False)
+        CType(Me.PanelManager, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.PanelContentContainer.ResumeLayout(False)
+        Me.PanelContentContainer.PerformLayout()
+        CType(Me.PictureLogo, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents txtHTML As Janus.Windows.GridEX.EditControls.EditBox
+    Friend WithEvents cmdClose As Janus.Windows.EditControls.UIButton
+End Class
+End Namespace

@@ -1,0 +1,68 @@
+Imports System.Windows.Forms
+Namespace TORNEVEL.LibControls
+Public Class TORNEVELGradientTransparentLabel
+    Inherits Control
+
+    Private m_label As Label
+
+    ''' <summary>
+    ''' Copies the label's bounds once. Text, alignment and font are read from the label at every
+    ''' paint.
+    ''' </summary>
+    Public Sub New(ByVal label As Label)
+        m_label = label
+        Me.Bounds = label.Bounds
+        Me.Location = label.Location
+        Me.ClientSize = label.ClientSize
+    End Sub
+
+    Protected Overrides Sub OnPaint(ByVal e As System.Windows.Forms.PaintEventArgs)
+        Dim g As System.Drawing.Graphics = e.Graphics
+
+        ' Only the three Top alignments draw text. Any other TextAlign paints no text. TopLeft
+        ' uses this control's Font and ForeColor, the other branches use the label's.
+        If Me.m_label.TextAlign = Drawing.ContentAlignment.TopLeft Then
+
+            g.DrawString(Me.m_label.Text, Me.Font, New SolidBrush(Me.ForeColor), Me.ClientRectangle)
+
+        ElseIf Me.m_label.TextAlign = Drawing.ContentAlignment.TopCenter Then
+
+            Dim sz As Drawing.SizeF = g.MeasureString(m_label.Text, m_label.Font)
+
+            ' Example: label width 100 and text width 40 give leftorigin 30.
+            Dim leftorigin As Integer = (Me.m_label.Width / 2) - ((sz.Width) / 2)
+            Dim textrect As New Drawing.Rectangle(ClientRectangle.Left + leftorigin, ClientRectangle.Top, sz.Width, ClientRectangle.Height)
+
+            g.DrawString(Me.m_label.Text, Me.m_label.Font, New SolidBrush(Me.m_label.ForeColor), textrect)
+
+        ElseIf Me.m_label.TextAlign = Drawing.ContentAlignment.TopRight Then
+
+            Dim sz As Drawing.SizeF = g.MeasureString(m_label.Text, m_label.Font)
+
+            Dim leftorigin As Integer = (Me.m_label.Width - (sz.Width)) + m_label.Left
+            Dim textrect As New Drawing.Rectangle(ClientRectangle.Left + leftorigin, ClientRectangle.Top, sz.Width, ClientRectangle.Height)
+
+            g.DrawString(Me.m_label.Text, Me.m_label.Font, New SolidBrush(Me.m_label.ForeColor), textrect)
+
+        End If
+    End Sub
+
+    Protected Overrides Sub OnPaintBackground(ByVal e As System.Windows.Forms.PaintEventArgs)
+        ' The parent must implement IPaintControl, because CType throws otherwise. The Nothing
+        ' check covers only a missing parent.
+        Dim painter As IPaintControl = CType(Me.Parent, IPaintControl)
+        If Not painter Is Nothing Then
+            painter.InvokePaintBackground(e)
+        End If
+    End Sub
+
+    Private Sub InitializeComponent()
+        Me.SuspendLayout()
+        '
+        'TORNEVELGradientTransparentLabel
+        '
+        Me.ResumeLayout(False)
+
+    End Sub
+End Class
+End Namespace

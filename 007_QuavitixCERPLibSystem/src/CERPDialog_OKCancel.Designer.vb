@@ -1,0 +1,124 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class CERPDialog_OKCancel
+    Inherits Quavitix.CERP.LibSystem.CERPDialog
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(CERPDialog_OKCancel))
+        Me.cmdCancel = New Janus.Windows.EditControls.UIButton()
+        Me.cmdOk = New Janus.Windows.EditControls.UIButton()
+        CType(Me.PanelContent, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.PanelContent.SuspendLayout()
+        Me.PanelTitleContainer.SuspendLayout()
+        CType(Me.PanelTitle, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.PanelTitle.SuspendLayout()
+        CType(Me.PanelManager, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.PanelContentContainer.SuspendLayout()
+        CType(Me.PictureLogo, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'PanelContent
+        '
+        Me.PanelContent.CaptionFormatStyle.Font = New System.Drawing.Font("Tahoma", 12.0!)
+        resources.ApplyResources(Me.PanelContent, "PanelContent")
+        '
+        'PanelTitleContainer
+        '
+        resources.ApplyResources(Me.PanelTitleContainer, "PanelTitleContainer")
+        '
+        'PanelTitle
+        '
+        Me.PanelTitle.InnerContainerFormatStyle.BackColor = System.Drawing.Color.FromArgb(CType(CType(207, Byte), Integer), CType(CType(221, Byte), Integer), CType(CType(238, Byte), Integer))
+        Me.PanelTitle.InnerContainerFormatStyle.BackColorGradient = System.Drawing.Color.FromArgb(CType(CType(194, Byte), Integer), CType(CType(212, Byte), Integer), CType(CType(232, Byte), Integer))
+        Me.PanelTitle.InnerContainerFormatStyle.BackgroundGradientMode = Janus.Windows.UI.BackgroundGradientMode.Horizontal
+        resources.ApplyResources(Me.PanelTitle, "PanelTitle")
+        '
+        'PanelManager
+        '
+        Me.PanelManager.PanelPadding.Bottom = CType(resources.GetObject("PanelManager.PanelPadding.Bottom"), Integer)
+        Me.PanelManager.PanelPadding.Left = CType(resources.GetObject("PanelManager.PanelPadding.Left"), Integer)
+        Me.PanelManager.PanelPadding.Right = CType(resources.GetObject("PanelManager.PanelPadding.Right"), Integer)
+        Me.PanelManager.PanelPadding.Top = CType(resources.GetObject("PanelManager.PanelPadding.Top"), Integer)
+        Me.PanelTitle.Id = New System.Guid("8650bc58-5500-4ff7-ad25-e9d3712943ec")
+        Me.PanelManager.Panels.Add(Me.PanelTitle)
+        Me.PanelContent.Id = New System.Guid("1d5adb91-2e6d-4c89-a12c-1eb762bc74e8")
+        Me.PanelManager.Panels.Add(Me.PanelContent)
+        Me.PanelManager.BeginPanelInfo()
+        Me.PanelManager.AddDockPanelInfo(New System.Guid("1d5adb91-2e6d-4c89-a12c-1eb762bc74e8"), Janus.Windows.UI.Dock.PanelDockStyle.Fill, New System.Drawing.Size(548, 219), True)
+        Me.PanelManager.AddDockPanelInfo(New System.Guid("8650bc58-5500-4ff7-ad25-e9d3712943ec"), Janus.Windows.UI.Dock.PanelDockStyle.Top, New System.Drawing.Size(548, 48), True)
+        Me.PanelManager.AddFloatingPanelInfo(New System.Guid("1d5adb91-2e6d-4c89-a12c-1eb762bc74e8"), New System.Drawing.Point(-1, -1), New System.Drawing.Size(-1, -1), False)
+        Me.PanelManager.AddFloatingPanelInfo(New System.Guid("8650bc58-5500-4ff7-ad25-e9d3712943ec"), New System.Drawing.Point(-1, -1), New System.Drawing.Size(-1, -1), False)
+        Me.PanelManager.EndPanelInfo()
+        '
+        'PanelContentContainer
+        '
+        Me.PanelContentContainer.Controls.Add(Me.cmdOk)
+        Me.PanelContentContainer.Controls.Add(Me.cmdCancel)
+        resources.ApplyResources(Me.PanelContentContainer, "PanelContentContainer")
+        '
+        'lblDialogCaption
+        '
+        resources.ApplyResources(Me.lblDialogCaption, "lblDialogCaption")
+        '
+        'PictureLogo
+        '
+        resources.ApplyResources(Me.PictureLogo, "PictureLogo")
+        '
+        'm_updatetimer
+        '
+        Me.m_updatetimer.Enabled = True
+        '
+        'cmdCancel
+        '
+        resources.ApplyResources(Me.cmdCancel, "cmdCancel")
+        Me.cmdCancel.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.cmdCancel.Name = "cmdCancel"
+        '
+        'cmdOk
+        '
+        resources.ApplyResources(Me.cmdOk, "cmdOk")
+        Me.cmdOk.Name = "cmdOk"
+        '
+        'CERPDialog_OKCancel
+        '
+        Me.AcceptButton = Me.cmdOk
+        resources.ApplyResources(Me, "$this")
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.CancelButton = Me.cmdCancel
+        Me.HelpButtonMode = Quavitix.CERP.LibSystem.CERPDialog.HelpButtonModes.Disabled
+        Me.Name = "CERPDialog_OKCancel"
+        Me.Controls.SetChildIndex(Me.PanelTitle, 0)
+        Me.Controls.SetChildIndex(Me.PanelContent, 0)
+        CType(Me.PanelContent, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.PanelContent.ResumeLayout(False)
+        Me.PanelTitleContainer.ResumeLayout(False)
+        Me.PanelTitleContainer.PerformLayout()
+        CType(Me.PanelTitle, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.PanelTitle.ResumeLayout(False)
+        CType(Me.PanelManager, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.PanelContentContainer.ResumeLayout(False)
+        CType(Me.PictureLogo, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+
+    End Sub
+    Protected WithEvents cmdCancel As Janus.Windows.EditControls.UIButton
+    Protected WithEvents cmdOk As Janus.Windows.EditControls.UIButton
+End Class

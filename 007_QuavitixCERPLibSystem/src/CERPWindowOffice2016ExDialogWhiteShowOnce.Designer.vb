@@ -1,0 +1,136 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class CERPWindowOffice2016ExDialogWhiteShowOnce
+    Inherits Quavitix.CERP.LibSystem.CERPWindowOffice2016ExDialogWhite
+
+    'Das Formular überschreibt den Löschvorgang, um die Komponentenliste zu bereinigen.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Wird vom Windows Form-Designer benötigt.
+    Private components As System.ComponentModel.IContainer
+
+    'Hinweis: Die folgende Prozedur ist für den Windows Form-Designer erforderlich.
+    'Das Bearbeiten ist mit dem Windows Form-Designer möglich.  
+    'Das Bearbeiten mit dem Code-Editor ist nicht möglich.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(CERPWindowOffice2016ExDialogWhiteShowOnce))
+        Dim SuperTipSettings1 As Janus.Windows.Common.SuperTipSettings = New Janus.Windows.Common.SuperTipSettings()
+        Me.chkDontShow = New Janus.Windows.EditControls.UICheckBox()
+        CType(Me.PanelManager, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.PanelContentContainer.SuspendLayout()
+        CType(Me.PanelTitle, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.PanelTitle.SuspendLayout()
+        CType(Me.PanelContent, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.PanelContent.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'InnerPanelContent
+        '
+        resources.ApplyResources(Me.InnerPanelContent, "InnerPanelContent")
+        '
+        'CerpBaseLine2
+        '
+        resources.ApplyResources(Me.CerpBaseLine2, "CerpBaseLine2")
+        '
+        'PanelManager
+        '
+        Me.PanelManager.PanelPadding.Bottom = CType(resources.GetObject("PanelManager.PanelPadding.Bottom"), Integer)
+        Me.PanelManager.PanelPadding.Left = CType(resources.GetObject("PanelManager.PanelPadding.Left"), Integer)
+        Me.PanelManager.PanelPadding.Right = CType(resources.GetObject("PanelManager.PanelPadding.Right"), Integer)
+        Me.PanelManager.PanelPadding.Top = CType(resources.GetObject("PanelManager.PanelPadding.Top"), Integer)
+        Me.PanelTitle.Id = New System.Guid("9acda9b9-0989-447f-b05c-22e46448a88e")
+        Me.PanelManager.Panels.Add(Me.PanelTitle)
+        Me.PanelContent.Id = New System.Guid("84ed0d48-1a51-43d5-af72-0f2aea14fd93")
+        Me.PanelManager.Panels.Add(Me.PanelContent)
+        '
+        '
+        '
+        Me.PanelManager.BeginPanelInfo()
+        Me.PanelManager.AddDockPanelInfo(New System.Guid("9acda9b9-0989-447f-b05c-22e46448a88e"), Janus.Windows.UI.Dock.PanelDockStyle.Top, New System.Drawing.Size(622, 48), True)
+        Me.PanelManager.AddDockPanelInfo(New System.Guid("84ed0d48-1a51-43d5-af72-0f2aea14fd93"), Janus.Windows.UI.Dock.PanelDockStyle.Fill, New System.Drawing.Size(622, 297), True)
+        Me.PanelManager.AddFloatingPanelInfo(New System.Guid("9acda9b9-0989-447f-b05c-22e46448a88e"), New System.Drawing.Point(-1, -1), New System.Drawing.Size(-1, -1), False)
+        Me.PanelManager.AddFloatingPanelInfo(New System.Guid("84ed0d48-1a51-43d5-af72-0f2aea14fd93"), New System.Drawing.Point(-1, -1), New System.Drawing.Size(-1, -1), False)
+        Me.PanelManager.EndPanelInfo()
+        '
+        'PanelContentContainer
+        '
+        Me.PanelContentContainer.Controls.Add(Me.chkDontShow)
+        resources.ApplyResources(Me.PanelContentContainer, "PanelContentContainer")
+        Me.PanelContentContainer.Controls.SetChildIndex(Me.CerpBaseLine2, 0)
+        Me.PanelContentContainer.Controls.SetChildIndex(Me.CerpBaseLine1, 0)
+        Me.PanelContentContainer.Controls.SetChildIndex(Me.InnerPanelContent, 0)
+        Me.PanelContentContainer.Controls.SetChildIndex(Me.chkDontShow, 0)
+        '
+        'PanelTitleContainer
+        '
+        resources.ApplyResources(Me.PanelTitleContainer, "PanelTitleContainer")
+        '
+        'PanelTitle
+        '
+        Me.PanelTitle.CaptionFormatStyle.Font = New System.Drawing.Font("Tahoma", 14.25!, System.Drawing.FontStyle.Bold)
+        Me.PanelTitle.CaptionFormatStyle.FontBold = Janus.Windows.UI.TriState.[True]
+        Me.PanelTitle.InnerContainerFormatStyle.BackColor = System.Drawing.Color.White
+        resources.ApplyResources(Me.PanelTitle, "PanelTitle")
+        '
+        'PanelContent
+        '
+        Me.PanelContent.CaptionFormatStyle.Font = New System.Drawing.Font("Tahoma", 14.25!, System.Drawing.FontStyle.Bold)
+        Me.PanelContent.CaptionFormatStyle.FontBold = Janus.Windows.UI.TriState.[True]
+        resources.ApplyResources(Me.PanelContent, "PanelContent")
+        '
+        'GadgetClose
+        '
+        resources.ApplyResources(Me.GadgetClose, "GadgetClose")
+        '
+        'GadgetMaximize
+        '
+        resources.ApplyResources(Me.GadgetMaximize, "GadgetMaximize")
+        '
+        'GadgetMinimize
+        '
+        resources.ApplyResources(Me.GadgetMinimize, "GadgetMinimize")
+        '
+        'GadgetHelp
+        '
+        resources.ApplyResources(Me.GadgetHelp, "GadgetHelp")
+        '
+        'chkDontShow
+        '
+        resources.ApplyResources(Me.chkDontShow, "chkDontShow")
+        Me.chkDontShow.BackColor = System.Drawing.Color.Transparent
+        Me.chkDontShow.Name = "chkDontShow"
+        resources.ApplyResources(SuperTipSettings1, "SuperTipSettings1")
+        SuperTipSettings1.ImageListProvider = Nothing
+        Me.JanusSuperTip.SetSuperTip(Me.chkDontShow, SuperTipSettings1)
+        '
+        'CERPWindowOffice2016ExDialogWhiteShowOnce
+        '
+        resources.ApplyResources(Me, "$this")
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.Name = "CERPWindowOffice2016ExDialogWhiteShowOnce"
+        Me.Controls.SetChildIndex(Me.PanelTitle, 0)
+        Me.Controls.SetChildIndex(Me.PanelContent, 0)
+        Me.Controls.SetChildIndex(Me.GadgetMaximize, 0)
+        Me.Controls.SetChildIndex(Me.GadgetClose, 0)
+        Me.Controls.SetChildIndex(Me.GadgetMinimize, 0)
+        Me.Controls.SetChildIndex(Me.GadgetHelp, 0)
+        CType(Me.PanelManager, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.PanelContentContainer.ResumeLayout(False)
+        CType(Me.PanelTitle, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.PanelTitle.ResumeLayout(False)
+        CType(Me.PanelContent, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.PanelContent.ResumeLayout(False)
+        Me.ResumeLayout(False)
+
+    End Sub
+    Public WithEvents chkDontShow As Janus.Windows.EditControls.UICheckBox
+End Class
