@@ -1,0 +1,699 @@
+' Stand-in for the Janus WinForms controls: the enumerations that the project's files name.
+Namespace Janus.Windows.ButtonBar
+    Public Enum TriState
+        Empty
+        [True]
+        [False]
+    End Enum
+    Public Enum VisualStyle
+        Office
+    End Enum
+End Namespace
+Namespace Janus.Windows.CalendarCombo
+    Public Enum DateFormat
+        Custom
+    End Enum
+    Public Enum EditStyle
+        DropDownList
+    End Enum
+    Public Enum VisualStyle
+        Office
+        VS
+    End Enum
+End Namespace
+Namespace Janus.Windows.Common
+    Public Enum ToolTipStyle
+        Office
+    End Enum
+End Namespace
+Namespace Janus.Windows.EditControls
+    Public Enum ButtonStyle
+        Borderless
+        Button
+        DropDown
+        DropdownButton
+        Ellipsis
+        [Text]
+    End Enum
+    Public Enum ComboStyle
+        DropDownList
+    End Enum
+    Public Enum FrameStyle
+        Etched
+        Flat
+        [None]
+    End Enum
+    Public Enum ImageHorizontalAlignment
+        Far
+    End Enum
+    Public Enum ImageVerticalAlignment
+        Far
+        Top
+    End Enum
+    Public Enum TextAlignment
+        Center
+        Far
+        Near
+    End Enum
+End Namespace
+Namespace Janus.Windows.GridEX
+    Public Enum AlphaMode
+        Alpha
+        AlphaBlend
+        Background
+        ColumnSort
+        Composite
+        Custom
+        FadeIn
+        Global
+        Gradient
+        HighlightOnly
+        Integral
+        NoWhiteColor
+        NonTransparent
+        PerCell
+        Transparent
+        UseAlpha
+        UseAlphaLevel
+        UseBackColorAlpha
+        Value
+        VisualStyle
+    End Enum
+    Public Enum BackgroundImageDrawMode
+        Automatic
+        Center
+        CenterImage
+        CenterTileDraw
+        Composed
+        Cover
+        DrawImage
+        Fit
+        [None]
+        Scale
+        SizeToFit
+        Stretch
+        StretchPixel
+        Stretched
+        Tile
+        UseDefault
+    End Enum
+    Public Enum BorderStyle
+        Etched
+        FixedDouble
+        FixedSingle
+        Flat
+        NoBorder
+        [None]
+        Sunken
+        SunkenLight
+    End Enum
+    Public Enum BoundMode
+        Bound
+        Unbound
+    End Enum
+    Public Enum ButtonAppearance
+        Flat
+        Office
+        Regular
+        Scrollbar
+        Standard
+        WhiteVista
+        XP
+    End Enum
+    Public Enum ButtonStyle
+        Ellipsis
+    End Enum
+    Public Enum CellButtonDisplayMode
+        OnMouseOverAndSelect
+    End Enum
+    Public Enum CellLayoutMode
+        UseColumnSets
+        UseColumns
+    End Enum
+    Public Enum CellSelectionMode
+        EntireRow
+        SingleCell
+    End Enum
+    Public Enum CellToolTip
+        AllCells
+        AlwaysOn
+        CellError
+        Column
+        ColumnType
+        ColumnValue
+        [Default]
+        Disabled
+        DisplayCellContent
+        Enable
+        Enabled
+        ExpandedText
+        FilterRowValue
+        InheritBehavior
+        MergedCells
+        MouseOver
+        NoToolTip
+        [None]
+        Office
+        OnFocusedCell
+        Row
+        RowHeaderPosition
+        Show
+        ShowAlways
+        ShowForTruncatedCellsOnly
+        ShowIfCellTextIsNotFullyVisible
+        TruncatedText
+        Value
+        Visible
+        VisibleTruncated
+    End Enum
+    Public Enum ColumnBoundMode
+        AutoDetect
+        Unbound
+    End Enum
+    Public Enum ColumnCompareTarget
+        ImageIndex
+        [Text]
+    End Enum
+    Public Enum ColumnOwnerDrawnMode
+        All
+    End Enum
+    Public Enum ColumnType
+        CheckBox
+        Image
+        ImageAndText
+        [Text]
+    End Enum
+    Public Enum ComboStyle
+        DropDownList
+    End Enum
+    Public Enum ConditionOperator
+        BeginsWith
+        Contains
+        Equal
+    End Enum
+    Public Enum EditMode
+        EditOff
+        EditOn
+        InEdit
+    End Enum
+    Public Enum EditType
+        Combo
+        DropDownList
+        NoEdit
+        TextBox
+    End Enum
+    Public Enum EnterKeyBehavior
+        ColumnActionRowOk
+        MoveToNewCellOrBeginEdit
+        NextCell
+    End Enum
+    Public Enum ExportMode
+        AllRows
+    End Enum
+    Public Enum FilterEditType
+        Combo
+        [Default]
+        DropDownList
+        TextBox
+    End Enum
+    Public Enum FilterMode
+        Automatic
+        Manual
+        [None]
+    End Enum
+    Public Enum FilterRowUpdateMode
+        Manual
+        OnTextChanged
+        WhenTextChanges
+        WhenValueChanges
+    End Enum
+    Public Enum FocusCellDisplayMode
+        AllCells
+        AllCellsFullRow
+        Always
+        AlwaysVisible
+        Automatic
+        Cell
+        CurrentColumn
+        [Default]
+        Dotted
+        Highlight
+        HighlightActive
+        Row
+        [Select]
+        UseControlFocusAppearance
+        UseExplorerBarColors
+        UseFormatStyle
+        UseInactiveModeFormatStyle
+        UseSelectedFormatStyle
+        UsingColors
+    End Enum
+    Public Enum FocusStyle
+        ItemReadOnly
+        [None]
+        Solid
+    End Enum
+    Public Enum GridArea
+        Cell
+    End Enum
+    Public Enum GridEXBuiltInText
+        AddNewFilter
+        EmptyGridInfo
+        EmptyGridText
+        FilterBarClickHereText
+        FilterBarMessage
+        GroupTextLastMonth
+        GroupTextLastThreeWeeks
+        GroupTextLastTwoWeeks
+        GroupTextLastWeek
+        GroupTextNoDate
+        GroupTextOlder
+        GroupTextThisMonth
+        GroupTextToday
+        GroupTextTomorrow
+        GroupTextYesterday
+        ListNoItems
+        NoData
+        NoDataMessage
+        NoDataToList
+        NoItemsFoundMessage
+        NoItemsToDisplay
+        NoRecords
+    End Enum
+    Public Enum GridEXOwnerDrawnArea
+        GroupSpace
+    End Enum
+    Public Enum GridLines
+        Both
+        [Default]
+        Horizontal
+        [None]
+        Vertical
+    End Enum
+    Public Enum GroupInterval
+        [Date]
+        Day
+        [Text]
+    End Enum
+    Public Enum GroupRowVisualStyle
+        Classic
+        [Default]
+        NativeEx
+        Office
+        Outlook
+        OutlookGroup
+        OutlookGroupBar
+        UseControlStyle
+        UseFormatStyle
+        UseFormatStyles
+        UseGridColors
+        UseGroupRowFormatStyle
+        WindowsVista
+    End Enum
+    Public Enum HideSelection
+        ExceptFocus
+        Hide
+        HideSelection
+        HideUnfocused
+        Highlight
+        HighlightInactive
+        HighlightOnFocus
+        InactiveWithoutFocus
+        WhenFocusLost
+    End Enum
+    Public Enum HierarchicalMode
+        [None]
+        SelfReferencing
+        SingleTable
+        Standard
+    End Enum
+    Public Enum ImageHorizontalAlignment
+        Center
+    End Enum
+    Public Enum InheritableBoolean
+        Default
+        [True]
+        [False]
+    End Enum
+    Public Enum NewRowPosition
+        BottomRow
+    End Enum
+    Public Enum NumericEditFormatMask
+        Currency
+        Percent
+    End Enum
+    Public Enum OfficeScrollBarStyle
+        Asynchronous
+        Custom
+        [Double]
+        Etched
+        Flat
+        Larger
+        Metallic
+        Normal
+        Office
+        Professional
+        Regular
+        Resizable
+        Rounded
+        RoundedThin
+        Silver
+        Standard
+        Themed
+        ThumbIndicator
+        UseCurrentAndColorization
+        VB
+        VisibleHover
+        VisualStudio
+        WhiteSystem
+        Wide
+        WideArrowsColoredThumb
+    End Enum
+    Public Enum OwnerDrawnArea
+        Body
+        Cell
+        GroupSpace
+    End Enum
+    Public Enum RowType
+        FilterRow
+        GroupHeader
+        GroupRow
+        Record
+    End Enum
+    Public Enum ScrollBars
+        [Auto]
+        Automatic
+        Both
+        Horizontal
+        [None]
+        Vertical
+    End Enum
+    Public Enum SelectableCells
+        RowSelect
+    End Enum
+    Public Enum SelectionMode
+        MultipleItems
+        MultipleSelection
+        One
+        SingleRow
+        SingleSelection
+    End Enum
+    Public Enum SortOrder
+        Ascending
+        Descending
+    End Enum
+    Public Enum TabKeyBehavior
+        ColumnNavigation
+        ControlFirst
+        ControlLoop
+        ControlNavigation
+        NextCell
+        NextControl
+    End Enum
+    Public Enum TextAlignment
+        Center
+        Far
+        Near
+    End Enum
+    Public Enum TriState
+        Empty
+        [True]
+        [False]
+    End Enum
+    Public Enum UpDownStyle
+        FutureUpGlobal
+    End Enum
+    Public Enum View
+        CardView
+    End Enum
+    Public Enum VisualStyle
+        Office
+        VS
+    End Enum
+End Namespace
+Namespace Janus.Windows.GridEX.EditControls
+    Public Enum EditButtonStyle
+        DropDown
+        Ellipsis
+    End Enum
+End Namespace
+Namespace Janus.Windows.Ribbon
+    Public Enum BoxStyle
+        Group
+    End Enum
+    Public Enum CommandMergeType
+        Add
+        MergeReplace
+    End Enum
+    Public Enum CommandSizeStyle
+        ImageAndTextAboveArrow
+        Large
+        Medium
+        Small
+        SmallImageAndTextOrLargeImage
+    End Enum
+    Public Enum CommandStyle
+        [Text]
+    End Enum
+    Public Enum ControlBoxMode
+        CloseOnly
+        [Default]
+        MinimizeCloseButtons
+        [None]
+        WindowsMenu
+    End Enum
+    Public Enum DropDownButtonStyle
+        MenuPopup
+        SplitDropDown
+    End Enum
+    Public Enum OfficeColorScheme
+        Black
+        Blue
+        Custom
+        [Default]
+        Silver
+    End Enum
+    Public Enum OfficeScrollBarStyle
+        Classic
+        Flat
+        Office
+        ScrollBar
+    End Enum
+    Public Enum PanelBehavior
+        Width
+    End Enum
+    Public Enum VisualStyle
+        Office
+    End Enum
+End Namespace
+Namespace Janus.Windows.Schedule
+    Public Enum BorderStyle
+        Flat
+        [None]
+    End Enum
+    Public Enum CalendarHitTest
+        CalendarArea
+    End Enum
+    Public Enum CalendarSelectionStyle
+        SingleDay
+        WorkDaysFirst
+    End Enum
+    Public Enum HideSelection
+        HighlightInactive
+    End Enum
+    Public Enum OfficeScrollBarStyle
+        Luna
+        Normal
+    End Enum
+    Public Enum OwnerDrawnArea
+        AppointmentArea
+        Appointments
+    End Enum
+    Public Enum ScheduleDayOfWeek
+        Monday
+    End Enum
+    Public Enum ScheduleView
+        Week
+    End Enum
+    Public Enum TimeFormat
+        TwentyFourHours
+    End Enum
+    Public Enum TriState
+        Empty
+        [True]
+        [False]
+    End Enum
+    Public Enum VisualStyle
+        Office
+        Windows
+    End Enum
+End Namespace
+Namespace Janus.Windows.TimeLine
+    Public Enum ItemLayoutMode
+        NormalMode
+    End Enum
+    Public Enum TimeLineInterval
+        Milliseconds
+        Seconds
+        Ticks
+    End Enum
+End Namespace
+Namespace Janus.Windows.UI
+    Public Enum BackgroundGradientMode
+        Backward
+        BackwardDiagonal
+        Diagonal
+        ForwardDiagonal
+        Horizontal
+        [None]
+        Upwards
+        Vertical
+    End Enum
+    Public Enum BorderStyle
+        [None]
+    End Enum
+    Public Enum InheritableBoolean
+        Default
+        [True]
+        [False]
+    End Enum
+    Public Enum OfficeColorScheme
+        Blue
+        Custom
+        DarkGray
+        Gray
+    End Enum
+    Public Enum TriState
+        Empty
+        [True]
+        [False]
+    End Enum
+    Public Enum VisualStyle
+        Office
+        OfficeColorful
+        OfficeXP
+        Standard
+        VS
+    End Enum
+End Namespace
+Namespace Janus.Windows.UI.CommandBars
+    Public Enum CommandBarType
+        MenuBar
+    End Enum
+    Public Enum CommandMergeType
+        MergeInsert
+        MergeMenuItems
+        MergeReplace
+    End Enum
+    Public Enum CommandStyle
+        Check
+        Image
+        ImageOnly
+        [Text]
+        TextImage
+    End Enum
+    Public Enum CommandType
+        Action
+        Command
+        [Default]
+        Label
+        Menu
+        MenuItem
+        Separator
+        TextBox
+    End Enum
+    Public Enum DropDownButtonStyle
+        DropDownButton
+        Separate
+    End Enum
+End Namespace
+Namespace Janus.Windows.UI.Dock
+    Public Enum ActiveCaptionMode
+        ActiveAndSelectedTab
+        Always
+        NotFocused
+        Office
+    End Enum
+    Public Enum DockingStyleMode
+        [Default]
+        TabbedMdi
+    End Enum
+    Public Enum PanelCaptionStyle
+        [Default]
+        Large
+        Normal
+        Office
+    End Enum
+    Public Enum PanelColors
+        ActiveCaption
+        BackColor
+        Border
+        [Default]
+        EffectFrameGradientEnd
+        EffectFrameGradientStart
+        HighlightSecondary
+        LightControl
+        PanelBorder
+        TasksPaneItemBorder
+        VisualStudio
+    End Enum
+    Public Enum PanelDockStyle
+        Bottom
+        Fill
+        Left
+        Right
+        Top
+    End Enum
+    Public Enum PanelGroupStyle
+        OutlookGroup
+        Tab
+        Tabbed
+    End Enum
+    Public Enum PanelImageAlignment
+        Far
+    End Enum
+    Public Enum PanelInnerAreaStyle
+        Background
+        Button
+        ControlContainer
+        ControlContainerWithImage
+        ControlGroupBox
+        UseControlBackColor
+        UseFormatStyle
+    End Enum
+    Public Enum PanelVisualStyle
+        Office
+        Standard
+        VS
+    End Enum
+    Public Enum TabDisplayMode
+        ImageAndText
+    End Enum
+    Public Enum TabScrollButtons
+        Never
+    End Enum
+End Namespace
+Namespace Janus.Windows.UI.Tab
+    Public Enum PageBorder
+        Bottom
+        Flat
+        Format
+        [None]
+        Raised
+        [Single]
+        Symmetric
+        ThemedBorder
+        Thick
+    End Enum
+    Public Enum TabStripAlignment
+        Right
+    End Enum
+    Public Enum TabVisualStyle
+        FlatBorderless
+        Office
+        OfficeXP
+        OneNote
+        VS
+        VisualStudio
+    End Enum
+End Namespace

@@ -1,0 +1,3 @@
+' Stand-in for the Janus WinForms controls (Janus.Windows.*): see README.md, stubs/.
+Namespace Janus.Windows
+End Namespace

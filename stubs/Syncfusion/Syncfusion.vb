@@ -1,0 +1,3 @@
+' Stand-in for the Syncfusion libraries: see README.md, stubs/.
+Namespace Syncfusion
+End Namespace

@@ -1,0 +1,12 @@
+#!/bin/bash
+# Builds every part, the stand-ins and the tests, starts the database (PostgreSQL behind the SQL Server
+# stand-in) and runs the tests under Mono and Xvfb. Prints the runner's summary.
+set -eo pipefail
+cd "$(dirname "$0")/.."
+export MONO_IOMAP=all
+dotnet build DispoCalc.sln -nologo -v:q -clp:NoSummary
+if [ -f tools/start-db.sh ]; then
+  eval "$(bash tools/start-db.sh --env)"
+fi
+cd tests/bin/Debug/net48
+xvfb-run -a mono xunit.console.exe Tests.dll -noshadow -parallel none -xml ../../../results.xml
