@@ -13,6 +13,7 @@ Imports System.Drawing
 Imports System.IO
 Imports System.Windows.Forms
 Imports System.ComponentModel
+Imports FolderControlBase = System.Windows.Forms.UserControl
 
 
 <ClassVersion("Folder Base Class", 5, 0, 4500, "", "", "")>
@@ -183,7 +184,7 @@ Partial Public Class FolderBase
         End Get
     End Property
 
-    Public Function IsCreated() As Boolean
+    Public Function IsCreated() As Boolean Implements IContentUpdatable.IsCreated
         Return m_IsControlsCreated
     End Function
 
@@ -214,9 +215,8 @@ Partial Public Class FolderBase
         m_folderfilter = folderFilter
 
         ' A folder counts as a container only when its runtime type is exactly the class named
-        ' Folder in its own namespace. Type.GetType with a bare name searches only the calling
-        ' assembly and mscorlib, so such a class in another assembly is not recognised.
-        If Me.GetType() Is Type.GetType(Me.GetType().Namespace & ".Folder") Then
+        ' Folder in its own namespace, looked up in its own assembly.
+        If Me.GetType() Is Me.GetType().Assembly.GetType(Me.GetType().Namespace & ".Folder") Then
             m_iscontainer = True
         End If
 
@@ -239,7 +239,7 @@ Partial Public Class FolderBase
         m_Parameters = Parameters
         m_folderfilter = folderfilter
 
-        If Me.GetType() Is Type.GetType(Me.GetType().Namespace & ".Folder") Then
+        If Me.GetType() Is Me.GetType().Assembly.GetType(Me.GetType().Namespace & ".Folder") Then
             m_iscontainer = True
         End If
 
@@ -290,7 +290,7 @@ Partial Public Class FolderBase
 
         m_folderfilter = folderfilter
 
-        If Me.GetType() Is Type.GetType(Me.GetType().Namespace & ".Folder") Then
+        If Me.GetType() Is Me.GetType().Assembly.GetType(Me.GetType().Namespace & ".Folder") Then
             m_iscontainer = True
         End If
 
@@ -387,7 +387,7 @@ Partial Public Class FolderBase
     ''' <summary>
     ''' Setzt das Aussehen der Ressource
     ''' </summary>
-    Protected Overridable Sub OnSetAppearance(Optional ByRef bDontStyle As Boolean = False)
+    Protected Overridable Sub OnSetAppearance(Optional ByRef bDontStyle As Boolean = False) Implements IAppearanceCustom.OnSetAppearance
     End Sub
     ''' <summary>
     ''' Wird ausgeführt, nachdem ein Modul seine Styles gesetzt hat. Hier kann die Subklasse eigene Anpassungen vornehmen.

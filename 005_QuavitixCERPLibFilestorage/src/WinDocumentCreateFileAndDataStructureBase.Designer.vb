@@ -270,7 +270,7 @@ Partial Class WinDocumentCreateFileAndDataStructureBase
         Me.Controls.Add(Me.RightRebar1)
         Me.Controls.Add(Me.TopRebar1)
         Me.Controls.Add(Me.BottomRebar1)
-        Me.HelpButtonMode = Quavitix.CERP.LibSystem.CERPDialog.HelpButtonModes.ContextHelpAvailable
+        Me.HelpButtonMode = Quavitix.CERP.LibSystem.CERPDialog.HelpButtonModes.Enabled
         Me.Name = "WinDocumentCreateFileAndDataStructureBase"
         Me.Controls.SetChildIndex(Me.BottomRebar1, 0)
         Me.Controls.SetChildIndex(Me.TopRebar1, 0)

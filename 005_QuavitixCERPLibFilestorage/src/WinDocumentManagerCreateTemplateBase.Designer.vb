@@ -314,7 +314,7 @@ Partial Class WinDocumentManagerCreateTemplateBase
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.Caption = "Neue Dokumentenvorlage erstellen"
         Me.CaptionImage = CType(resources.GetObject("$this.CaptionImage"), System.Drawing.Image)
-        Me.HelpButtonMode = Quavitix.CERP.LibSystem.CERPDialog.HelpButtonModes.DISPLAY_HELP_BUTTON
+        Me.HelpButtonMode = Quavitix.CERP.LibSystem.CERPDialog.HelpButtonModes.Enabled
         Me.IsCaptionAreaIcon = True
         Me.Name = "WinDocumentManagerCreateTemplateBase"
         Me.Controls.SetChildIndex(Me.PanelTitle, 0)

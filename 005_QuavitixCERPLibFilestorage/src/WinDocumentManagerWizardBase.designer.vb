@@ -599,7 +599,7 @@ Partial Public Class WinDocumentManagerWizardBase
         Me.Controls.Add(Me.RightRebar1)
         Me.Controls.Add(Me.TopRebar1)
         Me.Controls.Add(Me.BottomRebar1)
-        Me.HelpButtonMode = Quavitix.CERP.LibSystem.CERPDialog.HelpButtonModes.Shown
+        Me.HelpButtonMode = Quavitix.CERP.LibSystem.CERPDialog.HelpButtonModes.Enabled
         Me.IsCaptionAreaIcon = True
         Me.Name = "WinDocumentManagerWizardBase"
         Me.Controls.SetChildIndex(Me.BottomRebar1, 0)

@@ -191,7 +191,7 @@ Partial Class WinFileStorageCheckin
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.Caption = "Dateien hinzufügen"
         Me.CaptionImage = CType(resources.GetObject("$this.CaptionImage"), System.Drawing.Image)
-        Me.HelpButtonMode = Quavitix.CERP.LibSystem.CERPDialog.HelpButtonModes.None
+        Me.HelpButtonMode = Quavitix.CERP.LibSystem.CERPDialog.HelpButtonModes.Disabled
         Me.IsCaptionAreaIcon = True
         Me.Name = "WinFileStorageCheckin"
         Me.Controls.SetChildIndex(Me.PanelTitle, 0)

@@ -85,7 +85,7 @@ Partial Class WinFilestorageCheckinProgress
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ControlBox = False
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedToolWindow
-        Me.HelpButtonMode = Quavitix.CERP.LibSystem.CERPDialog.HelpButtonModes.None
+        Me.HelpButtonMode = Quavitix.CERP.LibSystem.CERPDialog.HelpButtonModes.Disabled
         Me.Name = "WinFilestorageCheckinProgress"
         Me.Controls.SetChildIndex(Me.PanelContent, 0)
         CType(Me.PanelContent, System.ComponentModel.ISupportInitialize).EndInit()

@@ -135,7 +135,7 @@ Partial Class WinFilestorageCreateFolder
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.Caption = "Ordner erstellen"
         Me.CaptionImage = CType(resources.GetObject("$this.CaptionImage"), System.Drawing.Image)
-        Me.HelpButtonMode = Quavitix.CERP.LibSystem.CERPDialog.HelpButtonModes.Nothing
+        Me.HelpButtonMode = Quavitix.CERP.LibSystem.CERPDialog.HelpButtonModes.Disabled
         Me.IsCaptionAreaIcon = True
         Me.Name = "WinFilestorageCreateFolder"
         Me.Controls.SetChildIndex(Me.PanelTitle, 0)

@@ -20,6 +20,7 @@ Public Class CERPApplicationSetting
         Unknown = 0
         Registry = 1
         XMLAppSettings = 2
+        DatabaseTable = 3
     End Enum
 
     Private m_key As String

@@ -3,6 +3,16 @@ Imports Microsoft.VisualBasic
 Public Class CERPException
        Inherits ApplicationException
 
+       ''' <summary>
+       ''' Error numbers of CERPException; ERROR_NUMBERS and ErrorCodes are two callers' names.
+       ''' </summary>
+       Public Enum ERROR_NUMBERS
+           UNDEFINED_ERROR_OR_EXCEPTION = 0
+       End Enum
+       Public Enum ErrorCodes
+           GENERAL_NO_NOTIFYCALLBACK_METHOD_SETUP = 1001
+       End Enum
+
        ' Error code
        Protected m_errornumber As Integer
 

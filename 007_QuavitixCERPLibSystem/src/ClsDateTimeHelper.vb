@@ -209,6 +209,12 @@ Public Class DateTimeHelper
         Catch ex As Exception
         End Try
     End Function
+    ''' <summary>
+    ''' A time "HH:mm[:ss]" as decimal hours: "07:30:00" gives 7.5.
+    ''' </summary>
+    Public Shared Function ParseTimeToDecimal(time As String) As Decimal
+        Return CDec(TimeSpan.Parse(time).TotalHours)
+    End Function
 End Class
 
 ''' <summary>

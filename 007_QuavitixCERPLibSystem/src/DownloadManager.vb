@@ -1,3 +1,4 @@
+Imports Quavitix.TORNEVEL.LibSystem
 Imports System.ComponentModel
 Imports System.Net
 Imports System.IO
@@ -77,7 +78,7 @@ End Class
 ''' </summary>
 Public Class CurrentDownload
   Public Property Handle As String
-  Public Property DownloadThread As CERPThread
+  Public Property DownloadThread As TORNEVELThread
   Public Property SourceFile As String
   Public Property TargetFile As String
   Public Property IsRunning As Boolean
@@ -94,11 +95,11 @@ Public Class CurrentDownload
     Me.IsRunning = True
     Me.IsError = False
 
-    Me.DownloadThread = New CERPThread(AddressOf DownloadThreadProc, AddressOf DownloadThreadFinishedProc, Nothing, Nothing, 1, 1, "CERPThread")
+    Me.DownloadThread = New TORNEVELThread(AddressOf DownloadThreadProc, AddressOf DownloadThreadFinishedProc, Nothing, Nothing, 1, 1, "CERPThread")
     Me.DownloadThread.Start()
 
   End Sub
-  Protected Sub DownloadThreadProc(ByVal currentthread As CERPThread)
+  Protected Sub DownloadThreadProc(ByVal currentthread As TORNEVELThread)
 
     Dim req As WebRequest = Nothing
 
@@ -156,7 +157,7 @@ Public Class CurrentDownload
         End Try
 
     End Sub
-  Protected Sub DownloadThreadFinishedProc(ByVal currentthread As CERPThread)
+  Protected Sub DownloadThreadFinishedProc(ByVal currentthread As TORNEVELThread)
         Me.IsRunning = False
     End Sub
 End Class

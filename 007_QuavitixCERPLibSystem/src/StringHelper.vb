@@ -196,4 +196,12 @@ Public Class StringHelper
         Return pn
     End Function
 
+    ''' <summary>
+    ''' Removes trailing dots (and the blanks around them), so the text can be followed by its own
+    ''' sentence end: "Error." gives "Error".
+    ''' </summary>
+    Public Shared Function StripDots(s As String) As String
+        Return Conv.ToString(s, "").TrimEnd("."c, " "c)
+    End Function
+
 End Class

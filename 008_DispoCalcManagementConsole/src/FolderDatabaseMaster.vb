@@ -18,11 +18,11 @@ Public Class FolderDatabaseMaster
 	Protected Overrides Sub SetInterface()
 
 		With m_MainUserInterface
-			.InterfaceAdd(Quavitix.CERP.Nucleus.Workplace.UserInterfaceAreas.Client1, m_overview)
-			.InterfaceCaption(Quavitix.CERP.Nucleus.Workplace.UserInterfaceAreas.Content, FolderTitle)
-			.InterfaceCaption(Quavitix.CERP.Nucleus.Workplace.UserInterfaceAreas.Client1, _
+			.InterfaceAdd(Quavitix.CERP.LibApplication.Workplace.UserInterfaceAreas.Client1, m_overview)
+			.InterfaceCaption(Quavitix.CERP.LibApplication.Workplace.UserInterfaceAreas.Content, FolderTitle)
+			.InterfaceCaption(Quavitix.CERP.LibApplication.Workplace.UserInterfaceAreas.Client1, _
 				If(Parameters.ContainsKey("clienttitle"), Parameters("clienttitle").ToString, FolderTitle))
-			.InterfaceStatus(Quavitix.CERP.Nucleus.Workplace.UserInterfaceAreas.Client1, True)
+			.InterfaceStatus(Quavitix.CERP.LibApplication.Workplace.UserInterfaceAreas.Client1, True)
 		End With
 	End Sub
 

@@ -6,517 +6,605 @@ Namespace Janus.Windows.ButtonBar
         [False]
     End Enum
     Public Enum VisualStyle
-        Office
+        [Office]
+        [Office2000]
     End Enum
 End Namespace
 Namespace Janus.Windows.CalendarCombo
+    Public Enum CalendarDayOfWeek
+        [Friday]
+        [Monday]
+        [Saturday]
+        [Sunday]
+        [Thursday]
+        [Tuesday]
+        [Wednesday]
+    End Enum
     Public Enum DateFormat
-        Custom
+        [Custom]
     End Enum
     Public Enum EditStyle
-        DropDownList
+        [DropDownList]
+        [Free]
     End Enum
     Public Enum VisualStyle
-        Office
-        VS
+        [Office]
+        [Office2007]
+        [Office2010]
+        [VS]
     End Enum
 End Namespace
 Namespace Janus.Windows.Common
     Public Enum ToolTipStyle
-        Office
+        [Office]
+        [Office2007]
     End Enum
 End Namespace
 Namespace Janus.Windows.EditControls
     Public Enum ButtonStyle
-        Borderless
-        Button
-        DropDown
-        DropdownButton
-        Ellipsis
+        [Borderless]
+        [Button]
+        [DropDown]
+        [DropdownButton]
+        [Ellipsis]
         [Text]
     End Enum
     Public Enum ComboStyle
-        DropDownList
+        [Combo]
+        [DropDownList]
     End Enum
     Public Enum FrameStyle
-        Etched
-        Flat
+        [Etched]
+        [Flat]
         [None]
     End Enum
     Public Enum ImageHorizontalAlignment
-        Far
+        [Far]
     End Enum
     Public Enum ImageVerticalAlignment
-        Far
-        Top
+        [Far]
+        [Top]
     End Enum
     Public Enum TextAlignment
-        Center
-        Far
-        Near
+        [Near]
+        [Center]
+        [Far]
     End Enum
 End Namespace
 Namespace Janus.Windows.GridEX
     Public Enum AlphaMode
-        Alpha
-        AlphaBlend
-        Background
-        ColumnSort
-        Composite
-        Custom
-        FadeIn
-        Global
-        Gradient
-        HighlightOnly
-        Integral
-        NoWhiteColor
-        NonTransparent
-        PerCell
-        Transparent
-        UseAlpha
-        UseAlphaLevel
-        UseBackColorAlpha
-        Value
-        VisualStyle
+        [Alpha]
+        [AlphaBlend]
+        [Background]
+        [ColumnSort]
+        [Composite]
+        [Custom]
+        [FadeIn]
+        [Global]
+        [Gradient]
+        [HighlightOnly]
+        [Integral]
+        [NoWhiteColor]
+        [NonTransparent]
+        [PerCell]
+        [Transparent]
+        [UseAlpha]
+        [UseAlphaLevel]
+        [UseBackColorAlpha]
+        [Value]
+        [VisualStyle]
     End Enum
     Public Enum BackgroundImageDrawMode
-        Automatic
-        Center
-        CenterImage
-        CenterTileDraw
-        Composed
-        Cover
-        DrawImage
-        Fit
+        [Automatic]
+        [Center]
+        [CenterImage]
+        [CenterTileDraw]
+        [Composed]
+        [Cover]
+        [DrawImage]
+        [Fit]
         [None]
-        Scale
-        SizeToFit
-        Stretch
-        StretchPixel
-        Stretched
-        Tile
-        UseDefault
+        [Scale]
+        [SizeToFit]
+        [Stretch]
+        [StretchPixel]
+        [Stretched]
+        [Tile]
+        [UseDefault]
     End Enum
     Public Enum BorderStyle
-        Etched
-        FixedDouble
-        FixedSingle
-        Flat
-        NoBorder
+        [Etched]
+        [FixedDouble]
+        [FixedSingle]
+        [Flat]
+        [NoBorder]
         [None]
-        Sunken
-        SunkenLight
+        [Sunken]
+        [SunkenLight]
+        [SunkenLight3D]
     End Enum
     Public Enum BoundMode
-        Bound
-        Unbound
+        [Bound]
+        [Unbound]
     End Enum
     Public Enum ButtonAppearance
-        Flat
-        Office
-        Regular
-        Scrollbar
-        Standard
-        WhiteVista
-        XP
+        [Flat]
+        [Office]
+        [Regular]
+        [Scrollbar]
+        [Standard]
+        [WhiteVista]
+        [XP]
     End Enum
     Public Enum ButtonStyle
-        Ellipsis
+        [Ellipsis]
+        [NoButton]
     End Enum
     Public Enum CellButtonDisplayMode
-        OnMouseOverAndSelect
+        [OnMouseOverAndSelect]
     End Enum
     Public Enum CellLayoutMode
-        UseColumnSets
-        UseColumns
+        [UseColumnSets]
+        [UseColumns]
     End Enum
     Public Enum CellSelectionMode
-        EntireRow
-        SingleCell
+        [CellWithColumnSelect]
+        [EntireRow]
+        [SingleCell]
     End Enum
     Public Enum CellToolTip
-        AllCells
-        AlwaysOn
-        CellError
-        Column
-        ColumnType
-        ColumnValue
+        [AllCells]
+        [AlwaysOn]
+        [CellError]
+        [Column]
+        [ColumnType]
+        [ColumnValue]
         [Default]
-        Disabled
-        DisplayCellContent
-        Enable
-        Enabled
-        ExpandedText
-        FilterRowValue
-        InheritBehavior
-        MergedCells
-        MouseOver
-        NoToolTip
+        [Disabled]
+        [DisplayCellContent]
+        [Enable]
+        [Enabled]
+        [ExpandedText]
+        [FilterRowValue]
+        [InheritBehavior]
+        [MergedCells]
+        [MouseOver]
+        [NoToolTip]
         [None]
-        Office
-        OnFocusedCell
-        Row
-        RowHeaderPosition
-        Show
-        ShowAlways
-        ShowForTruncatedCellsOnly
-        ShowIfCellTextIsNotFullyVisible
-        TruncatedText
-        Value
-        Visible
-        VisibleTruncated
+        [Office]
+        [OnFocusedCell]
+        [Row]
+        [RowHeaderPosition]
+        [Show]
+        [ShowAlways]
+        [ShowForTruncatedCellsOnly]
+        [ShowIfCellTextIsNotFullyVisible]
+        [TruncatedText]
+        [Value]
+        [Visible]
+        [VisibleTruncated]
     End Enum
     Public Enum ColumnBoundMode
-        AutoDetect
-        Unbound
+        [Bound]
+        [AutoDetect]
+        [Unbound]
     End Enum
     Public Enum ColumnCompareTarget
-        ImageIndex
+        [ImageIndex]
         [Text]
     End Enum
     Public Enum ColumnOwnerDrawnMode
-        All
+        [All]
     End Enum
     Public Enum ColumnType
-        CheckBox
-        Image
-        ImageAndText
         [Text]
+        [CheckBox]
+        [Image]
+        [ImageAndText]
     End Enum
     Public Enum ComboStyle
-        DropDownList
+        [Combo]
+        [DropDownList]
     End Enum
     Public Enum ConditionOperator
-        BeginsWith
-        Contains
-        Equal
+        [Equal]
+        [BeginsWith]
+        [Between]
+        [Contains]
+        [EndsWith]
+        [GreaterThan]
+        [GreaterThanOrEqualTo]
+        [IsEmpty]
+        [LessThan]
+        [LessThanOrEqualTo]
+        [Like]
+        [NotContains]
+        [NotEqual]
+        [NotIsEmpty]
     End Enum
     Public Enum EditMode
-        EditOff
-        EditOn
-        InEdit
+        [EditOff]
+        [EditOn]
+        [InEdit]
+        [NotInEdit]
     End Enum
     Public Enum EditType
-        Combo
-        DropDownList
-        NoEdit
-        TextBox
+        [TextBox]
+        [Combo]
+        [DropDownList]
+        [NoEdit]
     End Enum
     Public Enum EnterKeyBehavior
-        ColumnActionRowOk
-        MoveToNewCellOrBeginEdit
-        NextCell
+        [ColumnActionRowOk]
+        [MoveToNewCellOrBeginEdit]
+        [NextCell]
     End Enum
     Public Enum ExportMode
-        AllRows
+        [AllRows]
+    End Enum
+    Public Enum FilterConditionOperator
+        [Contains]
     End Enum
     Public Enum FilterEditType
-        Combo
         [Default]
-        DropDownList
-        TextBox
+        [Combo]
+        [DropDownList]
+        [TextBox]
     End Enum
     Public Enum FilterMode
-        Automatic
-        Manual
+        [None]
+        [Automatic]
+        [Manual]
+    End Enum
+    Public Enum FilterRowButtonStyle
         [None]
     End Enum
     Public Enum FilterRowUpdateMode
-        Manual
-        OnTextChanged
-        WhenTextChanges
-        WhenValueChanges
+        [Manual]
+        [OnTextChanged]
+        [WhenTextChanges]
+        [WhenValueChanges]
     End Enum
     Public Enum FocusCellDisplayMode
-        AllCells
-        AllCellsFullRow
-        Always
-        AlwaysVisible
-        Automatic
-        Cell
-        CurrentColumn
+        [AllCells]
+        [AllCellsFullRow]
+        [Always]
+        [AlwaysVisible]
+        [Automatic]
+        [Cell]
+        [CurrentColumn]
         [Default]
-        Dotted
-        Highlight
-        HighlightActive
-        Row
+        [Dotted]
+        [Highlight]
+        [HighlightActive]
+        [Row]
         [Select]
-        UseControlFocusAppearance
-        UseExplorerBarColors
-        UseFormatStyle
-        UseInactiveModeFormatStyle
-        UseSelectedFormatStyle
-        UsingColors
+        [UseControlFocusAppearance]
+        [UseExplorerBarColors]
+        [UseFormatStyle]
+        [UseInactiveModeFormatStyle]
+        [UseSelectedFormatStyle]
+        [UsingColors]
     End Enum
     Public Enum FocusStyle
-        ItemReadOnly
+        [ItemReadOnly]
         [None]
-        Solid
+        [Solid]
+    End Enum
+    Public Enum FormatMode
+        [UserDefined]
     End Enum
     Public Enum GridArea
-        Cell
+        [Background]
+        [Body]
+        [Cell]
+        [ColumnHeader]
+        [GroupSpace]
     End Enum
     Public Enum GridEXBuiltInText
-        AddNewFilter
-        EmptyGridInfo
-        EmptyGridText
-        FilterBarClickHereText
-        FilterBarMessage
-        GroupTextLastMonth
-        GroupTextLastThreeWeeks
-        GroupTextLastTwoWeeks
-        GroupTextLastWeek
-        GroupTextNoDate
-        GroupTextOlder
-        GroupTextThisMonth
-        GroupTextToday
-        GroupTextTomorrow
-        GroupTextYesterday
-        ListNoItems
-        NoData
-        NoDataMessage
-        NoDataToList
-        NoItemsFoundMessage
-        NoItemsToDisplay
-        NoRecords
+        [AddNewFilter]
+        [EmptyGridInfo]
+        [EmptyGridText]
+        [EmptyText]
+        [FilterBarClickHereText]
+        [FilterBarMessage]
+        [GroupTextLastMonth]
+        [GroupTextLastThreeWeeks]
+        [GroupTextLastTwoWeeks]
+        [GroupTextLastWeek]
+        [GroupTextNoDate]
+        [GroupTextOlder]
+        [GroupTextThisMonth]
+        [GroupTextToday]
+        [GroupTextTomorrow]
+        [GroupTextYesterday]
+        [ListNoItems]
+        [LoadingDataText]
+        [NoData]
+        [NoDataMessage]
+        [NoDataToList]
+        [NoItemsFoundMessage]
+        [NoItemsToDisplay]
+        [NoRecords]
     End Enum
     Public Enum GridEXOwnerDrawnArea
-        GroupSpace
+        [GroupSpace]
+    End Enum
+    Public Enum GridLineStyle
+        [Solid]
     End Enum
     Public Enum GridLines
-        Both
+        [Both]
         [Default]
-        Horizontal
+        [Horizontal]
         [None]
-        Vertical
+        [Vertical]
     End Enum
     Public Enum GroupInterval
         [Date]
-        Day
+        [Day]
         [Text]
     End Enum
     Public Enum GroupRowVisualStyle
-        Classic
+        [Classic]
         [Default]
-        NativeEx
-        Office
-        Outlook
-        OutlookGroup
-        OutlookGroupBar
-        UseControlStyle
-        UseFormatStyle
-        UseFormatStyles
-        UseGridColors
-        UseGroupRowFormatStyle
-        WindowsVista
+        [NativeEx]
+        [Office]
+        [Office2007]
+        [Outlook]
+        [OutlookGroup]
+        [OutlookGroupBar]
+        [UseControlStyle]
+        [UseFormatStyle]
+        [UseFormatStyles]
+        [UseGridColors]
+        [UseGroupRowFormatStyle]
+        [WindowsVista]
     End Enum
     Public Enum HideSelection
-        ExceptFocus
-        Hide
-        HideSelection
-        HideUnfocused
-        Highlight
-        HighlightInactive
-        HighlightOnFocus
-        InactiveWithoutFocus
-        WhenFocusLost
+        [ExceptFocus]
+        [Hide]
+        [HideSelection]
+        [HideUnfocused]
+        [Highlight]
+        [HighlightInactive]
+        [HighlightOnFocus]
+        [InactiveWithoutFocus]
+        [WhenFocusLost]
     End Enum
     Public Enum HierarchicalMode
         [None]
-        SelfReferencing
-        SingleTable
-        Standard
+        [SelfReferencing]
+        [SingleTable]
+        [Standard]
     End Enum
     Public Enum ImageHorizontalAlignment
-        Center
+        [Center]
+        [Near]
     End Enum
     Public Enum InheritableBoolean
-        Default
+        [Default]
         [True]
         [False]
     End Enum
+    Public Enum LogicalOperator
+        [And]
+        [Or]
+    End Enum
     Public Enum NewRowPosition
-        BottomRow
+        [BottomRow]
     End Enum
     Public Enum NumericEditFormatMask
-        Currency
-        Percent
+        [General]
+        [Currency]
+        [Percent]
+    End Enum
+    Public Enum OfficeColorScheme
+        [Blue]
     End Enum
     Public Enum OfficeScrollBarStyle
-        Asynchronous
-        Custom
+        [Asynchronous]
+        [Custom]
         [Double]
-        Etched
-        Flat
-        Larger
-        Metallic
-        Normal
-        Office
-        Professional
-        Regular
-        Resizable
-        Rounded
-        RoundedThin
-        Silver
-        Standard
-        Themed
-        ThumbIndicator
-        UseCurrentAndColorization
-        VB
-        VisibleHover
-        VisualStudio
-        WhiteSystem
-        Wide
-        WideArrowsColoredThumb
+        [Etched]
+        [Flat]
+        [Larger]
+        [Metallic]
+        [Normal]
+        [Office]
+        [Office2003]
+        [Professional]
+        [Regular]
+        [Resizable]
+        [Rounded]
+        [RoundedThin]
+        [Silver]
+        [Standard]
+        [Themed]
+        [ThumbIndicator]
+        [UseCurrentAndColorization]
+        [VB]
+        [VisibleHover]
+        [VisualStudio]
+        [WhiteSystem]
+        [Wide]
+        [WideArrowsColoredThumb]
     End Enum
-    Public Enum OwnerDrawnArea
-        Body
-        Cell
-        GroupSpace
+    Public Enum RowCheckState
+        [Unchecked]
+        [Checked]
+        [Indeterminate]
     End Enum
     Public Enum RowType
-        FilterRow
-        GroupHeader
-        GroupRow
-        Record
+        [Record]
+        [FilterRow]
+        [GroupHeader]
+        [GroupRow]
+        [TotalRow]
     End Enum
     Public Enum ScrollBars
+        [Automatic]
         [Auto]
-        Automatic
-        Both
-        Horizontal
+        [Both]
+        [Horizontal]
         [None]
-        Vertical
+        [Vertical]
     End Enum
     Public Enum SelectableCells
-        RowSelect
+        [RowSelect]
     End Enum
     Public Enum SelectionMode
-        MultipleItems
-        MultipleSelection
-        One
-        SingleRow
-        SingleSelection
+        [SingleSelection]
+        [MultipleItems]
+        [MultipleSelection]
+        [One]
+        [SingleRow]
+    End Enum
+    Public Enum SortIndicator
+        [None]
+        [Ascending]
+        [Descending]
     End Enum
     Public Enum SortOrder
-        Ascending
-        Descending
+        [Ascending]
+        [Descending]
     End Enum
     Public Enum TabKeyBehavior
-        ColumnNavigation
-        ControlFirst
-        ControlLoop
-        ControlNavigation
-        NextCell
-        NextControl
+        [ColumnNavigation]
+        [ControlFirst]
+        [ControlLoop]
+        [ControlNavigation]
+        [NextCell]
+        [NextControl]
     End Enum
     Public Enum TextAlignment
-        Center
-        Far
-        Near
+        [Near]
+        [Center]
+        [Far]
     End Enum
     Public Enum TriState
         Empty
         [True]
         [False]
     End Enum
+    Public Enum Trimming
+        [EllipsisCharacter]
+    End Enum
     Public Enum UpDownStyle
-        FutureUpGlobal
+        [FutureUpGlobal]
     End Enum
     Public Enum View
-        CardView
+        [CardView]
+        [TableView]
     End Enum
     Public Enum VisualStyle
-        Office
-        VS
+        [Office]
+        [Office2003]
+        [Office2007]
+        [Office2010]
+        [VS]
     End Enum
 End Namespace
 Namespace Janus.Windows.GridEX.EditControls
     Public Enum EditButtonStyle
-        DropDown
-        Ellipsis
+        [NoButton]
+        [DropDown]
+        [Ellipsis]
     End Enum
 End Namespace
 Namespace Janus.Windows.Ribbon
     Public Enum BoxStyle
-        Group
+        [Group]
     End Enum
     Public Enum CommandMergeType
-        Add
-        MergeReplace
+        [Add]
+        [MergeReplace]
     End Enum
     Public Enum CommandSizeStyle
-        ImageAndTextAboveArrow
-        Large
-        Medium
-        Small
-        SmallImageAndTextOrLargeImage
+        [Default]
+        [ImageAndTextAboveArrow]
+        [Large]
+        [Medium]
+        [Small]
+        [SmallImageAndTextOrLargeImage]
     End Enum
     Public Enum CommandStyle
+        [Default]
         [Text]
     End Enum
     Public Enum ControlBoxMode
-        CloseOnly
+        [CloseOnly]
         [Default]
-        MinimizeCloseButtons
+        [MinimizeCloseButtons]
         [None]
-        WindowsMenu
+        [WindowsMenu]
     End Enum
     Public Enum DropDownButtonStyle
-        MenuPopup
-        SplitDropDown
+        [MenuPopup]
+        [SplitDropDown]
     End Enum
     Public Enum OfficeColorScheme
-        Black
-        Blue
-        Custom
+        [Black]
+        [Blue]
+        [Custom]
         [Default]
-        Silver
+        [Silver]
     End Enum
     Public Enum OfficeScrollBarStyle
-        Classic
-        Flat
-        Office
-        ScrollBar
+        [Classic]
+        [Flat]
+        [Office]
+        [Office2016Style]
+        [ScrollBar]
     End Enum
     Public Enum PanelBehavior
-        Width
+        [Width]
     End Enum
     Public Enum VisualStyle
-        Office
+        [Office]
+        [Office2007]
+        [Office2010]
+        [Office2016]
     End Enum
 End Namespace
 Namespace Janus.Windows.Schedule
     Public Enum BorderStyle
-        Flat
+        [Flat]
         [None]
     End Enum
     Public Enum CalendarHitTest
-        CalendarArea
+        [None]
+        [CalendarArea]
     End Enum
     Public Enum CalendarSelectionStyle
-        SingleDay
-        WorkDaysFirst
+        [SingleDay]
+        [WorkDaysFirst]
     End Enum
     Public Enum HideSelection
-        HighlightInactive
+        [HighlightInactive]
+    End Enum
+    Public Enum HitTest
+        [None]
+        [Appointment]
     End Enum
     Public Enum OfficeScrollBarStyle
-        Luna
-        Normal
+        [Luna]
+        [Normal]
     End Enum
     Public Enum OwnerDrawnArea
-        AppointmentArea
-        Appointments
+        [None]
+        [AppointmentArea]
+        [Appointments]
     End Enum
     Public Enum ScheduleDayOfWeek
-        Monday
+        [Monday]
     End Enum
     Public Enum ScheduleView
-        Week
+        [Day]
+        [Week]
     End Enum
     Public Enum TimeFormat
-        TwentyFourHours
+        [TwentyFourHours]
     End Enum
     Public Enum TriState
         Empty
@@ -524,44 +612,50 @@ Namespace Janus.Windows.Schedule
         [False]
     End Enum
     Public Enum VisualStyle
-        Office
-        Windows
+        [Office]
+        [Office2007]
+        [Office2010]
+        [Windows]
+        [Windows7]
     End Enum
 End Namespace
 Namespace Janus.Windows.TimeLine
     Public Enum ItemLayoutMode
-        NormalMode
+        [NormalMode]
     End Enum
     Public Enum TimeLineInterval
-        Milliseconds
-        Seconds
-        Ticks
+        [Milliseconds]
+        [Seconds]
+        [Ticks]
     End Enum
 End Namespace
 Namespace Janus.Windows.UI
     Public Enum BackgroundGradientMode
-        Backward
-        BackwardDiagonal
-        Diagonal
-        ForwardDiagonal
-        Horizontal
+        [Backward]
+        [BackwardDiagonal]
+        [Diagonal]
+        [ForwardDiagonal]
+        [Horizontal]
         [None]
-        Upwards
-        Vertical
+        [Upwards]
+        [Vertical]
     End Enum
     Public Enum BorderStyle
         [None]
     End Enum
     Public Enum InheritableBoolean
-        Default
+        [Default]
         [True]
         [False]
     End Enum
     Public Enum OfficeColorScheme
-        Blue
-        Custom
-        DarkGray
-        Gray
+        [Black]
+        [Blue]
+        [Custom]
+        [DarkGray]
+        [Default]
+        [Gray]
+        [Silver]
     End Enum
     Public Enum TriState
         Empty
@@ -569,131 +663,159 @@ Namespace Janus.Windows.UI
         [False]
     End Enum
     Public Enum VisualStyle
-        Office
-        OfficeColorful
-        OfficeXP
-        Standard
-        VS
+        [Office]
+        [Office2003]
+        [Office2007]
+        [Office2010]
+        [OfficeColorful]
+        [OfficeXP]
+        [Standard]
+        [VS]
+        [VS2003]
+        [VS2005]
+        [VS2010]
     End Enum
 End Namespace
 Namespace Janus.Windows.UI.CommandBars
     Public Enum CommandBarType
-        MenuBar
+        [Toolbar]
+        [MenuBar]
     End Enum
     Public Enum CommandMergeType
-        MergeInsert
-        MergeMenuItems
-        MergeReplace
+        [MergeInsert]
+        [MergeMenuItems]
+        [MergeReplace]
     End Enum
     Public Enum CommandStyle
-        Check
-        Image
-        ImageOnly
+        [Default]
+        [Check]
+        [Image]
+        [ImageOnly]
         [Text]
-        TextImage
+        [TextImage]
     End Enum
     Public Enum CommandType
-        Action
-        Command
+        [Command]
+        [Action]
+        [ControlContainer]
         [Default]
-        Label
-        Menu
-        MenuItem
-        Separator
-        TextBox
+        [Label]
+        [Menu]
+        [MenuItem]
+        [Separator]
+        [TextBox]
+        [TextBoxCommand]
     End Enum
     Public Enum DropDownButtonStyle
-        DropDownButton
-        Separate
+        [DropDownButton]
+        [Separate]
     End Enum
 End Namespace
 Namespace Janus.Windows.UI.Dock
     Public Enum ActiveCaptionMode
-        ActiveAndSelectedTab
-        Always
-        NotFocused
-        Office
+        [ActiveAndSelectedTab]
+        [Always]
+        [NotFocused]
+        [Office]
     End Enum
     Public Enum DockingStyleMode
         [Default]
-        TabbedMdi
+        [TabbedMdi]
     End Enum
     Public Enum PanelCaptionStyle
         [Default]
-        Large
-        Normal
-        Office
+        [Large]
+        [Normal]
+        [Office]
     End Enum
     Public Enum PanelColors
-        ActiveCaption
-        BackColor
-        Border
+        [ActiveCaption]
+        [BackColor]
+        [BackColor3]
+        [Background]
+        [Border]
+        [CommandBarItemBorder]
+        [ContainerBackground]
+        [Current]
         [Default]
-        EffectFrameGradientEnd
-        EffectFrameGradientStart
-        HighlightSecondary
-        LightControl
-        PanelBorder
-        TasksPaneItemBorder
-        VisualStudio
+        [EffectFrameGradientEnd]
+        [EffectFrameGradientStart]
+        [HighlightSecondary]
+        [LightControl]
+        [PanelBackground]
+        [PanelBorder]
+        [TasksPaneItemBorder]
+        [VisualStudio]
     End Enum
     Public Enum PanelDockStyle
-        Bottom
-        Fill
-        Left
-        Right
-        Top
+        [Bottom]
+        [Fill]
+        [Left]
+        [Right]
+        [Top]
     End Enum
     Public Enum PanelGroupStyle
-        OutlookGroup
-        Tab
-        Tabbed
+        [Default]
+        [OutlookGroup]
+        [Tab]
+        [Tabbed]
     End Enum
     Public Enum PanelImageAlignment
-        Far
+        [Far]
     End Enum
     Public Enum PanelInnerAreaStyle
-        Background
-        Button
-        ControlContainer
-        ControlContainerWithImage
-        ControlGroupBox
-        UseControlBackColor
-        UseFormatStyle
+        [Background]
+        [Button]
+        [ControlContainer]
+        [ControlContainerWithImage]
+        [ControlGroupBox]
+        [CustomPaint]
+        [GroupBox]
+        [UseControlBackColor]
+        [UseFormatStyle]
     End Enum
     Public Enum PanelVisualStyle
-        Office
-        Standard
-        VS
+        [Office]
+        [Office2003]
+        [Office2007]
+        [Office2010]
+        [Office2016]
+        [Standard]
+        [VS]
+        [VS2005]
     End Enum
     Public Enum TabDisplayMode
-        ImageAndText
+        [ImageAndText]
     End Enum
     Public Enum TabScrollButtons
-        Never
+        [Never]
     End Enum
 End Namespace
 Namespace Janus.Windows.UI.Tab
     Public Enum PageBorder
-        Bottom
-        Flat
-        Format
+        [Bottom]
+        [Flat]
+        [Format]
         [None]
-        Raised
+        [Raised]
         [Single]
-        Symmetric
-        ThemedBorder
-        Thick
+        [Symmetric]
+        [ThemedBorder]
+        [Thick]
     End Enum
     Public Enum TabStripAlignment
-        Right
+        [Right]
     End Enum
     Public Enum TabVisualStyle
-        FlatBorderless
-        Office
-        OfficeXP
-        OneNote
-        VS
-        VisualStudio
+        [FlatBorderless]
+        [Office]
+        [Office2003]
+        [Office2007]
+        [OfficeXP]
+        [OneNote]
+        [OneNote2003]
+        [VS]
+        [VS2005]
+        [VisualStudio]
     End Enum
 End Namespace

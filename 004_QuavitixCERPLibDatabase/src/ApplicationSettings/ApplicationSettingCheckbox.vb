@@ -95,7 +95,7 @@ Public Class ApplicationSettingCheckbox
 	''' </summary>
 	Public Function Save(Optional sc As SharedConnection = Nothing) As Boolean
 		'NewValue aktualisieren
-		m_aso.NewValue = Math.Abs(Me.Checked)
+		m_aso.NewValue = Math.Abs(CInt(Me.Checked))
 
 		'PreviousValue aktualisieren
 		If (Not m_aso.CurrentValue Is Nothing) Then

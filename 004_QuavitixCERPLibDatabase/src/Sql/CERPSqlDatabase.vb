@@ -892,6 +892,14 @@ Public Class CERPSqlDatabase
                                 CERPTracing.GetInstance.Trace("Datenbank " & Me.DatabaseFullname.ToString & ": Der Datenbankserver ist nicht erreichbar. Der Grund für den Verbindungsfehler war: '" & checkex.Message & ". " & "Auf die Datenbank kann nicht zugegriffen werden. " & "Diese Nachricht wird nur einmal erzeugt, bis sich der Verbindungsstatus zum SQL-Server wieder ändert.", CERPTracing.TraceLevels.LEVEL_WARNING, 1, False)
                             End If
                         End If
+                        'Anmeldefehler, fehlende Rechte und ausgelasteten Server nach SQL-Fehlernummer unterscheiden
+                        If TypeOf checkex Is SqlException Then
+                            Select Case CType(checkex, SqlException).Number
+                                Case 18456 : state = ServerState.LoginFailed
+                                Case 916 : state = ServerState.ConnectionFailedInsufficientPrivilege
+                                Case -2, 17809, 10928, 10929 : state = ServerState.ServerBusy
+                            End Select
+                        End If
                     End Try
                 End If
 
@@ -1018,6 +1026,10 @@ Public Class CERPSqlDatabase
         ApplicationVersionLowerRevision
         ApplicationVersionLowerVersion
         ApplicationVersionOk
+        'Namen aus Sicht der Datenbank (ApplicationDatabase)
+        VersionIdentical = ApplicationVersionOk
+        VersionLower = ApplicationVersionHigher
+        VersionHigher = ApplicationVersionLowerVersion
     End Enum
 
     Function InterpretDatabaseVersion() As CheckDatabaseVersionResult
@@ -1190,6 +1202,18 @@ Public Class CERPSqlDatabase
         NoVersionCheck = 1
         NoServerCheck = 2
         NoLogging = 4
+        'weitere Namen der Aufrufer
+        [Default] = Standard
+        Normal = Standard
+        Automatic = Standard
+        [ReadOnly] = Standard
+        ReadWrite = Standard
+        FromPool = Standard
+        PreferSharedConnection = Standard
+        TransactionCommit = Standard
+        ConnectionContent = Standard
+        NoChecks = NoVersionCheck Or NoServerCheck
+        NoLog = NoLogging
     End Enum
 
     Public Enum ServerState
@@ -1201,6 +1225,12 @@ Public Class CERPSqlDatabase
         Client_VersionConflict = 5
         Server_ServerFail = 6
         Server_DatabaseFail = 7
+        LoginFailed = 8
+        ServerBusy = 9
+        ConnectionFailedInsufficientPrivilege = 10
+        'weitere Namen der Aufrufer
+        CheckingServer = Starting
+        UpgradeRequired = Client_VersionConflict
     End Enum
 
     Public Enum LockActionTypes

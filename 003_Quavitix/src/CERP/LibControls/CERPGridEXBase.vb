@@ -90,6 +90,9 @@ Partial Public Class CERPGridEXBase
     Public Enum TextColumnFilterModes As Integer
         FilterModeContains = 1
         FilterModeStartsWith = 2
+        ' The names the callers use.
+        Contains = 1
+        BeginsWith = 2
     End Enum
 
     Public Enum colformattypes As Integer
@@ -99,6 +102,10 @@ Partial Public Class CERPGridEXBase
         isdatetime = 3
         istimelong = 4
         isdatetimelong = 5
+        ' The names the callers use.
+        None = 0
+        Text = 0
+        DateTime = 3
     End Enum
 
 #Region "Properties"

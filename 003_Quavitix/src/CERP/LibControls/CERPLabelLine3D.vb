@@ -17,7 +17,7 @@ Namespace CERP.LibControls
             TextLabel.Text = m_Text
         End Sub
 
-        <System.ComponentModel.EditorBrowsable(ComponentModel.EditorBrowsableState.Always)> _
+        <System.ComponentModel.EditorBrowsable(System.ComponentModel.EditorBrowsableState.Always)> _
         <System.ComponentModel.Browsable(True)> _
         <System.ComponentModel.DesignerSerializationVisibility(System.ComponentModel.DesignerSerializationVisibility.Visible)> _
         <System.ComponentModel.Bindable(True)> _

@@ -128,7 +128,7 @@ Public Class CERPObjectPickerBase
     Protected Sub BindData()
         Me.Cursor = Cursors.WaitCursor
         For Each grid As CERPGridEX In mGrids.Values
-            grid.BuiltInTexts(GridEXBuiltInText.LoadingDataText) = LibSystem.My.Resources.GlobalStrings.loading_data1
+            grid.BuiltInTexts(GridEXBuiltInText.LoadingDataText) = My.Resources.GlobalStrings.loading_data1
             grid.SetDataBinding(Nothing, Nothing)
             grid.EmptyGridInfoAlignment = ContentAlignment.TopCenter
             grid.Refresh()
@@ -141,7 +141,7 @@ Public Class CERPObjectPickerBase
 
             ' After binding, the loading text is replaced by the empty-grid text, so a grid with
             ' no rows shows that instead of "loading".
-            grid.BuiltInTexts(GridEXBuiltInText.LoadingDataText) = LibSystem.My.Resources.GlobalStrings.emptygridinfo
+            grid.BuiltInTexts(GridEXBuiltInText.LoadingDataText) = My.Resources.GlobalStrings.emptygridinfo
         Next
         Me.Cursor = Cursors.Default
     End Sub
@@ -343,7 +343,7 @@ Public Class CERPObjectPickerBase
             ' The callback is invoked even when no rows are selected, with an empty item list.
             mNotifyDelegate.Invoke(NotifyModes.UseObjects, objects)
         Else
-            Throw New CERPException(0, LibSystem.My.Resources.GlobalStrings.no_notifycallback_method_has_set_for_object_picker_operation)
+            Throw New CERPException(0, My.Resources.GlobalStrings.no_notifycallback_method_has_set_for_object_picker_operation)
         End If
         'Normally hide the dialog.. is a matter of calling class
     End Sub

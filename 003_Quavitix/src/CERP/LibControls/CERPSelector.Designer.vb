@@ -35,7 +35,7 @@ Partial Class CERPSelector
         Dim SuperTipSettings5 As Janus.Windows.Common.SuperTipSettings = New Janus.Windows.Common.SuperTipSettings()
         Me.RadioNo = New Janus.Windows.EditControls.UIRadioButton()
         Me.RadioYes = New Janus.Windows.EditControls.UIRadioButton()
-        Me.gridItems = New Quavitix.CERP.LibSystem.FolderGridEX()
+        Me.gridItems = New Quavitix.CERP.LibControls.FolderGridEX()
         Me.LinkExtended = New System.Windows.Forms.LinkLabel()
         Me.LinkNew = New System.Windows.Forms.LinkLabel()
         Me.JanusSuperTip = New Janus.Windows.Common.JanusSuperTip(Me.components)

@@ -6,7 +6,7 @@ Public Class WinHTMLViewer
         InitializeComponent()
         ' Set after InitializeComponent so the localized resource string replaces any designer
         ' caption.
-        Me.lblDialogCaption.Text = LibSystem.My.Resources.GlobalStrings.html_template
+        Me.lblDialogCaption.Text = My.Resources.GlobalStrings.html_template
     End Sub
 End Class
 End Namespace

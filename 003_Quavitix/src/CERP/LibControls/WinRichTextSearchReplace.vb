@@ -19,7 +19,7 @@ Public Class WinRichTextSearchReplace
     ''' <summary>
     ''' Must be set before any search, because it is used without a null check.
     ''' </summary>
-    Public Property RtfBox As RichTextBoxEx
+    Public Property RtfBox As RichText.RichTextBoxEx
     Public Property Mode As Modes
 
 

@@ -7,7 +7,7 @@ Namespace TORNEVEL.LibControls
 ''' </summary>
 Public Class EditBoxSelector
     Inherits Janus.Windows.GridEX.EditControls.EditBox
-    Implements Quavitix.TORNEVEL.LibSystem.IAppearanceCustom
+    Implements Quavitix.CERP.LibSystem.IAppearanceCustom
 
 #Region "Structure"
     ''' <summary>
@@ -22,7 +22,7 @@ Public Class EditBoxSelector
     Protected mIsDeleteable As Boolean = True
     Protected mIsEditable As Boolean = True
     Protected mIsSelectable As Boolean = True
-    Protected mSelectCommandText As String = LibSystem.My.Resources.GlobalStrings.select_string
+    Protected mSelectCommandText As String = My.Resources.GlobalStrings.select_string
 
 #End Region
 
@@ -37,8 +37,8 @@ Public Class EditBoxSelector
 
 #Region "Events"
 
-    Public Property MessageIfNotFound As String = LibSystem.My.Resources.GlobalStrings.unknown
-    Public Property MessageIfDisplaymemberEmpty As String = LibSystem.My.Resources.GlobalStrings.no_name
+    Public Property MessageIfNotFound As String = My.Resources.GlobalStrings.unknown
+    Public Property MessageIfDisplaymemberEmpty As String = My.Resources.GlobalStrings.no_name
 
     Public Event OpenItem(sender As Object)
     Public Event SelectItem(sender As Object)
@@ -151,9 +151,9 @@ Public Class EditBoxSelector
 
         '   |  Add these commands to the command manager
         '   |
-        mCommandManager.Commands.Add(New Janus.Windows.UI.CommandBars.UICommand("select", LibSystem.My.Resources.GlobalStrings.select_item))
-        mCommandManager.Commands.Add(New Janus.Windows.UI.CommandBars.UICommand("delete", LibSystem.My.Resources.GlobalStrings.remove_item))
-        mCommandManager.Commands.Add(New Janus.Windows.UI.CommandBars.UICommand("open", LibSystem.My.Resources.GlobalStrings.open_item))
+        mCommandManager.Commands.Add(New Janus.Windows.UI.CommandBars.UICommand("select", My.Resources.GlobalStrings.select_item))
+        mCommandManager.Commands.Add(New Janus.Windows.UI.CommandBars.UICommand("delete", My.Resources.GlobalStrings.remove_item))
+        mCommandManager.Commands.Add(New Janus.Windows.UI.CommandBars.UICommand("open", My.Resources.GlobalStrings.open_item))
 
         '   |  Add the separator command
         '   |
@@ -294,13 +294,13 @@ Public Class EditBoxSelector
 
     End Sub
 
-    Public Overridable Sub OnSetAppearance(Optional ByRef bDontStyle As Boolean = False) Implements Quavitix.TORNEVEL.LibSystem.IAppearanceCustom.OnSetAppearance
-        Call Quavitix.TORNEVEL.LibSystem.TORNEVELAppearance.Set(mCommandManager, False)
+    Public Overridable Sub OnSetAppearance(Optional ByRef bDontStyle As Boolean = False) Implements Quavitix.CERP.LibSystem.IAppearanceCustom.OnSetAppearance
+        Call Quavitix.CERP.LibSystem.CERPAppearance.Set(mCommandManager, False)
         ' The font is applied after the shared appearance so that it is not overwritten.
         If Not FontStandard Is Nothing Then mCommandManager.CommandsStateStyles.FormatStyle.Font = FontStandard
     End Sub
 
-    Public Overridable Sub OnSetAppearanceFinished() Implements Quavitix.TORNEVEL.LibSystem.IAppearanceCustom.OnSetAppearanceFinished
+    Public Overridable Sub OnSetAppearanceFinished() Implements Quavitix.CERP.LibSystem.IAppearanceCustom.OnSetAppearanceFinished
     End Sub
 
     Protected Sub CommandClick(ByVal sender As Object, ByVal e As Janus.Windows.UI.CommandBars.CommandEventArgs)
@@ -418,7 +418,7 @@ Public Class EditBoxSelector
 
     End Sub
 
-    Public Shared Sub Update(ct As EditBoxSelector, id As Integer, displaymember As String, vl As LibDatabase.Sql.TORNEVELSqlDataObject, Optional msgInvalid As String = "")
+    Public Shared Sub Update(ct As EditBoxSelector, id As Integer, displaymember As String, vl As CERP.LibDatabase.Sql.CERPSqlDataObject, Optional msgInvalid As String = "")
 
         ct.ObjectID = id
 

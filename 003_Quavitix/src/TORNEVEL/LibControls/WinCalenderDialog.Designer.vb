@@ -1,7 +1,7 @@
 Namespace TORNEVEL.LibControls
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class WinCalenderDialog
-    Inherits Quavitix.TORNEVEL.LibSystem.TORNEVELDialog_OKCancel
+    Inherits Quavitix.CERP.LibSystem.CERPDialog_OKCancel
 
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _

@@ -4,8 +4,8 @@ Namespace TORNEVEL.LibControls
 ''' loaded it itself.
 ''' </summary>
 Public Class WinFloatingBankEdit
-    Implements LibSystem.IAppearanceCustom
-    Implements IUseDatabase
+    Implements CERP.LibSystem.IAppearanceCustom
+    Implements CERP.LibControls.IUseDatabase
 
     Private Const CsDropshadow As Integer = &H20000
     Private Const WsExTopmost As Integer = &H8
@@ -21,7 +21,7 @@ Public Class WinFloatingBankEdit
 
 		' Alle Initialisierungen nach dem InitializeComponent()-Aufruf hinzufügen.
 		' Set All Fonts / Colors / Images
-		Quavitix.TORNEVEL.LibSystem.TORNEVELAppearance.Set(Me, False)
+		Quavitix.CERP.LibSystem.CERPAppearance.Set(Me, False)
     End Sub
 
     Protected Overrides ReadOnly Property CreateParams() As System.Windows.Forms.CreateParams
@@ -45,16 +45,16 @@ Public Class WinFloatingBankEdit
         End Set
     End Property
 
-    Protected m_doVlBanks As Quavitix.TORNEVEL.LibDatabase.Sql.TORNEVELSqlDataObject
-    Protected m_database As Quavitix.TORNEVEL.LibDatabase.Sql.TORNEVELSqlDatabase
+    Protected m_doVlBanks As Quavitix.CERP.LibDatabase.Sql.CERPSqlDataObject
+    Protected m_database As Quavitix.CERP.LibDatabase.Sql.CERPSqlDatabase
     Protected m_isautochange As Boolean = False
     Protected m_isvlcext As Boolean = False
 
-    Public Property ValueListBanks() As Quavitix.TORNEVEL.LibDatabase.Sql.TORNEVELSqlDataObject
+    Public Property ValueListBanks() As Quavitix.CERP.LibDatabase.Sql.CERPSqlDataObject
         Get
             Return m_doVlBanks
         End Get
-        Set(ByVal Value As LibDatabase.Sql.TORNEVELSqlDataObject)
+        Set(ByVal Value As CERP.LibDatabase.Sql.CERPSqlDataObject)
 			' A list set here belongs to the caller, so OnFormClosing leaves it alone. It is bound
 			' at once, so it must not be Nothing and needs at least one table.
 			m_doVlBanks = Value
@@ -74,7 +74,7 @@ Public Class WinFloatingBankEdit
         ' V. 1.2.3.7006 Neues ValueList Konzept mit Suchprofil
         If Not m_database Is Nothing Then ' V. 1.2.3.7006 Neues ValueList Konzept mit Suchprofil
             If m_isvlcext = False Then ' V. 1.2.3.7006 Neues ValueList Konzept mit Suchprofil
-                m_doVlBanks = m_database.GetData("exec global.sel_valuelist_banks", Nothing, "Datenobjekt", CType(0, LibDatabase.Sql.TORNEVELSqlDatabase.ConnectionModes), False, "", False, False)
+                m_doVlBanks = m_database.GetData("exec global.sel_valuelist_banks", Nothing, "Datenobjekt", CType(0, CERP.LibDatabase.Sql.CERPSqlDatabase.ConnectionModes), False, "", False, False)
             End If
             DataBinding()
         End If
@@ -154,20 +154,20 @@ Public Class WinFloatingBankEdit
 		DialogResult = System.Windows.Forms.DialogResult.OK
 		Close()
 	End Sub
-	Public Sub OnSetAppearance(Optional ByRef bDontStyle As Boolean = False) Implements LibSystem.IAppearanceCustom.OnSetAppearance
+	Public Sub OnSetAppearance(Optional ByRef bDontStyle As Boolean = False) Implements CERP.LibSystem.IAppearanceCustom.OnSetAppearance
 
     End Sub
-    Public Sub OnSetAppearanceFinished() Implements LibSystem.IAppearanceCustom.OnSetAppearanceFinished
+    Public Sub OnSetAppearanceFinished() Implements CERP.LibSystem.IAppearanceCustom.OnSetAppearanceFinished
     End Sub
 
-    Public Sub InitializeDatabase(ByVal d As LibDatabase.Sql.TORNEVELSqlDatabase) Implements IUseDatabase.InitializeDatabase
+    Public Sub InitializeDatabase(ByVal d As CERP.LibDatabase.Sql.CERPSqlDatabase) Implements CERP.LibControls.IUseDatabase.InitializeDatabase
         m_database = d
     End Sub
 
     ''' <summary>
     ''' Ignores its argument. An external list takes effect only through ValueListBanks.
     ''' </summary>
-    Public Sub InitializeValueList(ByVal vl As LibDatabase.Sql.TORNEVELSqlDataObject) Implements IUseDatabase.InitializeValueList
+    Public Sub InitializeValueList(ByVal vl As CERP.LibDatabase.Sql.CERPSqlDataObject) Implements CERP.LibControls.IUseDatabase.InitializeValueList
     End Sub
 End Class
 End Namespace

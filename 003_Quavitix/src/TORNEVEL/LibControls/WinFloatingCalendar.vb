@@ -4,7 +4,7 @@ Namespace TORNEVEL.LibControls
 ''' with Cancel.
 ''' </summary>
 Public Class WinFloatingCalendar
-    Implements LibSystem.IAppearanceCustom
+    Implements CERP.LibSystem.IAppearanceCustom
 
     Private Const CsDropshadow As Integer = &H20000
     Private Const WsExTopmost As Integer = &H8
@@ -18,7 +18,7 @@ Public Class WinFloatingCalendar
 
         ' Add any initialization after the InitializeComponent() call.
         ' Set All Fonts / Colors / Images
-        Quavitix.TORNEVEL.LibSystem.TORNEVELAppearance.Set(Me, False)
+        Quavitix.CERP.LibSystem.CERPAppearance.Set(Me, False)
         ' Lets the form see keys before the calendar does.
         Me.KeyPreview = True
     End Sub
@@ -81,10 +81,10 @@ Public Class WinFloatingCalendar
         DialogResult = System.Windows.Forms.DialogResult.Cancel : Close()
     End Sub
 
-    Public Sub OnSetAppearance(Optional ByRef bDontStyle As Boolean = False) Implements LibSystem.IAppearanceCustom.OnSetAppearance
+    Public Sub OnSetAppearance(Optional ByRef bDontStyle As Boolean = False) Implements CERP.LibSystem.IAppearanceCustom.OnSetAppearance
 
     End Sub
-    Public Sub OnSetAppearanceFinished() Implements LibSystem.IAppearanceCustom.OnSetAppearanceFinished
+    Public Sub OnSetAppearanceFinished() Implements CERP.LibSystem.IAppearanceCustom.OnSetAppearanceFinished
     End Sub
 
 End Class

@@ -42,11 +42,11 @@ Public Class TORNEVELTimerCountdown
         m_timerthread = New Threading.Thread(AddressOf TimerThread)
         m_timerthread.Name = "TORNEVELTimerCountdown:" & m_name
         m_timerthread.Start()
-        TORNEVELTracing.GetInstance.Trace(Me.GetType.Name & ": Ein Countdown-Vorgang wurde gestartet (Duration=" & m_duration & ",TickInterval=" & m_tickinterval & ",Resolution=" & m_Resolution & ",Name=" & m_name & ")", TORNEVELTracing.TraceLevels.Verbose4, 1, False)
+        CERPTracing.GetInstance.Trace(Me.GetType.Name & ": Ein Countdown-Vorgang wurde gestartet (Duration=" & m_duration & ",TickInterval=" & m_tickinterval & ",Resolution=" & m_Resolution & ",Name=" & m_name & ")", CERPTracing.TraceLevels.Verbose4, 1, False)
     End Sub
 
     Public Sub Cancel()
-        TORNEVELTracing.GetInstance.Trace(Me.GetType.Name & ": Ein Countdown-Vorgang wird abgebrochen (Duration=" & m_duration & ",TickInterval=" & m_tickinterval & ",Resolution=" & m_Resolution & ",Name=" & m_name & ")", TORNEVELTracing.TraceLevels.Verbose4, 1, False)
+        CERPTracing.GetInstance.Trace(Me.GetType.Name & ": Ein Countdown-Vorgang wird abgebrochen (Duration=" & m_duration & ",TickInterval=" & m_tickinterval & ",Resolution=" & m_Resolution & ",Name=" & m_name & ")", CERPTracing.TraceLevels.Verbose4, 1, False)
         ' The timer thread reads this flag on its next polling pass, so cancellation is not
         ' immediate.
         m_threadcancelled = True
@@ -56,6 +56,10 @@ Public Class TORNEVELTimerCountdown
         PeriodicTick = 1
         TimeElapsed = 2
         Cancelled = 3
+        ' The names CERPTimerCountdown's callers use: Begin comes once when the countdown starts.
+        Begin = 0
+        Tick = PeriodicTick
+        Finished = TimeElapsed
     End Enum
 
     Protected Overridable Sub TimerThread()
@@ -69,6 +73,7 @@ Public Class TORNEVELTimerCountdown
         Dim LastTickIntervalMillis As Long = 0
 
         timer.Start()
+        OnTimerCountdownTick(TimerCountdownTickMode.Begin, 0, 0)
         Do
             ' The real wait per pass depends on the system timer and can be much longer than 1 ms.
             Threading.Thread.Sleep(1)   ' Nicht zu viele Prüfungen pro Zeiteinheit durchführen

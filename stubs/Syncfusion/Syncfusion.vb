@@ -1,3 +1,0 @@
-' Stand-in for the Syncfusion libraries: see README.md, stubs/.
-Namespace Syncfusion
-End Namespace

@@ -1,0 +1,87 @@
+Imports Quavitix.CERP.LibControls
+Imports Quavitix.CERP.LibControls.ShellControl
+Imports Xunit
+
+''' <summary>
+''' The jobs of part 003 (LibControls): the CERP grid with the columns its callers add, the data
+''' list picker, the console control and the rich text box.
+''' </summary>
+Public Class LibControlsTests
+
+    Private Shared Function ItemsDataSet() As DataSet
+        Dim ds As New DataSet
+        Dim t As DataTable = ds.Tables.Add("items")
+        t.Columns.Add("id", GetType(Integer))
+        t.Columns.Add("name", GetType(String))
+        t.Columns.Add("created", GetType(DateTime))
+        t.Rows.Add(1, "Alpha", New DateTime(2024, 3, 5, 14, 7, 0))
+        t.Rows.Add(2, "Beta", New DateTime(2024, 3, 6, 9, 30, 0))
+        Return ds
+    End Function
+
+    <Fact>
+    Public Sub CERPGridEX_ColumnsAddedByAddColumn_ShowTheRowsOfADataTable()
+        Using grid As New CERPGridEX
+            grid.AddHiddenColumn("id")
+            grid.AddColumn("name", "Name", 150)
+            grid.AddDateTimeColumn("created", "Erstellt")
+            grid.SetDataBinding(ItemsDataSet(), "items")
+
+            Assert.Equal(2, grid.RowCount)
+            Assert.False(grid.RootTable.Columns("id").Visible)
+            Assert.Equal("Name", grid.RootTable.Columns("name").Caption)
+            Assert.Equal("dd.MM.yy HH:mm", grid.RootTable.Columns("created").FormatString)
+            Assert.Equal("Beta", grid.GetRow(1).Cells("name").Value)
+            Assert.Equal(2, grid.GetRow(1).Cells("id").Value)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CERPSelectDataList_SelectsTheProposedRow_AndReturnsItsIdOnlyWhileAnItemIsChosen()
+        Using f As New Form, list As New CERPSelectDataList
+            f.Controls.Add(list)
+            f.CreateControl()
+            list.ProposedID = 2
+            list.SetDataBinding(ItemsDataSet(), "items", "name")
+
+            Assert.Equal(1, list.RowIndex)
+            Assert.Equal(2, list.id)
+            Assert.Equal(CERPSelectTwoDataLists.StatusType.Valid, list.Status)
+            list.ReturnsItem = False
+            Assert.Null(list.id)
+            Assert.Equal(CERPSelectTwoDataLists.StatusType.None, list.Status)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ShellControl_Enter_RaisesCommandEnteredWithTheTextAfterThePrompt()
+        Using shell As New ShellControl
+            Dim entered As New List(Of String)
+            AddHandler shell.CommandEntered, Sub(s, e) entered.Add(e.Command)
+            shell.Prompt = "acpl>"
+            shell.InitText1 = "ACPL Console"
+            shell.Init()
+            Dim box As RichTextBox = CType(shell.Controls(0), RichTextBox)
+            box.AppendText("run")
+            GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(box, {New KeyEventArgs(Keys.Enter)})
+
+            Assert.Equal({"run"}, entered.ToArray)
+            Assert.EndsWith("acpl>run" & vbLf & "acpl>", box.Text.Replace(vbCr, ""))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub RichTextBoxEx_SelectionBoldAndSize_ChangeOnlyThatPartOfTheSelectionFont()
+        Using box As New RichText.RichTextBoxEx
+            box.Font = New Font("DejaVu Sans", 9.0F)
+            box.Text = "Hallo Welt"
+            box.Select(0, 5)
+            box.SelectionBold = True
+            box.SelectionFontSize = 14
+
+            Assert.True(box.SelectionBold)
+            Assert.Equal(14.0F, box.SelectionFont.Size)
+            Assert.False(box.SelectionItalic)
+        End Using
+    End Sub
+End Class

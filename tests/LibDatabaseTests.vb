@@ -1,0 +1,78 @@
+Imports Quavitix.CERP.LibDatabase.Sql
+Imports Quavitix.CERP.LibSystem
+Imports Xunit
+
+''' <summary>
+''' The jobs of part 004 (LibDatabase) against the SQL Server stand-in: a data object reads a table,
+''' writes a changed row back through its SqlCommandBuilder, and a database setting is read.
+''' The connection string (System.Data.SqlClient) comes from the environment variable CERP_TEST_SQLSERVER.
+''' </summary>
+Public Class LibDatabaseTests
+    Implements IDisposable
+
+    Private ReadOnly m_db As CERPSqlDatabase
+
+    Public Sub New()
+        If Not CERPTracing.IsInitialized Then CERPTracing.Initialize("libdatabasetests", TempDirs.CreateLocalTempDir())
+        m_db = New CERPSqlDatabase()
+        Dim cs As String = Environment.GetEnvironmentVariable("CERP_TEST_SQLSERVER")
+        Assert.False(String.IsNullOrEmpty(cs), "CERP_TEST_SQLSERVER (SqlClient connection string of the SQL Server stand-in) is not set")
+        m_db.ConnectionString = cs
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        m_db.Dispose()
+    End Sub
+
+    ' Opens the user row as the user list of the Management Console does (FolderListDatabaseContentUser).
+    Private Function OpenUser(id As Integer) As CERPSqlDataObject
+        Dim ds As New CERPSqlDataObject(m_db, m_db.ConnectionString, "user", CERPSqlDatabase.ConnectionModes.NoChecks)
+        ds.AddQuery("select * from cerp_admin.cerpuser where id=" & id.ToString, "id", New String() {"user"}, "user", True)
+        ds.Open()
+        Return ds
+    End Function
+
+    <Fact>
+    Public Sub DataObject_Query_ReadsTableRows()
+        Using dob As CERPSqlDataObject = m_db.GetData("select id, usersystemname from cerp_admin.cerpuser order by id", New String() {"users"}, "users", CERPSqlDatabase.ConnectionModes.NoChecks)
+            Assert.True(dob.Dataset.Tables("users").Rows.Count > 0)
+            Dim id As Integer = Conv.ToInteger(dob.GetFirstTableValue(0, "id"), 0)
+            Using one As CERPSqlDataObject = OpenUser(id)
+                Assert.Equal(1, one.Dataset.Tables("user").Rows.Count)
+                Assert.Equal(dob.GetFirstTableValueAsString(0, "usersystemname"), Conv.ToString(one.GetFirstTableRow()("usersystemname"), ""))
+            End Using
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DataObject_Update_WritesChangedRowBack()
+        Dim id As Integer
+        Using dob As CERPSqlDataObject = m_db.GetData("select min(id) as id from cerp_admin.cerpuser", Nothing, "minid", CERPSqlDatabase.ConnectionModes.NoChecks)
+            id = Conv.ToInteger(dob.GetFirstTableValue(0, "id"), 0)
+        End Using
+        Dim phone As String = "+49 " & Date.Now.Ticks.ToString.Substring(10)
+        Dim old As Object
+        Using ds As CERPSqlDataObject = OpenUser(id)
+            Dim row As DataRow = ds.GetFirstTableRow()
+            old = row("userphone")
+            row.BeginEdit()
+            row("userphone") = phone
+            row.EndEdit()
+            Assert.True(ds.HasChanges())
+            ds.Update()
+        End Using
+        Using ds As CERPSqlDataObject = OpenUser(id)
+            Assert.Equal(phone, Conv.ToString(ds.GetFirstTableRow()("userphone"), ""))
+            ds.GetFirstTableRow()("userphone") = old
+            ds.Update()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Settings_ReadDatabaseType()
+        Dim value As Object = m_db.GetSettingValue("system.databasetype", Nothing, CERPSqlDatabase.ConnectionModes.NoChecks)
+        Assert.Contains(Conv.ToString(value, ""), New String() {"dispocalc_content", "dispocalc_master"})
+        Assert.True(IsDBNull(m_db.GetSettingValue("test.key.that.is.not.set", Nothing, CERPSqlDatabase.ConnectionModes.NoChecks)))
+    End Sub
+
+End Class

@@ -1,0 +1,98 @@
+Imports System.IO
+Imports System.Security.Cryptography
+Imports Quavitix.CERP.LibSystem
+Imports Xunit
+
+''' <summary>
+''' The jobs of part 007 (LibSystem): settings from XML files and registry, licence file signature,
+''' tracing and the command line interpreter.
+''' </summary>
+Public Class LibSystemTests
+    Implements IDisposable
+
+    Private ReadOnly m_dir As String = TempDirs.CreateLocalTempDir()
+    Private ReadOnly m_regkey As String = "Software\CERPLibSystemTests\" & Guid.NewGuid.ToString("N")
+
+    Public Sub New()
+        CERPTracing.Initialize("libsystemtests", m_dir)
+        CERPRegistry.BaseKey_User = m_regkey
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree(m_regkey, False)
+        CERPRegistry.BaseKey_User = ""
+    End Sub
+
+    <Fact>
+    Public Sub Settings_UserSettingFromRegistryWins_OtherSettingsFromFile()
+        Dim xmldir As String = Directory.CreateDirectory(Path.Combine(m_dir, "settings")).FullName
+        File.WriteAllText(Path.Combine(xmldir, "app.xml"),
+            "<settings>" &
+            "<setting><key>Paths</key><valuename>repository</valuename><valuetype>sz</valuetype><value>/srv/repo</value><isusersetting>1</isusersetting></setting>" &
+            "<setting><key>Rendering</key><valuename>RenderMode</valuename><valuetype>sz</valuetype><value>pdf</value></setting>" &
+            "</settings>")
+        CERPApplicationSettings.GetInstance.LoadXMLSettings(xmldir)
+
+        Assert.Equal("/srv/repo", CERPApplicationSettings.GetInstance.GetSettingValue("Paths", "repository", "x"))
+        CERPRegistry.SetValue("Paths", "repository", "/home/me/repo", Microsoft.Win32.RegistryValueKind.String, CERPRegistry.Hives.UsePredefined)
+        CERPRegistry.SetValue("Rendering", "RenderMode", "rtf", Microsoft.Win32.RegistryValueKind.String, CERPRegistry.Hives.UsePredefined)
+        CERPRegistry.SetValue("UserInterface", "Width", 640, Microsoft.Win32.RegistryValueKind.DWord, CERPRegistry.Hives.UsePredefined)
+
+        Assert.Equal("/home/me/repo", CERPRegistry.GetValue("Paths", "repository", "x", CERPRegistry.Hives.ApplicationSettings))
+        Assert.Equal("pdf", CERPApplicationSettings.GetInstance.GetSettingValue("Rendering", "RenderMode", "x"))
+        Assert.Equal(640, CERPApplicationSettings.GetInstance.GetSettingValue("UserInterface", "Width", 0))
+        Assert.Equal("none", CERPApplicationSettings.GetInstance.GetSettingValue("UserInterface", "Missing", "none"))
+    End Sub
+
+    <Fact>
+    Public Sub Licensing_SignedLicenceFileVerifies_ChangedFileIsRefused()
+        Dim lic As String = Path.Combine(m_dir, "license.xml")
+        Dim signed As String = Path.Combine(m_dir, "license.signed.xml")
+        File.WriteAllText(lic, "<license><appname>DispoCalc</appname><appuser>5</appuser></license>")
+        Using rsa As New RSACryptoServiceProvider(2048)
+            CERPLicensingXML.SignXmlFile(lic, signed, rsa)
+            Assert.True(CERPLicensingXML.VerifyXmlFile(signed, rsa))
+
+            File.WriteAllText(signed, File.ReadAllText(signed).Replace("<appuser>5</appuser>", "<appuser>50</appuser>"))
+            Assert.False(CERPLicensingXML.VerifyXmlFile(signed, rsa))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Tracing_WritesMessagesUpToTheTraceLevel()
+        CERPTracing.GetInstance.SetTraceLevel(CERPTracing.TraceLevels.Warning)
+        CERPTracing.GetInstance.Trace("tracing-test warning", CERPTracing.TraceLevels.Warning)
+        CERPTracing.GetInstance.Trace("tracing-test verbose", CERPTracing.TraceLevels.Verbose3)
+
+        Dim log As String
+        Using r As New StreamReader(New FileStream(CERPTracing.GetInstance.LogFile, FileMode.Open, FileAccess.Read, FileShare.ReadWrite))
+            log = r.ReadToEnd
+        End Using
+        Assert.Contains("tracing-test warning", log)
+        Assert.DoesNotContain("tracing-test verbose", log)
+    End Sub
+
+    Private m_executed As String
+    Private m_args As List(Of String)
+
+    Private Sub OnCommandExecuted(parsedline As String, commandlist As List(Of CERPCommandLineInterpreterCommand), args As List(Of String), ByRef isLineFeed As Boolean)
+        m_executed = parsedline
+        m_args = New List(Of String)(args)
+    End Sub
+
+    <Fact>
+    Public Sub CommandLineInterpreter_ParsesCommandPathAndArguments()
+        Dim cli As New CERPCommandLineInterpreter
+        cli.Initialize()
+        cli.CreateCommand("db", "Datenbank", True)
+        cli.CreateCommand("db backup", "Sicherung")
+        AddHandler cli.CommandExecuted, AddressOf OnCommandExecuted
+
+        cli.Parse("db backup full /tmp/x.bak")
+
+        Assert.Equal("db backup", m_executed)
+        Assert.Equal({"full", "/tmp/x.bak"}, m_args)
+        Assert.Throws(Of CERPException)(Sub() cli.CreateCommand("nosuch backup"))
+    End Sub
+
+End Class

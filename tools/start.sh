@@ -1,0 +1,11 @@
+#!/bin/bash
+# Builds the solution, starts the database (PostgreSQL behind the SQL Server stand-in) and starts the
+# Management Console under Mono; in Xvfb when no display is set.
+set -eo pipefail
+cd "$(dirname "$0")/.."
+export MONO_IOMAP=all
+dotnet build DispoCalc.sln -nologo -v:q -clp:NoSummary
+bash tools/start-db.sh >&2
+cd 008_DispoCalcManagementConsole/src/bin/Debug/net48
+if [ -n "$DISPLAY" ]; then exec mono DispoCalcManagementConsole.exe "$@"; fi
+exec xvfb-run -a mono DispoCalcManagementConsole.exe "$@"
