@@ -107,6 +107,22 @@ Namespace Janus.Windows.EditControls
                 Return m_combo.SelectedText
             End Get
         End Property
+        Public Property Text As String
+            Get
+                Return m_combo.Text
+            End Get
+            Set(value As String)
+                m_combo.Text = value
+            End Set
+        End Property
+        Public Property ContextMenu As ContextMenu
+            Get
+                Return m_combo.ContextMenu
+            End Get
+            Set(value As ContextMenu)
+                m_combo.ContextMenu = value
+            End Set
+        End Property
         Public Function CanUndo() As Boolean
             Return False
         End Function
@@ -171,6 +187,12 @@ Namespace Janus.Windows.EditControls
         Public Sub Clear()
             m_combo.BaseItems.Clear()
         End Sub
+        ''' <summary>Orders the items by their text.</summary>
+        Public Sub Sort()
+            Dim l = m_combo.BaseItems.Cast(Of Object).OrderBy(Function(o) o.ToString, StringComparer.CurrentCultureIgnoreCase).ToArray
+            m_combo.BaseItems.Clear()
+            m_combo.BaseItems.AddRange(l)
+        End Sub
         Public Function IndexOf(item As UIComboBoxItem) As Integer
             Return m_combo.BaseItems.IndexOf(item)
         End Function
@@ -184,6 +206,14 @@ Namespace Janus.Windows.EditControls
     ''' <summary>Stand-in: the base of the Janus combo boxes, a ComboBox with its edit part as TextBox.</summary>
     Public Class UIComboBase
         Inherits ComboBox
+        Public Property [ReadOnly] As Boolean
+            Get
+                Return Not Enabled
+            End Get
+            Set(value As Boolean)
+                Enabled = Not value
+            End Set
+        End Property
         Public ReadOnly Property TextBox As UIComboBoxTextBox
             Get
                 Return New UIComboBoxTextBox(Me)
@@ -241,14 +271,6 @@ Namespace Janus.Windows.EditControls
             Set(value As String)
                 m_dataMember = value
                 If TypeOf DataSource Is DataSet AndAlso CType(DataSource, DataSet).Tables.Contains(value) Then DataSource = CType(DataSource, DataSet).Tables(value)
-            End Set
-        End Property
-        Public Property [ReadOnly] As Boolean
-            Get
-                Return Not Enabled
-            End Get
-            Set(value As Boolean)
-                Enabled = Not value
             End Set
         End Property
         Public Shadows ReadOnly Property Items As New UIComboBoxItemCollection(Me)

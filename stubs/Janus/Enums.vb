@@ -198,6 +198,7 @@ Namespace Janus.Windows.GridEX
     End Enum
     Public Enum ColumnType
         [Text]
+        [Button]
         [CheckBox]
         [Image]
         [ImageAndText]
@@ -238,6 +239,7 @@ Namespace Janus.Windows.GridEX
         [ColumnActionRowOk]
         [MoveToNewCellOrBeginEdit]
         [NextCell]
+        [SelectAll]
     End Enum
     Public Enum ExportMode
         [AllRows]
@@ -510,6 +512,7 @@ Namespace Janus.Windows.GridEX.EditControls
         [NoButton]
         [DropDown]
         [Ellipsis]
+        [None]
     End Enum
 End Namespace
 Namespace Janus.Windows.Ribbon

@@ -29,6 +29,11 @@ Namespace Janus.Windows.GridEX.EditControls
                 Return Me
             End Get
         End Property
+        Public ReadOnly Property ParentForm As Form
+            Get
+                Return FindForm()
+            End Get
+        End Property
         Protected Overridable Sub OnButtonClick(e As EventArgs)
             RaiseEvent ButtonClick(Me, e)
         End Sub

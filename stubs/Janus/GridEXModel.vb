@@ -331,6 +331,9 @@ Namespace Janus.Windows.GridEX
             Add(k)
             Return k
         End Function
+        Public Overloads Function Add(columnKey As String) As GridEXSortKey
+            Return Add(Table.Columns(columnKey), SortOrder.Ascending)
+        End Function
         Public Sub AddRange(keys As GridEXSortKey())
             For Each k In keys
                 Add(k)

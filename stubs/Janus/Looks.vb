@@ -74,6 +74,7 @@ Namespace Janus.Windows.GridEX.EditControls
     End Class
     Partial Public Class EditBox
         Public Property ButtonFont As Font
+        Public Property Font As Font
     End Class
 End Namespace
 Namespace Janus.Windows.Ribbon
@@ -119,12 +120,18 @@ End Namespace
 Namespace Janus.Windows.Schedule
     Partial Public Class Schedule
         Public Property DayNavigationButtons As Boolean
+        Public Property FirstDayOfWeek As Janus.Windows.Schedule.ScheduleDayOfWeek
+        Public Property FromText As String
         Public Property GridLineColor As Color
         Public Property HighlightCurrentTime As Janus.Windows.Schedule.TriState
+        Public Property MonthFont As Font
         Public Property MultiOwner As Boolean
         Public Property OfficeScrollBarStyle As Janus.Windows.Schedule.OfficeScrollBarStyle
         Public Property ShowMinutesInTimeNavigator As Boolean
+        Public Property TimeFormat As Janus.Windows.Schedule.TimeFormat
+        Public Property ToText As String
         Public Property ViewNavigationMode As Janus.Windows.Schedule.TriState
+        Public Property WeekFont As Font
     End Class
     Partial Public Class ScheduleAppointment
         Public Property ImageKey1 As String

@@ -495,6 +495,10 @@ Namespace Janus.Windows.UI.CommandBars
             Me.New()
             container.Add(Me)
         End Sub
+        Public Sub New(manager As UICommandManager, key As String)
+            Me.New()
+            CommandManager = manager : Me.Key = key
+        End Sub
         Public ReadOnly Property Commands As New UICommandCollection
         Public Property CommandManager As UICommandManager
         Public Property Key As String

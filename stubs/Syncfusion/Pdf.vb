@@ -47,7 +47,17 @@ Namespace Syncfusion.Pdf
     ''' <summary>What a new and a loaded PDF share: pages, security, attachments, signature, save.</summary>
     Public MustInherit Class PdfDocumentBase
         Implements IDisposable
-        Friend Doc As P.PdfDocument
+        Private _doc As P.PdfDocument
+        ''' <summary>PDFsharp saves a document once: after a save it goes on as the file just written.</summary>
+        Friend Property Doc As P.PdfDocument
+            Get
+                If _doc Is Nothing Then _doc = P.IO.PdfReader.Open(New MemoryStream(Bytes), Security.UserPassword, P.IO.PdfDocumentOpenMode.Modify)
+                Return _doc
+            End Get
+            Set(value As P.PdfDocument)
+                _doc = value
+            End Set
+        End Property
         Friend OpenGraphics As New List(Of PdfGraphics)
         Friend Signature As PdfSignature
         ''' <summary>The file as last loaded or saved.</summary>
@@ -101,11 +111,10 @@ Namespace Syncfusion.Pdf
                 b = l1.GetBytes(l1.GetString(b).Replace("pdfaid:part>1<", "pdfaid:part>3<"))
             End If
             stream.Write(b, 0, b.Length)
-            ' PDFsharp saves a document once: it goes on as the file just written.
             Bytes = b
             Attachments.Items.Clear()
             Signature = Nothing
-            Doc = P.IO.PdfReader.Open(New MemoryStream(b), Security.UserPassword, P.IO.PdfDocumentOpenMode.Modify)
+            _doc = Nothing
         End Sub
         Public Sub Close(Optional completely As Boolean = False)
         End Sub
