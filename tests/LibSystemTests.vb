@@ -21,6 +21,9 @@ Public Class LibSystemTests
     Public Sub Dispose() Implements IDisposable.Dispose
         Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree(m_regkey, False)
         CERPRegistry.BaseKey_User = ""
+        ' m_dir holds no settings file of its own, so this empties the loaded settings again.
+        CERPApplicationSettings.GetInstance.LoadXMLSettings(m_dir)
+        TempDirs.DeleteLocalTempDir(m_dir)
     End Sub
 
     <Fact>

@@ -27,7 +27,7 @@ Partial Public Class ACPLWordDocumentTableRow
                     Dim pos As Integer = LibSystem.Conv.ToInteger(params(0).Value, 0)
                     ' Late-bound on the row; every call wraps the cell anew under a fresh GUID
                     ' identifier.
-                    Return New ACPL.MemoryValue(ACPL.ValueTypes.oblect, New ACPLWordDocumentTableCell(System.Guid.NewGuid.ToString, "tablerow", Me.mRow.Cells(pos)))
+                    Return New ACPL.MemoryValue(ACPL.ValueTypes.Object, New ACPLWordDocumentTableCell(System.Guid.NewGuid.ToString, "tablerow", Me.mRow.Cells(pos)))
                 Case Else
                     Return MyBase.ExecuteMethodInternal(methodname, params)
             End Select

@@ -1,4 +1,4 @@
-Option Explicit On
+﻿Option Explicit On
 Imports Quavitix.CERP.LibSystem
 Imports Quavitix.CERP.LibDatabase.Sql
 Imports System.Text
@@ -246,7 +246,7 @@ Public Class Activity
 
     Public Overridable ReadOnly Property Owner As SortedList(Of String, ActivityMember)
         Get
-            Return Me.Members(ActivityMemberTypes.Owner)
+            Return Me.Item(ActivityMemberTypes.Owner)
         End Get
     End Property
 
@@ -307,7 +307,7 @@ Public Class Activity
     ''' members stored with exactly that value. A new list is built on each call, and changing it
     ''' does not change the activity.
     ''' </summary>
-    Default Public ReadOnly Property Members(ByVal membertype As ActivityMemberTypes) As SortedList(Of String, ActivityMember)
+    Default Public ReadOnly Property Item(ByVal membertype As ActivityMemberTypes) As SortedList(Of String, ActivityMember)
         Get
             Dim act As ActivityMember
             Dim lst_members As New SortedList(Of String, ActivityMember)
@@ -1680,9 +1680,9 @@ Public Class Activity
                     Dim nextstate As Integer = Conv.ToInteger(rows(0).Item("workflow_state_next"), -1)
                     Dim objtpye As String = ""
                     Dim objid As Integer = 0
-                    If Me.Members(ActivityMemberTypes.Regarding).Count > 0 Then
-                        objtpye = Me.Members(ActivityMemberTypes.Regarding).Values(0).ObjectType
-                        objid = Me.Members(ActivityMemberTypes.Regarding).Values(0).ObjectID
+                    If Me.Item(ActivityMemberTypes.Regarding).Count > 0 Then
+                        objtpye = Me.Item(ActivityMemberTypes.Regarding).Values(0).ObjectType
+                        objid = Me.Item(ActivityMemberTypes.Regarding).Values(0).ObjectID
                         m_workflowtarget.SetNextWorkflowState(objtpye, objid, nextstate)
 
                     End If
@@ -1711,7 +1711,7 @@ Public Class Activity
         Dim clerklist As New List(Of String)
         Dim memberstring As New StringJoiner
         ' Memberstring bauen, wird immer gebraucht:
-        For Each item As ActivityMember In Me.Members(ActivityMemberTypes.Regarding).Values
+        For Each item As ActivityMember In Me.Item(ActivityMemberTypes.Regarding).Values
             Using o As ObjectGenericBase = CERPApplication.Instance.OpenRefObject(item.ObjectType, item.ObjectID)
                 If o Is Nothing Then
                     memberstring.Add(item.MemberName)
@@ -1721,7 +1721,7 @@ Public Class Activity
             End Using
         Next
         If Me.NotifyClerks Then
-            For Each item As ActivityMember In Me.Members(ActivityMemberTypes.Regarding).Values
+            For Each item As ActivityMember In Me.Item(ActivityMemberTypes.Regarding).Values
                 ' Get list of clerk users
                 Using ds As CERPSqlDataObject = CERPApplication.Instance.ContentDatabase.GetData("cerp_userconf.xsel_clerksofobject", New Object() {item.ObjectType, item.ObjectID})
                     Dim rows() As DataRow = ds.GetFirstTableSelect("")

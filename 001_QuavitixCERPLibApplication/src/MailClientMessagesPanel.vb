@@ -99,7 +99,7 @@ Public Class MailClientMessagesPanel
 
 #Region "FUNKTIONEN APPEARANCE"
 
-    Public Sub OnSetAppearance(Optional ByRef bDontStyle As Boolean = False)
+    Public Sub OnSetAppearance(Optional ByRef bDontStyle As Boolean = False) Implements IAppearanceCustom.OnSetAppearance
         Me.BackColor = LibSystem.CERPAppearance.RefPanelManager.GetDefaultColor(Janus.Windows.UI.Dock.PanelColors.HighlightSecondary)
     End Sub
 

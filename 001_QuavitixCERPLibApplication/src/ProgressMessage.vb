@@ -36,5 +36,10 @@ Public Class ProgressMessage
         WARNING = 2
         ERROR_STATE = 3
         SUMMARY = 4
+        ' Namen, die die Konsole verwendet
+        Information = INFO
+        Message = INFO
+        ShouldBeDone = WARNING
+        Errors = ERROR_STATE
     End Enum
 End Class

@@ -1,4 +1,5 @@
 Imports Quavitix.CERP.LibSystem
+Imports Quavitix.CERP.LibControls
 Imports System.Runtime.InteropServices
 
 

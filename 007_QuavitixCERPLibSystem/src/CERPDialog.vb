@@ -15,6 +15,13 @@ Public Class CERPDialog
         Disabled = 0
         Enabled = 1
         Inherited = 3
+        'weitere Namen der Aufrufer
+        None = Disabled
+        NoHelp = Disabled
+        NoHelpButton = Disabled
+        Generic = Enabled
+        ShowContextHelpButton = Enabled
+        Undefined = Inherited
     End Enum
 
     <DllImport("user32.dll", CharSet:=CharSet.Auto)> _

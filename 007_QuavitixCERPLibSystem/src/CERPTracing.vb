@@ -18,6 +18,35 @@ Public Class CERPTracing
         Verbose3 = 7
         Verbose4 = 8
         Startup = -1
+        'weitere Namen der Aufrufer
+        LEVEL_CRITICAL = Critical
+        Exception = Critical
+        [Error] = AppError
+        Errors = AppError
+        lvlError = AppError
+        LEVEL_ERRORS = AppError
+        High = AppError
+        Warnings = Warning
+        Warnung = Warning
+        lvlWarning = Warning
+        LEVEL_WARNING = Warning
+        Info = Information
+        Infos = Information
+        Hinweis = Information
+        lvlInfo = Information
+        LEVEL_INFO = Information
+        LEVEL_MESSAGE = Information
+        Verbose = Verbose1
+        lvlVerbose = Verbose1
+        Detail = Verbose1
+        LEVEL_NAVIGATE = Verbose1
+        Debug = Verbose2
+        lvlDebug = Verbose2
+        Low = Verbose2
+        LEVEL_MINORFLOW = Verbose3
+        TraceDiagnostics = Verbose3
+        LEVEL_ALL = Verbose4
+        L5_SYSTEM_DEBUG_INFO = Verbose4
     End Enum
     <Flags>
     Public Enum PerfCountModes

@@ -1160,6 +1160,18 @@ Public Class CERPWindowOffice2016Base
         Disabled = 0
         Enabled = 1
         Inherited = 3
+        'weitere Namen der Aufrufer
+        NoHelp = Disabled
+        Hidden = Disabled
+        ButtonHidden = Disabled
+        NotVisible = Disabled
+        HelpButton_NO = Disabled
+        Normal = Enabled
+        Captioned = Enabled
+        MinimizeHelpClose = Enabled
+        Debug = Enabled
+        HelpButton_yes = Enabled
+        NoMDI_HelpButtonSetting = Inherited
     End Enum
 
     '

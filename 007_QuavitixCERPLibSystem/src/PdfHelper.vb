@@ -28,6 +28,7 @@ Public Class PdfHelper
         html = Text.RegularExpressions.Regex.Replace(html, "<(head|style|script)\b.*?</\1>", "", rx)
         html = Text.RegularExpressions.Regex.Replace(html, "\s+", " ", rx)
         html = Text.RegularExpressions.Regex.Replace(html, "<br\s*/?>|</(p|div|tr|li|h\d|table)>", vbLf, rx)
+        html = Text.RegularExpressions.Regex.Replace(html, "</t[dh]>", " ", rx)
         Dim lines = Web.HttpUtility.HtmlDecode(StringHelper.StripHTML(html)).Split(CChar(vbLf)).Select(Function(l) l.Trim)
 
         Dim result As New TempFile("", targetfilename)

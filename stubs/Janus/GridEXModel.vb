@@ -362,10 +362,15 @@ Namespace Janus.Windows.GridEX
         Public Sub New(column As GridEXColumn, sortOrder As SortOrder)
             Me.Column = column : Me.SortOrder = sortOrder
         End Sub
+        Public Sub New(column As GridEXColumn, sortOrder As SortOrder, groupInterval As GroupInterval)
+            Me.New(column, sortOrder)
+            Me.GroupInterval = groupInterval
+        End Sub
         Public Property Column As GridEXColumn
         Public Property SortOrder As SortOrder
         Public Property GroupInterval As GroupInterval
         Public Property GroupPrefix As String
+        Public Property HeaderCaption As String
     End Class
 
     ''' <summary>Stand-in: groups are shown as the rows sorted by the group columns.</summary>

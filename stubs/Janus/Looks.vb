@@ -62,6 +62,9 @@ Namespace Janus.Windows.GridEX
         Public Property SelectableCells As Janus.Windows.GridEX.SelectableCells
         Public Property Trimming As Janus.Windows.GridEX.Trimming
     End Class
+    Partial Public Class GridEXGroup
+        Public Property HeaderCaption As String
+    End Class
     Partial Public Class GridEXTable
         Public Property NewRowPosition As Janus.Windows.GridEX.NewRowPosition
     End Class

@@ -129,6 +129,11 @@ Namespace Syncfusion.DocIO.DLS
             l.AddRange(Pkg.MainDocumentPart.FooterParts.Select(Function(f) CType(f.Footer, OpenXmlElement)))
             Return l
         End Function
+        ''' <summary>The part (document, header or footer) whose XML has this root.</summary>
+        Friend Function PartOf(root As OpenXmlElement) As OpenXmlPart
+            Dim main = Pkg.MainDocumentPart
+            Return If(main.Document Is root, main, If(CType(main.HeaderParts.FirstOrDefault(Function(h) h.Header Is root), OpenXmlPart), main.FooterParts.First(Function(f) f.Footer Is root)))
+        End Function
         Friend Function BookmarkId(name As String) As String
             If Not Bookmarks.ContainsKey(name) Then Bookmarks(name) = 100000 + Bookmarks.Count
             Return Bookmarks(name).ToString
@@ -616,8 +621,7 @@ Namespace Syncfusion.DocIO.DLS
             Size = img.Size
         End Sub
         Friend Overrides Sub Attach(p As WParagraph)
-            Dim root = p.El.Ancestors.Last, main = Doc.Pkg.MainDocumentPart
-            Dim part As Object = If(main.Document Is root, main, If(CType(main.HeaderParts.FirstOrDefault(Function(h) h.Header Is root), OpenXmlPart), main.FooterParts.First(Function(f) f.Footer Is root)))
+            Dim part As Object = Doc.PartOf(p.El.Ancestors.Last)
             Dim ip As ImagePart = part.AddImagePart(ImagePartType.Png)
             ip.FeedData(New MemoryStream(Png))
             Dim cx = Size.Width * 9525L, cy = Size.Height * 9525L, id = New Random().Next(1000, 100000)

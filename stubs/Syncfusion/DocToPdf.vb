@@ -14,6 +14,7 @@ Namespace Syncfusion.DocToPDFConverter
         Implements IDisposable
         Private Const Margin As Double = 56
         Private Pdf As PdfDocument
+        Private Doc As WordDocument
         Private G As XGraphics
         Private Y As Double
         Private Head, Foot As DocumentFormat.OpenXml.OpenXmlElement
@@ -21,6 +22,7 @@ Namespace Syncfusion.DocToPDFConverter
 
         Public Function ConvertToPDF(doc As WordDocument) As PdfDocument
             Pdf = New PdfDocument(Settings.PdfConformanceLevel)
+            Me.Doc = doc
             Head = Part(doc, True)
             Foot = Part(doc, False)
             NewPage()
@@ -69,7 +71,7 @@ Namespace Syncfusion.DocToPDFConverter
             Next
             Return h
         End Function
-        ''' <summary>Draws (or only measures) a paragraph word-wrapped into the width; gives its height.</summary>
+        ''' <summary>Draws (or only measures) a paragraph word-wrapped into the width, and its pictures below; gives its height.</summary>
         Private Function Para(p As Ox.Paragraph, x As Double, y As Double, w As Double, draw As Boolean) As Double
             Dim sb As New Text.StringBuilder
             For Each e In p.Descendants
@@ -96,6 +98,17 @@ Namespace Syncfusion.DocToPDFConverter
                 Next
                 If draw Then Put(line, font, x, y + h, w, jc)
                 h += lh
+            Next
+            For Each b In p.Descendants(Of DocumentFormat.OpenXml.Drawing.Blip)
+                Dim ext = b.Ancestors(Of Ox.Drawing).FirstOrDefault?.Descendants(Of DocumentFormat.OpenXml.Drawing.Wordprocessing.Extent).FirstOrDefault
+                Dim ih = If(ext Is Nothing, 72, ext.Cy.Value / 12700.0)
+                If draw Then
+                    Dim ms As New IO.MemoryStream
+                    Doc.PartOf(p.Ancestors.Last).GetPartById(b.Embed.Value).GetStream.CopyTo(ms)
+                    ms.Position = 0
+                    G.DrawImage(XImage.FromStream(ms), x, y + h, If(ext Is Nothing, 72, ext.Cx.Value / 12700.0), ih)
+                End If
+                h += ih
             Next
             Return h + If(sp?.After Is Nothing, 6, Val(sp.After.Value) / 20)
         End Function

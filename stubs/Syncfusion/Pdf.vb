@@ -27,18 +27,17 @@ Namespace Syncfusion.Pdf
     ''' <summary>Fonts for PDFsharp under Mono: every family maps to DejaVu Sans (Debian's fonts-dejavu-core).</summary>
     Friend Class FontResolver
         Implements PdfSharp.Fonts.IFontResolver
-        Shared ReadOnly Dirs As String() = {"/usr/share/fonts/truetype/dejavu/", Environment.GetFolderPath(Environment.SpecialFolder.Fonts) & "\"}
         Public Shared Sub Init()
             If PdfSharp.Fonts.GlobalFontSettings.FontResolver Is Nothing Then PdfSharp.Fonts.GlobalFontSettings.FontResolver = New FontResolver
         End Sub
         Public Function ResolveTypeface(familyName As String, bold As Boolean, italic As Boolean) As PdfSharp.Fonts.FontResolverInfo Implements PdfSharp.Fonts.IFontResolver.ResolveTypeface
-            Dim mono = familyName.ToLower.Contains("courier") OrElse familyName.ToLower.Contains("consolas") OrElse familyName.ToLower.Contains("mono")
-            Return New PdfSharp.Fonts.FontResolverInfo(If(mono, "DejaVuSansMono", "DejaVuSans") & If(bold, "-Bold", "") & If(italic, If(mono, "-Oblique", "-Oblique"), ""))
+            Dim mono = Text.RegularExpressions.Regex.IsMatch(familyName, "courier|consolas|mono", Text.RegularExpressions.RegexOptions.IgnoreCase)
+            Dim style = If(bold, "Bold", "") & If(italic, "Oblique", "")
+            Return New PdfSharp.Fonts.FontResolverInfo(If(mono, "DejaVuSansMono", "DejaVuSans") & If(style = "", "", "-" & style))
         End Function
         Public Function GetFont(faceName As String) As Byte() Implements PdfSharp.Fonts.IFontResolver.GetFont
-            For Each d In Dirs
-                If File.Exists(d & faceName & ".ttf") Then Return File.ReadAllBytes(d & faceName & ".ttf")
-                If File.Exists(d & "arial.ttf") Then Return File.ReadAllBytes(d & "arial.ttf")
+            For Each f In {"/usr/share/fonts/truetype/dejavu/" & faceName & ".ttf", Environment.GetFolderPath(Environment.SpecialFolder.Fonts) & "\arial.ttf"}
+                If File.Exists(f) Then Return File.ReadAllBytes(f)
             Next
             Return Nothing
         End Function
@@ -68,9 +67,6 @@ Namespace Syncfusion.Pdf
         Public Property ZugferdConformanceLevel As ZugferdConformanceLevel
         Public Property ZugferdVersion As ZugferdVersion
 
-        Friend Function PageOf(p As P.PdfPage) As PdfPageBase
-            Return If(TypeOf Me Is PdfLoadedDocument, New PdfLoadedPage(Me, p), CType(New PdfPage(Me, p), PdfPageBase))
-        End Function
         Public Sub ImportPage(ldoc As PdfLoadedDocument, index As Integer)
             ImportPageRange(ldoc, index, index)
         End Sub
@@ -106,9 +102,9 @@ Namespace Syncfusion.Pdf
             Doc.Save(ms, False)
             Dim b = ms.ToArray
             If Signature Is Nothing AndAlso Conformance = PdfConformanceLevel.Pdf_A3B Then
-                ' PDFsharp writes PDF/A-1 metadata; the part number is one character, so the file's offsets stay right.
+                ' PDFsharp writes PDF/A-1a metadata; part and level are one character each, so the file's offsets stay right.
                 Dim l1 = Text.Encoding.GetEncoding(28591)
-                b = l1.GetBytes(l1.GetString(b).Replace("pdfaid:part>1<", "pdfaid:part>3<"))
+                b = l1.GetBytes(l1.GetString(b).Replace("pdfaid:part>1<", "pdfaid:part>3<").Replace("pdfaid:conformance>A<", "pdfaid:conformance>B<"))
             End If
             stream.Write(b, 0, b.Length)
             Bytes = b
@@ -232,11 +228,12 @@ Namespace Syncfusion.Pdf
                         Dim img = ToImage(im)
                         If img IsNot Nothing Then g.DrawImage(img, CSng(im.Bounds.Left * k), CSng((pg.Height - im.Bounds.Top) * k), CSng(im.Bounds.Width * k), CSng(im.Bounds.Height * k))
                     Next
+                    Dim fonts As New Dictionary(Of Single, Font)
                     For Each l In pg.Letters
                         If l.Value.Trim = "" Then Continue For
-                        Using f As New Font(FontFamily.GenericSansSerif, CSng(Math.Max(l.PointSize, 1) * k), GraphicsUnit.Pixel)
-                            g.DrawString(l.Value, f, Brushes.Black, CSng(l.StartBaseLine.X * k), CSng((pg.Height - l.StartBaseLine.Y) * k - f.Height * 0.8))
-                        End Using
+                        Dim size = CSng(Math.Round(Math.Max(l.PointSize, 1) * k))
+                        If Not fonts.ContainsKey(size) Then fonts(size) = New Font(FontFamily.GenericSansSerif, size, GraphicsUnit.Pixel)
+                        g.DrawString(l.Value, fonts(size), Brushes.Black, CSng(l.StartBaseLine.X * k), CSng((pg.Height - l.StartBaseLine.Y) * k - fonts(size).Height * 0.8))
                     Next
                 End Using
                 Return bmp
@@ -252,7 +249,7 @@ Namespace Syncfusion.Pdf.Parsing
         Public Sub New(path As String)
             Me.New(File.ReadAllBytes(path))
         End Sub
-        Public Sub New(data As Byte())
+        Friend Sub New(data As Byte())
             FontResolver.Init()
             Bytes = data
             Doc = P.IO.PdfReader.Open(New MemoryStream(data), P.IO.PdfDocumentOpenMode.Modify)

@@ -1,8 +1,8 @@
 Imports Quavitix.CERP.LibSystem
 Imports Quavitix.CERP.LibApplication.ACPL.Lexer
 Imports Quavitix.CERP.LibApplication.ACPL.Lexer.Tokens
-Imports Quavitix.CERP.LibApplication.ACPL.ParserException
-Imports Quavitix.CERP.LibApplication.ACPL.ParserException.ParserExceptionTypes
+Imports Quavitix.CERP.LibApplication.ParserException
+Imports Quavitix.CERP.LibApplication.ParserException.ParserExceptionTypes
 
 Namespace ACPL
     ''' <summary>
@@ -395,7 +395,7 @@ Namespace ACPL
                         If mSymbols(mScope.ScopeString).ContainsKey(ident) Then
                             AddError(New ParserException(IDENTIFIER_ALREADY_DEFINED, New String() {ident}, mCurrentToken.TokenPosition))
                         Else
-                            mSymbols(mScope.ScopeString).Add(ident, New Symbol(ident, decltype, Nothing, If(constvar.TokenName = Tokens.SYM_CONST, Symbol.UsageTypes.Const, Symbol.UsageTypes.Var), False))
+                            mSymbols(mScope.ScopeString).Add(ident, New Symbol(ident, decltype, Nothing, If(constvar.TokenName = Tokens.SYM_CONST, Symbol.UsageTypes.Const, Symbol.UsageTypes.Variable), False))
                             ' For var the value stays Nothing. For const every listed name shares
                             ' the same MemoryValue instance.
                             mSymbols(mScope.ScopeString)(ident).SymbolConstantValue = constval
