@@ -1,5 +1,4 @@
 Imports Quavitix.CERP.LibControls
-Imports Quavitix.CERP.LibControls.ShellControl
 Imports Xunit
 
 ''' <summary>
@@ -55,7 +54,7 @@ Public Class LibControlsTests
 
     <Fact>
     Public Sub ShellControl_Enter_RaisesCommandEnteredWithTheTextAfterThePrompt()
-        Using shell As New ShellControl
+        Using shell As New Quavitix.CERP.LibControls.ShellControl.ShellControl
             Dim entered As New List(Of String)
             AddHandler shell.CommandEntered, Sub(s, e) entered.Add(e.Command)
             shell.Prompt = "acpl>"

@@ -69,6 +69,25 @@ Public Class LibDatabaseTests
     End Sub
 
     <Fact>
+    Public Sub Connect_ServerCheckReachesConnectedAndPreloadsSettings()
+        Dim csb As New System.Data.SqlClient.SqlConnectionStringBuilder(m_db.ConnectionString)
+        Using db As New CERPSqlDatabase()
+            db.IgnoreVersionConflict = True
+            db.DatabaseIsIntegratedSecurity = False
+            db.DatabaseUser = csb.UserID
+            db.DatabasePassword = csb.Password
+            db.ServerName = csb.DataSource
+            db.DatabaseName = csb.InitialCatalog
+            Dim t As Date = Date.Now
+            Do While db.PreloadedSettings.Count = 0 AndAlso (Date.Now - t).TotalSeconds < 15
+                Threading.Thread.Sleep(100)
+            Loop
+            Assert.Equal(CERPSqlDatabase.ServerState.Connected, db.ServerStatus)
+            Assert.True(db.PreloadedSettings.ContainsKey("system.databasetype"))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Settings_ReadDatabaseType()
         Dim value As Object = m_db.GetSettingValue("system.databasetype", Nothing, CERPSqlDatabase.ConnectionModes.NoChecks)
         Assert.Contains(Conv.ToString(value, ""), New String() {"dispocalc_content", "dispocalc_master"})

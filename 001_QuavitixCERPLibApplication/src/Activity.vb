@@ -62,6 +62,7 @@ Public Class Activity
     Public Enum LockEditModes
         NoLock = 0
         OnlyOwner = 1
+        Owner = OnlyOwner
         Complete = 9
     End Enum
 

@@ -64,7 +64,7 @@ Public Class EMailTemplate
     ''' Placeholders are matched in upper case only, because Replace is case-sensitive: key " name"
     ''' fills "{NAME}" and "[NAME]" but not "{name}".
     ''' </summary>
-    Public Sub Initialize(isBodyPlainText As Boolean)
+    Public Sub Initialize(Optional isBodyPlainText As Boolean = False)
         ' SortedList runs keys alphabetically, so a value that itself contains a placeholder of a
         ' later key gets replaced as well.
         For Each key In Me.Fields.Keys

@@ -37,6 +37,9 @@ Public Class CERPDatabaseSetting
         CanRead = 1
         CanWrite = 2
     End Enum
+    ' The names the settings controls use for the rights bits.
+    Public Const RIGHT_READ As SettingRights = SettingRights.CanRead
+    Public Const RIGHT_WRITE As SettingRights = SettingRights.CanWrite
 #End Region
 
 #Region "Steuerungs-Eigenschaften (Werden von Caller definiert)"

@@ -548,7 +548,7 @@ Public Class MailClientAccount
 
 
     <Diagnostics.DebuggerStepThrough>
-    Public Async Function SyncMessages(ByVal foldername As String, Optional ByVal syncOnlyEnvelopes As Boolean = False) As Task
+    Public Async Function SyncMessages(Optional ByVal foldername As String = "", Optional ByVal syncOnlyEnvelopes As Boolean = False) As Task
 
         ' LastSyncException is cleared here and set only by the outer catch, so it reflects
         ' this call alone.

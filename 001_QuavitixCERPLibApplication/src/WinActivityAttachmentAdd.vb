@@ -369,7 +369,7 @@ Public Class WinActivityAttachmentAdd
                                     ' "original", and any type not listed above, use the overload
                                     ' without a target type.
                                     Case Else
-                                        Activity.ConvertAndInsertAttachment(strPath)
+                                        Activity.ConvertAndInsertAttachment(strPath, Activity.ConvertTargetTypes.None)
                                 End Select
                             Next
                             '----

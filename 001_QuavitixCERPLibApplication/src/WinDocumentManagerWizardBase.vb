@@ -426,13 +426,13 @@ Public Class WinDocumentManagerWizardBase
 		End Try
 		' "none" is item 0 and is the default selection below.
 		cmbLetterExAddressNotes.Items.Add("Kein Vermerk", "none")
-		For Each row As DataRow In CERPApplication.Instance.get_ValueList("AddressNotes").GetFirstTableSelect
+		For Each row As DataRow In CERPApplication.Instance.ValueList("AddressNotes").GetFirstTableSelect
 			cmbLetterExAddressNotes.Items.Add(row("name").ToString, row("addressnotekey").ToString)
 
 		Next
 		cmbLetterExAddressNotes.SelectedIndex = 0
 
-		For Each row As DataRow In CERPApplication.Instance.get_ValueList("signas").Dataset.Tables(0).Select
+		For Each row As DataRow In CERPApplication.Instance.ValueList("signas").Dataset.Tables(0).Select
 			Me.cmbSignAs.Items.Add(row("signas").ToString)
 		Next
 		Me.cmbSignAs.Text = sign_as

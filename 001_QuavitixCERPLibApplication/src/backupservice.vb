@@ -817,7 +817,7 @@ Inherits ServiceGeneric
             If Not fileexceptionrecorded Then CERPTracing.GetInstance.Trace(Me.ServiceCode + ": Während der Datensicherung der Datei '" & filefqn & "' trat ein E/A-Fehler auf (source='" & source & "', target='" & target & "'). Die Fehlernachricht war '" & ex.Message & "'. Dies könnte auch bei der Sicherung anderer Dateien dieser Quell/Zielpfad-Kombination geschehen (Kopierfehler werden pro Pfad nur einmal aufgezeichnet). Das Backup wird fortgesetzt, ist aber wahrscheinlich nicht vollständig.", CERPTracing.TraceLevels.Error, 1, False)
             mBackupFileException = ex
             fileexceptionrecorded = True
-          Catch ex As Security.SecurityException
+          Catch ex As System.Security.SecurityException
             If Not fileexceptionrecorded Then CERPTracing.GetInstance.Trace(Me.ServiceCode + ": Während der Datensicherung der Datei '" & filefqn & "' trat ein Zugriffsfehler auf (source='" & source & "', target='" & target & "'). Die Fehlernachricht war '" & ex.Message & "'. Dies könnte auch bei der Sicherung anderer Dateien dieser Quell/Zielpfad-Kombination geschehen (Kopierfehler werden pro Pfad nur einmal aufgezeichnet). Das Backup wird fortgesetzt, ist aber wahrscheinlich nicht vollständig.", CERPTracing.TraceLevels.Error, 1, False)
             mBackupFileException = ex
             fileexceptionrecorded = True

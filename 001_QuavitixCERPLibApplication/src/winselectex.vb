@@ -23,6 +23,27 @@ Public Class WinSelectEx
     Private mLoading As Boolean = True
     Property Database As CERPSqlDatabase
     Property SelectMultiple As Boolean = False
+    ' Filter bar and count of the selection windows derived in this part (WinSelectEx_*); their
+    ' designers lay these out.
+    Protected WithEvents PanelFilter As New Panel
+    Protected WithEvents cmdFilter As New Janus.Windows.EditControls.UIButton
+    Protected WithEvents CerpLine3D1 As New Quavitix.CERP.LibControls.CERPLine3D
+
+    ''' <summary>
+    ''' A selector (check box) column is shown when several rows may be selected.
+    ''' </summary>
+    Protected ReadOnly Property ShowSelector As Boolean
+        Get
+            Return SelectMultiple
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' Shows the number of listed rows in the window's label.
+    ''' </summary>
+    Protected Sub UpdateCount()
+        Label1.Text = grid.RowCount.ToString & " Einträge"
+    End Sub
 #End Region
 
 #Region "Public Properties"

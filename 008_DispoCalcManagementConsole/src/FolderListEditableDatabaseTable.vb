@@ -24,11 +24,16 @@ Public Class FolderListEditableDatabaseTable
 
     Public Sub New(ByVal Parameters As SortedList,
                    ByVal FolderFilter As String,
-                   Optional ByVal hasFileList As Boolean = False
+                   ByVal hasFileList As Boolean
                    )
         MyBase.New(Parameters, FolderFilter)
 
         m_hasFileList = hasFileList
+    End Sub
+
+    ' FolderBase creates folders reflectively with (Parameters, FolderFilter) only, which finds no optional parameters.
+    Public Sub New(ByVal Parameters As SortedList, ByVal FolderFilter As String)
+        Me.New(Parameters, FolderFilter, False)
     End Sub
 
 

@@ -159,7 +159,7 @@ Namespace Janus.Windows.EditControls
                 Return m_combo.BaseItems.Count
             End Get
         End Property
-        Public Function Add(item As UIComboBoxItem) As Integer
+        Public Function Add(item As Object) As Integer
             Return m_combo.BaseItems.Add(item)
         End Function
         Public Function Add(text As String, value As Object) As UIComboBoxItem
@@ -193,6 +193,10 @@ Namespace Janus.Windows.EditControls
             m_combo.BaseItems.Clear()
             m_combo.BaseItems.AddRange(l)
         End Sub
+        ''' <summary>Whether an item has this value (or is this item).</summary>
+        Public Function Contains(value As Object) As Boolean
+            Return m_combo.BaseItems.Cast(Of Object).Any(Function(o) o Is value OrElse (TypeOf o Is UIComboBoxItem AndAlso Object.Equals(CType(o, UIComboBoxItem).Value, value)))
+        End Function
         Public Function IndexOf(item As UIComboBoxItem) As Integer
             Return m_combo.BaseItems.IndexOf(item)
         End Function
@@ -231,6 +235,11 @@ Namespace Janus.Windows.EditControls
         Public Property ControlStyle As New UIStateStyles
         Public Property ImageList As ImageList
         Public Property BorderStyle As Janus.Windows.UI.BorderStyle
+        Public Event SelectedItemChanged As EventHandler
+        Protected Overrides Sub OnSelectedIndexChanged(e As EventArgs)
+            MyBase.OnSelectedIndexChanged(e)
+            RaiseEvent SelectedItemChanged(Me, e)
+        End Sub
         Public Property ComboStyle As ComboStyle
             Get
                 Return If(DropDownStyle = ComboBoxStyle.DropDownList, ComboStyle.DropDownList, ComboStyle.Combo)
@@ -308,8 +317,22 @@ Namespace Janus.Windows.EditControls
         End Sub
     End Class
 
+    Public Class ColorPickerSettings
+        Public Property AutomaticButtonText As String
+        Public Property AutomaticColor As Color
+        Public Property MoreColorsButtonText As String
+        Public Property BorderStyle As Janus.Windows.UI.BorderStyle
+        Public Property VisualStyle As Janus.Windows.UI.VisualStyle
+        Public Property Location As Point
+        Public Property Name As String
+        Public Property Size As Size
+        Public Property TabIndex As Integer
+    End Class
+
     Public Class UIColorButton
         Inherits UIColorPicker
+        Public Event MoreColorsButtonClick As EventHandler
+        Public ReadOnly Property ColorPicker As New ColorPickerSettings
     End Class
 
     Public Class UIFontPicker

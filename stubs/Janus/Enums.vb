@@ -142,6 +142,7 @@ Namespace Janus.Windows.GridEX
     End Enum
     Public Enum CellButtonDisplayMode
         [OnMouseOverAndSelect]
+        [WhenEditing]
     End Enum
     Public Enum CellLayoutMode
         [UseColumnSets]
@@ -191,10 +192,13 @@ Namespace Janus.Windows.GridEX
     End Enum
     Public Enum ColumnCompareTarget
         [ImageIndex]
+        [Link]
         [Text]
     End Enum
     Public Enum ColumnOwnerDrawnMode
         [All]
+        [Custom]
+        [GridArea]
     End Enum
     Public Enum ColumnType
         [Text]
@@ -250,6 +254,7 @@ Namespace Janus.Windows.GridEX
     Public Enum FilterEditType
         [Default]
         [Combo]
+        [DropDown]
         [DropDownList]
         [TextBox]
     End Enum
@@ -297,11 +302,21 @@ Namespace Janus.Windows.GridEX
         [UserDefined]
     End Enum
     Public Enum GridArea
-        [Background]
-        [Body]
-        [Cell]
-        [ColumnHeader]
-        [GroupSpace]
+        [Background] = 0
+        [Body] = 20
+        [Cell] = 9
+        [ColumnHeader] = 2
+        [ColumnHeaders] = 2
+        [ColumnHeadersFilter] = 21
+        [ColumnHeadersTotal] = 22
+        [Empty] = 0
+        [GroupByBox] = 23
+        [GroupHeaders] = 24
+        [GroupSpace] = 25
+        [GroupTotals] = 26
+        [Records] = 9
+        [Table] = 0
+        [TotalRow] = 27
     End Enum
     Public Enum GridEXBuiltInText
         [AddNewFilter]
@@ -340,6 +355,7 @@ Namespace Janus.Windows.GridEX
         [Default]
         [Horizontal]
         [None]
+        [RowOutline]
         [Vertical]
     End Enum
     Public Enum GroupInterval
@@ -377,7 +393,9 @@ Namespace Janus.Windows.GridEX
     End Enum
     Public Enum HierarchicalMode
         [None]
+        [SelfReference]
         [SelfReferencing]
+        [SingleExpanding]
         [SingleTable]
         [Standard]
     End Enum
@@ -460,6 +478,7 @@ Namespace Janus.Windows.GridEX
         [SingleSelection]
         [MultipleItems]
         [MultipleSelection]
+        [None]
         [One]
         [SingleRow]
     End Enum

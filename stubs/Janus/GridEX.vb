@@ -320,6 +320,7 @@ Namespace Janus.Windows.GridEX
         ''' <summary>Makes the columns of RootTable from the fields of the data source.</summary>
         Public Sub RetrieveStructure()
             Dim props = ListBindingHelper.GetListItemProperties(m_dataSource, m_dataMember, Nothing)
+            Dim was = m_init
             m_init = True
             m_root.Columns.Clear()
             For Each p As PropertyDescriptor In props
@@ -328,7 +329,7 @@ Namespace Janus.Windows.GridEX
                 If p.PropertyType Is GetType(Boolean) Then c.ColumnType = ColumnType.CheckBox
                 m_root.Columns.Add(c)
             Next
-            m_init = False
+            m_init = was
             BuildColumns()
         End Sub
 
@@ -769,10 +770,10 @@ Namespace Janus.Windows.GridEX
             If m_init OrElse m_root Is Nothing OrElse Not m_bs.SupportsSorting Then Return
             Dim parts As New List(Of String)
             For Each g In m_root.Groups
-                If g.Column IsNot Nothing AndAlso Not String.IsNullOrEmpty(g.Column.DataMember) Then parts.Add("[" & g.Column.DataMember & "]" & If(g.SortOrder = SortOrder.Descending, " DESC", ""))
+                If g.Column IsNot Nothing AndAlso Not String.IsNullOrEmpty(g.Column.DataMember) Then parts.Add(g.Column.DataMember & If(g.SortOrder = SortOrder.Descending, " DESC", ""))
             Next
             For Each k In m_root.SortKeys
-                If k.Column IsNot Nothing AndAlso Not String.IsNullOrEmpty(k.Column.DataMember) Then parts.Add("[" & k.Column.DataMember & "]" & If(k.SortOrder = SortOrder.Descending, " DESC", ""))
+                If k.Column IsNot Nothing AndAlso Not String.IsNullOrEmpty(k.Column.DataMember) Then parts.Add(k.Column.DataMember & If(k.SortOrder = SortOrder.Descending, " DESC", ""))
             Next
             Try
                 m_bs.Sort = If(parts.Count = 0, Nothing, String.Join(", ", parts))
@@ -903,6 +904,7 @@ Namespace Janus.Windows.GridEX
             Dim x = XElement.Parse(layout.LayoutString)
             Dim rt = x.Element("RootTable")
             If rt Is Nothing Then Return
+            Dim was = m_init
             m_init = True
             Dim t As New GridEXTable With {.Key = CStr(rt.Element("Key")), .Caption = CStr(rt.Element("Caption"))}
             Dim cols = rt.Element("Columns")
@@ -935,7 +937,7 @@ Namespace Janus.Windows.GridEX
                     If coll = "SortKeys" Then t.SortKeys.Add(t.Columns(ci), so) Else t.Groups.Add(t.Columns(ci), so)
                 Next
             Next
-            m_init = False
+            m_init = was
             CurrentLayout = layout
             RootTable = t
             ApplySort()

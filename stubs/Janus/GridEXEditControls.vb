@@ -152,6 +152,7 @@ Namespace Janus.Windows.GridEX.EditControls
         Private m_drop As New ToolStripDropDown With {.AutoSize = False, .Padding = Padding.Empty}
         Private m_value As Object
         Public Sub New()
+            ButtonStyle = EditButtonStyle.DropDown
             DropDownList = New GridEXDropDown With {.Dock = DockStyle.Fill}
             Dim host As New ToolStripControlHost(DropDownList) With {.AutoSize = False, .Margin = Padding.Empty, .Padding = Padding.Empty}
             m_drop.Items.Add(host)
@@ -255,6 +256,66 @@ Namespace Janus.Windows.GridEX
             Me.DataMember = ""
             Me.DataSource = dataSource
             Me.DataMember = dataMember
+        End Sub
+    End Class
+
+End Namespace
+
+Namespace Janus.Windows.GridEX.EditControls
+
+    ''' <summary>Stand-in: a text box with a drop-down grid whose rows are checked; CheckedValues holds the
+    ''' DropDownValueMember of the checked rows, the text lists their DropDownDisplayMember.</summary>
+    Public Class CheckedComboBox
+        Inherits EditBase
+        Public Event CheckedValuesChanged As EventHandler
+        Private m_drop As New ToolStripDropDown With {.AutoSize = False, .Padding = Padding.Empty}
+        Public Sub New()
+            ButtonStyle = EditButtonStyle.DropDown
+            DropDownList = New GridEXDropDown With {.Dock = DockStyle.Fill}
+            m_drop.Items.Add(New ToolStripControlHost(DropDownList) With {.AutoSize = False, .Margin = Padding.Empty, .Padding = Padding.Empty})
+            AddHandler DropDownList.RowDoubleClick, Sub(s, e) e.Row.IsChecked = Not e.Row.IsChecked
+            AddHandler DropDownList.RowCheckStateChanged, Sub() ShowChecked()
+            AddHandler m_drop.Closed, Sub() RaiseEvent CheckedValuesChanged(Me, EventArgs.Empty)
+        End Sub
+        Public ReadOnly Property DropDownList As GridEXDropDown
+        Public Property DropDownDisplayMember As String
+        Public Property DropDownValueMember As String
+        Public Property Values As New List(Of Object)
+        Public Property DesignTimeLayout As Janus.Windows.GridEX.GridEXLayout
+            Get
+                Return Nothing
+            End Get
+            Set(value As Janus.Windows.GridEX.GridEXLayout)
+                DropDownList.DesignTimeLayout = value
+            End Set
+        End Property
+        Private Function Field(r As Janus.Windows.GridEX.GridEXRow, member As String) As Object
+            Dim c = If(String.IsNullOrEmpty(member), Nothing, r.Table.Columns(member))
+            Return If(c Is Nothing, Nothing, r.Cells(c).Value)
+        End Function
+        Public Property CheckedValues As Object()
+            Get
+                Return DropDownList.GetCheckedRows.Select(Function(r) Field(r, DropDownValueMember)).ToArray
+            End Get
+            Set(value As Object())
+                Dim l = If(value, New Object() {})
+                For Each r In DropDownList.GetRows
+                    Dim v = Field(r, DropDownValueMember)
+                    Dim c = l.Any(Function(x) Object.Equals(x, v) OrElse (x IsNot Nothing AndAlso v IsNot Nothing AndAlso x.ToString = v.ToString))
+                    If r.IsChecked <> c Then r.IsChecked = c
+                Next
+                ShowChecked()
+            End Set
+        End Property
+        Private Sub ShowChecked()
+            Text = String.Join(", ", DropDownList.GetCheckedRows.Select(Function(r) Convert.ToString(Field(r, DropDownDisplayMember))))
+        End Sub
+        Protected Overrides Sub OnButtonClick(e As EventArgs)
+            MyBase.OnButtonClick(e)
+            If Me.ReadOnly Then Return
+            m_drop.Size = New Size(Math.Max(Width, 250), 200)
+            m_drop.Items(0).Size = m_drop.Size
+            m_drop.Show(Me, New Point(0, Height))
         End Sub
     End Class
 

@@ -138,7 +138,7 @@ Namespace Janus.Windows.GridEX
         Private m_caption As String
         Private m_visible As Boolean = True
         Private m_width As Integer = 100
-        Friend Table As GridEXTable
+        Public Property Table As GridEXTable
         Friend DgvColumn As DataGridViewColumn
         Public Sub New()
         End Sub
@@ -235,6 +235,11 @@ Namespace Janus.Windows.GridEX
         Public ReadOnly Property Index As Integer
             Get
                 Return If(Table Is Nothing, -1, Table.Columns.IndexOf(Me))
+            End Get
+        End Property
+        Public ReadOnly Property SortOrder As SortOrder
+            Get
+                Return If(SortKey Is Nothing, Janus.Windows.GridEX.SortOrder.Ascending, SortKey.SortOrder)
             End Get
         End Property
         Public ReadOnly Property SortKey As GridEXSortKey
@@ -464,6 +469,12 @@ Namespace Janus.Windows.GridEX
         Public ReadOnly Property GridEX As GridEX
             Get
                 Return Grid
+            End Get
+        End Property
+        ''' <summary>Stand-in: tables have no hierarchy, so the root table has no parent.</summary>
+        Public ReadOnly Property ParentTable As GridEXTable
+            Get
+                Return Nothing
             End Get
         End Property
         Private m_filterCondition As GridEXFilterCondition
@@ -726,6 +737,9 @@ Namespace Janus.Windows.GridEX
             End Get
         End Property
         Public Function GetChildRows() As GridEXRow()
+            Return New GridEXRow() {}
+        End Function
+        Public Function GetChildRecords() As GridEXRow()
             Return New GridEXRow() {}
         End Function
         Public Function BeginEdit() As Boolean

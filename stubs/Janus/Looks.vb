@@ -1,5 +1,8 @@
 ' Stand-in for the Janus WinForms controls: properties that only set looks (kept, not drawn).
 Namespace Janus.Windows.CalendarCombo
+    Partial Public Class CalendarCombo
+        Public Property NullButtonText As String
+    End Class
     Partial Public Class DropDownCalendarSettings
         Public Property VisualStyle As Janus.Windows.CalendarCombo.VisualStyle
     End Class
@@ -24,13 +27,25 @@ Namespace Janus.Windows.Common.Layouts
 End Namespace
 Namespace Janus.Windows.EditControls
     Partial Public Class UIButton
+        Public Property FlatBorderColor As Color
         Public Property HighlightActiveButton As Boolean
+        Public Property OfficeColorScheme As Janus.Windows.UI.OfficeColorScheme
+    End Class
+    Partial Public Class UICheckBox
+        Public Property CheckedValue As Object
+        Public Property IndeterminatedValue As Object
+        Public Property UncheckedValue As Object
     End Class
     Partial Public Class UIColorPicker
         Public Property AutomaticButtonText As String
         Public Property BorderStyle As Janus.Windows.UI.BorderStyle
+        Public Property EmptyColorText As String
+        Public Property HighlightActiveButton As Boolean
         Public Property MoreColorsButtonText As String
         Public Property VisualStyle As Janus.Windows.UI.VisualStyle
+    End Class
+    Partial Public Class UIComboBox
+        Public Property AutoComplete As Boolean
     End Class
     Partial Public Class UIFontPicker
         Public Property VisualStyle As Janus.Windows.UI.VisualStyle
@@ -57,19 +72,31 @@ Namespace Janus.Windows.GridEX
         Public Property VisualStyleManager As Janus.Windows.Common.VisualStyleManager
     End Class
     Partial Public Class GridEXColumn
+        Public Property AutoComplete As Boolean
+        Public Property BottomMargin As Integer
         Public Property FormatMode As Janus.Windows.GridEX.FormatMode
         Public Property HideWhenGrouped As Janus.Windows.GridEX.InheritableBoolean
+        Public Property LeftMargin As Integer
+        Public Property RightMargin As Integer
         Public Property SelectableCells As Janus.Windows.GridEX.SelectableCells
+        Public Property TopMargin As Integer
         Public Property Trimming As Janus.Windows.GridEX.Trimming
     End Class
-    Partial Public Class GridEXGroup
-        Public Property HeaderCaption As String
+    Partial Public Class GridEXColumnSet
+        Public Property AllowSize As Boolean
     End Class
     Partial Public Class GridEXTable
         Public Property NewRowPosition As Janus.Windows.GridEX.NewRowPosition
     End Class
 End Namespace
 Namespace Janus.Windows.GridEX.EditControls
+    Partial Public Class CheckedComboBox
+        Public Property ButtonCancelText As String
+        Public Property ComboStyle As Janus.Windows.GridEX.ComboStyle
+        Public Property SaveSettings As Boolean
+        Public Property ValueItemDataMember As String
+        Public Property ValuesDataMember As String
+    End Class
     Partial Public Class EditBase
         Public Property ButtonEnabled As Boolean
         Public Property OfficeColorScheme As Janus.Windows.GridEX.OfficeColorScheme
@@ -84,6 +111,11 @@ Namespace Janus.Windows.Ribbon
     Partial Public Class ButtonCommand
         Public Property Icon As System.Drawing.Icon
         Public Property Shortcut As System.Windows.Forms.Shortcut
+    End Class
+    Partial Public Class CommandBase
+        Public Property ControlWidth As Integer
+        Public Property MergeOrder As Integer
+        Public Property SupertipSettingsData As String
     End Class
     Partial Public Class CommandBox
         Public Property ItemsSpace As Integer
@@ -119,6 +151,13 @@ Namespace Janus.Windows.Ribbon
     Partial Public Class RibbonStatusBar
         Public Property ShowSizeGrip As Boolean
     End Class
+    Partial Public Class RibbonTab
+        Public ReadOnly Property ForegroundStyle As New Janus.Windows.Ribbon.RibbonFormatStyle
+    End Class
+    Partial Public Class StatusBarPanel
+        Public ReadOnly Property ForegroundStyle As New Janus.Windows.Ribbon.RibbonFormatStyle
+        Public Property PanelBehavior As Janus.Windows.Ribbon.PanelBehavior
+    End Class
 End Namespace
 Namespace Janus.Windows.Schedule
     Partial Public Class Schedule
@@ -146,6 +185,13 @@ Namespace Janus.Windows.TimeLine
     End Class
 End Namespace
 Namespace Janus.Windows.UI.CommandBars
+    Partial Public Class CommandsStateStyles
+        Public ReadOnly Property DisabledFormatStyle As New Janus.Windows.UI.FormatStyle
+        Public ReadOnly Property SelectedFormatStyle As New Janus.Windows.UI.FormatStyle
+    End Class
+    Partial Public Class PopupSettings
+        Public ReadOnly Property StateStyles As New Janus.Windows.UI.CommandBars.CommandsStateStyles
+    End Class
     Partial Public Class UICommand
         Public Property DefaultItem As Janus.Windows.UI.InheritableBoolean
     End Class
@@ -169,6 +215,10 @@ Namespace Janus.Windows.UI.Dock
         Public Property LargeIcon As Icon
         Public Property LargeImage As Image
     End Class
+    Partial Public Class UIPanelGroup
+        Public Property FloatingLocation As Point
+        Public Property TabDisplay As Janus.Windows.UI.Dock.TabDisplayMode
+    End Class
     Partial Public Class UIPanelManager
         Public Property DockingStyleMode As Janus.Windows.UI.Dock.DockingStyleMode
         Public Property ImageList As ImageList
@@ -186,7 +236,11 @@ Namespace Janus.Windows.UI.Dock
 End Namespace
 Namespace Janus.Windows.UI.Tab
     Partial Public Class UITab
+        Public Property FirstTabOffset As Integer
+        Public Property OfficeColorScheme As Janus.Windows.UI.OfficeColorScheme
+        Public Property OfficeCustomColor As Color
         Public Property ShowTabs As Boolean
+        Public Property TabStripOffset As Integer
         Public Property UseThemes As Boolean
     End Class
 End Namespace

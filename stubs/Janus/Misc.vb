@@ -32,6 +32,14 @@ Namespace Janus.Windows.CalendarCombo
         Public Property ShowTodayButton As Boolean
         Public Property ShowNullButton As Boolean
         Public Property ReadOnlyStyle As Object
+        Public Property [ReadOnly] As Boolean
+            Get
+                Return Not Enabled
+            End Get
+            Set(value As Boolean)
+                Enabled = Not value
+            End Set
+        End Property
         ''' <summary>The Janus calendar combo has no Format member: callers' Format(value, style) is the VB Format.</summary>
         Protected Shadows Function Format(expression As Object, style As String) As String
             Return Strings.Format(expression, style)

@@ -3,6 +3,12 @@ Imports System.ComponentModel
 
 Namespace Janus.Windows.Ribbon
 
+    ''' <summary>Stand-in: looks of a ribbon element (kept only).</summary>
+    Public Class RibbonFormatStyle
+        Public Property FontBold As Boolean?
+        Public Property ForeColor As Color
+    End Class
+
     Public Class CommandEventArgs
         Inherits EventArgs
         Public Sub New(command As CommandBase)
@@ -57,7 +63,7 @@ Namespace Janus.Windows.Ribbon
                 If TypeOf o Is CommandBase Then o = CType(o, CommandBase).Owner : Continue While
                 If TypeOf o Is RibbonGroup Then o = CType(o, RibbonGroup).Tab : Continue While
                 If TypeOf o Is RibbonTab Then o = CType(o, RibbonTab).Ribbon : Continue While
-                If TypeOf o Is RibbonStatusBar Then Return Nothing
+                If TypeOf o Is RibbonStatusBar Then Return CType(o, RibbonStatusBar).Ribbon
                 Exit While
             End While
             Return Nothing
@@ -128,12 +134,25 @@ Namespace Janus.Windows.Ribbon
                 Return CommandCollection.RibbonOf(Owner)
             End Get
         End Property
+        Public Sub InvokeOnClick()
+            PerformClick()
+        End Sub
         Public Overridable Sub PerformClick()
             OnClick(New CommandEventArgs(Me))
         End Sub
         Protected Overridable Sub OnClick(e As CommandEventArgs)
             RaiseEvent Click(Me, e)
-            Ribbon?.RaiseCommandClick(e)
+            Dim o = Owner
+            While TypeOf o Is CommandBase
+                o = CType(o, CommandBase).Owner
+            End While
+            If TypeOf o Is RibbonStatusBar Then CType(o, RibbonStatusBar).RaiseCommandClick(e) Else Ribbon?.RaiseCommandClick(e)
+        End Sub
+        Friend Overridable Sub OnDropDownOpening(e As CommandCancelEventArgs)
+            Ribbon?.RaiseDropDownOpening(e)
+        End Sub
+        Friend Overridable Sub OnDropDownClosing(e As DropDownClosingEventArgs)
+            Ribbon?.RaiseDropDownClosing(e)
         End Sub
         Friend Overridable Sub UpdateItems()
             For Each it In Items
@@ -148,8 +167,8 @@ Namespace Janus.Windows.Ribbon
             Dim it As ToolStripItem
             If Commands.Count > 0 Then
                 Dim mi As ToolStripDropDownItem = If(inMenu, CType(New ToolStripMenuItem, ToolStripDropDownItem), New ToolStripDropDownButton)
-                AddHandler mi.DropDownOpening, Sub() Ribbon?.RaiseDropDownOpening(New CommandCancelEventArgs(Me))
-                AddHandler mi.DropDownClosed, Sub() Ribbon?.RaiseDropDownClosing(New DropDownClosingEventArgs(Me))
+                AddHandler mi.DropDownOpening, Sub() OnDropDownOpening(New CommandCancelEventArgs(Me))
+                AddHandler mi.DropDownClosed, Sub() OnDropDownClosing(New DropDownClosingEventArgs(Me))
                 For Each c In Commands
                     mi.DropDownItems.Add(c.CreateItem(True))
                 Next
@@ -197,12 +216,24 @@ Namespace Janus.Windows.Ribbon
 
     Public Class DropDownCommand
         Inherits ButtonCommand
+        Public Event DropDownOpening As EventHandler(Of CommandCancelEventArgs)
+        Public Event DropDownClosing As EventHandler(Of DropDownClosingEventArgs)
+        Friend Overrides Sub OnDropDownOpening(e As CommandCancelEventArgs)
+            RaiseEvent DropDownOpening(Me, e)
+            MyBase.OnDropDownOpening(e)
+        End Sub
+        Friend Overrides Sub OnDropDownClosing(e As DropDownClosingEventArgs)
+            RaiseEvent DropDownClosing(Me, e)
+            MyBase.OnDropDownClosing(e)
+        End Sub
     End Class
 
     Public Class CheckBoxCommand
         Inherits CommandBase
         Public Event CheckedChanged As EventHandler(Of CommandEventArgs)
         Private m_checked As Boolean
+        ''' <summary>The check box the command shows (its Text, colours ...).</summary>
+        Public ReadOnly Property CheckBox As New Janus.Windows.EditControls.UICheckBox
         Public Property Checked As Boolean
             Get
                 Return m_checked
@@ -270,10 +301,13 @@ Namespace Janus.Windows.Ribbon
         End Function
     End Class
 
+    ''' <summary>Stand-in: a combo box on the ribbon.</summary>
     Public Class ComboBoxCommand
         Inherits CommandBase
+        Public ReadOnly Property ComboBox As New Janus.Windows.EditControls.UIComboBox
         Friend Overrides Function CreateItem(inMenu As Boolean) As ToolStripItem
-            Dim it As New ToolStripComboBox
+            If ControlWidth > 0 Then ComboBox.Width = ControlWidth
+            Dim it As New ToolStripControlHost(ComboBox)
             Items.Add(it)
             Return it
         End Function
@@ -298,6 +332,19 @@ Namespace Janus.Windows.Ribbon
         Public Property Text As String
         Public Property Image As Image
         Public Property Visible As Boolean = True
+        Private m_enabled As Boolean = True
+        ''' <summary>Enables or disables all commands of the group.</summary>
+        Public Property Enabled As Boolean
+            Get
+                Return m_enabled
+            End Get
+            Set(value As Boolean)
+                m_enabled = value
+                For Each c In Commands
+                    c.Enabled = value
+                Next
+            End Set
+        End Property
         Public Property DialogButtonVisible As Boolean
         Public Property Tag As Object
         Public Property CommandsStyle As Object
@@ -629,6 +676,11 @@ Namespace Janus.Windows.Ribbon
         Public Property Office2007ColorScheme As OfficeColorScheme
         Public Property ImageList As ImageList
         Public Property SuperTipComponent As New Janus.Windows.Common.JanusSuperTip
+        Public Event CommandClick As EventHandler(Of CommandEventArgs)
+        Friend Property Ribbon As Ribbon
+        Friend Sub RaiseCommandClick(e As CommandEventArgs)
+            RaiseEvent CommandClick(Me, e)
+        End Sub
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
         End Sub
         Public Sub EndInit() Implements ISupportInitialize.EndInit

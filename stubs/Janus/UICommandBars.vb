@@ -530,11 +530,19 @@ Namespace Janus.Windows.UI.CommandBars
     Public Class UIRebar
         Inherits Panel
         Implements ISupportInitialize
-        Public Sub New()
-            AutoSize = True
-            AutoSizeMode = AutoSizeMode.GrowAndShrink
-        End Sub
         Public ReadOnly Property CommandBars As New List(Of UICommandBar)
+        ''' <summary>Fits the strip to the bars it holds.</summary>
+        Protected Overrides Sub OnLayout(e As LayoutEventArgs)
+            MyBase.OnLayout(e)
+            Dim n = Controls.Cast(Of Control).Where(Function(c) c.Visible)
+            If Dock = DockStyle.Top OrElse Dock = DockStyle.Bottom Then
+                Dim h = n.Sum(Function(c) c.Height)
+                If Height <> h Then Height = h
+            ElseIf Dock = DockStyle.Left OrElse Dock = DockStyle.Right Then
+                Dim w = If(n.Any, n.Max(Function(c) c.Width), 0)
+                If Width <> w Then Width = w
+            End If
+        End Sub
         Public Property CommandManager As UICommandManager
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
         End Sub

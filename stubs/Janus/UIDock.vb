@@ -233,6 +233,21 @@ Namespace Janus.Windows.UI.Dock
         Public Sub Close()
             Closed = True
         End Sub
+        Public ReadOnly Property ParentGroup As UIPanelGroup
+            Get
+                Dim p = Parent
+                While p IsNot Nothing AndAlso Not TypeOf p Is UIPanelGroup
+                    p = p.Parent
+                End While
+                Return CType(p, UIPanelGroup)
+            End Get
+        End Property
+        ''' <summary>Shows the panel (selecting it in its group) and focuses it.</summary>
+        Public Sub Activate()
+            Closed = False
+            If ParentGroup IsNot Nothing Then ParentGroup.SelectedPanel = Me
+            Focus()
+        End Sub
         Public Sub Show()
             Closed = False
         End Sub

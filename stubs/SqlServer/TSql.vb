@@ -184,7 +184,12 @@ Partial Public Class TdsSession
         If Regex.IsMatch(t, "^begin\s+tran(saction)?\b", Ic) Then BeginTransaction() : Return
         m = Regex.Match(t, "^(commit|rollback)(\s+tran(saction)?)?\b", Ic)
         If m.Success Then EndTransaction(m.Groups(1).Value.ToLower() = "commit") : Return
-        m = Regex.Match(t, "^backup\s+database\s+(\S+)\s+to\s+disk\s*=\s*N?'((?:[^']|'')*)'", Ic)
+        m = Regex.Match(t, "^backup\s+database\s+(\S+)\s+to\s+disk\s*=\s*(?:N?'((?:[^']|'')*)'|@(\w+))", Ic)
+        If m.Success AndAlso m.Groups(3).Success Then
+            Dim p = pars.FirstOrDefault(Function(x) x.Name.TrimStart("@"c).ToLower() = m.Groups(3).Value.ToLower())
+            If p Is Nothing Then Throw New TdsException(137, "Must declare the scalar variable ""@" & m.Groups(3).Value & """.")
+            Backup(Unbracket(m.Groups(1).Value), CStr(p.Value)) : Return
+        End If
         If m.Success Then Backup(Unbracket(m.Groups(1).Value), m.Groups(2).Value.Replace("''", "'")) : Return
         m = Regex.Match(t, "^exec(ute)?\s+(.+)$", Ic)
         If m.Success Then Exec(m.Groups(2).Value, pars) : Return

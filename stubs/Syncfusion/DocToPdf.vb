@@ -62,7 +62,7 @@ Namespace Syncfusion.DocToPDFConverter
             For Each p In If(Foot?.Elements(Of Ox.Paragraph), {})
                 fy += Para(p, Margin, fy, 595 - 2 * Margin, True)
             Next
-            Y = Margin
+            Y = Math.Max(Margin, hy)
         End Sub
         Private Function Cell(c As Ox.TableCell, x As Double, y As Double, w As Double, draw As Boolean) As Double
             Dim h = 2.0

@@ -1,3 +1,4 @@
+Imports Quavitix.CERP.LibSystem
 Namespace ACPL
 ''' <summary>
 ''' A value in the interpreter's memory: its type and its value, with the arithmetic and the

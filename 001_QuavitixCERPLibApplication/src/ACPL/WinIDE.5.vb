@@ -509,7 +509,7 @@ Partial Public Class WinIDE
             If prg.Symbols IsNot Nothing Then
                 For Each key As String In prg.Symbols.Keys
                     ' A missing signature or constant value is shown as an empty cell.
-                    For Each sym As Position.Symbol In prg.Symbols(key).Values
+                    For Each sym As Symbol In prg.Symbols(key).Values
                         Dim gr As Janus.Windows.GridEX.GridEXRow = Me.gridSymbolsList.AddItem(New Object() {"", key, sym.SymbolName, sym.SymbolType.ToString, _
                                                                                                             sym.Usage.ToString, If(sym.SymbolSignature IsNot Nothing, sym.SymbolSignature.ToString, ""), _
                                                                                                               Conv.ToString(If(sym.SymbolConstantValue IsNot Nothing, sym.SymbolConstantValue.Value, ""), "")})

@@ -99,6 +99,13 @@ Namespace My.Resources
             End Get
         End Property
         
+        Friend ReadOnly Property ico_cerp() As System.Drawing.Icon
+            Get
+                Dim obj As Object = ResourceManager.GetObject("ico_cerp", resourceCulture)
+                Return CType(obj,System.Drawing.Icon)
+            End Get
+        End Property
+        
         '''<summary>
         '''  Looks up a localized resource of type System.Drawing.Icon similar to (Icon).
         '''</summary>

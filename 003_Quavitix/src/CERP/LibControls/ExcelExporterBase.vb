@@ -187,7 +187,7 @@ Public Class ExcelExporterBase
 							' whose SourceColumnKey value equals it count.
 							If (element.SourceColumnValue = Conv.ToString(row(element.SourceColumnKey), "") Or element.SourceColumnValue = "") Then
 								Select Case newPivotElement.PivotDataType
-									Case PivotDataTypes.Numeric
+									Case PivotDataTypes.Number
 										Dim result As Double = Conv.ToDouble(newPivotElement.TargetValue, 0.0)
 										result += Conv.ToDouble(row(col), 0)
 										newPivotElement.TargetValue = result
@@ -195,7 +195,7 @@ Public Class ExcelExporterBase
 										If (Conv.ToString(row(col), "").Trim.Length > 0) Then
 											newPivotElement.TargetValue = Conv.ToString(row(col), "")
 										End If
-									Case PivotDataTypes.Aggregate
+									Case PivotDataTypes.Text_Concat
 										If (Conv.ToString(row(col), "").Trim.Length > 0) Then
 											If (Conv.ToString(newPivotElement.TargetValue, "").Trim.Length > 0) Then
 												newPivotElement.TargetValue = Conv.ToString(newPivotElement.TargetValue, "") & "; "
@@ -227,7 +227,7 @@ Public Class ExcelExporterBase
 								Select Case newPivotElement.PivotDataType
 									' Numeric values from rows with the same group are summed: 2
 									' and 5.5 give 7.5.
-									Case PivotDataTypes.Numeric
+									Case PivotDataTypes.Number
 										Dim result As Double = Conv.ToDouble(pivotData(newPivotElement.TargetGroupValue).Item(idx).TargetValue, 0.0)
 										result += Conv.ToDouble(newPivotElement.TargetValue, 0.0)
 										pivotData(newPivotElement.TargetGroupValue).Item(idx).TargetValue = result
@@ -236,7 +236,7 @@ Public Class ExcelExporterBase
 										If (Conv.ToString(newPivotElement.TargetValue, "").Trim.Length > 0) Then
 											pivotData(newPivotElement.TargetGroupValue).Item(idx).TargetValue = newPivotElement.TargetValue
 										End If
-									Case PivotDataTypes.Aggregate
+									Case PivotDataTypes.Text_Concat
 										If (Conv.ToString(newPivotElement.TargetValue, "").Trim.Length > 0) Then
 											If Not (Conv.ToString(pivotData(newPivotElement.TargetGroupValue).Item(idx).TargetValue, "").Trim.Length > 0) Then
 												If pivotData(newPivotElement.TargetGroupValue).Item(idx).TargetValue Is Nothing = False Then
@@ -349,12 +349,12 @@ Public Class ExcelExporterBase
 
 					Select Case pivotElement.PivotDataType
 
-						Case PivotDataTypes.Aggregate, PivotDataTypes.Text
+						Case PivotDataTypes.Text_Concat, PivotDataTypes.Text
 							sheet.Range(GetCharacterFromNumber(idx_col + 1) + CStr(idx_row)).Text = Conv.ToString(pivotElement.TargetValue, "")
-						Case PivotDataTypes.Numeric
+						Case PivotDataTypes.Number
 							sheet.Range(GetCharacterFromNumber(idx_col + 1) + CStr(idx_row)).Number = Conv.ToDouble(pivotElement.TargetValue, 0.0)
 						' Existing leaves the cell as it is in the opened file.
-						Case PivotDataTypes.Existing
+						Case PivotDataTypes.empty
 							'DO NOTHING
 						Case PivotDataTypes.Formula
 							' Carries the formula from the row above down to this row; this is

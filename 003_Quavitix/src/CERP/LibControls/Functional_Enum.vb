@@ -90,7 +90,6 @@ Namespace CERP.LibControls
         FITBH = 5
     End Enum
 
-    Namespace ControlStyles
 
 
         ''' <summary>
@@ -114,7 +113,6 @@ Namespace CERP.LibControls
             x224x224 = 224
         End Enum
 
-    End Namespace
 
 
 End Namespace

@@ -38,6 +38,18 @@ Public Class RichTextBoxEx
     Inherits RichTextBoxExtended
 
     Public Property PrintDocument As System.Drawing.Printing.PrintDocument
+    ''' <summary>
+    ''' In plain text mode, pasting inserts the text of the clipboard without its formatting.
+    ''' </summary>
+    Public Property PlainTextMode As Boolean = False
+
+    Protected Overrides Function ProcessCmdKey(ByRef msg As Message, keyData As Keys) As Boolean
+        If PlainTextMode AndAlso (keyData = (Keys.Control Or Keys.V) OrElse keyData = (Keys.Shift Or Keys.Insert)) Then
+            If Clipboard.ContainsText Then Me.SelectedText = Clipboard.GetText
+            Return True
+        End If
+        Return MyBase.ProcessCmdKey(msg, keyData)
+    End Function
 
     Private ReadOnly Property CurrentFont As Font
         Get

@@ -457,12 +457,12 @@ Public Class EditBoxSelector
                 ct.SetText(ct.MessageIfNotFound, EditBoxSelector.TextTypes.Valid)
             Else
 
-                Dim theDisplayName As String = LibSystem.Conv.ToString(displayvalue, "").Trim
+                Dim theDisplayName As String = CERP.LibSystem.Conv.ToString(displayvalue, "").Trim
 
                 If theDisplayName.Length > 0 Then
                     ' The trimmed value only tests for emptiness. The untrimmed text is what gets
                     ' displayed, so "  X " keeps its spaces.
-                    ct.SetText(LibSystem.Conv.ToString(displayvalue, ""), EditBoxSelector.TextTypes.Valid)
+                    ct.SetText(CERP.LibSystem.Conv.ToString(displayvalue, ""), EditBoxSelector.TextTypes.Valid)
                 Else
                     ct.SetText(ct.MessageIfDisplaymemberEmpty, EditBoxSelector.TextTypes.Valid)
                 End If
@@ -477,8 +477,8 @@ Public Class EditBoxSelector
 
         MyBase.Dispose(disposing)
         ' The flags mark the fonts created in Initialize, and only those are disposed here.
-        If m_isfontnormalloaded Then LibSystem.Memory.DisposeObject(FontStandard)
-        If m_isfontvalidloaded Then LibSystem.Memory.DisposeObject(FontValid)
+        If m_isfontnormalloaded Then CERP.LibSystem.Memory.DisposeObject(FontStandard)
+        If m_isfontvalidloaded Then CERP.LibSystem.Memory.DisposeObject(FontValid)
 
         RemoveHandler mCommandManager.CommandClick, AddressOf CommandClick
     End Sub

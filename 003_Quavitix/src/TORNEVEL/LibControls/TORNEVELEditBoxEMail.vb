@@ -24,7 +24,7 @@ Namespace TORNEVEL.LibControls
 
     Private Sub NotifyUser(ByVal email As String)
       Me.ForeColor = Drawing.Color.DarkRed
-      LibSystem.MessageBox.Show("Die E-Mail-Adresse '" & email.Trim & "' besitzt ein ungültiges Format.", MsgBoxStyle.Exclamation, "E-Mail Adressprüfung", Nothing)
+      CERP.LibSystem.MessageBox.Show("Die E-Mail-Adresse '" & email.Trim & "' besitzt ein ungültiges Format.", MsgBoxStyle.Exclamation, "E-Mail Adressprüfung", Nothing)
     End Sub
 
 #End Region ' Private Methods

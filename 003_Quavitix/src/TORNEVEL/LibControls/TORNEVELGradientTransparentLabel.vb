@@ -50,7 +50,7 @@ Public Class TORNEVELGradientTransparentLabel
     Protected Overrides Sub OnPaintBackground(ByVal e As System.Windows.Forms.PaintEventArgs)
         ' The parent must implement IPaintControl, because CType throws otherwise. The Nothing
         ' check covers only a missing parent.
-        Dim painter As IPaintControl = CType(Me.Parent, IPaintControl)
+        Dim painter As CERP.LibControls.IPaintControl = CType(Me.Parent, CERP.LibControls.IPaintControl)
         If Not painter Is Nothing Then
             painter.InvokePaintBackground(e)
         End If

@@ -43,6 +43,10 @@ Public Class EditBoxSelector
     Inherits TORNEVEL.LibControls.EditBoxSelector
 End Class
 
+Public Class WinFloatingCalendar
+    Inherits TORNEVEL.LibControls.WinFloatingCalendar
+End Class
+
 Public Class LabelUnderlined
     Inherits TORNEVEL.LibControls.LabelUnderlined
 End Class

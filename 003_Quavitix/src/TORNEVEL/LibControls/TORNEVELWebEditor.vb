@@ -255,7 +255,7 @@ Public Class TORNEVELWebEditor
 			Case "editpcenter"
 				m_doc.execCommand("JustifyCenter", False, Nothing)
 			Case "viewsource"
-				Dim frm As New WinWebEditorPreviewHTML
+				Dim frm As New CERP.LibControls.WinWebEditorPreviewHTML
 				' The preview shows only the body markup, not the style sheets.
 				frm.HTMLText = m_doc.body.innerHTML
 				frm.ShowDialog(Me)

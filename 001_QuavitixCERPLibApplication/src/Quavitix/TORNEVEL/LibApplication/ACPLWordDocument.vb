@@ -1,4 +1,5 @@
 Imports Quavitix.CERP.LibApplication
+Imports Quavitix.CERP.LibSystem
 Imports System.Reflection
 Imports Quavitix.TORNEVEL.LibSystem
 

@@ -1,5 +1,6 @@
 Imports Quavitix.CERP.LibApplication
 Imports Quavitix.TORNEVEL.LibSystem
+Imports Quavitix.CERP.LibSystem
 
 Namespace Global.Quavitix.TORNEVEL.LibApplication
 
@@ -14,7 +15,7 @@ Namespace Global.Quavitix.TORNEVEL.LibApplication
 
             Dim file As New TempFile("", "", "")
 
-            Dim templatepath As String = My.Computer.FileSystem.CombinePath(file.Directory, tempfiletitle & ".xltx")
+            Dim templatepath As String = Global.Quavitix.CERP.LibApplication.My.Computer.FileSystem.CombinePath(file.Directory, tempfiletitle & ".xltx")
 
             Using exporter As New Janus.Windows.GridEX.Export.GridEXExporter
 

@@ -1,4 +1,5 @@
 Imports Quavitix.CERP.LibApplication
+Imports Quavitix.CERP.LibSystem
 Imports Quavitix.TORNEVEL.LibSystem
 
 Namespace Global.Quavitix.TORNEVEL.LibApplication

@@ -1,4 +1,4 @@
-Namespace CERP.LibControls.ControlStyles
+Namespace CERP.LibControls
 
     Public Enum CERPControlBorderStyles
         None
