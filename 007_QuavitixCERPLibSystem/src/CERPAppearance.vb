@@ -32,6 +32,7 @@ Partial Public Class CERPAppearance
         WinXP = 1
         VS2010 = 4
         Standard = 2
+        M3 = 8
     End Enum
     Public Enum ColorSchemes
         DefaultColor = 0

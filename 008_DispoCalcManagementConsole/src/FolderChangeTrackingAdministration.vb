@@ -207,7 +207,7 @@ Public Class FolderChangeTrackingAdministration   'Must inherit from class "Fold
         Dim selectedkey As String = ""
         If Not CurrentModule Is Nothing Then selectedkey = Conv.ToString(CurrentModule.ModuleKey, "")
 
-        m_panel.gridChangeTrackingModules.SetDataBinding(m_dt_modules)
+        m_panel.gridChangeTrackingModules.SetDataBinding(m_dt_modules, "")
         m_panel.gridChangeTrackingModules.BindingContext = New BindingContext
 
         If selectedkey.Length > 0 Then m_panel.gridChangeTrackingModules.Find(m_panel.gridChangeTrackingModules.RootTable.Columns("modulekey"), ConditionOperator.Equal, selectedkey)

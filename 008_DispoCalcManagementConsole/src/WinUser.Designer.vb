@@ -116,8 +116,4 @@ Partial Public Class WinUser
 
     Private m_iscolorupdating As Boolean
 
-    Private Property UserData As Quavitix.CERP.LibDatabase.Sql.CERPSqlDataObject
-
-    Private Property Database As Quavitix.CERP.LibDatabase.Sql.CERPSqlDatabase
-
 End Class

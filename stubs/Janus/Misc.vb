@@ -430,6 +430,15 @@ Namespace Janus.Windows.Schedule
         Public Property BorderStyle As BorderStyle
         Public Property HideSelection As HideSelection
         Public Property SelectionStyle As CalendarSelectionStyle
+        Public Property WeekRule As Globalization.CalendarWeekRule
+        Public Property WeekNumbers As Boolean
+            Get
+                Return ShowWeekNumbers
+            End Get
+            Set(value As Boolean)
+                ShowWeekNumbers = value
+            End Set
+        End Property
         Public Property HeaderFormat As String
         Public Property FirstMonth As Date
             Get

@@ -58,6 +58,10 @@ Namespace Syncfusion.Windows.Forms
         Public Property SizeGripperVisibility As SizeGripperVisibility
         Public Property VisualStyle As ScrollBarCustomDrawStyles
         Public Property VerticallSmallChange As Integer
+        Public ReadOnly Property VerticalScroller As New VScrollBar
+        Public Sub DetachFrame()
+            AttachedTo = Nothing
+        End Sub
     End Class
 End Namespace
 
@@ -141,14 +145,14 @@ Namespace Syncfusion.Windows.Forms.PdfViewer
         Public Overloads Sub Load(path As String)
             Load(IO.File.ReadAllBytes(path))
         End Sub
+        Public Property LoadedDocument As PdfLoadedDocument
         Protected Overloads Sub Load(data As Byte())
             Pdf = data
             Controls.Clear()
-            Using d As New PdfLoadedDocument(data)
-                For i = 0 To d.Pages.Count - 1
-                    Controls.Add(New PictureBox With {.Image = PdfRender.Render(data, i), .SizeMode = PictureBoxSizeMode.Zoom, .BackColor = Color.White})
-                Next
-            End Using
+            LoadedDocument = New PdfLoadedDocument(data)
+            For i = 0 To LoadedDocument.Pages.Count - 1
+                Controls.Add(New PictureBox With {.Image = PdfRender.Render(data, i), .SizeMode = PictureBoxSizeMode.Zoom, .BackColor = Color.White})
+            Next
             LayoutPages()
         End Sub
         Private Sub LayoutPages()

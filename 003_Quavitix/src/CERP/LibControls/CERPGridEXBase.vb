@@ -85,6 +85,31 @@ Partial Public Class CERPGridEXBase
         CannotDelete = 0
         CanDeleteCurrentRow = 1
         CanDeleteSelection = 2
+        ' The names the callers use.
+        Hide = 0
+        [Default] = 0
+        Standard = 0
+        ClosePage = 0
+        Cells = 0
+        AllowEdit = 0
+        OnlyCurrent = 1
+        Confirm = 1
+        DeleteWithConfirm = 1
+        ShowConfirmationDialog = 1
+        DeleteWithNoDialog = 1
+        ALLOW_DELETE_WITHOUT_CONFIRM = 1
+        RemoveImmediately = 1
+        MarkDeleted = 1
+        MarkRowAsDeleted = 1
+        RowDeleteEnabled = 1
+        DeleteByKeyStrokeOnly = 1
+        AllowShowWarning = 1
+        CheckProcedure = 1
+        offer_when_valid = 1
+        lsgffDeleteMulti = 2
+        selectedDeleteByUser = 2
+        DeleteAllSelectedRowsAfterPromptConfirmation = 2
+        All = 2
     End Enum
 
     Public Enum TextColumnFilterModes As Integer
@@ -93,6 +118,9 @@ Partial Public Class CERPGridEXBase
         ' The names the callers use.
         Contains = 1
         BeginsWith = 2
+        Contained = 1
+        ContainsFilter = 1
+        OnlyFullSearch = 1
     End Enum
 
     Public Enum colformattypes As Integer
@@ -105,6 +133,8 @@ Partial Public Class CERPGridEXBase
         ' The names the callers use.
         None = 0
         Text = 0
+        Standard = 0
+        unformatted = 0
         DateTime = 3
     End Enum
 

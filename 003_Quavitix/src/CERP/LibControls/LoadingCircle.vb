@@ -13,6 +13,8 @@ Public Class LoadingCircle
         Firefox
         IE7
         Custom
+        ' The name a caller uses for the fourth preset.
+        Style4 = Custom
     End Enum
 
     Private WithEvents m_timer As New Timer With {.Interval = 80}
