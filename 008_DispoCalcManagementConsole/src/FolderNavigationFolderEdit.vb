@@ -38,6 +38,8 @@ Public Class FolderNavigationFolderEdit
         Next
         InnerPanelContent.Controls.Add(tbl)
         gridParams.AllowEdit = InheritableBoolean.True
+        gridParams.AddColumn("key", "Parameter", 150, edittype:=EditType.TextBox)
+        gridParams.AddColumn("value", "Wert", 250, edittype:=EditType.TextBox)
         gridParams.AllowAddNew = InheritableBoolean.True
     End Sub
 
@@ -81,6 +83,8 @@ Public Class FolderNavigationFolderEdit
     Private Sub FillChecked(cmb As CheckedComboBox, data As CERPSqlDataObject, valuemember As String, displaymember As String, stored As String)
         cmb.DropDownValueMember = valuemember
         cmb.DropDownDisplayMember = displaymember
+        cmb.DropDownList.RootTable.Columns.Add(displaymember)
+        cmb.DropDownList.RootTable.Columns.Add(valuemember).Visible = False
         cmb.DropDownList.SetDataBinding(data.Dataset.Tables(0), "")
         cmb.CheckedValues = stored.Split(";"c)
     End Sub

@@ -145,7 +145,7 @@ Namespace Janus.Windows.GridEX
         Public Property FocusCellFormatStyle As New GridEXFormatStyle
         Public Property CellToolTip As CellToolTip
         Public Property ThemedAreas As Object
-        Public Property ControlStyle As Object
+        Public Property ControlStyle As New GridEXControlStyle
         Public Property BackgroundImageDrawMode As BackgroundImageDrawMode
         Public Property AlternatingColors As Boolean
         Public Property AlternatingRowFormatStyle As New GridEXFormatStyle
@@ -158,7 +158,7 @@ Namespace Janus.Windows.GridEX
         Public Property GroupByBoxInfoFormatStyle As New GridEXFormatStyle
         Public Property FilterRowFormatStyle As New GridEXFormatStyle
         Public Property PreviewRowFormatStyle As New GridEXFormatStyle
-        Public Property EditorsControlStyle As Object
+        Public Property EditorsControlStyle As New GridEXControlStyle
         Public Property FormatConditions As New GridEXFormatConditionCollection
         Public ReadOnly Property FormatStyles As New GridEXFormatStyleCollection
         Public Property ImageList As ImageList

@@ -4,6 +4,11 @@ Imports System.ComponentModel
 Namespace Janus.Windows.GridEX
 
     ''' <summary>Stand-in: looks of a grid element; BackColor, ForeColor and FontBold are applied to the shown cells.</summary>
+    ''' <summary>Stand-in: the look of the grid's buttons and editors.</summary>
+    Public Class GridEXControlStyle
+        Public Property ButtonAppearance As ButtonAppearance
+    End Class
+
     Public Class GridEXFormatStyle
         Public Sub New()
         End Sub

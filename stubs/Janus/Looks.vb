@@ -131,7 +131,7 @@ Namespace Janus.Windows.Ribbon
         Public Property Icon As System.Drawing.Icon
     End Class
     Partial Public Class LabelCommand
-        Public ReadOnly Property ForegroundStyle As New Janus.Windows.UI.FormatStyle
+        Public ReadOnly Property ForegroundStyle As New Janus.Windows.Ribbon.RibbonFormatStyle
     End Class
     Partial Public Class OfficeFormAdorner
         Public Property EnableGlassEffect As Boolean
