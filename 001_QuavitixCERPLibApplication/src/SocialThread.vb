@@ -517,7 +517,7 @@ Public Class SocialThread
         ResumeDrawing(True)
 
     End Sub
-    Protected Sub SocialThreadPost_LikeClicked(sender As SocialThreadPost, id As Integer, newstate As Boolean)
+    Protected Sub SocialThreadPost_LikeClicked(sender As SocialThreadPost, id As Integer, objecttype As String, objectschema As String, newstate As Boolean)
 
         Me.Cursor = Cursors.WaitCursor
         ' After the like is stored, UpdateRequest lets the owner reload the data. This control
@@ -534,7 +534,7 @@ Public Class SocialThread
     ''' <param name="sender">Sender(Thread item) that fired the event</param>
     ''' <param name="id">Id of the object</param>
     ''' <remarks></remarks>
-    Protected Sub SocialThreadPost_ObjectClicked(ByVal sender As SocialThreadPost, ByVal id As Integer)
+    Protected Sub SocialThreadPost_ObjectClicked(ByVal sender As SocialThreadPost, ByVal id As Integer, ByVal objectid As Integer, ByVal objecttype As String)
         Try
             Dim _activity As Activity
             Dim _regarding As ActivityMember = Nothing

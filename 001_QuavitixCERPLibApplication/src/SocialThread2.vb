@@ -462,7 +462,7 @@ Public Class SocialThread2
     ''' <summary>
     ''' UpdateRequest asks the host to reload the posts so the new like state shows.
     ''' </summary>
-    Protected Sub SocialThreadPost_LikeClicked(ByVal sender As SocialThreadPost, ByVal id As Integer, ByVal newstate As Boolean)
+    Protected Sub SocialThreadPost_LikeClicked(ByVal sender As SocialThreadPost, ByVal id As Integer, ByVal objecttype As String, ByVal objectschema As String, ByVal newstate As Boolean)
         Me.Cursor = Cursors.WaitCursor
 
         Dim sql As String = CERPApplication.Instance.ContentDatabase.CreateExecCommand("exec cerp_userconf.xupd_activity_like", _
@@ -478,7 +478,7 @@ Public Class SocialThread2
     ''' Database errors are shown softly, and all other exceptions, including an empty Regarding
     ''' list, are ignored.
     ''' </summary>
-    Protected Sub SocialThreadPost_ObjectClicked(ByVal sender As SocialThreadPost, ByVal id As Integer)
+    Protected Sub SocialThreadPost_ObjectClicked(ByVal sender As SocialThreadPost, ByVal id As Integer, ByVal objectid As Integer, ByVal objecttype As String)
         Try
             Dim act As Activity = Activity.LoadActivity(id)
 

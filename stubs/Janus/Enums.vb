@@ -154,6 +154,7 @@ Namespace Janus.Windows.GridEX
         [SingleCell]
     End Enum
     Public Enum CellToolTip
+        [Office2010]
         [AllCells]
         [AlwaysOn]
         [CellError]
@@ -364,6 +365,7 @@ Namespace Janus.Windows.GridEX
         [Text]
     End Enum
     Public Enum GroupRowVisualStyle
+        [Office11]
         [Classic]
         [Default]
         [NativeEx]
@@ -520,6 +522,7 @@ Namespace Janus.Windows.GridEX
         [TableView]
     End Enum
     Public Enum VisualStyle
+        [VS2012]
         [Office]
         [Office2003]
         [Office2007]
@@ -686,6 +689,7 @@ Namespace Janus.Windows.UI
         [False]
     End Enum
     Public Enum VisualStyle
+        [VS2015Light]
         [Office]
         [Office2003]
         [Office2007]

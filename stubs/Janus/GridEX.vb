@@ -184,6 +184,7 @@ Namespace Janus.Windows.GridEX
         Public Property AllowEditRows As Object
         Public Property AllowDrop As Boolean
         Public Property BuiltInTexts As New Dictionary(Of GridEXBuiltInText, String)
+        Public Property BuiltInTextsData As String
         Public Property BuiltInTextList As String
         Public Property CardWidth As Integer
         Public Property CardHeaders As Boolean
@@ -319,7 +320,7 @@ Namespace Janus.Windows.GridEX
 
         ''' <summary>Makes the columns of RootTable from the fields of the data source.</summary>
         Public Sub RetrieveStructure()
-            Dim props = ListBindingHelper.GetListItemProperties(m_dataSource, m_dataMember, Nothing)
+            Dim props = ListBindingHelper.GetListItemProperties(ListBindingHelper.GetList(m_dataSource, m_dataMember))
             Dim was = m_init
             m_init = True
             m_root.Columns.Clear()

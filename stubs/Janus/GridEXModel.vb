@@ -209,6 +209,7 @@ Namespace Janus.Windows.GridEX
         Public Property TrimOnEdit As Boolean
         Public Property HasValueList As Boolean
         Public ReadOnly Property ValueList As New GridEXValueListItemCollection
+        Public Property EditValueList As GridEXValueListItemCollection
         Public Property DropDown As Object
         Public Property Caption As String
             Get
