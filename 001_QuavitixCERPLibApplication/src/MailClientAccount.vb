@@ -1,3 +1,4 @@
+Imports Quavitix.CERP.LibSystem
 Imports System.Threading.Tasks
 
 Public Class MailClientAccount

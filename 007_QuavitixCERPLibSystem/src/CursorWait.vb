@@ -9,6 +9,7 @@ Public Class CursorWait
     Wait = 1
     Wait_AppWide = 2
     AppStarting = 3
+    WindowsDefault = Wait
   End Enum
 
   Public Sub New(Optional ByVal mode As CursorWaitModes = CursorWaitModes.Wait)

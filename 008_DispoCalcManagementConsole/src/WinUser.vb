@@ -99,7 +99,7 @@ Partial Public Class WinUser
             ' Sort keys are added after binding, so the root table already holds the bound
             ' columns.
             .RootTable.SortKeys.Add("rolename")
-            .FilterMode = FilterMode.None
+            .FilterMode = Janus.Windows.GridEX.FilterMode.None
         End With
 
         With gridCostCenters
@@ -115,7 +115,7 @@ Partial Public Class WinUser
 
             .SetDataBinding(UserData.Dataset, "user_costcenters")
             .RootTable.SortKeys.Add("costcenterid")
-            .FilterMode = FilterMode.None
+            .FilterMode = Janus.Windows.GridEX.FilterMode.None
         End With
 
     End Sub

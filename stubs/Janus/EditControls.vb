@@ -102,6 +102,14 @@ Namespace Janus.Windows.EditControls
                 Return m_combo.SelectionLength
             End Get
         End Property
+        Public Property MaxLength As Integer
+            Get
+                Return m_combo.MaxLength
+            End Get
+            Set(value As Integer)
+                m_combo.MaxLength = value
+            End Set
+        End Property
         Public ReadOnly Property SelectedText As String
             Get
                 Return m_combo.SelectedText

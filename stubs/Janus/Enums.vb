@@ -32,6 +32,8 @@ Namespace Janus.Windows.CalendarCombo
         [Office2007]
         [Office2010]
         [VS]
+        [Office2016]
+        [VS2005]
     End Enum
 End Namespace
 Namespace Janus.Windows.Common
@@ -135,6 +137,7 @@ Namespace Janus.Windows.GridEX
         [Standard]
         [WhiteVista]
         [XP]
+        [Office2007]
     End Enum
     Public Enum ButtonStyle
         [Ellipsis]
@@ -359,6 +362,10 @@ Namespace Janus.Windows.GridEX
         [RowOutline]
         [Vertical]
     End Enum
+    Public Enum FitColumnsMode
+        [NoFit]
+        [SizingColumns]
+    End Enum
     Public Enum GroupInterval
         [Date]
         [Day]
@@ -381,6 +388,9 @@ Namespace Janus.Windows.GridEX
         [UseGridColors]
         [UseGroupRowFormatStyle]
         [WindowsVista]
+        [Office2003]
+        [NativeEx45]
+        [Outlook2003NoBorders]
     End Enum
     Public Enum HideSelection
         [ExceptFocus]
@@ -400,6 +410,9 @@ Namespace Janus.Windows.GridEX
         [SingleExpanding]
         [SingleTable]
         [Standard]
+    End Enum
+    Public Enum ImageVerticalAlignment
+        [Top]
     End Enum
     Public Enum ImageHorizontalAlignment
         [Center]
@@ -452,6 +465,10 @@ Namespace Janus.Windows.GridEX
         [WhiteSystem]
         [Wide]
         [WideArrowsColoredThumb]
+        [Office2007]
+        [Office12]
+        [VB6]
+        [VisualStudio2012]
     End Enum
     Public Enum RowCheckState
         [Unchecked]
@@ -528,6 +545,7 @@ Namespace Janus.Windows.GridEX
         [Office2007]
         [Office2010]
         [VS]
+        [Office2016Colorful]
     End Enum
 End Namespace
 Namespace Janus.Windows.GridEX.EditControls
@@ -582,6 +600,7 @@ Namespace Janus.Windows.Ribbon
         [Office]
         [Office2016Style]
         [ScrollBar]
+        [ScrollBar12]
     End Enum
     Public Enum PanelBehavior
         [Width]
@@ -591,6 +610,7 @@ Namespace Janus.Windows.Ribbon
         [Office2007]
         [Office2010]
         [Office2016]
+        [Office2003]
     End Enum
 End Namespace
 Namespace Janus.Windows.Schedule
@@ -701,6 +721,7 @@ Namespace Janus.Windows.UI
         [VS2003]
         [VS2005]
         [VS2010]
+        [OfficeColorful2k7]
     End Enum
 End Namespace
 Namespace Janus.Windows.UI.CommandBars
@@ -744,6 +765,7 @@ Namespace Janus.Windows.UI.Dock
         [Always]
         [NotFocused]
         [Office]
+        [Office2007]
     End Enum
     Public Enum DockingStyleMode
         [Default]
@@ -754,6 +776,7 @@ Namespace Janus.Windows.UI.Dock
         [Large]
         [Normal]
         [Office]
+        [Office2007]
     End Enum
     Public Enum PanelColors
         [ActiveCaption]
@@ -775,6 +798,7 @@ Namespace Janus.Windows.UI.Dock
         [PanelBorder]
         [TasksPaneItemBorder]
         [VisualStudio]
+        [VisualStudio2003Controlbackcolor]
     End Enum
     Public Enum PanelDockStyle
         [Bottom]
@@ -846,5 +870,7 @@ Namespace Janus.Windows.UI.Tab
         [VS]
         [VS2005]
         [VisualStudio]
+        [Office2010]
+        [VisualStudio2005]
     End Enum
 End Namespace

@@ -522,6 +522,37 @@ Namespace Janus.Windows.GridEX
             If position < 0 OrElse position >= m_bs.Count Then Return Nothing
             Return New GridEXRow(Me, position, RowType.Record)
         End Function
+        ''' <summary>The grid row that shows the data row (Nothing when it is not shown).</summary>
+        Public Function GetRow(row As DataRow) As GridEXRow
+            For i = 0 To m_bs.Count - 1
+                If TypeOf m_bs(i) Is DataRowView AndAlso CType(m_bs(i), DataRowView).Row Is row Then Return GetRow(i)
+            Next
+            Return Nothing
+        End Function
+
+        Private m_chooser As Form
+        Public ReadOnly Property IsFieldChooserVisible As Boolean
+            Get
+                Return m_chooser IsNot Nothing AndAlso m_chooser.Visible
+            End Get
+        End Property
+        ''' <summary>Shows a window listing the columns; ticking one shows it in the grid.</summary>
+        Public Sub ShowFieldChooser(owner As Form, caption As String)
+            HideFieldChooser()
+            Dim cols = RootTable.Columns.Cast(Of GridEXColumn).Where(Function(c) c.ShowInFieldChooser).ToList
+            Dim lst As New CheckedListBox With {.Dock = DockStyle.Fill, .CheckOnClick = True}
+            For Each c In cols
+                lst.Items.Add(If(c.Caption, c.Key), c.Visible)
+            Next
+            AddHandler lst.ItemCheck, Sub(s, e) cols(e.Index).Visible = e.NewValue = CheckState.Checked
+            m_chooser = New Form With {.Text = caption, .FormBorderStyle = FormBorderStyle.SizableToolWindow, .Size = New Size(200, 300), .Owner = owner, .StartPosition = FormStartPosition.CenterParent}
+            m_chooser.Controls.Add(lst)
+            AddHandler m_chooser.FormClosed, Sub() RaiseEvent FieldChooserClosed(Me, EventArgs.Empty)
+            m_chooser.Show()
+        End Sub
+        Public Sub HideFieldChooser()
+            If m_chooser IsNot Nothing Then m_chooser.Close() : m_chooser = Nothing
+        End Sub
 
         Public Function GetRows() As GridEXRow()
             Return Enumerable.Range(0, m_bs.Count).Select(Function(i) New GridEXRow(Me, i, RowType.Record)).ToArray
@@ -1123,7 +1154,9 @@ Namespace Janus.Windows.GridEX
         Inherits Drawing.Printing.PrintDocument
         Private m_next As Integer
         Public Property GridEX As GridEX
-        Public Property FitColumns As Object
+        Public Property FitColumns As FitColumnsMode
+        ''' <summary>The pages of the last print or preview.</summary>
+        Public ReadOnly Property TotalPages As Integer
         Public Property PageHeaderCenter As String
         Public Property PageHeaderLeft As String
         Public Property PageHeaderRight As String
@@ -1139,11 +1172,12 @@ Namespace Janus.Windows.GridEX
         Public Property TranslateSystemColors As Boolean
         Public Property PrintCollapsedRows As Boolean
         Protected Overrides Sub OnBeginPrint(e As Drawing.Printing.PrintEventArgs)
-            m_next = 0
+            m_next = 0 : _TotalPages = 0
             MyBase.OnBeginPrint(e)
         End Sub
         Protected Overrides Sub OnPrintPage(e As Drawing.Printing.PrintPageEventArgs)
             MyBase.OnPrintPage(e)
+            _TotalPages += 1
             If GridEX Is Nothing Then Return
             Dim cols = GridEX.RootTable.Columns.Where(Function(c) c.Visible).ToList
             Dim y = e.MarginBounds.Top

@@ -38,7 +38,7 @@ Namespace Janus.Windows.GridEX
         Public Property BackgroundImage As Image
         Public Property BackgroundImageDrawMode As BackgroundImageDrawMode
         Public Property ImageHorizontalAlignment As ImageHorizontalAlignment
-        Public Property ImageVerticalAlignment As Object
+        Public Property ImageVerticalAlignment As ImageVerticalAlignment
         Public Property WordWrap As Boolean
         Public Property Padding As Padding
         Public Property PredefinedStyle As String
@@ -130,6 +130,10 @@ Namespace Janus.Windows.GridEX
             If TypeOf list Is IListSource Then Return CType(list, IListSource).GetList
             Return TryCast(list, IList)
         End Function
+        ''' <summary>Sorts the items by their text.</summary>
+        Public Sub Sort()
+            CType(Items, List(Of GridEXValueListItem)).Sort(Function(a, b) String.Compare(a.Text, b.Text))
+        End Sub
         Friend Function TextOf(value As Object) As String
             For Each i In Me
                 If Object.Equals(i.Value, value) OrElse (i.Value IsNot Nothing AndAlso value IsNot Nothing AndAlso i.Value.ToString = value.ToString) Then Return i.Text
@@ -191,6 +195,7 @@ Namespace Janus.Windows.GridEX
         Public Property ButtonText As String
         Public Property ButtonImage As Image
         Public Property CompareTarget As ColumnCompareTarget
+        Public Property SortComparer As IComparer
         Public Property DefaultGroupPrefix As String
         Public Property GroupInterval As GroupInterval
         Public Property WordWrap As Boolean
@@ -345,6 +350,9 @@ Namespace Janus.Windows.GridEX
         Public Overloads Function Add(columnKey As String) As GridEXSortKey
             Return Add(Table.Columns(columnKey), SortOrder.Ascending)
         End Function
+        Public Overloads Function Add(columnKey As String, sortOrder As SortOrder) As GridEXSortKey
+            Return Add(Table.Columns(columnKey), sortOrder)
+        End Function
         Public Sub AddRange(keys As GridEXSortKey())
             For Each k In keys
                 Add(k)
@@ -398,6 +406,9 @@ Namespace Janus.Windows.GridEX
             Add(g)
             Return g
         End Function
+        Public Overloads Function Add(columnKey As String, sortOrder As SortOrder) As GridEXGroup
+            Return Add(Table.Columns(columnKey), sortOrder)
+        End Function
         Public Sub AddRange(groups As GridEXGroup())
             For Each g In groups
                 Add(g)
@@ -423,7 +434,18 @@ Namespace Janus.Windows.GridEX
         Public Property ColumnCount As Integer
         Public Property Width As Integer
         Public Property Visible As Boolean = True
+        Private m_cols As New List(Of KeyValuePair(Of GridEXColumn, Integer))
         Public Sub Add(column As GridEXColumn, row As Integer, col As Integer)
+            m_cols.Add(New KeyValuePair(Of GridEXColumn, Integer)(column, col))
+        End Sub
+        Public Sub Add(column As GridEXColumn, row As Integer, col As Integer, rowSpan As Integer, colSpan As Integer)
+            Add(column, row, col)
+        End Sub
+        ''' <summary>Sets the width of the columns placed at that column of the set.</summary>
+        Public Sub SetColumnWidth(col As Integer, width As Integer)
+            For Each c In m_cols.Where(Function(p) p.Value = col)
+                c.Key.Width = width
+            Next
         End Sub
     End Class
 
@@ -696,6 +718,13 @@ Namespace Janus.Windows.GridEX
                 Return Grid.RootTable
             End Get
         End Property
+        ''' <summary>The text of the table's PreviewRowMember column in this row.</summary>
+        Public ReadOnly Property PreviewRowText As String
+            Get
+                If String.IsNullOrEmpty(Table.PreviewRowMember) Then Return Nothing
+                Return Cells(Table.PreviewRowMember).Text
+            End Get
+        End Property
         Public ReadOnly Property RowIndex As Integer
             Get
                 Return Position
@@ -938,6 +967,16 @@ Namespace Janus.Windows.GridEX
         Public ReadOnly Property Column As GridEXColumn
         Public ReadOnly Property GridArea As GridArea
         Public Property Handled As Boolean
+        Public ReadOnly Property Font As Font
+            Get
+                Return m_pe.CellStyle.Font
+            End Get
+        End Property
+        Public ReadOnly Property ForeColor As Color
+            Get
+                Return m_pe.CellStyle.ForeColor
+            End Get
+        End Property
         Public Sub PaintBackground()
             m_pe.PaintBackground(m_pe.CellBounds, Row IsNot Nothing AndAlso Row.Selected)
         End Sub
@@ -962,6 +1001,7 @@ Namespace Janus.Windows.GridEX
             Me.Row = row
         End Sub
         Public ReadOnly Property Row As GridEXRow
+        Public Property Button As MouseButtons
         Public ReadOnly Property Rows As GridEXRow()
             Get
                 Return New GridEXRow() {Row}

@@ -5,6 +5,7 @@ Namespace Janus.Windows.CalendarCombo
     End Class
     Partial Public Class DropDownCalendarSettings
         Public Property VisualStyle As Janus.Windows.CalendarCombo.VisualStyle
+        Public Property HeaderFormat As String
     End Class
 End Namespace
 Namespace Janus.Windows.Common
@@ -70,6 +71,9 @@ Namespace Janus.Windows.GridEX
         Public Property ExpandableCards As Boolean
         Public Property OwnerDrawnAreas As Janus.Windows.GridEX.GridEXOwnerDrawnArea
         Public Property VisualStyleManager As Janus.Windows.Common.VisualStyleManager
+        Public Property ColumnSetHeaders As Janus.Windows.GridEX.InheritableBoolean
+        Public Property KeepRowSettings As Boolean
+        Public Property UseCompatibleTextRendering As Boolean
     End Class
     Partial Public Class GridEXColumn
         Public Property AutoComplete As Boolean
@@ -81,12 +85,19 @@ Namespace Janus.Windows.GridEX
         Public Property SelectableCells As Janus.Windows.GridEX.SelectableCells
         Public Property TopMargin As Integer
         Public Property Trimming As Janus.Windows.GridEX.Trimming
+        Public Property DefaultGroupInterval As Janus.Windows.GridEX.GroupInterval
+        Public Property LineAlignment As Janus.Windows.GridEX.TextAlignment
     End Class
     Partial Public Class GridEXColumnSet
         Public Property AllowSize As Boolean
     End Class
     Partial Public Class GridEXTable
         Public Property NewRowPosition As Janus.Windows.GridEX.NewRowPosition
+        Public Property ColumnSetHeaders As Janus.Windows.GridEX.InheritableBoolean
+        Public Property ColumnSetRowCount As Integer
+        Public Property GridLines As Janus.Windows.GridEX.GridLines
+        Public Property PreviewRowLeftMargin As Integer
+        Public ReadOnly Property PreviewRowFormatStyle As New Janus.Windows.GridEX.GridEXFormatStyle
     End Class
 End Namespace
 Namespace Janus.Windows.GridEX.EditControls
@@ -140,13 +151,16 @@ Namespace Janus.Windows.Ribbon
         Public Property MinimizeOnDoubleClick As Boolean
         Public Property OfficeColorScheme As Janus.Windows.Ribbon.OfficeColorScheme
         Public Property OfficeCustomColor As Color
+        Public Property ApplicationName As String
+        Public Property DocumentName As String
+        Public Property FirstTabOffset As Integer
+        Public Property ShowCustomizeButton As Boolean
     End Class
     Partial Public Class RibbonGroup
         Public Property AllowAutoSizeItems As Boolean
         Public Property CenterItems As Boolean
         Public Property Icon As System.Drawing.Icon
         Public Property ImageKey As String
-        Public Property MergeOrder As Integer
     End Class
     Partial Public Class RibbonStatusBar
         Public Property ShowSizeGrip As Boolean
@@ -199,6 +213,7 @@ Namespace Janus.Windows.UI.CommandBars
         Public Property LockCommandBar As Janus.Windows.UI.InheritableBoolean
     End Class
     Partial Public Class UIContextMenu
+        Public ReadOnly Property PopupSettings As New Janus.Windows.UI.CommandBars.PopupSettings
         Public Property UseThemes As Janus.Windows.UI.InheritableBoolean
     End Class
 End Namespace
@@ -225,6 +240,13 @@ Namespace Janus.Windows.UI.Dock
         Public Property LargeImageList As ImageList
         Public Property LayoutStream As IO.Stream
         Public Property VisualStyleManager As Janus.Windows.Common.VisualStyleManager
+        Public Property UseCompatibleTextRendering As Boolean
+    End Class
+    Partial Public Class TabbedMdiSettings
+        Public Property DockingStyleMode As Janus.Windows.UI.Dock.DockingStyleMode
+        Public Property ScrollButtons As Janus.Windows.UI.Dock.TabScrollButtons
+        Public Property ShowCloseButtonOnSelectedTab As Boolean
+        Public Property VisualStyle As Janus.Windows.UI.Dock.PanelVisualStyle
     End Class
     Partial Public Class UIPanelSettings
         Public Property AutoHideButtonVisible As Boolean
@@ -232,6 +254,7 @@ Namespace Janus.Windows.UI.Dock
         Public Property CaptionHeight As Integer
         Public Property CaptionVisible As Boolean
         Public Property CloseButtonVisible As Boolean
+        Public Property ActiveCaptionMode As Janus.Windows.UI.Dock.ActiveCaptionMode
     End Class
 End Namespace
 Namespace Janus.Windows.UI.Tab

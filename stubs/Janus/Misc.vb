@@ -3,8 +3,9 @@ Imports System.ComponentModel
 
 Namespace Janus.Windows.CalendarCombo
 
+    ''' <summary>Stand-in: the drop-down calendar of a CalendarCombo (its settings are kept).</summary>
     Public Class DropDownCalendarSettings
-        Public Property Name As String
+        Inherits Control
         Public Property FirstDayOfWeek As CalendarDayOfWeek
     End Class
 

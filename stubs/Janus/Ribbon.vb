@@ -60,8 +60,8 @@ Namespace Janus.Windows.Ribbon
         Friend Shared Function RibbonOf(o As Object) As Ribbon
             While o IsNot Nothing
                 If TypeOf o Is Ribbon Then Return CType(o, Ribbon)
-                If TypeOf o Is CommandBase Then o = CType(o, CommandBase).Owner : Continue While
                 If TypeOf o Is RibbonGroup Then o = CType(o, RibbonGroup).Tab : Continue While
+                If TypeOf o Is CommandBase Then o = CType(o, CommandBase).Owner : Continue While
                 If TypeOf o Is RibbonTab Then o = CType(o, RibbonTab).Ribbon : Continue While
                 If TypeOf o Is RibbonStatusBar Then Return CType(o, RibbonStatusBar).Ribbon
                 Exit While
@@ -188,6 +188,11 @@ Namespace Janus.Windows.Ribbon
     Public Class ButtonCommand
         Inherits CommandBase
         Private m_checked As Boolean
+        Public Sub New()
+        End Sub
+        Public Sub New(key As String, text As String)
+            Me.Key = key : Me.Text = text
+        End Sub
         Public Property Checked As Boolean
             Get
                 Return m_checked
@@ -216,6 +221,11 @@ Namespace Janus.Windows.Ribbon
 
     Public Class DropDownCommand
         Inherits ButtonCommand
+        Public Sub New()
+        End Sub
+        Public Sub New(key As String, text As String)
+            MyBase.New(key, text)
+        End Sub
         Public Event DropDownOpening As EventHandler(Of CommandCancelEventArgs)
         Public Event DropDownClosing As EventHandler(Of DropDownClosingEventArgs)
         Friend Overrides Sub OnDropDownOpening(e As CommandCancelEventArgs)
@@ -259,6 +269,11 @@ Namespace Janus.Windows.Ribbon
 
     Public Class SeparatorCommand
         Inherits CommandBase
+        Public Sub New()
+        End Sub
+        Public Sub New(key As String)
+            Me.Key = key
+        End Sub
         Friend Overrides Function CreateItem(inMenu As Boolean) As ToolStripItem
             Dim it As New ToolStripSeparator
             Items.Add(it)
@@ -268,6 +283,11 @@ Namespace Janus.Windows.Ribbon
 
     Public Class LabelCommand
         Inherits CommandBase
+        Public Sub New()
+        End Sub
+        Public Sub New(key As String, text As String)
+            Me.Key = key : Me.Text = text
+        End Sub
         Friend Overrides Function CreateItem(inMenu As Boolean) As ToolStripItem
             Dim it As New ToolStripLabel
             Items.Add(it)
@@ -314,7 +334,7 @@ Namespace Janus.Windows.Ribbon
     End Class
 
     Public Class RibbonGroup
-        Inherits Component
+        Inherits CommandBase
         Implements Janus.Windows.Common.IImageListProvider
         Friend Tab As RibbonTab
         Public ReadOnly Property DialogButtonSuperTipSettings As New Janus.Windows.Common.SuperTipSettings
@@ -323,18 +343,9 @@ Namespace Janus.Windows.Ribbon
                 Return Tab?.Ribbon?.ImageList
             End Get
         End Property
-        Public Sub New()
-            Commands.Owner = Me
-        End Sub
-        Public ReadOnly Property Commands As New CommandCollection
-        Public Property Key As String
-        Public Property Name As String
-        Public Property Text As String
-        Public Property Image As Image
-        Public Property Visible As Boolean = True
         Private m_enabled As Boolean = True
         ''' <summary>Enables or disables all commands of the group.</summary>
-        Public Property Enabled As Boolean
+        Public Shadows Property Enabled As Boolean
             Get
                 Return m_enabled
             End Get
@@ -346,7 +357,6 @@ Namespace Janus.Windows.Ribbon
             End Set
         End Property
         Public Property DialogButtonVisible As Boolean
-        Public Property Tag As Object
         Public Property CommandsStyle As Object
         Public Property BoxStyle As BoxStyle
     End Class
@@ -546,6 +556,22 @@ Namespace Janus.Windows.Ribbon
             Next
             If sel IsNot Nothing AndAlso m_tabs.TabPages.Contains(sel) Then m_tabs.SelectedTab = sel
         End Sub
+        ''' <summary>Takes in the other ribbon's tabs, groups and commands by Key (a command of the same key is replaced).</summary>
+        Public Sub MergeRibbon(other As Ribbon)
+            For Each t In other.Tabs.ToList
+                Dim mt = Tabs(t.Key)
+                If mt Is Nothing Then other.Tabs.Remove(t) : Tabs.Add(t) : Continue For
+                For Each g In t.Groups.ToList
+                    Dim mg = mt.Groups(g.Key)
+                    If mg Is Nothing Then mt.Groups.Add(g) : Continue For
+                    For Each c In g.Commands.ToList
+                        Dim old = mg.Commands(c.Key)
+                        If old Is Nothing Then mg.Commands.Add(c) Else mg.Commands.Insert(mg.Commands.IndexOf(old), c) : mg.Commands.Remove(old)
+                    Next
+                Next
+            Next
+            Rebuild()
+        End Sub
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
             m_init = True
         End Sub
@@ -582,6 +608,11 @@ Namespace Janus.Windows.Ribbon
             Text = "File"
         End Sub
         Public Property Key As String
+        Public ReadOnly Property Commands As CommandCollection
+            Get
+                Return m_ribbon.BackstageCommands
+            End Get
+        End Property
         Public Property Text As String
             Get
                 Return Page.Text

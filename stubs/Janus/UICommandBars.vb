@@ -159,10 +159,13 @@ Namespace Janus.Windows.UI.CommandBars
                 m_enabled = value : Update()
             End Set
         End Property
-        Public ReadOnly Property IsEnabled As Boolean
+        Public Property IsEnabled As Boolean
             Get
                 Return Enabled <> InheritableBoolean.False
             End Get
+            Set(value As Boolean)
+                Enabled = If(value, InheritableBoolean.True, InheritableBoolean.False)
+            End Set
         End Property
         Public Property Visible As InheritableBoolean
             Get

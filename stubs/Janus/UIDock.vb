@@ -88,6 +88,8 @@ Namespace Janus.Windows.UI.Dock
         End Sub
         Public Sub AddFloatingPanelInfo(id As Guid, groupId As Guid, visible As Boolean)
         End Sub
+        Public Sub AddFloatingPanelInfo(id As Guid, groupId As Guid, size As Integer, visible As Boolean)
+        End Sub
         ''' <summary>Docks each panel as the panel info says.</summary>
         Public Sub EndPanelInfo()
             For Each p As UIPanelBase In Panels
@@ -113,10 +115,51 @@ Namespace Janus.Windows.UI.Dock
                 Case Else : Return SystemColors.Control
             End Select
         End Function
+        Public Event MdiTabMouseUp As EventHandler(Of MdiTabMouseEventArgs)
+        Public Property TabbedMdi As Boolean
+        Private m_mdiTabs As TabControl
+        ''' <summary>Shows a tab for each MDI child of the form above its MDI area.</summary>
+        Private Sub ShowMdiTabs(f As Form)
+            m_mdiTabs = New TabControl With {.Dock = DockStyle.Top, .Height = 24}
+            f.Controls.Add(m_mdiTabs)
+            AddHandler f.MdiChildActivate, Sub() SyncMdiTabs(f)
+            AddHandler m_mdiTabs.SelectedIndexChanged, Sub()
+                                                           Dim c = TryCast(m_mdiTabs.SelectedTab?.Tag, Form)
+                                                           If c IsNot Nothing AndAlso c IsNot f.ActiveMdiChild Then c.Activate()
+                                                       End Sub
+            AddHandler m_mdiTabs.MouseUp, Sub(s, e)
+                                              For i = 0 To m_mdiTabs.TabCount - 1
+                                                  If m_mdiTabs.GetTabRect(i).Contains(e.Location) Then RaiseEvent MdiTabMouseUp(Me, New MdiTabMouseEventArgs(e, New MdiTab(CType(m_mdiTabs.TabPages(i).Tag, Form))))
+                                              Next
+                                          End Sub
+        End Sub
+        Private Sub SyncMdiTabs(f As Form)
+            For Each p In m_mdiTabs.TabPages.Cast(Of TabPage).Where(Function(t) Not f.MdiChildren.Contains(CType(t.Tag, Form))).ToList
+                m_mdiTabs.TabPages.Remove(p)
+            Next
+            For Each c In f.MdiChildren.Where(Function(m) Not m_mdiTabs.TabPages.Cast(Of TabPage).Any(Function(t) t.Tag Is m))
+                Dim p As New TabPage(c.Text) With {.Tag = c}
+                AddHandler c.TextChanged, Sub() p.Text = c.Text
+                AddHandler c.FormClosed, Sub() m_mdiTabs.TabPages.Remove(p)
+                m_mdiTabs.TabPages.Add(p)
+            Next
+            Dim a = m_mdiTabs.TabPages.Cast(Of TabPage).FirstOrDefault(Function(t) t.Tag Is f.ActiveMdiChild)
+            If a IsNot Nothing Then m_mdiTabs.SelectedTab = a
+        End Sub
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
         End Sub
         Public Sub EndInit() Implements ISupportInitialize.EndInit
+            Dim f = If(TryCast(ContainerControl, Form), Panels.Cast(Of UIPanelBase).Select(Function(p) p.FindForm).FirstOrDefault(Function(x) x IsNot Nothing))
+            If TabbedMdi AndAlso m_mdiTabs Is Nothing AndAlso f IsNot Nothing AndAlso f.IsMdiContainer Then ShowMdiTabs(f)
         End Sub
+    End Class
+
+    ''' <summary>Stand-in: the tab of an MDI child.</summary>
+    Public Class MdiTab
+        Public Sub New(form As Form)
+            Me.Form = form
+        End Sub
+        Public ReadOnly Property Form As Form
     End Class
 
     Public Class TabbedMdiSettings
@@ -318,6 +361,11 @@ Namespace Janus.Windows.UI.Dock
         Public Sub New(e As MouseEventArgs)
             MyBase.New(e.Button, e.Clicks, e.X, e.Y, e.Delta)
         End Sub
+        Public Sub New(e As MouseEventArgs, tab As MdiTab)
+            Me.New(e)
+            Me.Tab = tab
+        End Sub
+        Public ReadOnly Property Tab As MdiTab
     End Class
 
 End Namespace

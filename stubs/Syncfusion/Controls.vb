@@ -290,6 +290,78 @@ Namespace Syncfusion.Windows.Forms.Edit
         Public Sub FlushChanges()
             Modified = False
         End Sub
+        Private m_undo As New Stack(Of String), m_redo As New Stack(Of String)
+        Private m_last As String = "", m_restoring As Boolean
+        ''' <summary>Text set from code starts a new undo history.</summary>
+        Public Overrides Property Text As String
+            Get
+                Return MyBase.Text
+            End Get
+            Set(value As String)
+                Restore(value)
+                m_undo.Clear() : m_redo.Clear()
+            End Set
+        End Property
+        ''' <summary>Each edit keeps the text before it for Undo.</summary>
+        Protected Overrides Sub OnTextChanged(e As EventArgs)
+            If Not m_restoring AndAlso m_last <> MyBase.Text Then m_undo.Push(m_last) : m_redo.Clear()
+            m_last = MyBase.Text
+            MyBase.OnTextChanged(e)
+        End Sub
+        Private Sub Restore(t As String)
+            m_restoring = True
+            MyBase.Text = t
+            m_restoring = False
+            m_last = MyBase.Text
+        End Sub
+        Public Shadows ReadOnly Property CanUndo As Boolean
+            Get
+                Return m_undo.Count > 0
+            End Get
+        End Property
+        Public ReadOnly Property CanRedo As Boolean
+            Get
+                Return m_redo.Count > 0
+            End Get
+        End Property
+        Public Shadows Sub Undo()
+            If m_undo.Count = 0 Then Return
+            m_redo.Push(MyBase.Text)
+            Restore(m_undo.Pop())
+        End Sub
+        Public Sub Redo()
+            If m_redo.Count = 0 Then Return
+            m_undo.Push(MyBase.Text)
+            Restore(m_redo.Pop())
+        End Sub
+        ''' <summary>Line of the caret (from 1).</summary>
+        Public ReadOnly Property CurrentLine As Integer
+            Get
+                Return MyBase.Text.Substring(0, SelectionStart).Count(Function(c) c = vbLf) + 1
+            End Get
+        End Property
+        ''' <summary>Column of the caret (from 1).</summary>
+        Public ReadOnly Property CurrentColumn As Integer
+            Get
+                Dim p = SelectionStart
+                Return p - If(p = 0, 0, MyBase.Text.LastIndexOf(vbLf, p - 1) + 1) + 1
+            End Get
+        End Property
+        ''' <summary>Inserts the text at the line and column (from 1) and puts the caret after it.</summary>
+        Public Sub InsertText(line As Integer, column As Integer, text As String)
+            Dim i As Integer = 0
+            For n = 2 To line
+                i = MyBase.Text.IndexOf(vbLf, i) + 1
+            Next
+            [Select](Math.Min(i + column - 1, TextLength), 0)
+            SelectedText = text
+        End Sub
+        Public Sub MoveToBeginning()
+            [Select](0, 0)
+        End Sub
+        Public Sub MoveRight()
+            [Select](Math.Min(SelectionStart + 1, TextLength), 0)
+        End Sub
         Protected Overrides Function ProcessCmdKey(ByRef msg As Message, keyData As Keys) As Boolean
             If KeyBinder.Removed.Contains(keyData) Then Return False
             Return MyBase.ProcessCmdKey(msg, keyData)

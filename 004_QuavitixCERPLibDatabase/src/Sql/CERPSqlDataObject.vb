@@ -2621,6 +2621,7 @@ Namespace Sql
             IsDateLongTimeShort = 7
             IsDateLongTimeLong = 8
             ValueListLookup = 9
+            ValueList = ValueListLookup
             YesNo = 10
             YesNoUnknown = 11
         End Enum

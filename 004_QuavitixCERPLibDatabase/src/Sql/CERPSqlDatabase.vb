@@ -2382,7 +2382,7 @@ Public Class CERPSqlDatabase
 #End Region
 
 #Region "Object function (common)"
-    Public Function CreateExecCommand(cmd As String, params() As Object) As String
+    Public Function CreateExecCommand(cmd As String, ParamArray params() As Object) As String
         Const sqlquotechar As String = "'"
         Dim execparams As String = ""
         Dim o As Object

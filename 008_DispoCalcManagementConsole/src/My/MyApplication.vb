@@ -268,6 +268,17 @@ Namespace My
         Public Function GetFileStorageCacheManager() As FileStorageCacheManager Implements ICERPApplication.GetFileStorageCacheManager
             Return Nothing
         End Function
+        Public Function GetACPLObject(ByVal owner As Form, ByVal objecttype As String, ByRef obj As Object, ByVal scopename As String) As Boolean Implements ICERPApplication.GetACPLObject
+            Return False
+        End Function
+        Public Function GetACPLEnvironment(Optional ByVal showIDE As Boolean = False, Optional ByVal suppressStartPage As Boolean = False) As ACPL.Environment Implements ICERPApplication.GetACPLEnvironment
+            Dim env As New ACPL.Environment With {.SuppressStartPage = suppressStartPage}
+            If showIDE Then
+                env.IDE = New ACPL.WinIDE With {.Environment = env}
+                env.IDE.Show()
+            End If
+            Return env
+        End Function
 
 #End Region
 

@@ -90,5 +90,19 @@ Public Class CERPGridEX
         Return col
     End Function
 
+    ''' <summary>
+    ''' The column of the root table with the given key.
+    ''' </summary>
+    Public Function GetColumn(ByVal key As String) As GridEXColumn
+        Return Me.RootTable.Columns(key)
+    End Function
+
+    ''' <summary>
+    ''' Selects all rows of the grid.
+    ''' </summary>
+    Public Sub SelectAll()
+        Me.SelectedItems.AddRange(Me.GetRows())
+    End Sub
+
 End Class
 End Namespace

@@ -138,6 +138,20 @@ Partial Public Class CERPGridEXBase
         DateTime = 3
     End Enum
 
+    ''' <summary>
+    ''' Values for ColumnLockState: Unlocked names no lock column, so no row is locked.
+    ''' </summary>
+    Public Class colLockStates
+        Public Const Unlocked As String = ""
+    End Class
+
+    ''' <summary>
+    ''' Values for ColumnLockIndicator: Left shows the lock in no column of its own.
+    ''' </summary>
+    Public Class colLockIndicators
+        Public Const Left As String = ""
+    End Class
+
 #Region "Properties"
     Sub New()
         MyBase.SetStyle(ControlStyles.ResizeRedraw, True)

@@ -31,6 +31,11 @@ Namespace CERP.LibControls
             Blue = 5
             Orange = 6
             Custom = 99
+            ' The names the callers use; their designer colours are those of the preset.
+            HorizontalSingle = Gray
+            RoundTopRight = Gray
+            Style009 = Gray
+            RightToBottom = Yellow
         End Enum
 
         Protected m_gradientColorOne As Color = Color.White

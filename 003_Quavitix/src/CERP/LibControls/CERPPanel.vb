@@ -15,6 +15,8 @@ Partial Public Class CERPPanel
         None = 0
         Office = 1
         Custom = 2
+        ' The name the callers use: a line in EnhancedBorderColor.
+        Line = Custom
     End Enum
 
     Public Sub New()

@@ -246,11 +246,11 @@ Partial Class SocialThreadPost
         Me.PerformLayout()
 
     End Sub
-    Friend WithEvents picUser As System.Windows.Forms.PictureBox
+    Public WithEvents picUser As System.Windows.Forms.PictureBox
     Friend WithEvents lblUser As System.Windows.Forms.Label
     Friend WithEvents PanelControl As System.Windows.Forms.Panel
     Friend WithEvents lblMessageTime As System.Windows.Forms.Label
-    Friend WithEvents txtMessageText As System.Windows.Forms.RichTextBox
+    Public WithEvents txtMessageText As System.Windows.Forms.RichTextBox
     Friend WithEvents PanelLikes As System.Windows.Forms.Panel
     Friend WithEvents lblLikes As System.Windows.Forms.Label
     Friend WithEvents picLike As System.Windows.Forms.PictureBox
