@@ -2,9 +2,9 @@ Imports Quavitix.CERP.LibDatabase.Sql
 Imports Quavitix.CERP.LibSystem
 
 ''' <summary>
-''' Folder tree of one object's file storage. The folders are rows of global.filestorage_folders
-''' (read by global.sel_filestorage_folders, written by global.ins_filestorage_folder); the files
-''' of a folder lie on disk in FileStoragePath\objecttype\objectid\folderguid.
+''' Folder tree of one object's file storage: the folder rows of cerp_userconf.filestorage in the
+''' partition "object", as FileStorage_SQLInternal keeps them (root: parentid NULL). The files of a
+''' folder lie on disk in FileStoragePath\objecttype\objectid\folderguid.
 ''' </summary>
 Public Class FilestorageDataProvider
     Implements IDisposable
@@ -18,7 +18,7 @@ Public Class FilestorageDataProvider
     End Enum
 
     ''' <summary>
-    ''' One folder. The root folder has no parent GUID and the name "&lt;root&gt;".
+    ''' One folder. The root folder has no parent GUID.
     ''' </summary>
     Public Class FilestorageElement
         Public Property GUID As String = ""
@@ -66,12 +66,11 @@ Public Class FilestorageDataProvider
         Get
             If m_folders Is Nothing Then
                 m_folders = New List(Of FilestorageElement)
-                Using d As CERPSqlDataObject = Database.GetData("global.sel_filestorage_folders", New Object() {ObjectType, ObjectID})
-                    For Each r As DataRow In d.Dataset.Tables(0).Rows
-                        m_folders.Add(New FilestorageElement With {.GUID = r("folder_guid").ToString, .ParentGUID = Conv.ToString(r("folder_parent_guid"), ""), .Name = r("folder_name").ToString})
-                    Next
-                End Using
-                If FolderRoot Is Nothing Then CreateFolder("", "<root>")
+                For Each r As DataRow In Query("select f.guid, p.guid as parentguid, f.name from cerp_userconf.filestorage f left join cerp_userconf.filestorage p on p.id = f.parentid " &
+                                               "where f.partitionkey = 'object' and f.objecttype = @p0 and f.objectid = @p1 and f.type = 'folder'").Rows
+                    m_folders.Add(New FilestorageElement With {.GUID = r("guid").ToString, .ParentGUID = Conv.ToString(r("parentguid"), ""), .Name = r("name").ToString})
+                Next
+                If FolderRoot Is Nothing Then CreateFolder("", "Basisordner")
             End If
             Return m_folders
         End Get
@@ -168,7 +167,8 @@ Public Class FilestorageDataProvider
     ''' </summary>
     Public Function CreateFolder(parentGuid As String, name As String) As String
         Dim g As String = System.Guid.NewGuid.ToString
-        Database.ExecuteProcedure("global.ins_filestorage_folder", New Object() {g, If(parentGuid = "", DBNull.Value, CObj(parentGuid)), name, ObjectType, ObjectID})
+        Query("insert into cerp_userconf.filestorage (partitionkey, objecttype, objectid, guid, parentid, type, name, flag_system, datecreated) " &
+              "select 'object', @p0, @p1, @p2, (select id from cerp_userconf.filestorage where guid = @p3), 'folder', @p4, @p5, @p6", g, parentGuid, name, parentGuid = "", DateTime.Now)
         If m_folders IsNot Nothing Then m_folders.Add(New FilestorageElement With {.GUID = g, .ParentGUID = parentGuid, .Name = name})
         Return g
     End Function
@@ -203,6 +203,26 @@ Public Class FilestorageDataProvider
             c.ReloadData(IsNoTreeChange)
         Next
     End Sub
+
+    ''' <summary>
+    ''' Runs a statement with @p0, @p1 = object type and id and the given values as @p2, @p3 ...;
+    ''' returns its result (empty for statements without one).
+    ''' </summary>
+    Private Function Query(sql As String, ParamArray values() As Object) As DataTable
+        Dim dt As New DataTable("filestorage")
+        Using cn As New SqlClient.SqlConnection(Database.ConnectionString), cmd As New SqlClient.SqlCommand(sql, cn)
+            Dim all As New List(Of Object) From {ObjectType, ObjectID}
+            all.AddRange(values)
+            For i As Integer = 0 To all.Count - 1
+                cmd.Parameters.AddWithValue("@p" & i, all(i))
+            Next
+            cn.Open()
+            Using rd As SqlClient.SqlDataReader = cmd.ExecuteReader
+                dt.Load(rd)
+            End Using
+        End Using
+        Return dt
+    End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
         m_controls.Clear()

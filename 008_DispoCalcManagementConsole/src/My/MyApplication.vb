@@ -32,12 +32,20 @@ Namespace My
         ''' </summary>
         Protected Overrides Function OnStartup(eventArgs As ApplicationServices.StartupEventArgs) As Boolean
             CERPApplication.Instance = Me
+            CERPTracing.Initialize(Info.AssemblyName, CERPApplication.GetLocalApplicationFolder("Logs"), True)
             m_userinfo.UserSystemName = System.Environment.UserName
             m_userinfo.UsernameFull = System.Environment.UserName
             Using dlg As New WinDatabaseConnect
                 If dlg.ShowDialog() <> DialogResult.OK Then Return False
-                m_contentdatabase = New ApplicationDatabase With {.ServerName = dlg.Server, .DatabaseName = dlg.Database, .DatabaseIsIntegratedSecurity = True, .DatabaseType = dlg.DatabaseType}
+                m_contentdatabase = New ApplicationDatabase With {.ServerName = dlg.Server, .DatabaseName = dlg.Database, .DatabaseIsIntegratedSecurity = True, .DatabaseType = dlg.DatabaseType,
+                    .ExpectedVersion_Major = Conv.ToInteger(Resources.DatabaseVersionExpectedMajor, 0), .ExpectedVersion_Minor = Conv.ToInteger(Resources.DatabaseVersionExpectedMinor, 0),
+                    .ExpectedVersion_Revision = Conv.ToInteger(Resources.DatabaseVersionExpectedRevision, 0)}
             End Using
+            ' The database checks the server in the background, as in the connection dialog.
+            Do While m_contentdatabase.ServerStatus = CERPSqlDatabase.ServerState.CheckingServer
+                Threading.Thread.Sleep(100)
+                DoEvents()
+            Loop
             Return MyBase.OnStartup(eventArgs)
         End Function
 
