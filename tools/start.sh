@@ -8,7 +8,7 @@ export MONO_IOMAP=all
 # local user from this file; the SQL Server stand-in accepts the sign-in.
 export NTLM_USER_FILE=${NTLM_USER_FILE:-/tmp/dispocalc-ntlm-user}
 [ -f "$NTLM_USER_FILE" ] || echo "WORKGROUP:$(id -un):dispocalc" > "$NTLM_USER_FILE"
-dotnet build DispoCalc.sln -nologo -v:q -clp:NoSummary
+dotnet build DispoCalc.sln -nologo -v:q -clp:"NoSummary;ErrorsOnly"
 bash tools/start-db.sh >&2
 cd 008_DispoCalcManagementConsole/src/bin/Debug/net48
 if [ -n "$DISPLAY" ]; then exec mono DispoCalcManagementConsole.exe "$@"; fi

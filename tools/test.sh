@@ -8,9 +8,9 @@ export MONO_IOMAP=all
 # local user from this file; the SQL Server stand-in accepts the sign-in.
 export NTLM_USER_FILE=${NTLM_USER_FILE:-/tmp/dispocalc-ntlm-user}
 [ -f "$NTLM_USER_FILE" ] || echo "WORKGROUP:$(id -un):dispocalc" > "$NTLM_USER_FILE"
-dotnet build DispoCalc.sln -nologo -v:q -clp:NoSummary
+dotnet build DispoCalc.sln -nologo -v:q -clp:"NoSummary;ErrorsOnly"
 if [ -f tools/start-db.sh ]; then
   eval "$(bash tools/start-db.sh --env)"
 fi
 cd tests/bin/Debug/net48
-xvfb-run -a mono xunit.console.exe Tests.dll -noshadow -parallel none -xml ../../../results.xml
+timeout 1200 xvfb-run -a mono xunit.console.exe Tests.dll -noshadow -parallel none -xml ../../../results.xml

@@ -733,6 +733,7 @@ Public Class DataField
         System
         Workplace
         Accounting
+        None
     End Enum
 
 End Class

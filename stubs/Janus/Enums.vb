@@ -28,6 +28,7 @@ Namespace Janus.Windows.CalendarCombo
         [Free]
     End Enum
     Public Enum VisualStyle
+        [Office2003]
         [Office]
         [Office2007]
         [Office2010]
