@@ -4,6 +4,8 @@ Public Class ErrorHandlerMaster
         Soft = 1
         Hard = 2
         ThrowMsgBox = 3
+        'weitere Namen der Aufrufer
+        MessageBox = ThrowMsgBox
     End Enum
 
     Public Shared Sub ShowError(ex As Exception, Optional displaymode As ErrorDisplayModes = ErrorDisplayModes.Hard, Optional softerrormsg As String = "", Optional softerrortitle As String = "Fehler")
