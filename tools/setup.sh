@@ -1,0 +1,14 @@
+# Sourced by tools/test.sh and tools/start.sh: installs what a fresh Debian machine lacks (Mono, Xvfb,
+# PostgreSQL, the NTLM mechanism for Windows sign-in, fonts, libgdiplus) and sets Mono's environment.
+need=""
+for p in mono-complete xvfb xauth postgresql gss-ntlmssp fonts-dejavu-core libgdiplus; do
+  dpkg -s $p >/dev/null 2>&1 || need="$need $p"
+done
+if [ -n "$need" ]; then
+  apt-get update -qq && DEBIAN_FRONTEND=noninteractive apt-get install -y -qq $need >/dev/null
+fi
+export MONO_IOMAP=all
+# Windows sign-in (Integrated Security) under Mono: GSSAPI's NTLM mechanism (gss-ntlmssp) takes the
+# local user from this file; the SQL Server stand-in accepts the sign-in.
+export NTLM_USER_FILE=${NTLM_USER_FILE:-/tmp/dispocalc-ntlm-user}
+[ -f "$NTLM_USER_FILE" ] || echo "WORKGROUP:$(id -un):dispocalc" > "$NTLM_USER_FILE"
