@@ -339,26 +339,16 @@ Namespace Janus.Windows.GridEX
         Public Property SortOrder As SortOrder
     End Class
 
-    Public Class GridEXSortKeyCollection
-        Inherits System.Collections.ObjectModel.Collection(Of GridEXSortKey)
+    ''' <summary>Stand-in: a list of the table's sort keys or groups; each change sorts the table again.</summary>
+    Public Class GridEXSortingCollection(Of T)
+        Inherits System.Collections.ObjectModel.Collection(Of T)
         Friend Table As GridEXTable
-        Public Overloads Function Add(column As GridEXColumn, sortOrder As SortOrder) As GridEXSortKey
-            Dim k As New GridEXSortKey(column, sortOrder)
-            Add(k)
-            Return k
-        End Function
-        Public Overloads Function Add(columnKey As String) As GridEXSortKey
-            Return Add(Table.Columns(columnKey), SortOrder.Ascending)
-        End Function
-        Public Overloads Function Add(columnKey As String, sortOrder As SortOrder) As GridEXSortKey
-            Return Add(Table.Columns(columnKey), sortOrder)
-        End Function
-        Public Sub AddRange(keys As GridEXSortKey())
-            For Each k In keys
-                Add(k)
+        Public Sub AddRange(items As T())
+            For Each i In items
+                Add(i)
             Next
         End Sub
-        Protected Overrides Sub InsertItem(index As Integer, item As GridEXSortKey)
+        Protected Overrides Sub InsertItem(index As Integer, item As T)
             MyBase.InsertItem(index, item)
             Table?.ApplySort()
         End Sub
@@ -370,6 +360,21 @@ Namespace Janus.Windows.GridEX
             MyBase.ClearItems()
             Table?.ApplySort()
         End Sub
+    End Class
+
+    Public Class GridEXSortKeyCollection
+        Inherits GridEXSortingCollection(Of GridEXSortKey)
+        Public Overloads Function Add(column As GridEXColumn, sortOrder As SortOrder) As GridEXSortKey
+            Dim k As New GridEXSortKey(column, sortOrder)
+            Add(k)
+            Return k
+        End Function
+        Public Overloads Function Add(columnKey As String) As GridEXSortKey
+            Return Add(Table.Columns(columnKey), SortOrder.Ascending)
+        End Function
+        Public Overloads Function Add(columnKey As String, sortOrder As SortOrder) As GridEXSortKey
+            Return Add(Table.Columns(columnKey), sortOrder)
+        End Function
     End Class
 
     Public Class GridEXGroup
@@ -394,8 +399,7 @@ Namespace Janus.Windows.GridEX
 
     ''' <summary>Stand-in: groups are shown as the rows sorted by the group columns.</summary>
     Public Class GridEXGroupCollection
-        Inherits System.Collections.ObjectModel.Collection(Of GridEXGroup)
-        Friend Table As GridEXTable
+        Inherits GridEXSortingCollection(Of GridEXGroup)
         Public Overloads Function Add(column As GridEXColumn) As GridEXGroup
             Dim g As New GridEXGroup(column)
             Add(g)
@@ -409,23 +413,6 @@ Namespace Janus.Windows.GridEX
         Public Overloads Function Add(columnKey As String, sortOrder As SortOrder) As GridEXGroup
             Return Add(Table.Columns(columnKey), sortOrder)
         End Function
-        Public Sub AddRange(groups As GridEXGroup())
-            For Each g In groups
-                Add(g)
-            Next
-        End Sub
-        Protected Overrides Sub InsertItem(index As Integer, item As GridEXGroup)
-            MyBase.InsertItem(index, item)
-            Table?.ApplySort()
-        End Sub
-        Protected Overrides Sub RemoveItem(index As Integer)
-            MyBase.RemoveItem(index)
-            Table?.ApplySort()
-        End Sub
-        Protected Overrides Sub ClearItems()
-            MyBase.ClearItems()
-            Table?.ApplySort()
-        End Sub
     End Class
 
     Public Class GridEXColumnSet
