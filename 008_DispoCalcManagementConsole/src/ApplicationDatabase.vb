@@ -23,6 +23,10 @@ Public Class ApplicationDatabase
     Sub New()
         MyBase.New()
         m_proc_checkschemarights = "cerp_userconf.database_checkschemarights"
+        ' The database version this program works with.
+        ExpectedVersion_Major = Conv.ToInteger(My.Resources.DatabaseVersionExpectedMajor, 0)
+        ExpectedVersion_Minor = Conv.ToInteger(My.Resources.DatabaseVersionExpectedMinor, 0)
+        ExpectedVersion_Revision = Conv.ToInteger(My.Resources.DatabaseVersionExpectedRevision, 0)
     End Sub
 
     ''' <summary>

@@ -158,8 +158,7 @@ Partial Public Class TdsSession
         End If
         m = Regex.Match(t, "^set\s+@(\w+)\s*=\s*(.+)$", Ic)
         If m.Success Then
-            Dim p = pars.FirstOrDefault(Function(x) x.Name.TrimStart("@"c).ToLower() = m.Groups(1).Value.ToLower())
-            If p Is Nothing Then Throw New TdsException(137, "Must declare the scalar variable ""@" & m.Groups(1).Value & """.")
+            Dim p = DeclaredParam(pars, m.Groups(1).Value)
             If m_fmtOnly Then Return
             If Regex.IsMatch(m.Groups(2).Value.Trim(), "^(scope_identity\s*\(\s*\)|@@identity)$", Ic) Then
                 p.Value = m_identity
@@ -186,8 +185,7 @@ Partial Public Class TdsSession
         If m.Success Then EndTransaction(m.Groups(1).Value.ToLower() = "commit") : Return
         m = Regex.Match(t, "^backup\s+database\s+(\S+)\s+to\s+disk\s*=\s*(?:N?'((?:[^']|'')*)'|@(\w+))", Ic)
         If m.Success AndAlso m.Groups(3).Success Then
-            Dim p = pars.FirstOrDefault(Function(x) x.Name.TrimStart("@"c).ToLower() = m.Groups(3).Value.ToLower())
-            If p Is Nothing Then Throw New TdsException(137, "Must declare the scalar variable ""@" & m.Groups(3).Value & """.")
+            Dim p = DeclaredParam(pars, m.Groups(3).Value)
             Backup(Unbracket(m.Groups(1).Value), CStr(p.Value)) : Return
         End If
         If m.Success Then Backup(Unbracket(m.Groups(1).Value), m.Groups(2).Value.Replace("''", "'")) : Return
@@ -210,6 +208,13 @@ Partial Public Class TdsSession
         End If
         Query(sql, pars, 0, True)
     End Sub
+
+    ''' <summary>The parameter @name of the batch; an undeclared name is SQL Server's error 137.</summary>
+    Private Shared Function DeclaredParam(pars As List(Of TdsParam), name As String) As TdsParam
+        Dim p = pars.FirstOrDefault(Function(x) x.Name.TrimStart("@"c).ToLower() = name.ToLower())
+        If p Is Nothing Then Throw New TdsException(137, "Must declare the scalar variable ""@" & name & """.")
+        Return p
+    End Function
 
     ''' <summary>exec [schema].proc arg, @name = arg ... : calls the PostgreSQL function of that name.</summary>
     Private Sub Exec(text As String, pars As List(Of TdsParam))

@@ -37,9 +37,7 @@ Namespace My
             m_userinfo.UsernameFull = System.Environment.UserName
             Using dlg As New WinDatabaseConnect
                 If dlg.ShowDialog() <> DialogResult.OK Then Return False
-                m_contentdatabase = New ApplicationDatabase With {.ServerName = dlg.Server, .DatabaseName = dlg.Database, .DatabaseIsIntegratedSecurity = True, .DatabaseType = dlg.DatabaseType,
-                    .ExpectedVersion_Major = Conv.ToInteger(Resources.DatabaseVersionExpectedMajor, 0), .ExpectedVersion_Minor = Conv.ToInteger(Resources.DatabaseVersionExpectedMinor, 0),
-                    .ExpectedVersion_Revision = Conv.ToInteger(Resources.DatabaseVersionExpectedRevision, 0)}
+                m_contentdatabase = New ApplicationDatabase With {.ServerName = dlg.Server, .DatabaseName = dlg.Database, .DatabaseIsIntegratedSecurity = True, .DatabaseType = dlg.DatabaseType}
             End Using
             ' The database checks the server in the background, as in the connection dialog.
             Do While m_contentdatabase.ServerStatus = CERPSqlDatabase.ServerState.CheckingServer
