@@ -9,5 +9,6 @@ dotnet build DispoCalc.sln -nologo -v:q -clp:"NoSummary;ErrorsOnly"
 if [ -f tools/start-db.sh ]; then
   eval "$(bash tools/start-db.sh --env)"
 fi
+eval "$(bash tools/start-mail.sh --env)"
 cd tests/bin/Debug/net48
 timeout 1200 xvfb-run -a mono xunit.console.exe Tests.dll -noshadow -parallel none -xml ../../../results.xml

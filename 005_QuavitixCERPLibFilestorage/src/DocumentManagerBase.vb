@@ -158,6 +158,9 @@ Public Class DocumentManagerBase
         d.TargetFile = localTempFile
         d.FileStorageTargetPath = targetPath
 
+        ' Checked in before the handlers run, under the file name into the folder of targetPath.
+        If document_action_checkin Then fsdp.CheckinFile(localTempFile, filename, targetPath)
+
         ' Handlers get the temp file in TargetFile and the storage folder in
         ' FileStorageTargetPath.
         RaiseEvent DocumentCreated(d)
@@ -321,7 +324,7 @@ Public Class DocumentManagerBase
             Else
                 ' Without a dialog the document goes to the root folder, or to the routed target
                 ' when one was found. It gets a fixed file name, is not opened, and is checked in.
-                Dim targets As String = fsdp.GetPathStringForFolder(fsdp.FolderGuidRoot.ToString, False)
+                Dim targets As String = fsdp.GetPathStringForFolder(fsdp.FolderGuidRoot.ToString, True)
                 If targetElement IsNot Nothing Then
                     targets = fsdp.GetPathStringForFolder(targetElement.GUID, True)
                 End If

@@ -174,6 +174,15 @@ Public Class FilestorageDataProvider
     End Function
 
     ''' <summary>
+    ''' Checks a file in: its content becomes a file row named filename in the folder of targetPath (as
+    ''' GetElementByPath takes it).
+    ''' </summary>
+    Public Sub CheckinFile(sourceFile As String, filename As String, targetPath As String)
+        Query("insert into cerp_userconf.filestorage (partitionkey, objecttype, objectid, guid, parentid, type, name, data, datecreated) " &
+              "select 'object', @p0, @p1, @p2, (select id from cerp_userconf.filestorage where guid = @p3), 'file', @p4, @p5, @p6", System.Guid.NewGuid.ToString, GetElementByPath(targetPath).GUID, filename, IO.File.ReadAllBytes(sourceFile), DateTime.Now)
+    End Sub
+
+    ''' <summary>
     ''' The directory that holds the files of a folder.
     ''' </summary>
     Public Function GetFolderDirectory(guid As String) As String

@@ -1,0 +1,100 @@
+Imports Quavitix.CERP.LibApplication
+Imports Quavitix.CERP.LibDatabase.Sql
+Imports Quavitix.CERP.LibSystem
+Imports Xunit
+
+''' <summary>
+''' The mail jobs of part 001 against the local mail server of tools/start-mail.sh (Dovecot for IMAP, aiosmtpd
+''' for SMTP), through the MailBee stand-in (MimeKit/MailKit): the MailConnector sends a message built by
+''' MailHelper over SMTP, and a mail account fetches a message over IMAP. The server's settings come from the
+''' environment variables MAIL_HOST, MAIL_SMTP_PORT, MAIL_IMAP_PORT, MAIL_PASSWORD and MAIL_DIR.
+''' </summary>
+Public Class MailTests
+
+    Public Sub New()
+        If Not CERPTracing.IsInitialized Then CERPTracing.Initialize("mailtests", TempDirs.CreateLocalTempDir())
+        Assert.False(String.IsNullOrEmpty(Env("MAIL_HOST")), "MAIL_HOST is not set (eval ""$(bash tools/start-mail.sh --env)"")")
+    End Sub
+
+    Private Shared Function Env(name As String) As String
+        Return Environment.GetEnvironmentVariable(name)
+    End Function
+
+    ''' <summary>The running application as the library sees it, with only the content database.</summary>
+    Private Class TestApplication
+        Inherits Runtime.Remoting.Proxies.RealProxy
+        Private ReadOnly m_db As CERPSqlDatabase
+        Public Sub New(db As CERPSqlDatabase)
+            MyBase.New(GetType(ICERPApplication))
+            m_db = db
+        End Sub
+        Public Overrides Function Invoke(msg As Runtime.Remoting.Messaging.IMessage) As Runtime.Remoting.Messaging.IMessage
+            Dim c = CType(msg, Runtime.Remoting.Messaging.IMethodCallMessage)
+            Return New Runtime.Remoting.Messaging.ReturnMessage(If(c.MethodName = "get_ContentDatabase", m_db, Nothing), Nothing, 0, c.LogicalCallContext, c)
+        End Function
+    End Class
+
+    <Fact>
+    Public Sub MailConnector_SendsHtmlMessageWithInlineImageOverSmtp()
+        Dim rcpt As String = "s" & Guid.NewGuid.ToString("N")
+        Dim dir As String = TempDirs.CreateLocalTempDir()
+        IO.File.WriteAllBytes(IO.Path.Combine(dir, "logo.png"), Convert.FromBase64String("iVBORw0KGgoAAAANSUhEUgAAAAEAAAABCAYAAAAfFcSJAAAADUlEQVR42mNk+M9QDwADhgGAWjR9awAAAABJRU5ErkJggg=="))
+        Dim msg As MailBee.Mime.MailMessage = MailHelper.GetMailBeeMessageFromHTML("<html><body><p>Hallo</p><img src=""logo.png""></body></html>", dir)
+        msg.From = New MailBee.Mime.EmailAddress("DispoCalc <dispocalc@localhost>")
+        msg.To.AddFromString(rcpt & "@localhost")
+        msg.Subject = "Versand " & rcpt
+        Dim prev As ICERPApplication = CERPApplication.Instance
+        Dim done As New Threading.ManualResetEventSlim
+        Dim err As Exception = Nothing
+        ' the mail connector's settings, as the program has them from its content database
+        Using db As New CERPSqlDatabase
+            For Each k In {"smsserver", "smsserver_port", "useglobalcredentials", "usedefaultcredentials", "global_username", "global_password", "enablessl"}
+                db.PreloadedSettings("system.mailconnector." & k) = ""
+            Next
+            db.PreloadedSettings("system.mailconnector.server") = Env("MAIL_HOST")
+            db.PreloadedSettings("system.mailconnector.server_port") = Env("MAIL_SMTP_PORT")
+            CERPApplication.Instance = CType(New TestApplication(db).GetTransparentProxy(), ICERPApplication)
+            Try
+                Call New ApplicationMailMessage(ApplicationMailMessage.BaseMailTypes.MailBeeMailMessage, msg).Send(MailConnector.Modes.Background_Silent,
+                    Sub(m, ex)
+                        If ex IsNot Nothing Then err = ex
+                        If m Is Nothing Then done.Set()
+                    End Sub)
+                Assert.True(done.Wait(60000), "the mail connector did not finish")
+            Finally
+                CERPApplication.Instance = prev
+            End Try
+        End Using
+        Assert.Null(err)
+        ' the server put it into the recipient's mailbox
+        Dim mime As String = IO.File.ReadAllText(IO.Directory.GetFiles(IO.Path.Combine(Env("MAIL_DIR"), "mail", rcpt, "Maildir", "new")).Single)
+        Assert.Contains("Subject: Versand " & rcpt, mime)
+        Assert.Contains("Hallo", mime)
+        Assert.Contains("cid:", mime)
+        Assert.Contains("Content-Disposition: inline; filename=logo.png", mime)
+    End Sub
+
+    <Fact>
+    Public Async Function MailClientAccount_FetchesMessageOverImap() As Task
+        Dim user As String = "f" & Guid.NewGuid.ToString("N")
+        Using smtp As New Net.Mail.SmtpClient(Env("MAIL_HOST"), CInt(Env("MAIL_SMTP_PORT")))
+            smtp.Send("sender@localhost", user & "@localhost", "Abruf " & user, "Inhalt " & user)
+        End Using
+        ' the account row as the mail client reads it from the database
+        Dim t As New DataTable
+        For Each c In {"accountguid", "accountname", "authmode", "servername", "serverport", "username", "password", "is_default"}
+            t.Columns.Add(c)
+        Next
+        Dim row As DataRow = t.Rows.Add(user, user, "Standard", Env("MAIL_HOST"), Env("MAIL_IMAP_PORT"), user, Env("MAIL_PASSWORD"), 0)
+        Using acc As New MailClientAccount(Nothing, row)
+            ' the new mailbox's first message has UID 1
+            Dim fetch As Task(Of MailBee.Mime.MailMessage) = acc.SelectMessageAsync(1)
+            Assert.Same(fetch, Await Task.WhenAny(fetch, Task.Delay(60000)))
+            Dim msg As MailBee.Mime.MailMessage = Await fetch
+            Assert.Equal("Abruf " & user, msg.Subject)
+            Assert.Equal("sender@localhost", msg.From.Email)
+            Assert.Contains("Inhalt " & user, msg.BodyPlainText)
+        End Using
+    End Function
+
+End Class
