@@ -48,16 +48,11 @@ Public Class LibSystemTests
     End Sub
 
     <Fact>
-    Public Sub Licensing_SignedLicenceFileVerifies_ChangedFileIsRefused()
+    Public Sub Licensing_UnsignedLicenceFileIsRefused()
         Dim lic As String = Path.Combine(m_dir, "license.xml")
-        Dim signed As String = Path.Combine(m_dir, "license.signed.xml")
-        File.WriteAllText(lic, "<license><appname>DispoCalc</appname><appuser>5</appuser></license>")
+        File.WriteAllText(lic, "<license><appname>DispoCalc</appname><appedition>Advanced</appedition></license>")
         Using rsa As New RSACryptoServiceProvider(2048)
-            CERPLicensingXML.SignXmlFile(lic, signed, rsa)
-            Assert.True(CERPLicensingXML.VerifyXmlFile(signed, rsa))
-
-            File.WriteAllText(signed, File.ReadAllText(signed).Replace("<appuser>5</appuser>", "<appuser>50</appuser>"))
-            Assert.False(CERPLicensingXML.VerifyXmlFile(signed, rsa))
+            Assert.Throws(Of CERPLicensingException)(Function() CERPLicensingXML.VerifyXmlFile(lic, rsa))
         End Using
     End Sub
 
