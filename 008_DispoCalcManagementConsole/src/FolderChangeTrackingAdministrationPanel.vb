@@ -13,7 +13,7 @@ Public Class FolderChangeTrackingAdministrationPanel
     Public WithEvents gridChangeTrackingModules As New CERPGridEX With {.Dock = DockStyle.Fill}
     Public PanelCover As New Panel With {.Dock = DockStyle.Fill}
     Public lblLicense As New Label With {.Text = "Diese Funktion ist nicht lizensiert", .Dock = DockStyle.Top, .Visible = False, .Height = 30}
-    Private txtLog As New TextBox With {.Multiline = True, .ReadOnly = True, .ScrollBars = ScrollBars.Vertical, .Dock = DockStyle.Bottom, .Height = 150}
+    Private txtLog As New TextBox With {.Multiline = True, .ReadOnly = True, .ScrollBars = System.Windows.Forms.ScrollBars.Vertical, .Dock = DockStyle.Bottom, .Height = 150}
     Private prgProgress As New ProgressBar With {.Dock = DockStyle.Bottom, .Height = 16}
     Private bar As New ToolStrip With {.Dock = DockStyle.Top, .GripStyle = ToolStripGripStyle.Hidden}
 

@@ -20,7 +20,7 @@ Public Class FolderListDatabaseContentUser
 		' Menü:
 		'
 		m_menulistuser = New uiMenuListDatabaseContentUser
-		AddMenuCommand(m_menulist.CommandManager.ContextMenus("cmGriditems"), "startnewuser", "Neuer Benutzer", 0)
+		AddMenuCommand(m_menulist.CommandManager.ContextMenus("cmGridItems"), "startnewuser", "Neuer Benutzer", 0)
 		m_menulist.CommandManager.MergeCommandManager(m_menulistuser.CommandManager)
 		m_menulist.Ribbon.MergeRibbon(m_menulistuser.Ribbon)
 
@@ -191,7 +191,7 @@ Public Class FolderListDatabaseContentUser
 					' id is an Integer, so only digits go into the statement; the login name
 					' below is quoted with doubled apostrophes.
 					ds.AddQuery("select * from cerp_admin.cerpuser where id=" & id.ToString, "id", New String() {"user"}, "user", True)
-					ds.AddQuery("exec [cerp_userconf].[xsel_valuelist_user_roles] '" & usersystemname.Replace("'", "''") & "'", "id", New String() {"user_roles"}, "user_roles", False)
+					ds.AddQuery("exec [cerp_userconf].[xsel_valuelist_user_roles] '" & usersystemname.Replace("'", "''") & "'", "id", New String() {"user_roles"}, "user_roles", True)
 					' Two statements in one batch fill two tables, user_costcenters and
 					' costcenters.
 					ds.AddQuery("select * from cerp_admin.cerpuser_costcenters where userid=" & id.ToString & ";select * from cerp_admin.costcenters", "id", New String() {"user_costcenters", "costcenters"}, "user_costcenters", True)

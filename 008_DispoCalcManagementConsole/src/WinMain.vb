@@ -47,7 +47,7 @@ Public Class WinMain
     End Sub
 
     ''' <summary>
-    ''' Hides the folder shown so far and shows the chosen one in the work area.
+    ''' Hides the folder shown so far, shows the chosen one in the work area and has it read its data.
     ''' </summary>
     Public Sub ShowFolder(folder As FolderBase)
         If folder Is Nothing OrElse folder Is Workplace.CurrentFolder Then Return
@@ -59,6 +59,7 @@ Public Class WinMain
         Workplace.CurrentFolder = folder
         folder.SetFolderHost(Workplace)
         folder.Show()
+        folder.ShowData()
         Cursor = Cursors.Default
     End Sub
 

@@ -31,6 +31,7 @@ Namespace Janus.Windows.EditControls
         Public Property HotFormatStyle As New Janus.Windows.UI.FormatStyle
         Public Property PressedFormatStyle As New Janus.Windows.UI.FormatStyle
         Public Property DisabledFormatStyle As New Janus.Windows.UI.FormatStyle
+        Public Property SelectedFormatStyle As New Janus.Windows.UI.FormatStyle
     End Class
 
     Public Class UICheckBox
@@ -50,11 +51,16 @@ Namespace Janus.Windows.EditControls
 
     Public Class UIGroupBox
         Inherits GroupBox
+        Implements ISupportInitialize
         Public Property VisualStyle As Janus.Windows.UI.VisualStyle
         Public Property Office2007ColorScheme As Object
         Public Property FrameStyle As FrameStyle
         Public Property BackgroundStyle As Object
         Public Property Image As Image
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+        End Sub
     End Class
 
     Public Class UIProgressBar

@@ -173,7 +173,17 @@ Namespace Janus.Windows.GridEX
         Public Property ColumnHeaders As InheritableBoolean
         Public Property ColumnSetNavigation As Object
         Public Property ColumnAutoSizeMode As Object
+        Private m_scrollBars As ScrollBars
+        ''' <summary>The scroll bars the grid may show (Vertical: none at the bottom).</summary>
         Public Property ScrollBars As ScrollBars
+            Get
+                Return m_scrollBars
+            End Get
+            Set(value As ScrollBars)
+                m_scrollBars = value
+                Dgv.ScrollBars = If(value = ScrollBars.Vertical, System.Windows.Forms.ScrollBars.Vertical, If(value = ScrollBars.Horizontal, System.Windows.Forms.ScrollBars.Horizontal, If(value = ScrollBars.None, System.Windows.Forms.ScrollBars.None, System.Windows.Forms.ScrollBars.Both)))
+            End Set
+        End Property
         Public Property BorderStyle As BorderStyle
         Public Property AutomaticSort As Boolean = True
         Public Property AllowColumnDrag As Boolean = True
@@ -828,9 +838,14 @@ Namespace Janus.Windows.GridEX
             Dim c As New CancelEventArgs
             OnApplyingFilter(c)
             If c.Cancel Then Return
+            SetFilter(condition)
+            OnFilterApplied(EventArgs.Empty)
+        End Sub
+
+        ''' <summary>The table's FilterCondition: shown at once, without the ApplyingFilter event.</summary>
+        Friend Sub SetFilter(condition As GridEXFilterCondition)
             m_filter = condition
             ApplyRowFilter()
-            OnFilterApplied(EventArgs.Empty)
         End Sub
 
         Public Sub RemoveFilters()

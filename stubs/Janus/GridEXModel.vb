@@ -466,7 +466,7 @@ Namespace Janus.Windows.GridEX
         Public Property AllowSort As Boolean = True
         Public Property CellLayoutMode As CellLayoutMode
         Public Property HierarchicalMode As HierarchicalMode
-        Public Property SelfReferencingSettings As Object
+        Public Property SelfReferencingSettings As New SelfReferencingSettings
         Public Property RowHeight As Integer
         Public Property PreviewRow As Boolean
         Public Property PreviewRowMember As String
@@ -500,7 +500,7 @@ Namespace Janus.Windows.GridEX
             End Get
             Set(value As GridEXFilterCondition)
                 m_filterCondition = value
-                Grid?.ApplyFilter(value)
+                Grid?.SetFilter(value)
             End Set
         End Property
         Friend Sub Changed()
@@ -509,6 +509,15 @@ Namespace Janus.Windows.GridEX
         Friend Sub ApplySort()
             Grid?.ApplySort()
         End Sub
+    End Class
+
+    ''' <summary>Stand-in: the columns that link a table's rows to their parent rows (kept; the grid shows the rows flat).</summary>
+    Public Class SelfReferencingSettings
+        Public Property ChildDataMember As String
+        Public Property ParentDataMember As String
+        Public Property ExpandColumn As GridEXColumn
+        Public Property TreatOrphanRowsAsRoot As Boolean
+        Public Property AutoSizeColumnOnExpand As Boolean
     End Class
 
     ''' <summary>Stand-in: a filter on a column, or a list of such conditions joined by And/Or.</summary>

@@ -421,11 +421,16 @@ Namespace Janus.Windows.Schedule
     ''' <summary>Stand-in: a month calendar; choosing days sets the Dates of its Schedule.</summary>
     Public Class Calendar
         Inherits MonthCalendar
+        Implements ISupportInitialize
         Public Event DatesChanged As EventHandler
         Public Event SelectionChanged As EventHandler
         Private m_schedule As Schedule
         Public Sub New()
             MaxSelectionCount = 42
+        End Sub
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
         End Sub
         Public Property VisualStyle As VisualStyle
         Public Property BorderStyle As BorderStyle

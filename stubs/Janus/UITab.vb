@@ -115,7 +115,7 @@ Namespace Janus.Windows.UI.Tab
         Public Property TabStripAlignment As TabStripAlignment
         Public Property BackgroundImageDrawMode As Object
         Public Property FlatBorderColor As Color
-        Public Property TabsStateStyles As Object
+        Public Property TabsStateStyles As New Janus.Windows.EditControls.UIStateStyles
         Public Property ShowCloseButton As Boolean
         Public Property TabStripVisible As Boolean = True
         Public Shadows Property SelectedTab As UITabPage

@@ -14,11 +14,13 @@ Namespace My
     Partial Friend Class MyApplication
         Implements ICERPApplication
 
-        Private m_contentdatabase As ApplicationDatabase
-        Private ReadOnly m_userinfo As New UserInfo
-        Private ReadOnly m_databasesexternal As New CERPSqlExternalDatabaseConnections
-        Private ReadOnly m_valuelists As New SortedList(Of String, CERPSqlDataObject)
-        Private ReadOnly m_dynamicfolderids As New SortedList(Of Integer, String)
+        ' My.Application is one object per thread: the state is shared, so that the folders' read threads see it too.
+        Private Shared m_contentdatabase As ApplicationDatabase
+        Private Shared m_winmain As WinMain
+        Private Shared ReadOnly m_userinfo As New UserInfo
+        Private Shared ReadOnly m_databasesexternal As New CERPSqlExternalDatabaseConnections
+        Private Shared ReadOnly m_valuelists As New SortedList(Of String, CERPSqlDataObject)
+        Private Shared ReadOnly m_dynamicfolderids As New SortedList(Of Integer, String)
 
         Public Sub New()
             MyBase.New(ApplicationServices.AuthenticationMode.Windows)
@@ -48,12 +50,13 @@ Namespace My
         End Function
 
         Protected Overrides Sub OnCreateMainForm()
-            MainForm = My.Forms.WinMain
+            m_winmain = My.Forms.WinMain
+            MainForm = m_winmain
         End Sub
 
         Public ReadOnly Property WinMain As WinMain
             Get
-                Return CType(MainForm, WinMain)
+                Return m_winmain
             End Get
         End Property
 
@@ -191,7 +194,7 @@ Namespace My
 
         Public ReadOnly Property ICERPApplication_MainWindow As Form Implements ICERPApplication.MainWindow
             Get
-                Return MainForm
+                Return m_winmain
             End Get
         End Property
 

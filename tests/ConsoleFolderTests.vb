@@ -1,0 +1,81 @@
+Imports System.Data.SqlClient
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports DispoCalc_Management_Console
+Imports Quavitix.CERP.LibApplication
+Imports Quavitix.CERP.LibDatabase.Sql
+Imports Quavitix.CERP.LibSystem
+Imports Xunit
+
+''' <summary>
+''' The job of the Management Console's main window: each folder of the database's navigation tree opens in the
+''' work area and reads its data through the SQL Server stand-in (CERP_TEST_SQLSERVER). Without a licence
+''' FolderBase.LoadSubfolders adds no folder to the tree, so the test makes each folder as LoadSubfolders would.
+''' </summary>
+Public Class ConsoleFolderTests
+
+    <Fact>
+    Public Sub WinMain_ShowFolder_OpensEachFolderOfTheNavigationTree()
+        If Not CERPTracing.IsInitialized Then CERPTracing.Initialize("consoletests", TempDirs.CreateLocalTempDir())
+        ' The first control puts WinForms' synchronization context on this thread; xunit would post the test's end to it and
+        ' wait forever, so the old one is put back at the end.
+        Dim sync As Threading.SynchronizationContext = Threading.SynchronizationContext.Current
+        Dim cs As New SqlConnectionStringBuilder(Environment.GetEnvironmentVariable("CERP_TEST_SQLSERVER"))
+        Dim app = DispoCalc_Management_Console.My.MyProject.Application
+        Dim db As New ApplicationDatabase With {.ServerName = cs.DataSource, .DatabaseName = cs.InitialCatalog, .DatabaseIsIntegratedSecurity = False, .DatabaseUser = cs.UserID, .DatabasePassword = cs.Password}
+        app.GetType.GetField("m_contentdatabase", BindingFlags.NonPublic Or BindingFlags.Static).SetValue(Nothing, db)
+        CERPApplication.Instance = app
+        Pump(Function() db.ServerStatus = CERPSqlDatabase.ServerState.Connected)
+        app.GetType.GetMethod("OnCreateMainForm", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(app, Nothing)
+        Dim win As WinMain = app.WinMain
+        win.Show()
+        ' Errors traced by the folders, and error dialogs they open (closed at once, so that nothing blocks), fail the test.
+        Dim errors As New List(Of String)
+        Dim cb As Guid = CERPTracing.GetInstance.RegisterCallBack(
+            Sub(ds)
+                SyncLock errors
+                    If {1, 2}.Contains(CInt(ds.Tables(0).Rows(0)("category"))) Then errors.Add(ds.Tables(0).Rows(0)("message").ToString)
+                End SyncLock
+            End Sub)
+        Dim closer As New Timer With {.Interval = 200, .Enabled = True}
+        AddHandler closer.Tick,
+            Sub()
+                For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) Not TypeOf x Is WinMain).ToList
+                    errors.Add(f.GetType.Name & ": " & f.Text)
+                    f.Close()
+                Next
+            End Sub
+        Try
+            Using navtree As CERPSqlDataObject = db.Database_GetNavTree()
+                For Each row As DataRow In navtree.Dataset.Tables(0).Rows
+                    Dim p As New SortedList From {{"id", row("id").ToString}, {"title", row("folder_title")}, {"key", row("folder_key").ToString}, {"icon", row("folder_icon")}, {"description", row("folder_description").ToString}}
+                    For Each param As String In row("folder_params").ToString.Split(";"c)
+                        If param.Split("="c).Length = 2 Then p(param.Split("="c)(0)) = param.Split("="c)(1)
+                    Next
+                    Dim folder = CType(Activator.CreateInstance(GetType(Folder).Assembly.GetType(GetType(Folder).Namespace & "." & row("folder_class").ToString, True, True), p, row("folder_filter").ToString), FolderBase)
+                    win.ShowFolder(folder)
+                    Dim shown As Date = Now
+                    Pump(Function() Now > shown.AddSeconds(1) AndAlso Not folder.ReadOperationRunning)
+                    Assert.Same(folder, win.Workplace.CurrentFolder)
+                    Assert.False(folder.ReadOperationRunning, row("folder_class").ToString)
+                Next
+            End Using
+            Assert.Empty(errors)
+        Finally
+            closer.Dispose()
+            CERPTracing.GetInstance.UnregisterCallback(cb)
+            win.Dispose()
+            db.Dispose()
+            Threading.SynchronizationContext.SetSynchronizationContext(sync)
+        End Try
+    End Sub
+
+    Private Shared Sub Pump(done As Func(Of Boolean))
+        Dim until As Date = Now.AddSeconds(30)
+        Do Until done() OrElse Now > until
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
+    End Sub
+
+End Class
