@@ -58,7 +58,7 @@ service imap-login {
 $ROOTLESS
 EOF
   log "starting Dovecot (IMAP) on port $IMAP_PORT"
-  /usr/sbin/dovecot -c "$MAIL_DIR/dovecot.conf"
+  /usr/sbin/dovecot -c "$MAIL_DIR/dovecot.conf" </dev/null >>"$MAIL_DIR/dovecot.log" 2>&1
 fi
 
 if ! up "$SMTP_PORT"; then
