@@ -433,6 +433,22 @@ end $$;
 create function global.sel_document_template(template_guid varchar) returns setof global.documents_templates language sql stable as
 $$ select * from global.documents_templates t where t.template_guid = $1 $$;
 
+-- stores a template's row, new or changed (005 TemplateOperations.StoreData; the first argument is passed empty)
+create function global.upd_document_template(id varchar, template_guid varchar, template_name varchar, template_type varchar,
+  template_description text, template_category varchar, template_objecttypes varchar, template_basetype varchar,
+  template_attr1 varchar, template_attr2 varchar, template_attr3 varchar, template_attr4 varchar, template_options varchar,
+  template_istemp int, template_target_path varchar) returns void language sql as $$
+  insert into global.documents_templates (template_guid, template_name, template_type, template_description, template_category,
+    template_objecttypes, template_basetype, template_attr1, template_attr2, template_attr3, template_attr4, template_options,
+    template_istemp, template_target_path)
+  values ($2, $3, $4, $5, $6, $7, $8, $9, $10, $11, $12, $13, $14 <> 0, $15)
+  on conflict (template_guid) do update set template_name = excluded.template_name, template_type = excluded.template_type,
+    template_description = excluded.template_description, template_category = excluded.template_category,
+    template_objecttypes = excluded.template_objecttypes, template_basetype = excluded.template_basetype,
+    template_attr1 = excluded.template_attr1, template_attr2 = excluded.template_attr2, template_attr3 = excluded.template_attr3,
+    template_attr4 = excluded.template_attr4, template_options = excluded.template_options,
+    template_istemp = excluded.template_istemp, template_target_path = excluded.template_target_path $$;
+
 -- ---------------------------------------------------------------- data
 
 insert into cerp_admin.dbversion values (5, 3, 873);
