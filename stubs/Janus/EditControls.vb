@@ -254,6 +254,11 @@ Namespace Janus.Windows.EditControls
             MyBase.OnSelectedIndexChanged(e)
             RaiseEvent SelectedItemChanged(Me, e)
         End Sub
+        ''' <summary>Mono's ComboBox loses the selection on Return while its text still names the item: it is taken back.</summary>
+        Protected Overrides Sub OnKeyUp(e As KeyEventArgs)
+            If e.KeyCode = Keys.Return AndAlso SelectedIndex < 0 AndAlso Text <> "" Then SelectedIndex = FindStringExact(Text)
+            MyBase.OnKeyUp(e)
+        End Sub
         Public Property ComboStyle As ComboStyle
             Get
                 Return If(DropDownStyle = ComboBoxStyle.DropDownList, ComboStyle.DropDownList, ComboStyle.Combo)
