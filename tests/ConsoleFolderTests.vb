@@ -1,4 +1,3 @@
-Imports System.Data.SqlClient
 Imports System.Reflection
 Imports System.Windows.Forms
 Imports DispoCalc_Management_Console
@@ -20,12 +19,10 @@ Public Class ConsoleFolderTests
         ' The first control puts WinForms' synchronization context on this thread; xunit would post the test's end to it and
         ' wait forever, so the old one is put back at the end.
         Dim sync As Threading.SynchronizationContext = Threading.SynchronizationContext.Current
-        Dim cs As New SqlConnectionStringBuilder(Environment.GetEnvironmentVariable("CERP_TEST_SQLSERVER"))
         Dim app = DispoCalc_Management_Console.My.MyProject.Application
-        Dim db As New ApplicationDatabase With {.ServerName = cs.DataSource, .DatabaseName = cs.InitialCatalog, .DatabaseIsIntegratedSecurity = False, .DatabaseUser = cs.UserID, .DatabasePassword = cs.Password}
+        Dim db As ApplicationDatabase = Connect()
         app.GetType.GetField("m_contentdatabase", BindingFlags.NonPublic Or BindingFlags.Static).SetValue(Nothing, db)
         CERPApplication.Instance = app
-        Pump(Function() db.ServerStatus = CERPSqlDatabase.ServerState.Connected)
         app.GetType.GetMethod("OnCreateMainForm", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(app, Nothing)
         Dim win As WinMain = app.WinMain
         win.Show()
@@ -48,11 +45,7 @@ Public Class ConsoleFolderTests
         Try
             Using navtree As CERPSqlDataObject = db.Database_GetNavTree()
                 For Each row As DataRow In navtree.Dataset.Tables(0).Rows
-                    Dim p As New SortedList From {{"id", row("id").ToString}, {"title", row("folder_title")}, {"key", row("folder_key").ToString}, {"icon", row("folder_icon")}, {"description", row("folder_description").ToString}}
-                    For Each param As String In row("folder_params").ToString.Split(";"c)
-                        If param.Split("="c).Length = 2 Then p(param.Split("="c)(0)) = param.Split("="c)(1)
-                    Next
-                    Dim folder = CType(Activator.CreateInstance(GetType(Folder).Assembly.GetType(GetType(Folder).Namespace & "." & row("folder_class").ToString, True, True), p, row("folder_filter").ToString), FolderBase)
+                    Dim folder As FolderBase = MakeFolder(row)
                     win.ShowFolder(folder)
                     Dim shown As Date = Now
                     Pump(Function() Now > shown.AddSeconds(1) AndAlso Not folder.ReadOperationRunning)
@@ -68,14 +61,6 @@ Public Class ConsoleFolderTests
             db.Dispose()
             Threading.SynchronizationContext.SetSynchronizationContext(sync)
         End Try
-    End Sub
-
-    Private Shared Sub Pump(done As Func(Of Boolean))
-        Dim until As Date = Now.AddSeconds(30)
-        Do Until done() OrElse Now > until
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        Loop
     End Sub
 
 End Class

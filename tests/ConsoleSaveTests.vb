@@ -43,18 +43,6 @@ Public Class ConsoleSaveTests
         app.ContentDatabase.Dispose()
     End Sub
 
-    ' Connects as the program does (the server check runs in the background).
-    Private Shared Function Connect() As ApplicationDatabase
-        Dim csb As New SqlConnectionStringBuilder(Environment.GetEnvironmentVariable("CERP_TEST_SQLSERVER"))
-        Dim db As New ApplicationDatabase With {.DatabaseIsIntegratedSecurity = False, .DatabaseUser = csb.UserID, .DatabasePassword = csb.Password, .ServerName = csb.DataSource, .DatabaseName = csb.InitialCatalog}
-        Dim t As Date = Date.Now
-        Do While db.ServerStatus <> CERPSqlDatabase.ServerState.Connected AndAlso (Date.Now - t).TotalSeconds < 15
-            Threading.Thread.Sleep(100)
-        Loop
-        Assert.Equal(CERPSqlDatabase.ServerState.Connected, db.ServerStatus)
-        Return db
-    End Function
-
     ' The "restart": a value read (or a test's own state set) through a new connection.
     Private Shared Function ReadBack(sql As String, id As Object) As Object
         SqlConnection.ClearAllPools()
@@ -76,12 +64,7 @@ Public Class ConsoleSaveTests
     Private Shared Function ShowFolder(id As Integer) As FolderBase
         Dim folder As FolderBase
         Using navtree As CERPSqlDataObject = DispoCalc_Management_Console.My.MyProject.Application.ContentDatabase.Database_GetNavTree()
-            Dim row As DataRow = navtree.Dataset.Tables(0).Select("id=" & id.ToString)(0)
-            Dim p As New SortedList From {{"id", id.ToString}, {"title", row("folder_title")}, {"key", row("folder_key").ToString}, {"icon", row("folder_icon")}}
-            For Each kv In row("folder_params").ToString.Split(";"c).Select(Function(x) x.Split("="c)).Where(Function(x) x.Length = 2)
-                p(kv(0)) = kv(1)
-            Next
-            folder = CType(Activator.CreateInstance(GetType(Folder).Assembly.GetType(GetType(Folder).Namespace & "." & row("folder_class").ToString, True, True), p, row("folder_filter").ToString), FolderBase)
+            folder = MakeFolder(navtree.Dataset.Tables(0).Select("id=" & id.ToString)(0))
         End Using
         DispoCalc_Management_Console.My.MyProject.Application.WinMain.ShowFolder(folder)
         Dim start As Date = Date.Now

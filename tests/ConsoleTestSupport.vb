@@ -1,0 +1,41 @@
+Imports System.Data.SqlClient
+Imports DispoCalc_Management_Console
+Imports Quavitix.CERP.LibApplication
+Imports Quavitix.CERP.LibDatabase.Sql
+Imports Xunit
+
+''' <summary>
+''' Shared by the console's tests: its database on the SQL Server stand-in (CERP_TEST_SQLSERVER) and the folders of
+''' its navigation tree, made as the program makes them.
+''' </summary>
+Friend Module ConsoleTestSupport
+
+    ' Connects as the program does (the server check runs in the background) and waits for the check.
+    Function Connect() As ApplicationDatabase
+        Dim csb As New SqlConnectionStringBuilder(Environment.GetEnvironmentVariable("CERP_TEST_SQLSERVER"))
+        Dim db As New ApplicationDatabase With {.DatabaseIsIntegratedSecurity = False, .DatabaseUser = csb.UserID, .DatabasePassword = csb.Password, .ServerName = csb.DataSource, .DatabaseName = csb.InitialCatalog}
+        Pump(Function() db.ServerStatus = CERPSqlDatabase.ServerState.Connected)
+        Assert.Equal(CERPSqlDatabase.ServerState.Connected, db.ServerStatus)
+        Return db
+    End Function
+
+    ' Makes the folder of a row of the navigation tree as FolderBase.LoadSubfolders does; without a licence
+    ' LoadSubfolders adds no folder, so the tests begin behind its check.
+    Function MakeFolder(row As DataRow) As FolderBase
+        Dim p As New SortedList From {{"id", row("id").ToString}, {"title", row("folder_title")}, {"key", row("folder_key").ToString}, {"icon", row("folder_icon")}, {"description", row("folder_description").ToString}}
+        For Each kv In row("folder_params").ToString.Split(";"c).Select(Function(x) x.Split("="c)).Where(Function(x) x.Length = 2)
+            p(kv(0)) = kv(1)
+        Next
+        Return CType(Activator.CreateInstance(GetType(Folder).Assembly.GetType(GetType(Folder).Namespace & "." & row("folder_class").ToString, True, True), p, row("folder_filter").ToString), FolderBase)
+    End Function
+
+    ' Pumps messages until done, for at most 30 seconds.
+    Sub Pump(done As Func(Of Boolean))
+        Dim until As Date = Now.AddSeconds(30)
+        Do Until done() OrElse Now > until
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
+    End Sub
+
+End Module
