@@ -181,7 +181,12 @@ Namespace Janus.Windows.GridEX
             End Get
             Set(value As ScrollBars)
                 m_scrollBars = value
-                Dgv.ScrollBars = If(value = ScrollBars.Vertical, System.Windows.Forms.ScrollBars.Vertical, If(value = ScrollBars.Horizontal, System.Windows.Forms.ScrollBars.Horizontal, If(value = ScrollBars.None, System.Windows.Forms.ScrollBars.None, System.Windows.Forms.ScrollBars.Both)))
+                Select Case value
+                    Case ScrollBars.None : Dgv.ScrollBars = System.Windows.Forms.ScrollBars.None
+                    Case ScrollBars.Horizontal : Dgv.ScrollBars = System.Windows.Forms.ScrollBars.Horizontal
+                    Case ScrollBars.Vertical : Dgv.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
+                    Case Else : Dgv.ScrollBars = System.Windows.Forms.ScrollBars.Both
+                End Select
             End Set
         End Property
         Public Property BorderStyle As BorderStyle
