@@ -13,7 +13,6 @@ Imports System.Drawing
 Imports System.IO
 Imports System.Windows.Forms
 Imports System.ComponentModel
-Imports FolderControlBase = System.Windows.Forms.UserControl
 
 
 <ClassVersion("Folder Base Class", 5, 0, 4500, "", "", "")>

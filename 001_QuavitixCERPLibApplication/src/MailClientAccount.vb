@@ -1,4 +1,3 @@
-Imports Quavitix.CERP.LibSystem
 Imports System.Threading.Tasks
 
 Public Class MailClientAccount

@@ -1,5 +1,7 @@
 Imports Quavitix.CERP.LibApplication.ACPL
 
+Namespace ACPL
+
 ''' <summary>
 ''' Parser error that carries a kind and optional values; the German text is built on demand in
 ''' Message.
@@ -127,3 +129,5 @@ Public Class ParserException
     End Sub
 
 End Class
+
+End Namespace

@@ -1,5 +1,4 @@
 Imports Quavitix.CERP.LibSystem
-Imports Quavitix.CERP.LibControls
 Imports System.Runtime.InteropServices
 
 

@@ -1,4 +1,3 @@
-Imports Quavitix.CERP.LibSystem
 ''' <summary>
 ''' The e-mail form on top of WinActivity. m_activity is cast to ActivityEMail throughout, so the
 ''' activity must be of that type.

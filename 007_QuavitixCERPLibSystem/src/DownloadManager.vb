@@ -1,4 +1,3 @@
-Imports Quavitix.TORNEVEL.LibSystem
 Imports System.ComponentModel
 Imports System.Net
 Imports System.IO

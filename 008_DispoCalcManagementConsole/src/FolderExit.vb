@@ -1,4 +1,4 @@
-Imports Quavitix.CERP.LibApplication
+Imports Quavitix.CERP.Nucleus
 Imports Quavitix.CERP.LibControls
 
 Public Class FolderExit

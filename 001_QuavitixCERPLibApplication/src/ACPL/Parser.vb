@@ -1,8 +1,8 @@
 Imports Quavitix.CERP.LibSystem
 Imports Quavitix.CERP.LibApplication.ACPL.Lexer
 Imports Quavitix.CERP.LibApplication.ACPL.Lexer.Tokens
-Imports Quavitix.CERP.LibApplication.ParserException
-Imports Quavitix.CERP.LibApplication.ParserException.ParserExceptionTypes
+Imports Quavitix.CERP.LibApplication.ACPL.ParserException
+Imports Quavitix.CERP.LibApplication.ACPL.ParserException.ParserExceptionTypes
 
 Namespace ACPL
     ''' <summary>

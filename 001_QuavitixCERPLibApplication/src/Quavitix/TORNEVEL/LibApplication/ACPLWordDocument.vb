@@ -1,5 +1,4 @@
 Imports Quavitix.CERP.LibApplication
-Imports Quavitix.CERP.LibSystem
 Imports System.Reflection
 Imports Quavitix.TORNEVEL.LibSystem
 

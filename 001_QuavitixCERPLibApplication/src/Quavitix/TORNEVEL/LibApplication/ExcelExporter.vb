@@ -1,6 +1,5 @@
 Imports Quavitix.CERP.LibApplication
 Imports Quavitix.TORNEVEL.LibSystem
-Imports Quavitix.CERP.LibSystem
 
 Namespace Global.Quavitix.TORNEVEL.LibApplication
 

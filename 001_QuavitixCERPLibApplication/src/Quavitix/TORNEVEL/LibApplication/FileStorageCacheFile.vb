@@ -1,5 +1,4 @@
 Imports Quavitix.CERP.LibApplication
-Imports Quavitix.CERP.LibSystem
 Imports Quavitix.TORNEVEL.LibSystem
 
 Namespace Global.Quavitix.TORNEVEL.LibApplication
