@@ -44,7 +44,8 @@ Public Class ConsoleFolderTests
             End Sub
         Try
             Using navtree As CERPSqlDataObject = db.Database_GetNavTree()
-                For Each row As DataRow In navtree.Dataset.Tables(0).Rows
+                ' "Beenden" closes the main window (ConsoleStartTests)
+                For Each row As DataRow In navtree.Dataset.Tables(0).Select("folder_class <> 'FolderExit'")
                     Dim folder As FolderBase = MakeFolder(row)
                     win.ShowFolder(folder)
                     Dim shown As Date = Now

@@ -538,3 +538,39 @@ insert into cerp_admin.navtree (id, folder_parentid, sorter, folder_title, folde
 select setval(pg_get_serial_sequence('cerp_admin.navtree', 'id'), 15);
 
 select cerp_admin.adm_sys_grantexec();
+
+-- ---------------------------------------------------------------- the content database's overview page (FolderDatabaseContent)
+-- T-SQL's SERVERPROPERTY() and IS_SRVROLEMEMBER() for the properties the page reads: the server instance (address and
+-- port of the PostgreSQL server), its edition, and whether the login works as the server's superuser
+create function public.serverproperty(propertyname text) returns text language sql stable as $$
+  select case lower($1) when 'servername' then coalesce(host(inet_server_addr()), 'localhost') || ':' || current_setting('port')
+                        when 'edition' then 'PostgreSQL ' || current_setting('server_version') end $$;
+
+create function public.is_srvrolemember(role text) returns int language sql stable as $$
+  select case when lower($1) = 'sysadmin' then (select r.rolsuper::int from pg_roles r where r.rolname = current_user) end $$;
+
+-- DBCC FREEPROCCACHE: the cached plans of the session are discarded
+create function cerp_admin.adm_sys_freeproccache() returns void language plpgsql as $$
+begin
+  discard plans;
+  raise log 'adm_sys_freeproccache: Ausführungspläne der Datenbank % verworfen', current_database();
+  raise notice 'Die Ausführungspläne wurden verworfen.';
+end $$;
+
+-- ALTER INDEX ALL ... REBUILD: the indexes of the program's tables are rebuilt
+create function cerp_admin.adm_sys_rebuildindices() returns void language plpgsql as $$
+declare
+  t regclass;
+begin
+  for t in select c.oid::regclass from pg_class c join pg_namespace n on n.oid = c.relnamespace
+           where c.relkind = 'r' and c.relhasindex and n.nspname not in ('pg_catalog', 'information_schema') and n.nspname not like 'pg\_%' loop
+    execute format('reindex table %s', t);
+  end loop;
+  raise log 'adm_sys_rebuildindices: Tabellenindizes der Datenbank % neu erstellt', current_database();
+  raise notice 'Die Tabellenindizes wurden neu erstellt.';
+end $$;
+
+select cerp_admin.adm_sys_grantexec();
+
+insert into cerp_admin.navtree (folder_parentid, sorter, folder_title, folder_class, folder_key, folder_icon, folder_filter, folder_schema, folder_description)
+  values (2, 25, 'Inhaltsdatenbank', 'FolderDatabaseContent', 'databasecontent', 1, 'admin', 'cerp_admin', 'Server, Version und angemeldete Benutzer der Inhaltsdatenbank');

@@ -61,6 +61,22 @@ Public Class WinMain
         folder.Show()
         folder.ShowData()
         Cursor = Cursors.Default
+        If TypeOf folder Is FolderExit Then ExitApplication(CType(folder, FolderExit))
+    End Sub
+
+    ''' <summary>
+    ''' "Beenden": the exit panel shows each step of the shutdown, then the main window closes, which ends the program.
+    ''' </summary>
+    Private Sub ExitApplication(folder As FolderExit)
+        folder.SetExitMessage("Die Ordner werden geschlossen...")
+        m_tree.Enabled = False
+        m_root.SubFolders.Clear()
+        folder.SetExitMessage("Die Verbindung zur Datenbank wird getrennt...")
+        My.Application.ContentDatabase.Dispose()
+        SqlClient.SqlConnection.ClearAllPools()
+        folder.SetExitMessage(My.Application.Info.ProductName & " wird beendet.")
+        ' closed once the tree's event that chose the folder is over
+        BeginInvoke(New MethodInvoker(AddressOf Close))
     End Sub
 
     ''' <summary>

@@ -37,6 +37,7 @@ Namespace My
             CERPTracing.Initialize(Info.AssemblyName, CERPApplication.GetLocalApplicationFolder("Logs"), True)
             m_userinfo.UserSystemName = System.Environment.UserName
             m_userinfo.UsernameFull = System.Environment.UserName
+            LoadLicense(Info.DirectoryPath)
             Using dlg As New WinDatabaseConnect
                 If dlg.ShowDialog() <> DialogResult.OK Then Return False
                 m_contentdatabase = New ApplicationDatabase With {.ServerName = dlg.Server, .DatabaseName = dlg.Database, .DatabaseIsIntegratedSecurity = True, .DatabaseType = dlg.DatabaseType}
@@ -48,6 +49,19 @@ Namespace My
             Loop
             Return MyBase.OnStartup(eventArgs)
         End Function
+
+        ''' <summary>
+        ''' Loads the licence once, before the main window builds its tree: the public key file and the licence file from
+        ''' the given folder (the program's), made out to this program. LoadLicense shows a missing or invalid licence in
+        ''' WinLicenseError; the start goes on without it, and the tree shows only its root.
+        ''' </summary>
+        Friend Sub LoadLicense(folder As String)
+            Try
+                CERPLicensing.LoadLicense(IO.Path.Combine(folder, "DispoCalcManagementConsole.publickey.xml"), IO.Path.Combine(folder, "DispoCalcManagementConsole.license.xml"), New List(Of String) From {Info.ProductName})
+            Catch ex As Exception
+                ' traced and shown by LoadLicense
+            End Try
+        End Sub
 
         Protected Overrides Sub OnCreateMainForm()
             m_winmain = My.Forms.WinMain
