@@ -68,9 +68,9 @@ Public Class WinMain
     ''' "Beenden": the exit panel shows each step of the shutdown, then the main window closes, which ends the program.
     ''' </summary>
     Private Sub ExitApplication(folder As FolderExit)
+        ' the folder shown before was closed when this one was chosen; the tree takes no more choices
         folder.SetExitMessage("Die Ordner werden geschlossen...")
         m_tree.Enabled = False
-        m_root.SubFolders.Clear()
         folder.SetExitMessage("Die Verbindung zur Datenbank wird getrennt...")
         My.Application.ContentDatabase.Dispose()
         SqlClient.SqlConnection.ClearAllPools()
