@@ -99,6 +99,7 @@ Public Class Workplace
             m_top.Controls.Clear()
             m_ribbon.Dock = DockStyle.Top
             m_top.Controls.Add(m_ribbon)
+            m_status(IFolderHost.UserInterfaceAreas.Ribbon) = True
         ElseIf TypeOf control Is Janus.Windows.UI.CommandBars.UICommandManager Then
             CType(control, Janus.Windows.UI.CommandBars.UICommandManager).ContainerControl = m_top
         End If
