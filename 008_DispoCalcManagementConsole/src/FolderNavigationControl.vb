@@ -23,7 +23,11 @@ Public Class FolderNavigationControl
             .Dock = DockStyle.Fill
             .AddHiddenColumn("id")
             .AddHiddenColumn("folder_parentid")
-            .AddColumn("folder_title", "Ordner", 250)
+            ' the folders as a tree: each row under the row whose id is its folder_parentid
+            .Hierarchical = True
+            .RootTable.SelfReferencingSettings.ChildDataMember = "folder_parentid"
+            .RootTable.SelfReferencingSettings.ParentDataMember = "id"
+            .RootTable.SelfReferencingSettings.ExpandColumn = .AddColumn("folder_title", "Ordner", 250)
             .AddColumn("folder_key", "Schlüssel", 150)
             .AddColumn("folder_class", "Klasse", 200)
             .AddColumn("folder_filter", "Filter", 200)

@@ -78,6 +78,7 @@ Namespace Janus.Windows.GridEX
             m_filterRow.Visible = False
             Controls.Add(Dgv)
             Controls.Add(m_filterRow)
+            Controls.Add(m_childRows)
             RootTable = New GridEXTable
             AddHandler Dgv.SelectionChanged, Sub() If Not m_building Then OnSelectionChanged(EventArgs.Empty)
             AddHandler Dgv.CurrentCellChanged, Sub() If Not m_building Then RaiseEvent CurrentCellChanged(Me, EventArgs.Empty)
@@ -123,6 +124,7 @@ Namespace Janus.Windows.GridEX
             AddHandler m_bs.ListChanged, Sub(s, e)
                                              If e.ListChangedType = ListChangedType.Reset Then m_loaded.Clear()
                                              If e.ListChangedType = ListChangedType.ItemAdded AndAlso Not m_building Then RaiseEvent RecordAdded(Me, EventArgs.Empty)
+                                             If e.ListChangedType <> ListChangedType.ItemMoved AndAlso Not m_building AndAlso Not m_treeing AndAlso TreeTable IsNot Nothing Then ApplySort()
                                          End Sub
         End Sub
 
@@ -822,9 +824,17 @@ Namespace Janus.Windows.GridEX
             For Each k In m_root.SortKeys
                 If k.Column IsNot Nothing AndAlso Not String.IsNullOrEmpty(k.Column.DataMember) Then parts.Add(k.Column.DataMember & If(k.SortOrder = SortOrder.Descending, " DESC", ""))
             Next
+            Dim tree = TreeTable
             Try
+                m_treeing = tree IsNot Nothing
+                If m_treeing Then
+                    ApplyTree(tree, String.Join(", ", parts))
+                    parts = New List(Of String) From {TreeColumn}
+                End If
                 m_bs.Sort = If(parts.Count = 0, Nothing, String.Join(", ", parts))
             Catch
+            Finally
+                m_treeing = False
             End Try
         End Sub
 
@@ -912,6 +922,76 @@ Namespace Janus.Windows.GridEX
                 Catch
                 End Try
             End If
+        End Sub
+#End Region
+
+#Region "Hierarchy"
+        ' A self-referencing table is shown as a tree: its rows sorted by a column of the data table holding the path
+        ' of each row (6 digits a level), the expand column indented by its level. Child tables show the child rows
+        ' of the current row (from GetChildList) below the list.
+        Private Const TreeColumn As String = "__gridextree"
+        Private m_treeing As Boolean
+        Private ReadOnly m_childRows As New DataGridView With {.Dock = DockStyle.Bottom, .Height = 150, .Visible = False, .ReadOnly = True, .AllowUserToAddRows = False, .RowHeadersVisible = False, .AutoGenerateColumns = False, .BackgroundColor = SystemColors.Window}
+
+        ''' <summary>The data table of a hierarchical grid whose root table refers to itself (Nothing otherwise).</summary>
+        Private ReadOnly Property TreeTable As DataTable
+            Get
+                Dim s = m_root.SelfReferencingSettings
+                Dim v = TryCast(m_bs.List, DataView)
+                If Not Hierarchical OrElse v Is Nothing OrElse String.IsNullOrEmpty(s.ChildDataMember) OrElse String.IsNullOrEmpty(s.ParentDataMember) Then Return Nothing
+                Return v.Table
+            End Get
+        End Property
+
+        ''' <summary>Writes each row's path: its parent's path and its place among its siblings (in the given order);
+        ''' rows whose parent is not in the table are roots.</summary>
+        Private Sub ApplyTree(t As DataTable, order As String)
+            Dim s = m_root.SelfReferencingSettings
+            If Not t.Columns.Contains(TreeColumn) Then t.Columns.Add(TreeColumn, GetType(String))
+            Dim rows = New DataView(t, "", order, DataViewRowState.CurrentRows).Cast(Of DataRowView).Select(Function(v) v.Row).ToList
+            Dim children = rows.ToLookup(Function(r) Convert.ToString(r(s.ChildDataMember)))
+            Dim keys As New HashSet(Of String)(rows.Select(Function(r) Convert.ToString(r(s.ParentDataMember))))
+            Dim paths As New Dictionary(Of DataRow, String)
+            Dim walk As Action(Of DataRow, String) = Sub(r, path)
+                                                         paths(r) = path
+                                                         Dim i = 0
+                                                         For Each c In children(Convert.ToString(r(s.ParentDataMember)))
+                                                             i += 1
+                                                             If Not paths.ContainsKey(c) Then walk(c, path & i.ToString("D6"))
+                                                         Next
+                                                     End Sub
+            Dim n = 0
+            For Each r In rows.Where(Function(x) Not keys.Contains(Convert.ToString(x(s.ChildDataMember)))).Concat(rows).ToList
+                n += 1
+                If Not paths.ContainsKey(r) Then walk(r, n.ToString("D6"))
+            Next
+            For Each kv In paths.Where(Function(x) Convert.ToString(x.Key(TreeColumn)) <> x.Value).ToList
+                Dim unchanged = kv.Key.RowState = DataRowState.Unchanged
+                kv.Key(TreeColumn) = kv.Value
+                If unchanged Then kv.Key.AcceptChanges()
+            Next
+        End Sub
+
+        ''' <summary>The level of the row in the tree (0 for a root).</summary>
+        Private Function TreeLevel(position As Integer) As Integer
+            Dim v = TryCast(ItemAt(position), DataRowView)
+            If v Is Nothing OrElse Not v.Row.Table.Columns.Contains(TreeColumn) Then Return 0
+            Return Math.Max(Convert.ToString(v(TreeColumn)).Length \ 6 - 1, 0)
+        End Function
+
+        ''' <summary>Shows the rows of the first child table that GetChildList gives for the current row.</summary>
+        Private Sub ShowChildRows()
+            Dim t = If(Hierarchical, m_root.ChildTables.FirstOrDefault, Nothing)
+            m_childRows.Visible = t IsNot Nothing
+            If t Is Nothing Then Return
+            Dim e As New GetChildListEventArgs(CurrentRow, t)
+            If e.ParentRow IsNot Nothing Then RaiseEvent GetChildList(Me, e)
+            m_childRows.DataSource = Nothing
+            m_childRows.Columns.Clear()
+            For Each c In t.Columns
+                m_childRows.Columns.Add(New DataGridViewTextBoxColumn With {.Name = c.Key, .HeaderText = c.Caption, .DataPropertyName = c.DataMember, .Visible = c.Visible, .Width = Math.Max(c.Width, 2)})
+            Next
+            m_childRows.DataSource = e.ChildList
         End Sub
 #End Region
 
@@ -1027,6 +1107,7 @@ Namespace Janus.Windows.GridEX
         End Sub
 
         Protected Overridable Sub OnSelectionChanged(e As EventArgs)
+            ShowChildRows()
             RaiseEvent SelectionChanged(Me, e)
         End Sub
 
@@ -1073,6 +1154,7 @@ Namespace Janus.Windows.GridEX
             m_formatted.TryGetValue(e.RowIndex, r)
             If r Is Nothing OrElse r.Position <> e.RowIndex Then r = GetRow(e.RowIndex)
             If r Is Nothing Then Return
+            If TreeTable IsNot Nothing AndAlso c Is If(m_root.SelfReferencingSettings.ExpandColumn, m_root.Columns.Where(Function(x) x.Visible).OrderBy(Function(x) x.DgvColumn?.DisplayIndex).FirstOrDefault) Then e.CellStyle.Padding = New Padding(16 * TreeLevel(e.RowIndex), 0, 0, 0)
             If c.ColumnType = ColumnType.Image Then
                 Dim img = r.Cells(c).Image
                 If img Is Nothing AndAlso TypeOf r.Cells(c).Value Is Image Then img = CType(r.Cells(c).Value, Image)

@@ -511,7 +511,7 @@ Namespace Janus.Windows.GridEX
         End Sub
     End Class
 
-    ''' <summary>Stand-in: the columns that link a table's rows to their parent rows (kept; the grid shows the rows flat).</summary>
+    ''' <summary>Stand-in: the columns that link a table's rows to their parent rows (a hierarchical grid shows them as a tree).</summary>
     Public Class SelfReferencingSettings
         Public Property ChildDataMember As String
         Public Property ParentDataMember As String

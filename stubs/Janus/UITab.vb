@@ -118,6 +118,15 @@ Namespace Janus.Windows.UI.Tab
         Public Property TabsStateStyles As New Janus.Windows.EditControls.UIStateStyles
         Public Property ShowCloseButton As Boolean
         Public Property TabStripVisible As Boolean = True
+        ''' <summary>Fixed tabs of ItemSize width 0 are sized to their texts (a WinForms tab of width 0 would hide its text).</summary>
+        Public Shadows Property SizeMode As TabSizeMode
+            Get
+                Return MyBase.SizeMode
+            End Get
+            Set(value As TabSizeMode)
+                MyBase.SizeMode = If(value = TabSizeMode.Fixed AndAlso ItemSize.Width = 0, TabSizeMode.Normal, value)
+            End Set
+        End Property
         Public Shadows Property SelectedTab As UITabPage
             Get
                 Return TryCast(MyBase.SelectedTab, UITabPage)
