@@ -50,7 +50,8 @@ Namespace Janus.Windows.Ribbon
         End Function
         Protected Overrides Sub InsertItem(index As Integer, item As CommandBase)
             MyBase.InsertItem(index, item)
-            item.Owner = Owner
+            ' a list without owner (GetAllCommands) leaves the command where it is
+            If Owner IsNot Nothing Then item.Owner = Owner
             RibbonOf(Owner)?.Rebuild()
         End Sub
         Protected Overrides Sub RemoveItem(index As Integer)
@@ -254,9 +255,9 @@ Namespace Janus.Windows.Ribbon
                 RaiseEvent CheckedChanged(Me, New CommandEventArgs(Me))
             End Set
         End Property
+        ''' <summary>A click toggles the check box, which the command reports by CheckedChanged (not by the ribbon's CommandClick).</summary>
         Protected Overrides Sub OnClick(e As CommandEventArgs)
             Checked = Not Checked
-            MyBase.OnClick(e)
         End Sub
         Friend Overrides Sub UpdateItems()
             MyBase.UpdateItems()

@@ -1,0 +1,113 @@
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports DispoCalc_Management_Console
+Imports Janus.Windows.GridEX
+Imports Quavitix.CERP.LibApplication
+Imports Quavitix.CERP.LibDatabase.Sql
+Imports Quavitix.CERP.LibSystem
+Imports Xunit
+
+''' <summary>
+''' The console's main window: a folder's page fills the work area, its ribbon and context menu show their commands and
+''' run them, WinUser's tabs can be chosen, and hierarchical grids show their rows (folders made as
+''' FolderBase.LoadSubfolders makes them, behind the licence check; see ConsoleTestSupport).
+''' </summary>
+Public Class MainWindowTests
+
+    ' Opens the main window on the test database and shows the folder of the navigation tree with this title.
+    Private Shared Sub WithFolder(title As String, check As Action(Of WinMain, FolderBase))
+        If Not CERPTracing.IsInitialized Then CERPTracing.Initialize("consoletests", TempDirs.CreateLocalTempDir())
+        Dim sync As Threading.SynchronizationContext = Threading.SynchronizationContext.Current
+        Dim app = DispoCalc_Management_Console.My.MyProject.Application
+        Dim db As ApplicationDatabase = Connect()
+        app.GetType.GetField("m_contentdatabase", BindingFlags.NonPublic Or BindingFlags.Static).SetValue(Nothing, db)
+        CERPApplication.Instance = app
+        app.GetType.GetMethod("OnCreateMainForm", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(app, Nothing)
+        Dim win As WinMain = app.WinMain
+        Try
+            win.Size = New Drawing.Size(1200, 800)
+            win.Show()
+            Using navtree As CERPSqlDataObject = db.Database_GetNavTree()
+                Dim folder As FolderBase = MakeFolder(navtree.Dataset.Tables(0).Select("folder_title = '" & title & "'")(0))
+                win.ShowFolder(folder)
+                Dim shown As Date = Now
+                Pump(Function() Now > shown.AddSeconds(1) AndAlso Not folder.ReadOperationRunning)
+                check(win, folder)
+            End Using
+        Finally
+            win.Dispose()
+            db.Dispose()
+            Threading.SynchronizationContext.SetSynchronizationContext(sync)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Workplace_FolderPage_FillsTheWorkArea()
+        WithFolder("Benutzer",
+            Sub(win, folder)
+                Dim grid As GridEX = win.Workplace.uiContentClient1.InnerContainer.Controls.OfType(Of GridEX).Single
+                Assert.True(grid.Height > win.Workplace.Height * 2 \ 3, "grid height " & grid.Height)
+                Assert.True(grid.Width > win.Workplace.Width * 2 \ 3, "grid width " & grid.Width)
+                Assert.False(win.Workplace.uiAdditionalClient1.Visible)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Ribbon_ShowsTheFolderCommands_AndAClickRunsThem()
+        WithFolder("Benutzer",
+            Sub(win, folder)
+                Dim ribbon As Janus.Windows.Ribbon.Ribbon = win.Workplace.GetRibbon
+                Assert.True(ribbon.Visible, "ribbon")
+                Assert.Equal({"Start", "Ansicht"}, ribbon.Tabs.Cast(Of Janus.Windows.Ribbon.RibbonTab).Select(Function(t) t.Text))
+                Dim items = ribbon.Controls.OfType(Of TabControl).Single.TabPages.Cast(Of TabPage).SelectMany(Function(p) p.Controls.OfType(Of ToolStrip).Single.Items.Cast(Of ToolStripItem)).ToList
+                Assert.Contains("Neuer Benutzer", items.Select(Function(i) i.Text))
+                ' the preview pane: shown by the first click, hidden by the second
+                Dim preview = items.OfType(Of ToolStripDropDownItem).Single(Function(i) i.Text = "Vorschau").DropDownItems.Cast(Of ToolStripItem).Single(Function(i) i.Text = "Vorschaufenster")
+                preview.PerformClick()
+                Assert.True(win.Workplace.uiAdditionalClient1.Visible, "preview pane")
+                preview.PerformClick()
+                Assert.False(win.Workplace.uiAdditionalClient1.Visible)
+                ' the list's context menu
+                Dim menulist As uiMenuList = folder.GetType.GetProperty("m_menulist", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(folder)
+                Dim menu = menulist.CommandManager.ContextMenus("cmGridItems")
+                menu.Show(win, 10, 10)
+                Assert.Equal({"Neuer Benutzer", "Öffnen", "Aktualisieren", "Listenansicht", "Löschen"}, menu.Items.Cast(Of ToolStripItem).Where(Function(i) i.Visible AndAlso i.Text <> "").Select(Function(i) i.Text))
+                menu.Close()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub WinUser_Tabs_CanBeChosen()
+        Using w As New WinUser, f As New Form
+            Dim tabs = w.UiTab1
+            f.Controls.Add(tabs)
+            f.Show()
+            Dim rects = Enumerable.Range(0, tabs.TabCount).Select(Function(i) tabs.GetTabRect(i)).ToList
+            Assert.All(rects, Sub(r) Assert.True(r.Width > 20, r.ToString))
+            Assert.Equal(rects.Count, rects.Select(Function(r) r.Left).Distinct.Count)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub GridEX_Hierarchical_ShowsTheFolderTreeAndTheLoginSessions()
+        WithFolder("Navigation",
+            Sub(win, folder)
+                Dim grid As GridEX = win.Workplace.uiContentClient1.InnerContainer.Controls.OfType(Of FolderNavigationControl).Single.gridFolders
+                Dim rows = grid.GetRows.Select(Function(r) CType(r.DataRow, DataRowView).Row).ToList
+                Assert.Equal(rows(0).Table.Rows.Count, rows.Count)
+                ' each folder under its parent: after it, and before the parent's next sibling
+                For i = 1 To rows.Count - 1
+                    Dim parent = rows.FindIndex(Function(r) r("id").Equals(rows(i)("folder_parentid")))
+                    Assert.InRange(parent, 0, i - 1)
+                    Assert.All(rows.Skip(parent + 1).Take(i - parent - 1), Sub(r) Assert.NotEqual(rows(parent)("folder_parentid"), r("folder_parentid")))
+                Next
+            End Sub)
+        WithFolder("Anmeldungen",
+            Sub(win, folder)
+                Dim children = win.Workplace.uiContentClient1.InnerContainer.Controls.OfType(Of GridEX).Single.Controls.OfType(Of DataGridView).Single(Function(g) g.Dock = DockStyle.Bottom)
+                Assert.True(children.Visible)
+                Assert.NotEmpty(children.Rows)
+            End Sub)
+    End Sub
+
+End Class
