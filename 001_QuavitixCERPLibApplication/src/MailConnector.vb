@@ -342,7 +342,7 @@ Public Class MailConnector
                                 Else
                                     Try
                                         Email_SmtpClient.Send(DirectCast(m.Mail, System.Net.Mail.MailMessage))
-                                        sSendDeviceAddressMB = DirectCast(m.Mail, System.Net.Mail.MailMessage).Sender.ToString
+                                        sSendDeviceAddressMB = If(DirectCast(m.Mail, System.Net.Mail.MailMessage).Sender, DirectCast(m.Mail, System.Net.Mail.MailMessage).From).ToString
                                         sDotNetSenderEMailaddress = DirectCast(m.Mail, System.Net.Mail.MailMessage).From.ToString
                                         sToMB = DirectCast(m.Mail, System.Net.Mail.MailMessage).To.ToString
                                         sCcMB = DirectCast(m.Mail, System.Net.Mail.MailMessage).CC.ToString
@@ -491,7 +491,7 @@ Public Class MailConnector
                 If workerror > 0 Then
                     status.PanelOK.Visible = True
                     status.Refresh()
-                    Do While status IsNot Nothing
+                    Do While status.Visible
                         System.Threading.Thread.Sleep(100)
                         System.Windows.Forms.Application.DoEvents()
                     Loop

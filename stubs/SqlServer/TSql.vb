@@ -21,7 +21,7 @@ End Class
 Public Class PgColumn
     Public Num As Integer
     Public Name As String
-    Public NotNull, IsKey, IsIdentity As Boolean
+    Public NotNull, IsKey, IsIdentity, IsComputed As Boolean
     Public Table As String()
 End Class
 
@@ -339,7 +339,8 @@ Partial Public Class TdsSession
                 Dim k = tables.FindIndex(Function(x) x(0) = pc.Table(0) AndAlso x(1) = pc.Table(1))
                 If k < 0 Then tables.Add(pc.Table) : k = tables.Count - 1
                 c.TableNumber = CByte(k + 1) : c.BaseName = pc.Name : c.IsKey = pc.IsKey
-                c.Flags = CUShort(If(pc.NotNull, 0, 1) Or If(pc.IsIdentity, &H10, &H8))
+                ' a generated column is computed and read-only (the command builder leaves it out)
+                c.Flags = CUShort(If(pc.NotNull, 0, 1) Or If(pc.IsIdentity, &H10, If(pc.IsComputed, &H20, &H8)))
                 If pc.NotNull Then c.Type = c.Type.NotNullType()
             Next
         End If
@@ -354,14 +355,14 @@ Partial Public Class TdsSession
             Dim l As New List(Of PgColumn)
             Using cmd As New NpgsqlCommand("select a.attnum::int, a.attname::text, a.attnotnull, " &
                 "coalesce((select a.attnum = any(i.indkey::int2[]) from pg_index i where i.indrelid = c.oid and i.indisprimary), false), " &
-                "a.attidentity <> '' or coalesce(pg_get_expr(d.adbin, d.adrelid) like 'nextval(%', false), n.nspname::text, c.relname::text " &
+                "a.attidentity <> '' or coalesce(pg_get_expr(d.adbin, d.adrelid) like 'nextval(%', false), n.nspname::text, c.relname::text, a.attgenerated <> '' " &
                 "from pg_attribute a join pg_class c on c.oid = a.attrelid join pg_namespace n on n.oid = c.relnamespace " &
                 "left join pg_attrdef d on d.adrelid = a.attrelid and d.adnum = a.attnum where a.attrelid = @oid and a.attnum > 0 and not a.attisdropped", m_conn, m_tx)
                 cmd.Parameters.Add(New NpgsqlParameter("oid", NpgsqlDbType.Oid) With {.Value = key})
                 Using rdr = cmd.ExecuteReader()
                     While rdr.Read()
                         l.Add(New PgColumn With {.Num = rdr.GetInt32(0), .Name = rdr.GetString(1), .NotNull = rdr.GetBoolean(2), .IsKey = rdr.GetBoolean(3),
-                              .IsIdentity = rdr.GetBoolean(4), .Table = {rdr.GetString(5), rdr.GetString(6)}})
+                              .IsIdentity = rdr.GetBoolean(4), .Table = {rdr.GetString(5), rdr.GetString(6)}, .IsComputed = rdr.GetBoolean(7)})
                     End While
                 End Using
             End Using
