@@ -25,7 +25,7 @@ Public Class LibFilestorageTests
         Assert.Equal("Inhalt", File.ReadAllText(Path.Combine(root, "order", "_PredefinedFiles", "2", "kopie.txt")))
     End Sub
 
-    Private Shared Function Sql(text As String, ParamArray values() As Object) As DataTable
+    Friend Shared Function Sql(text As String, ParamArray values() As Object) As DataTable
         Dim dt As New DataTable
         Using cn As New SqlConnection(Environment.GetEnvironmentVariable("CERP_TEST_SQLSERVER")), cmd As New SqlCommand(text, cn)
             For i As Integer = 0 To values.Length - 1

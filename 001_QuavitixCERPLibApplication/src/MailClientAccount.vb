@@ -263,7 +263,8 @@ Public Class MailClientAccount
 
     Public Sub UpdateFolders()
         LibSystem.Memory.DisposeObject(m_folders)
-        m_folders = CERPApplication.Instance.ContentDatabase.GetData("cerp_userconf.xsel_mailclient_folders", {Me.AccountGUID})
+        ' The arguments go as Object(): a String() would pick GetData's (command text, table names) overload.
+        m_folders = CERPApplication.Instance.ContentDatabase.GetData("cerp_userconf.xsel_mailclient_folders", New Object() {Me.AccountGUID})
 
         m_dt_folderhierarchy = GetFolderHierarchy()
 
@@ -452,7 +453,7 @@ Public Class MailClientAccount
             Await IMAP_ConnectAsync()
             Dim folders = m_imap.DownloadFolders(True)
 
-            Using local_folders = CERPApplication.Instance.ContentDatabase.GetData("cerp_userconf.xsel_mailclient_folders", {Me.AccountGUID})
+            Using local_folders = CERPApplication.Instance.ContentDatabase.GetData("cerp_userconf.xsel_mailclient_folders", New Object() {Me.AccountGUID})
                 If Not m_mailclient.IsSyncCancelled Then
                     'Verwaiste Ordner aus Konfigurationstabelle entfernen
                     'Ordner prüfen
@@ -507,7 +508,7 @@ Public Class MailClientAccount
             End Using
 
             'Neue Ordner in Konfigurationstabelle hinzufügen
-            Using local_folders = CERPApplication.Instance.ContentDatabase.GetData("cerp_userconf.xsel_mailclient_folders", {Me.AccountGUID})
+            Using local_folders = CERPApplication.Instance.ContentDatabase.GetData("cerp_userconf.xsel_mailclient_folders", New Object() {Me.AccountGUID})
                 ' The folder list is read again after the removal pass. Folders dropped there
                 ' for a new UIDVALIDITY are missing now and get inserted again with the
                 ' current value, so their messages are fetched from scratch.
@@ -585,7 +586,7 @@ Public Class MailClientAccount
                 ' An error in one folder is only traced and the loop goes on with the next
                 ' folder. Such errors never reach LastSyncException.
                 Try
-                    Using localmessages_uids = CERPApplication.Instance.ContentDatabase.GetData("cerp_userconf.xsel_mailclient_messages_uids", {Me.AccountGUID, foldername_readable})
+                    Using localmessages_uids = CERPApplication.Instance.ContentDatabase.GetData("cerp_userconf.xsel_mailclient_messages_uids", New Object() {Me.AccountGUID, foldername_readable})
                         ' Removal pass: every local row of this folder whose uid is absent
                         ' from the server's search result is deleted before new messages are
                         ' fetched.
@@ -637,7 +638,7 @@ Public Class MailClientAccount
                         Dim allsearchuids As MailBee.ImapMail.UidCollection = CType(m_imap.Search(True, datesearchexpr), MailBee.ImapMail.UidCollection)
                         Dim allsearchuidsmsg = allsearchuids.ToArray().ToList
 
-                        Using localmessages_uids = CERPApplication.Instance.ContentDatabase.GetData("cerp_userconf.xsel_mailclient_messages_uids", {Me.AccountGUID, foldername_readable})
+                        Using localmessages_uids = CERPApplication.Instance.ContentDatabase.GetData("cerp_userconf.xsel_mailclient_messages_uids", New Object() {Me.AccountGUID, foldername_readable})
 
                             If Not m_mailclient.IsSyncCancelled Then
                             End If
@@ -739,7 +740,7 @@ Public Class MailClientAccount
                         End If
 
                         'Gelesen-Status der lokalen Kopien abgleichen
-                        Using localmessages_flags = CERPApplication.Instance.ContentDatabase.GetData("cerp_userconf.xsel_mailclient_messages_uids", {Me.AccountGUID, foldername_readable})
+                        Using localmessages_flags = CERPApplication.Instance.ContentDatabase.GetData("cerp_userconf.xsel_mailclient_messages_uids", New Object() {Me.AccountGUID, foldername_readable})
                             ' This runs after the new envelopes of the window were stored, and
                             ' localmessages_flags is loaded after that, so those rows are
                             ' compared too. Only uids already stored locally are touched, and

@@ -151,6 +151,7 @@ Partial Public Class TdsSession
     Private Sub RunStatement(t As String, pars As List(Of TdsParam))
         t = Regex.Replace(t, "^(\s*--[^\n]*\n|\s*/\*.*?\*/)*\s*", "", RegexOptions.Singleline)
         If t = "" Then Return
+        If Regex.IsMatch(t, "^\s*(declare\s+@\w+|if\s.*\sbegin)\s*$", Ic Or RegexOptions.Multiline) AndAlso t.Contains(vbLf) Then RunScript(t, pars) : Return
         Dim m = Regex.Match(t, "^set\s+(fmtonly|no_browsetable)\s+(on|off)$", Ic)
         If m.Success Then
             If m.Groups(1).Value.ToLower() = "fmtonly" Then m_fmtOnly = m.Groups(2).Value.ToLower() = "on" Else m_browse = m.Groups(2).Value.ToLower() = "on"
@@ -207,6 +208,44 @@ Partial Public Class TdsSession
             m_identity = DBNull.Value
         End If
         Query(sql, pars, 0, True)
+    End Sub
+
+    ''' <summary>
+    ''' A batch with control flow, one statement a line (as the licence check sends it): DECLARE @v type, SELECT @v = ...,
+    ''' IF cond BEGIN / END ELSE BEGIN / END, RETURN; the other lines run as statements with the variables as parameters.
+    ''' </summary>
+    Private Sub RunScript(text As String, pars As List(Of TdsParam))
+        Dim vars As New List(Of TdsParam)(pars)
+        Dim blocks As New Stack(Of Boolean()) ' per IF: (runs, its condition held)
+        Dim running = Function() blocks.All(Function(b) b(0))
+        For Each line In text.Split({vbCr(0), vbLf(0)}).Select(Function(l) Regex.Replace(l, "--.*$", "").Trim()).Where(Function(l) l <> "")
+            Dim m = Regex.Match(line, "^if\s+(.+)\s+begin$", Ic)
+            If m.Success Then
+                Dim held = running() AndAlso CInt(Query("select case when " & Translate(m.Groups(1).Value) & " then 1 else 0 end", vars, 0, False).Item2(0)(0)) = 1
+                blocks.Push({held, held})
+            ElseIf Regex.IsMatch(line, "^end\s+else\s+begin$", Ic) Then
+                Dim b = blocks.Pop()
+                blocks.Push({running() AndAlso Not b(1), True})
+            ElseIf Regex.IsMatch(line, "^end$", Ic) Then
+                blocks.Pop()
+            ElseIf Not running() Then
+                Continue For
+            ElseIf Regex.IsMatch(line, "^return$", Ic) Then
+                Return
+            Else
+                m = Regex.Match(line, "^declare\s+@(\w+)\s+(\w+)", Ic)
+                Dim a = Regex.Match(line, "^select\s+@(\w+)\s*=\s*(.+)$", Ic)
+                If m.Success Then
+                    vars.Add(New TdsParam With {.Name = "@" & m.Groups(1).Value, .Value = DBNull.Value,
+                             .Type = If(m.Groups(2).Value.ToLower() = "int", New TdsType(&H26, 4), New TdsType(&HE7, &HFFFF))})
+                ElseIf a.Success Then
+                    Dim r = Query("select " & Translate(a.Groups(2).Value), vars, 0, False).Item2
+                    DeclaredParam(vars, a.Groups(1).Value).Value = If(r.Count > 0, r(0)(0), DBNull.Value)
+                Else
+                    RunStatement(line, vars)
+                End If
+            End If
+        Next
     End Sub
 
     ''' <summary>The parameter @name of the batch; an undeclared name is SQL Server's error 137.</summary>
@@ -474,7 +513,7 @@ Partial Public Class TdsSession
         Return SplitTopLevel(Regex.Replace(text, "\s+(SET\s+(FMTONLY|NO_BROWSETABLE)\s+(ON|OFF))", ";$1", RegexOptions.IgnoreCase), ";"c)
     End Function
 
-    ''' <summary>T-SQL to PostgreSQL: [names], TOP n, SCOPE_IDENTITY(), GETDATE(), ISNULL(), master.sys.databases.</summary>
+    ''' <summary>T-SQL to PostgreSQL: [names], TOP n, SCOPE_IDENTITY(), GETDATE(), ISNULL(), DATEADD(unit, ...), master.sys.databases.</summary>
     Private Shared Function Translate(s As String) As String
         s = s.Trim()
         Dim top = Regex.Match(s, "^select\s+(distinct\s+)?top\s*\(?\s*(\d+)\s*\)?\s", Ic)
@@ -488,6 +527,7 @@ Partial Public Class TdsSession
                 p = Regex.Replace(p, "\bscope_identity\s*\(\s*\)|@@identity\b", "cast(@__identity as numeric(38, 0))", RegexOptions.IgnoreCase)
                 p = Regex.Replace(p, "\bgetdate\s*\(\s*\)", "localtimestamp", RegexOptions.IgnoreCase)
                 p = Regex.Replace(p, "\bisnull\s*\(", "coalesce(", RegexOptions.IgnoreCase)
+                p = Regex.Replace(p, "\bdateadd\s*\(\s*(\w+)\s*,", "dateadd('$1',", RegexOptions.IgnoreCase)
                 p = Regex.Replace(p, "\bdbo\.", "public.", RegexOptions.IgnoreCase)
                 sb.Append(p) : plain.Clear()
                 If i = s.Length Then Exit While

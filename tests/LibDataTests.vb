@@ -1,0 +1,197 @@
+Imports System.Runtime.Remoting.Messaging
+Imports Quavitix.CERP.LibApplication
+Imports Quavitix.CERP.LibDatabase.Sql
+Imports Quavitix.CERP.LibSystem
+Imports Xunit
+
+''' <summary>
+''' The data jobs of part 001 through its own calls, against the SQL Server stand-in (CERP_TEST_SQLSERVER) and the
+''' local mail server (tools/start-mail.sh): sending mail, the mail client's folders and messages, activities, the
+''' SQL file storage and the services. The library reaches the running application through CERPApplication.Instance:
+''' here the test's database, the user sa (id 1), its user rows and the value lists the caller hands in.
+''' </summary>
+Public Class LibDataTests
+    Implements IDisposable
+
+    Private ReadOnly m_db As CERPSqlDatabase
+    Private ReadOnly m_app As TestApplication
+    Private ReadOnly m_prev As ICERPApplication = CERPApplication.Instance
+
+    Private Class TestApplication
+        Inherits Runtime.Remoting.Proxies.RealProxy
+        Public Db As CERPSqlDatabase
+        Public ReadOnly User As New UserInfo With {.ID = 1, .UserSystemName = "sa", .UsernameFull = "Administrator"}
+        Public ReadOnly ValueLists As New Dictionary(Of String, CERPSqlDataObject)
+        Public Sub New(db As CERPSqlDatabase)
+            MyBase.New(GetType(ICERPApplication))
+            Me.Db = db
+        End Sub
+        Public Overrides Function Invoke(msg As IMessage) As IMessage
+            Dim c = CType(msg, IMethodCallMessage)
+            Dim r As Object = Nothing
+            Select Case c.MethodName
+                Case "get_ContentDatabase", "get_MasterDatabase" : r = Db
+                Case "get_UserInfo" : r = User
+                Case "get_ValueList" : r = ValueLists(CStr(c.Args(0)))
+                Case "GetUserData" : r = LibFilestorageTests.Sql("select * from cerp_admin.cerpuser where " & If(TypeOf c.Args(0) Is Integer, "id", "usersystemname") & " = @p0", c.Args(0)).Rows.Cast(Of DataRow).FirstOrDefault
+            End Select
+            Return New ReturnMessage(r, Nothing, 0, c.LogicalCallContext, c)
+        End Function
+    End Class
+
+    Public Sub New()
+        If Not CERPTracing.IsInitialized Then CERPTracing.Initialize("libdatatests", TempDirs.CreateLocalTempDir())
+        m_db = Connect()
+        m_app = New TestApplication(m_db)
+        CERPApplication.Instance = CType(m_app.GetTransparentProxy(), ICERPApplication)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        CERPApplication.Instance = m_prev
+        m_db.Dispose()
+    End Sub
+
+    Private Shared Function Env(name As String) As String
+        Return Environment.GetEnvironmentVariable(name)
+    End Function
+
+    ' the mail connector's settings, as the program has them from its content database
+    Private Sub SetMailSettings()
+        For Each k In {"smsserver", "smsserver_port", "useglobalcredentials", "usedefaultcredentials", "global_username", "global_password", "enablessl"}
+            m_db.PreloadedSettings("system.mailconnector." & k) = ""
+        Next
+        m_db.PreloadedSettings("system.mailconnector.server") = Env("MAIL_HOST")
+        m_db.PreloadedSettings("system.mailconnector.server_port") = Env("MAIL_SMTP_PORT")
+    End Sub
+
+    <Fact>
+    Public Sub MailConnector_DeliversNetMailMessageOnce()
+        SetMailSettings()
+        Dim rcpt As String = "n" & Guid.NewGuid.ToString("N")
+        Dim done As New Threading.ManualResetEventSlim, err As Exception = Nothing
+        Call New ApplicationMailMessage(ApplicationMailMessage.BaseMailTypes.DotNetMailMessage, New Net.Mail.MailMessage("dispocalc@localhost", rcpt & "@localhost", "Einmal", "Inhalt")).Send(MailConnector.Modes.Background_Silent,
+            Sub(m, ex)
+                If ex IsNot Nothing Then err = ex
+                If m Is Nothing Then done.Set()
+            End Sub)
+        Assert.True(done.Wait(60000), "the mail connector did not finish")
+        Assert.Null(err)
+        Assert.Single(IO.Directory.GetFiles(IO.Path.Combine(Env("MAIL_DIR"), "mail", rcpt, "Maildir", "new")))
+    End Sub
+
+    ''' <summary>In Foreground mode an error shows in the status window, and the call returns once it is closed.</summary>
+    <Fact>
+    Public Sub MailConnector_ForegroundErrorReturnsWhenStatusWindowIsClosed()
+        SetMailSettings()
+        Dim shown As String = Nothing
+        Using t As New Timer With {.Interval = 500, .Enabled = True}
+            AddHandler t.Tick, Sub()
+                                   For Each f In Application.OpenForms.OfType(Of WinMailConnectorSendStatus).Where(Function(x) x.PanelOK.Visible).ToList
+                                       shown = CStr(f.gridTasks.GetRow(0).Cells("status").Value)
+                                       f.PanelOK.Controls.OfType(Of Button).Single.PerformClick()
+                                   Next
+                               End Sub
+            ' no recipient: SmtpClient refuses the message
+            Call New ApplicationMailMessage(ApplicationMailMessage.BaseMailTypes.DotNetMailMessage, New Net.Mail.MailMessage With {.From = New Net.Mail.MailAddress("dispocalc@localhost"), .Subject = "Leer"}).Send(MailConnector.Modes.Foreground)
+        End Using
+        Assert.False(String.IsNullOrEmpty(shown))
+    End Sub
+
+    ''' <summary>The mail client syncs an account's folders and messages over IMAP into the schema and lists them from there.</summary>
+    <Fact>
+    Public Async Function MailClient_ListsFoldersAndMessagesOfAccountAfterSync() As Task
+        Dim user As String = "c" & Guid.NewGuid.ToString("N")
+        Using smtp As New Net.Mail.SmtpClient(Env("MAIL_HOST"), CInt(Env("MAIL_SMTP_PORT")))
+            smtp.Send("sender@localhost", user & "@localhost", "Abgleich " & user, "Inhalt")
+        End Using
+        ' the client lists the subscribed folders, as the user has them in any mail program
+        Using imap As New MailKit.Net.Imap.ImapClient
+            imap.Connect(Env("MAIL_HOST"), CInt(Env("MAIL_IMAP_PORT")), MailKit.Security.SecureSocketOptions.None)
+            imap.Authenticate(user, Env("MAIL_PASSWORD"))
+            imap.Inbox.Subscribe()
+        End Using
+        LibFilestorageTests.Sql("update cerp_userconf.mailclient_accounts set is_disabled = 1; insert into cerp_userconf.mailclient_accounts (accountname, servername, serverport, username, password, is_default) values (@p0, @p1, @p2, @p0, @p3, 1)",
+                                user, Env("MAIL_HOST"), CInt(Env("MAIL_IMAP_PORT")), Env("MAIL_PASSWORD"))
+        Using mc As New MailClient(False) With {.SilentOnException = True}
+            Await mc.UpdateAccounts()
+            Dim acc As MailClientAccount = mc.CurrentAccount
+            Assert.Equal(user, acc.AccountName)
+            Await acc.SyncFolders()
+            Await acc.SyncMessages()
+            Assert.Null(acc.LastSyncException)
+            Assert.Contains("Posteingang", mc.FolderHierarchy.Rows.Cast(Of DataRow).Select(Function(r) r("name").ToString))
+            acc.SelectFolder("INBOX")
+            Dim msg As DataRow = acc.Messages.GetFirstTableSelect.Single
+            Assert.Equal("Abgleich " & user, msg("subject"))
+            Assert.Contains("sender@localhost", msg("sender").ToString)
+        End Using
+    End Function
+
+    ' Loads the activity as another session would: through a new connection.
+    Private Function LoadThroughNewConnection(id As Integer) As Activity
+        Using db2 = Connect()
+            m_app.Db = db2
+            Try
+                Return Activity.LoadActivity(id)
+            Finally
+                m_app.Db = m_db
+            End Try
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub Activity_AppointmentWithTwoMembersIsSavedLoadedAndDeleted()
+        m_app.ValueLists("activitiescategories") = m_db.GetData("select 4 as id, 2 as activitytype, 1 as isdefault")
+        Dim act As Activity = Activity.CreateActivity(Activity.ActivityTypes.Appointment)
+        act.Subject = "Besprechung"
+        act.Location = "Raum 1"
+        act.InsertMember(2, "user", Activity.ActivityMemberTypes.Attendee_Required)
+        act.InsertMember(3, "user", Activity.ActivityMemberTypes.Attendee_Optional)
+        act.Save()
+
+        Dim loaded As Activity = LoadThroughNewConnection(act.ID)
+        Assert.IsType(Of ActivityAppointment)(loaded)
+        Assert.Equal({"Besprechung", "Raum 1", "4"}, {loaded.Subject.ToString, loaded.Location.ToString, loaded.CategoryID.ToString})
+        Assert.Equal({"1 Administrator", "4 Müller, Maria", "8 Schmidt, Thomas"}, loaded.Members.Values.Select(Function(m) CInt(m.MemberType) & " " & m.MemberName).OrderBy(Function(s) s))
+
+        ' removed as the social thread removes a post
+        m_db.ExecuteScalarCommand("exec cerp_userconf.xdel_activity " & act.ID, CERPSqlDatabase.ConnectionModes.Default)
+        Assert.Throws(Of DataException)(Function() Activity.LoadActivity(act.ID))
+    End Sub
+
+    ''' <summary>A note's attachment is stored with its file and read back from the database.</summary>
+    <Fact>
+    Public Sub Activity_NoteWithAttachmentIsSavedAndItsFileReadBack()
+        m_app.ValueLists("activitiescategories") = m_db.GetData("select 1 as id, 0 as activitytype, 0 as isdefault")
+        Dim file As String = IO.Path.Combine(TempDirs.CreateLocalTempDir(), "brief.txt")
+        IO.File.WriteAllText(file, "Anhang")
+        Dim act As Activity = Activity.CreateActivity(Activity.ActivityTypes.Note)
+        act.Subject = "Notiz"
+        act.Text = "Text der Notiz"
+        act.InsertAttachment(file)
+        act.Save()
+
+        Dim loaded As Activity = LoadThroughNewConnection(act.ID)
+        Assert.Equal("Text der Notiz", loaded.Text)
+        Assert.Equal("brief.txt", loaded.Attachments.Values.Single.AttachmentName)
+        ' a copy reads the stored file
+        Assert.Equal("Anhang", IO.File.ReadAllText(loaded.Copy().Attachments.Values.Single.AttachmentNewFilePointer))
+    End Sub
+
+    ''' <summary>A task delegated to another user and closed by that user gives its creator a desktop notice.</summary>
+    <Fact>
+    Public Sub Activity_TaskClosedByItsOwnerNotifiesTheCreator()
+        Dim act As Activity = Activity.CreateActivity(Activity.ActivityTypes.Task)
+        act.Subject = "Angebot " & Guid.NewGuid.ToString("N")
+        act.InsertMember(2, "user", Activity.ActivityMemberTypes.Owner)
+        act.Save()
+
+        m_app.User.ID = 2
+        Dim loaded As Activity = LoadThroughNewConnection(act.ID)
+        Assert.Equal("Müller, Maria", loaded.Owner.Values.Single.MemberName)
+        loaded.Flag_Closed = True
+        loaded.Save()
+        Assert.Equal(1, LibFilestorageTests.Sql("select * from cerp_userconf.desktopnotifications where usersystemname = 'sa' and notificationkey = 'activity.delegatedclosed' and message like '%' || @p0 || '%'", act.Subject).Rows.Count)
+    End Sub
+
+End Class
