@@ -22,6 +22,7 @@ Public Class LibDataTests
         Public Db As CERPSqlDatabase
         Public ReadOnly User As New UserInfo With {.ID = 1, .UserSystemName = "sa", .UsernameFull = "Administrator"}
         Public ReadOnly ValueLists As New Dictionary(Of String, CERPSqlDataObject)
+        Public CacheManager As FileStorageCacheManager
         Public Sub New(db As CERPSqlDatabase)
             MyBase.New(GetType(ICERPApplication))
             Me.Db = db
@@ -32,6 +33,8 @@ Public Class LibDataTests
             Select Case c.MethodName
                 Case "get_ContentDatabase", "get_MasterDatabase" : r = Db
                 Case "get_UserInfo" : r = User
+                Case "get_ApplicationShortName" : r = "DispoCalcTests"
+                Case "GetFileStorageCacheManager" : r = CacheManager
                 Case "get_ValueList" : r = ValueLists(CStr(c.Args(0)))
                 Case "GetUserData" : r = LibFilestorageTests.Sql("select * from cerp_admin.cerpuser where " & If(TypeOf c.Args(0) Is Integer, "id", "usersystemname") & " = @p0", c.Args(0)).Rows.Cast(Of DataRow).FirstOrDefault
             End Select
@@ -192,6 +195,50 @@ Public Class LibDataTests
         loaded.Flag_Closed = True
         loaded.Save()
         Assert.Equal(1, LibFilestorageTests.Sql("select * from cerp_userconf.desktopnotifications where usersystemname = 'sa' and notificationkey = 'activity.delegatedclosed' and message like '%' || @p0 || '%'", act.Subject).Rows.Count)
+    End Sub
+
+    ''' <summary>
+    ''' A storage in the database lists its partition; a file is added, listed, checked out into the local cache,
+    ''' changed there, checked in and read back with its name and new content.
+    ''' </summary>
+    <Fact>
+    Public Sub FileStorage_FileIsAddedCheckedOutChangedCheckedInAndReadBack()
+        m_app.CacheManager = New FileStorageCacheManager
+        Dim fs As FileStorage = FileStorage.CreateFileStorage(FileStorage.FileStorageTypes.SQLInternal, "order", New Random().Next(100000, 999999), "")
+        Assert.Equal("Dokumente", fs.ObjectReadableName)
+        Dim src As String = IO.Path.Combine(TempDirs.CreateLocalTempDir(), "angebot.txt")
+        IO.File.WriteAllText(src, "Entwurf")
+        fs.AddSingleFile(src, "")
+        Dim f As FileStorageFile = CType(fs.GetItems(New FileStorageQuery("", "type = 'file'")).Single, FileStorageFile)
+        Assert.Equal("angebot.txt", f.Name)
+
+        Dim cached As Quavitix.TORNEVEL.LibApplication.FileStorageCacheFile = fs.CheckoutItem(f)
+        Assert.Equal("sa", fs.GetItemByUniqueId(f.UniqueId.ToString).Flag_CheckedOut)
+        IO.File.WriteAllText(cached.FileCachedPath, "Endfassung")
+        fs.CheckinItem(f)
+        Dim back As FileStorageItem = fs.GetItemByUniqueId(f.UniqueId.ToString)
+        Assert.Equal("angebot.txt", back.Name)
+        Assert.Equal("Endfassung", Text.Encoding.UTF8.GetString(fs.ReadItem(f.UniqueId.ToString)))
+        Assert.True(IsDBNull(back.Flag_CheckedOut))
+    End Sub
+
+    <Fact>
+    Public Sub DocumentManager_SelectTemplateWindowListsStoredTemplate()
+        Dim tpl As String = Guid.NewGuid.ToString
+        LibFilestorageTests.Sql("insert into global.documents_templates (template_guid, template_name, template_type, template_objecttypes) values (@p0, 'Angebot', 'docx', 'offer')", tpl)
+        Dim listed As New List(Of String)
+        Using dm As New Quavitix.CERP.LibFilestorage.DocumentManagerBase(TempDirs.CreateLocalTempDir(), "offer", Nothing, Sub(d) Return, m_db, Nothing, Nothing, New Quavitix.CERP.LibFilestorage.WinDocumentManagerSelectTemplateBase),
+              t As New Timer With {.Interval = 1000, .Enabled = True}
+            ' the window lists the templates of the object type; the timer reads the list and cancels
+            AddHandler t.Tick, Sub()
+                                   Dim dlg = Application.OpenForms.OfType(Of Quavitix.CERP.LibFilestorage.WinDocumentManagerSelectTemplateBase).SingleOrDefault
+                                   If dlg Is Nothing Then Return
+                                   listed.AddRange(dlg.gridTemplates.GetRows.Where(Function(r) r.RowType = Janus.Windows.GridEX.RowType.Record).Select(Function(r) r.Cells("template_guid").Value.ToString))
+                                   dlg.Close()
+                               End Sub
+            Assert.Null(dm.CreateDoc())
+        End Using
+        Assert.Contains(tpl, listed)
     End Sub
 
 End Class

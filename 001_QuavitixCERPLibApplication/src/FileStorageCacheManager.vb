@@ -35,6 +35,7 @@ Public Class FileStorageCacheManager
     Public Sub Initialize()
         CERPTracing.GetInstance.Trace(ClassName & ": Der FileStorageCacheManager wird initialisiert", LibSystem.CERPTracing.TraceLevels.Debug, 1)
         Me.m_basepath = CERPApplication.GetLocalApplicationFolder("FileCache", False)
+        My.Computer.FileSystem.CreateDirectory(Me.m_basepath)
         Me.m_path_cachecontents = My.Computer.FileSystem.CombinePath(Me.m_basepath, "cache.xml")
 
         Me.ReloadCacheFile()
@@ -445,7 +446,7 @@ Public Class FileStorageCacheManager
         Dim xmlnp_files As XmlNode = m_cachecontents.SelectSingleNode("cache/files")
         Dim xmlnp_file_delete As XmlNode = Nothing
         For Each xmlnc As XmlNode In xmlnp_files.SelectNodes("file")
-            If xmlnc.Attributes.Item("fileguid").InnerText = f.FileGuid Then
+            If xmlnc.Attributes("fileguid").InnerText = f.FileGuid Then
                 xmlnp_file_delete = xmlnc
                 Exit For
             End If

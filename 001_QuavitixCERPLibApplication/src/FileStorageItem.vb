@@ -204,7 +204,7 @@ Public Class FileStorageItem
             LoadRoles(Roles4Approval, Conv.ToString(row("roles4approval"), ""))
         End If
 
-        Name = name
+        Me.Name = name
         ' The file-operations URL starts empty for row-loaded items.
         Location = New FileStorageLocation(path, "")
         ParentLocation = New FileStorageLocation(parentpath, "")

@@ -9,7 +9,7 @@ Imports Quavitix.CERP.LibSystem
 Public Class FileStorage_SQLInternal
     Inherits FileStorage
 
-    Private Const SelectColumns As String = "select id, guid, guid as uniqueid, name, name as filename, cast(id as varchar(20)) as path, cast(parentid as varchar(20)) as parentpath, parentid, type, type as filebasetype, flag_system, flag_readonly, datecreated, datemodified, usercreated, userchanged from cerp_userconf.filestorage "
+    Private Const SelectColumns As String = "select id, guid, guid as uniqueid, name, name as filename, cast(id as varchar(20)) as path, cast(parentid as varchar(20)) as parentpath, parentid, type, type as filebasetype, flag_system, flag_readonly, flag_checkedout, datecreated, datemodified, usercreated, userchanged from cerp_userconf.filestorage "
     Private Const Scope As String = "partitionkey = @p0 and objecttype = @p1 and objectid = @p2"
 
     Private m_RootFolder As FileStorageFolder
@@ -182,6 +182,62 @@ Public Class FileStorage_SQLInternal
 
     Protected Overrides Sub OnOpenItems(uniqueids() As String, forceEdit As Boolean)
         OnOpenItems(uniqueids.Select(Function(u) OnGetItemByUniqueId(u)).Where(Function(i) i IsNot Nothing).ToArray, forceEdit)
+    End Sub
+
+    ''' <summary>
+    ''' Items of the whole storage that match the query's filter (a DataTable filter over the listed columns).
+    ''' </summary>
+    Protected Overrides Function OnGetItems(fsquery As FileStorageQuery, Optional useLoadedData As Boolean = False, Optional sorter As String = "") As List(Of FileStorageItem)
+        If Not useLoadedData OrElse Me.AllFiles Is Nothing Then OnUpdateAllFiles()
+        Return Me.AllFiles.Tables(0).Select(fsquery.SQLQuery, sorter).Select(Function(r) FileStorageItem.CreateItem(Me, r)).ToList
+    End Function
+
+    ''' <summary>
+    ''' Stores the file under newname (else its own name) in fldr, else the base folder. An existing name is
+    ''' overwritten or, with RenameIfExists, the new file is named "name (1).ext", "name (2).ext" ...
+    ''' </summary>
+    Protected Overrides Function OnAddSingleFile(sourcefile As String, newname As String, fs_metadata As FileStorageFile, mode As AddSingleFileModes, fldr As FileStorageFolder) As FileStorageFile
+        Dim parent As FileStorageFolder = If(fldr, Me.RootFolder)
+        If newname.Trim.Length = 0 Then newname = IO.Path.GetFileName(sourcefile)
+        Dim data As Byte() = IO.File.ReadAllBytes(sourcefile)
+        Dim name As String = newname
+        Dim same As Func(Of DataTable) = Function() Query(SelectColumns & "where " & Scope & " and parentid = @p3 and type = 'file' and name = @p4", parent.ID, name)
+        If mode = AddSingleFileModes.RenameIfExists Then
+            Dim i As Integer = 1
+            Do While same().Rows.Count > 0
+                name = IO.Path.GetFileNameWithoutExtension(newname) & " (" & i.ToString & ")" & IO.Path.GetExtension(newname)
+                i += 1
+            Loop
+        Else
+            Dim existing As DataTable = same()
+            If existing.Rows.Count > 0 Then
+                OnSaveItem(existing.Rows(0)("guid").ToString, data)
+                Return CType(OnGetItemByUniqueId(existing.Rows(0)("guid").ToString), FileStorageFile)
+            End If
+        End If
+        Return CType(OnGetItemByUniqueId(Insert(parent.ID, "file", name, data, False)), FileStorageFile)
+    End Function
+
+    ''' <summary>
+    ''' Checks the file out into the local cache (FileStorageCacheManager), which marks it as checked out; the caller
+    ''' works on the cached file (it is not opened) and checks it in.
+    ''' </summary>
+    Protected Overrides Function OnCheckoutItem(fileguid As String) As FileStorageCacheFile
+        Return CERPApplication.Instance.GetFileStorageCacheManager.Checkout(Me, CType(OnGetItemByUniqueId(fileguid), FileStorageFile), OnReadItem(fileguid), FileStorageCacheManager.CheckoutModes.ActionCheckout)
+    End Function
+
+    ''' <summary>
+    ''' Checks the file in from the local cache: a changed file is saved, and the mark is taken off.
+    ''' </summary>
+    Protected Overrides Sub OnCheckinItem(fileguid As String)
+        CERPApplication.Instance.GetFileStorageCacheManager.Checkin(fileguid, Me)
+    End Sub
+
+    ''' <summary>
+    ''' Marks the file as checked out by the current user, or takes the mark off.
+    ''' </summary>
+    Protected Overrides Sub OnSetFileCheckoutState(fileguid As String, checkoutState As Boolean)
+        Query("update cerp_userconf.filestorage set flag_checkedout = nullif(@p4, '') where " & Scope & " and guid = @p3", fileguid, If(checkoutState, CERPApplication.Instance.UserInfo.UserSystemName, ""))
     End Sub
 
     Private Function Insert(parentid As Object, type As String, name As String, data As Object, flagsystem As Boolean) As String

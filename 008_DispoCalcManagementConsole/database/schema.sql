@@ -824,3 +824,11 @@ create table cerp_public.lic_clients (
 -- T-SQL's DATEADD(unit, n, date) (the stand-in passes the unit as text)
 create function public.dateadd(unit text, n int, d timestamp) returns timestamp language sql stable as
 $$ select $3 + ($2 || ' ' || $1)::interval $$;
+
+-- SQL file storage (001 FileStorage_SQLInternal): who has a file checked out, and the partitions with their names
+alter table cerp_userconf.filestorage add column flag_checkedout varchar(100);
+create table cerp_userconf.filestoragepartitions (partitionkey varchar(100) primary key, partitionname varchar(200));
+insert into cerp_userconf.filestoragepartitions values ('object', 'Dokumente'), ('acpl', 'ACPL-Programme'), ('acpls', 'ACPL-Serverprogramme');
+
+create function cerp_userconf.xsel_valuelist_filestoragepartitions() returns setof cerp_userconf.filestoragepartitions language sql stable as
+$$ select * from cerp_userconf.filestoragepartitions order by partitionname $$;
