@@ -241,4 +241,63 @@ Public Class LibDataTests
         Assert.Contains(tpl, listed)
     End Sub
 
+    ' The desktop notices of the current user after the given one, as "key: message"; without one, the last notice's id.
+    Private Shared Function Notices(Optional after As Integer = -1) As String()
+        Return LibFilestorageTests.Sql(If(after < 0, "select coalesce(max(id), 0) from cerp_userconf.desktopnotifications",
+            "select notificationkey || ': ' || message from cerp_userconf.desktopnotifications where usersystemname = 'sa' and id > @p0 order by id"), after).Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString).ToArray
+    End Function
+
+    ''' <summary>The licence service, as a caller that keeps its process (it would end it with code 12).</summary>
+    Private Class LicenseServiceKeepingProcess
+        Inherits LicenseService
+        Public Overrides ReadOnly Property ExitOnError As Boolean = False
+    End Class
+
+    ''' <summary>
+    ''' Without a licence the licence service gives its start notice and then ends with its error: the licence that
+    ''' it reads the seats from is not there.
+    ''' </summary>
+    <Fact>
+    Public Sub LicenseService_WithoutLicenceEndsWithItsErrorAfterTheStartNotice()
+        Dim since As Integer = CInt(Notices().Single)
+        Dim shown As Exception = Nothing
+        Dim svc As New LicenseServiceKeepingProcess With {.Tracer = CERPTracing.GetInstance}
+        Using t As New Timer With {.Interval = 200, .Enabled = True}
+            ' the service shows its error in a dialog on its own thread: read it and close it there
+            AddHandler t.Tick, Sub()
+                                   For Each f In Application.OpenForms.OfType(Of CERPExceptionDialog).ToList
+                                       shown = f.CurrentException
+                                       f.BeginInvoke(Sub() f.Close())
+                                   Next
+                               End Sub
+            svc.ThreadStart()
+            Pump(Function() shown IsNot Nothing AndAlso Not svc.IsRunning)
+        End Using
+        Assert.False(svc.IsRunning)
+        Assert.IsType(Of NullReferenceException)(shown.InnerException)
+        Assert.Equal({"service.startup: Der Dienst 'License Service' wurde gestartet.", "service.shutdownerror: Der Dienst 'License Service' wurde unerwartet beendet."}, Notices(since))
+    End Sub
+
+    <Fact>
+    Public Sub BackupService_RefusesWithoutLicenceAndSaysSo()
+        Dim since As Integer = CInt(Notices().Single), started As Date = Now.AddSeconds(-1)
+        Dim svc As New BackupService With {.Tracer = CERPTracing.GetInstance}
+        svc.ThreadStart()
+        Assert.False(svc.IsRunning)
+        Assert.Empty(Notices(since))
+        Assert.Contains(CERPTracing.GetInstance.ReadLogToDataset.Tables(0).Rows.Cast(Of DataRow).Where(Function(r) CDate(r("date")) >= started).Select(Function(r) r("message").ToString),
+                        Function(m) m.StartsWith("BackupService: Dieser Dienst kann nur gestartet werden, wenn er für diese Installation lizensiert ist."))
+    End Sub
+
+    ''' <summary>The telephony service starts, gives its notice, is refused for want of a licence and stops.</summary>
+    <Fact>
+    Public Sub TapiService_StartsAndStopsRefusedWithoutLicence()
+        Dim since As Integer = CInt(Notices().Single)
+        Dim svc As New TAPIService With {.Tracer = CERPTracing.GetInstance}
+        svc.ThreadStart()
+        Pump(Function() Notices(since).Length = 2 AndAlso Not svc.IsRunning)
+        Assert.False(svc.IsRunning)
+        Assert.Equal({"service.startup: Der Dienst '" & svc.ServiceName & "' wurde gestartet.", "service.shutdownerror: Für den Dienst '" & svc.ServiceName & "' ist keine gültige Lizenz verfügbar. Der Dienst kann daher nicht gestartet werden."}, Notices(since))
+    End Sub
+
 End Class
