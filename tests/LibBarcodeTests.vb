@@ -38,4 +38,24 @@ Public Class LibBarcodeTests
         Assert.Equal("code39.pdf", items.Single.Filename)
         Assert.Equal("LIEF-42", b.ExtractStringsFromBarcodes(items.Single.DocumentGuid))
     End Sub
+
+    <Fact>
+    Public Sub TwoDimensionalCodes_AreReadBackWithTheirText()
+        Using img As Bitmap = CType(New Barcode().CreateQrCode("Lieferung 2024/99 äöü", 4), Bitmap)
+            Assert.Equal("Lieferung 2024/99 äöü", New ZXing.BarcodeReader().Decode(img).Text)
+        End Using
+        Dim b As New Barcode With {.TempFolderPath = m_dir}
+        Dim f As String = Path.Combine(m_dir, "datamatrix.pdf")
+        b.CreateDataMatrixCode("DM-31415", f, "Lager")
+        Assert.Equal("DM-31415", b.ExtractStringsFromBarcodes(b.ScanPDFForBarcodes(f)))
+        Assert.Empty(Directory.GetFiles(m_dir, "*.png"))
+    End Sub
+
+    <Fact>
+    Public Sub OCRProcess_RunsToItsResult()
+        Dim f As String = Path.Combine(m_dir, "ocr.pdf")
+        Call New Barcode().CreatePDFAndDrawBarcode128("RE-1", "Rechnung 4711", f)
+        Dim res = New OCR(OCR.DocTypes.INVOICE_INCOMING, New OCR.OCRSetting(f, New List(Of OCR.OCRFieldSetting))).Process()
+        Assert.Equal("", res.RawData) ' the stand-in reads text layers only; OCR reads the rendered image PDF
+    End Sub
 End Class

@@ -369,7 +369,7 @@ Public Class Barcode
                     If ibitmap IsNot Nothing Then
                         Dim filename As String = Guid.NewGuid.ToString
                         Dim filenameFull As String = "barcode_" & filename & ".png"
-                        Dim imagefilepath As String = TempFolderPath & "\" & filenameFull
+                        Dim imagefilepath As String = IO.Path.Combine(TempFolderPath, filenameFull)
                         ' Unlike the rectangle search, every extracted image is written to
                         ' TempFolderPath regardless of CreateTempFiles. DeleteTempFiles alone
                         ' decides whether it is removed.
@@ -485,7 +485,7 @@ Public Class Barcode
                     ' DeleteTempFiles are set.
                     Dim filename As String = Guid.NewGuid.ToString
                     Dim filenameFull As String = "barcode_" & filename & ".png"
-                    Dim imagefilepath As String = TempFolderPath & "\" & filenameFull
+                    Dim imagefilepath As String = IO.Path.Combine(TempFolderPath, filenameFull)
                 If CreateTempFiles = True Then
                     barcodeBitmap.Save(imagefilepath, ImageFormat.Png)
                 End If

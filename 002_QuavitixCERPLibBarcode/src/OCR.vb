@@ -113,7 +113,7 @@ Public Class OCR
         Dim renderDir = m_tempDir
         Dim doc = New PdfDocument()
         For Each bmp In bmps
-            Dim filePath As String = renderDir + "\" + Guid.NewGuid.ToString() + ".png"
+            Dim filePath As String = IO.Path.Combine(renderDir, Guid.NewGuid.ToString() + ".png")
             ' Each page is written to disk because PdfBitmap is created from the file path.
             bmp.Save(filePath, ImageFormat.Png)
             'Create a new EMPTY page in a new document we generated before
@@ -132,7 +132,7 @@ Public Class OCR
         loadedDoc.Dispose()
         loadedDoc = Nothing
 
-        Dim targetPath = renderDir + "\" + Guid.NewGuid.ToString() + ".pdf"
+        Dim targetPath = IO.Path.Combine(renderDir, Guid.NewGuid.ToString() + ".pdf")
         doc.Save(targetPath)
         doc.Close(True)
 

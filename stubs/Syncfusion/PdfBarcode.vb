@@ -24,17 +24,19 @@ Namespace Syncfusion.Pdf.Barcode
         End Property
 
         Public Function ToImage() As Image
-            Dim m = New ZXing.MultiFormatWriter().encode(Text, Format, 0, 0)
+            Dim hints As New Dictionary(Of ZXing.EncodeHintType, Object) From {{ZXing.EncodeHintType.CHARACTER_SET, "UTF-8"}}
+            Dim m = New ZXing.MultiFormatWriter().encode(Text, Format, 0, 0, hints)
             Dim k = CInt(Math.Max(1, If(Is2D, XDimension, NarrowBarWidth)))
             Dim bars = If(Is2D, m.Height * k, CInt(Math.Max(1, BarHeight)))
             Dim textH = If(Is2D OrElse TextDisplayLocation = TextLocation.None, 0, 14)
-            Dim bmp As New Bitmap(m.Width * k, bars + textH)
+            Dim q = If(Is2D, 4 * k, 0) ' quiet zone around 2D codes, which readers need to find them
+            Dim bmp As New Bitmap(m.Width * k + 2 * q, bars + textH + 2 * q)
             Using g = System.Drawing.Graphics.FromImage(bmp)
                 g.Clear(Color.White)
                 Dim top = If(TextDisplayLocation = TextLocation.Top, textH, 0)
                 For x = 0 To m.Width - 1
                     For y = 0 To If(Is2D, m.Height - 1, 0)
-                        If m(x, y) Then g.FillRectangle(Brushes.Black, x * k, top + y * k, k, If(Is2D, k, bars))
+                        If m(x, y) Then g.FillRectangle(Brushes.Black, q + x * k, q + top + y * k, k, If(Is2D, k, bars))
                     Next
                 Next
                 If textH > 0 Then
