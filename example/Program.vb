@@ -22,7 +22,7 @@ Module Program
         Console.WriteLine("Database {0}: {1}", db.DatabaseFullname, db.ServerStatus)
         ' the value lists that the libraries read: the users, and the categories of the activities
         Dim users As CERPSqlDataObject = db.GetData("select id, usersystemname, username, username as username_full_readable from cerp_admin.cerpuser")
-        Dim user As DataRow = users.GetFirstTableRow("usersystemname = '" & csb.UserID.Replace("'", "''") & "'")
+        Dim user As DataRow = users.GetFirstTableSelect.First(Function(r) r("usersystemname").ToString = csb.UserID)
         Dim app As New CallerApplication(db, New UserInfo With {.ID = CInt(user("id")), .UserSystemName = csb.UserID, .UsernameFull = user("username").ToString})
         app.ValueLists("user") = users
         app.ValueLists("activitiescategories") = db.GetData("select 1 as id, 1 as activitytype, 1 as isdefault, 'Notiz' as category")
@@ -36,7 +36,8 @@ Module Program
         env.Run(script)
         Console.Write("ACPL: " & env.Output.ToString)
 
-        ' a mail to the local mail server, through the mail connector and the settings of the content database
+        ' a mail to the local mail server through the mail connector, which reads its server from the content database's
+        ' settings: here the caller hands it in as a preloaded setting
         db.PreloadedSettings("system.mailconnector.server") = Environment.GetEnvironmentVariable("MAIL_HOST")
         db.PreloadedSettings("system.mailconnector.server_port") = Environment.GetEnvironmentVariable("MAIL_SMTP_PORT")
         Dim mail As New Net.Mail.MailMessage("caller@localhost", "kunde@localhost", "Auftrag 4711", "Ihre Lieferung ist unterwegs.")
