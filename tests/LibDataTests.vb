@@ -1,0 +1,303 @@
+Imports System.Runtime.Remoting.Messaging
+Imports Quavitix.CERP.LibApplication
+Imports Quavitix.CERP.LibDatabase.Sql
+Imports Quavitix.CERP.LibSystem
+Imports Xunit
+
+''' <summary>
+''' The data jobs of part 001 through its own calls, against the SQL Server stand-in (CERP_TEST_SQLSERVER) and the
+''' local mail server (tools/start-mail.sh): sending mail, the mail client's folders and messages, activities, the
+''' SQL file storage and the services. The library reaches the running application through CERPApplication.Instance:
+''' here the test's database, the user sa (id 1), its user rows and the value lists the caller hands in.
+''' </summary>
+Public Class LibDataTests
+    Implements IDisposable
+
+    Private ReadOnly m_db As CERPSqlDatabase
+    Private ReadOnly m_app As TestApplication
+    Private ReadOnly m_prev As ICERPApplication = CERPApplication.Instance
+
+    Private Class TestApplication
+        Inherits Runtime.Remoting.Proxies.RealProxy
+        Public Db As CERPSqlDatabase
+        Public ReadOnly User As New UserInfo With {.ID = 1, .UserSystemName = "sa", .UsernameFull = "Administrator"}
+        Public ReadOnly ValueLists As New Dictionary(Of String, CERPSqlDataObject)
+        Public CacheManager As FileStorageCacheManager
+        Public Sub New(db As CERPSqlDatabase)
+            MyBase.New(GetType(ICERPApplication))
+            Me.Db = db
+        End Sub
+        Public Overrides Function Invoke(msg As IMessage) As IMessage
+            Dim c = CType(msg, IMethodCallMessage)
+            Dim r As Object = Nothing
+            Select Case c.MethodName
+                Case "get_ContentDatabase", "get_MasterDatabase" : r = Db
+                Case "get_UserInfo" : r = User
+                Case "get_ApplicationShortName" : r = "DispoCalcTests"
+                Case "GetFileStorageCacheManager" : r = CacheManager
+                Case "get_ValueList" : r = ValueLists(CStr(c.Args(0)))
+                Case "GetUserData" : r = LibFilestorageTests.Sql("select * from cerp_admin.cerpuser where " & If(TypeOf c.Args(0) Is Integer, "id", "usersystemname") & " = @p0", c.Args(0)).Rows.Cast(Of DataRow).FirstOrDefault
+            End Select
+            Return New ReturnMessage(r, Nothing, 0, c.LogicalCallContext, c)
+        End Function
+    End Class
+
+    Public Sub New()
+        If Not CERPTracing.IsInitialized Then CERPTracing.Initialize("libdatatests", TempDirs.CreateLocalTempDir())
+        m_db = Connect()
+        m_app = New TestApplication(m_db)
+        CERPApplication.Instance = CType(m_app.GetTransparentProxy(), ICERPApplication)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        CERPApplication.Instance = m_prev
+        m_db.Dispose()
+    End Sub
+
+    Private Shared Function Env(name As String) As String
+        Return Environment.GetEnvironmentVariable(name)
+    End Function
+
+    ' the mail connector's settings, as the program has them from its content database
+    Private Sub SetMailSettings()
+        For Each k In {"smsserver", "smsserver_port", "useglobalcredentials", "usedefaultcredentials", "global_username", "global_password", "enablessl"}
+            m_db.PreloadedSettings("system.mailconnector." & k) = ""
+        Next
+        m_db.PreloadedSettings("system.mailconnector.server") = Env("MAIL_HOST")
+        m_db.PreloadedSettings("system.mailconnector.server_port") = Env("MAIL_SMTP_PORT")
+    End Sub
+
+    <Fact>
+    Public Sub MailConnector_DeliversNetMailMessageOnce()
+        SetMailSettings()
+        Dim rcpt As String = "n" & Guid.NewGuid.ToString("N")
+        Dim done As New Threading.ManualResetEventSlim, err As Exception = Nothing
+        Call New ApplicationMailMessage(ApplicationMailMessage.BaseMailTypes.DotNetMailMessage, New Net.Mail.MailMessage("dispocalc@localhost", rcpt & "@localhost", "Einmal", "Inhalt")).Send(MailConnector.Modes.Background_Silent,
+            Sub(m, ex)
+                If ex IsNot Nothing Then err = ex
+                If m Is Nothing Then done.Set()
+            End Sub)
+        Assert.True(done.Wait(60000), "the mail connector did not finish")
+        Assert.Null(err)
+        Assert.Single(IO.Directory.GetFiles(IO.Path.Combine(Env("MAIL_DIR"), "mail", rcpt, "Maildir", "new")))
+    End Sub
+
+    ''' <summary>In Foreground mode an error shows in the status window, and the call returns once it is closed.</summary>
+    <Fact>
+    Public Sub MailConnector_ForegroundErrorReturnsWhenStatusWindowIsClosed()
+        SetMailSettings()
+        Dim shown As String = Nothing
+        Using t As New Timer With {.Interval = 500, .Enabled = True}
+            AddHandler t.Tick, Sub()
+                                   For Each f In Application.OpenForms.OfType(Of WinMailConnectorSendStatus).Where(Function(x) x.PanelOK.Visible).ToList
+                                       shown = CStr(f.gridTasks.GetRow(0).Cells("status").Value)
+                                       f.PanelOK.Controls.OfType(Of Button).Single.PerformClick()
+                                   Next
+                               End Sub
+            ' no recipient: SmtpClient refuses the message
+            Call New ApplicationMailMessage(ApplicationMailMessage.BaseMailTypes.DotNetMailMessage, New Net.Mail.MailMessage With {.From = New Net.Mail.MailAddress("dispocalc@localhost"), .Subject = "Leer"}).Send(MailConnector.Modes.Foreground)
+        End Using
+        Assert.False(String.IsNullOrEmpty(shown))
+    End Sub
+
+    ''' <summary>The mail client syncs an account's folders and messages over IMAP into the schema and lists them from there.</summary>
+    <Fact>
+    Public Async Function MailClient_ListsFoldersAndMessagesOfAccountAfterSync() As Task
+        Dim user As String = "c" & Guid.NewGuid.ToString("N")
+        Using smtp As New Net.Mail.SmtpClient(Env("MAIL_HOST"), CInt(Env("MAIL_SMTP_PORT")))
+            smtp.Send("sender@localhost", user & "@localhost", "Abgleich " & user, "Inhalt")
+        End Using
+        ' the client lists the subscribed folders, as the user has them in any mail program
+        Using imap As New MailKit.Net.Imap.ImapClient
+            imap.Connect(Env("MAIL_HOST"), CInt(Env("MAIL_IMAP_PORT")), MailKit.Security.SecureSocketOptions.None)
+            imap.Authenticate(user, Env("MAIL_PASSWORD"))
+            imap.Inbox.Subscribe()
+        End Using
+        LibFilestorageTests.Sql("update cerp_userconf.mailclient_accounts set is_disabled = 1; insert into cerp_userconf.mailclient_accounts (accountname, servername, serverport, username, password, is_default) values (@p0, @p1, @p2, @p0, @p3, 1)",
+                                user, Env("MAIL_HOST"), CInt(Env("MAIL_IMAP_PORT")), Env("MAIL_PASSWORD"))
+        Using mc As New MailClient(False) With {.SilentOnException = True}
+            Await mc.UpdateAccounts()
+            Dim acc As MailClientAccount = mc.CurrentAccount
+            Assert.Equal(user, acc.AccountName)
+            Await acc.SyncFolders()
+            Await acc.SyncMessages()
+            Assert.Null(acc.LastSyncException)
+            Assert.Contains("Posteingang", mc.FolderHierarchy.Rows.Cast(Of DataRow).Select(Function(r) r("name").ToString))
+            acc.SelectFolder("INBOX")
+            Dim msg As DataRow = acc.Messages.GetFirstTableSelect.Single
+            Assert.Equal("Abgleich " & user, msg("subject"))
+            Assert.Contains("sender@localhost", msg("sender").ToString)
+        End Using
+    End Function
+
+    ' Loads the activity as another session would: through a new connection.
+    Private Function LoadThroughNewConnection(id As Integer) As Activity
+        Using db2 = Connect()
+            m_app.Db = db2
+            Try
+                Return Activity.LoadActivity(id)
+            Finally
+                m_app.Db = m_db
+            End Try
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub Activity_AppointmentWithTwoMembersIsSavedLoadedAndDeleted()
+        m_app.ValueLists("activitiescategories") = m_db.GetData("select 4 as id, 2 as activitytype, 1 as isdefault")
+        Dim act As Activity = Activity.CreateActivity(Activity.ActivityTypes.Appointment)
+        act.Subject = "Besprechung"
+        act.Location = "Raum 1"
+        act.InsertMember(2, "user", Activity.ActivityMemberTypes.Attendee_Required)
+        act.InsertMember(3, "user", Activity.ActivityMemberTypes.Attendee_Optional)
+        act.Save()
+
+        Dim loaded As Activity = LoadThroughNewConnection(act.ID)
+        Assert.IsType(Of ActivityAppointment)(loaded)
+        Assert.Equal({"Besprechung", "Raum 1", "4"}, {loaded.Subject.ToString, loaded.Location.ToString, loaded.CategoryID.ToString})
+        Assert.Equal({"1 Administrator", "4 Müller, Maria", "8 Schmidt, Thomas"}, loaded.Members.Values.Select(Function(m) CInt(m.MemberType) & " " & m.MemberName).OrderBy(Function(s) s))
+
+        ' removed as the social thread removes a post
+        m_db.ExecuteScalarCommand("exec cerp_userconf.xdel_activity " & act.ID, CERPSqlDatabase.ConnectionModes.Default)
+        Assert.Throws(Of DataException)(Function() Activity.LoadActivity(act.ID))
+    End Sub
+
+    ''' <summary>A note's attachment is stored with its file and read back from the database.</summary>
+    <Fact>
+    Public Sub Activity_NoteWithAttachmentIsSavedAndItsFileReadBack()
+        m_app.ValueLists("activitiescategories") = m_db.GetData("select 1 as id, 0 as activitytype, 0 as isdefault")
+        Dim file As String = IO.Path.Combine(TempDirs.CreateLocalTempDir(), "brief.txt")
+        IO.File.WriteAllText(file, "Anhang")
+        Dim act As Activity = Activity.CreateActivity(Activity.ActivityTypes.Note)
+        act.Subject = "Notiz"
+        act.Text = "Text der Notiz"
+        act.InsertAttachment(file)
+        act.Save()
+
+        Dim loaded As Activity = LoadThroughNewConnection(act.ID)
+        Assert.Equal("Text der Notiz", loaded.Text)
+        Assert.Equal("brief.txt", loaded.Attachments.Values.Single.AttachmentName)
+        ' a copy reads the stored file
+        Assert.Equal("Anhang", IO.File.ReadAllText(loaded.Copy().Attachments.Values.Single.AttachmentNewFilePointer))
+    End Sub
+
+    ''' <summary>A task delegated to another user and closed by that user gives its creator a desktop notice.</summary>
+    <Fact>
+    Public Sub Activity_TaskClosedByItsOwnerNotifiesTheCreator()
+        Dim act As Activity = Activity.CreateActivity(Activity.ActivityTypes.Task)
+        act.Subject = "Angebot " & Guid.NewGuid.ToString("N")
+        act.InsertMember(2, "user", Activity.ActivityMemberTypes.Owner)
+        act.Save()
+
+        m_app.User.ID = 2
+        Dim loaded As Activity = LoadThroughNewConnection(act.ID)
+        Assert.Equal("Müller, Maria", loaded.Owner.Values.Single.MemberName)
+        loaded.Flag_Closed = True
+        loaded.Save()
+        Assert.Equal(1, LibFilestorageTests.Sql("select * from cerp_userconf.desktopnotifications where usersystemname = 'sa' and notificationkey = 'activity.delegatedclosed' and message like '%' || @p0 || '%'", act.Subject).Rows.Count)
+    End Sub
+
+    ''' <summary>
+    ''' A storage in the database lists its partition; a file is added, listed, checked out into the local cache,
+    ''' changed there, checked in and read back with its name and new content.
+    ''' </summary>
+    <Fact>
+    Public Sub FileStorage_FileIsAddedCheckedOutChangedCheckedInAndReadBack()
+        m_app.CacheManager = New FileStorageCacheManager
+        Dim fs As FileStorage = FileStorage.CreateFileStorage(FileStorage.FileStorageTypes.SQLInternal, "order", New Random().Next(100000, 999999), "")
+        Assert.Equal("Dokumente", fs.ObjectReadableName)
+        Dim src As String = IO.Path.Combine(TempDirs.CreateLocalTempDir(), "angebot.txt")
+        IO.File.WriteAllText(src, "Entwurf")
+        fs.AddSingleFile(src, "")
+        Dim f As FileStorageFile = CType(fs.GetItems(New FileStorageQuery("", "type = 'file'")).Single, FileStorageFile)
+        Assert.Equal("angebot.txt", f.Name)
+
+        Dim cached As Quavitix.TORNEVEL.LibApplication.FileStorageCacheFile = fs.CheckoutItem(f)
+        Assert.Equal("sa", fs.GetItemByUniqueId(f.UniqueId.ToString).Flag_CheckedOut)
+        IO.File.WriteAllText(cached.FileCachedPath, "Endfassung")
+        fs.CheckinItem(f)
+        Dim back As FileStorageItem = fs.GetItemByUniqueId(f.UniqueId.ToString)
+        Assert.Equal("angebot.txt", back.Name)
+        Assert.Equal("Endfassung", Text.Encoding.UTF8.GetString(fs.ReadItem(f.UniqueId.ToString)))
+        Assert.True(IsDBNull(back.Flag_CheckedOut))
+    End Sub
+
+    <Fact>
+    Public Sub DocumentManager_SelectTemplateWindowListsStoredTemplate()
+        Dim tpl As String = Guid.NewGuid.ToString
+        LibFilestorageTests.Sql("insert into global.documents_templates (template_guid, template_name, template_type, template_objecttypes) values (@p0, 'Angebot', 'docx', 'offer')", tpl)
+        Dim listed As New List(Of String)
+        Using dm As New Quavitix.CERP.LibFilestorage.DocumentManagerBase(TempDirs.CreateLocalTempDir(), "offer", Nothing, Sub(d) Return, m_db, Nothing, Nothing, New Quavitix.CERP.LibFilestorage.WinDocumentManagerSelectTemplateBase),
+              t As New Timer With {.Interval = 1000, .Enabled = True}
+            ' the window lists the templates of the object type; the timer reads the list and cancels
+            AddHandler t.Tick, Sub()
+                                   Dim dlg = Application.OpenForms.OfType(Of Quavitix.CERP.LibFilestorage.WinDocumentManagerSelectTemplateBase).SingleOrDefault
+                                   If dlg Is Nothing Then Return
+                                   listed.AddRange(dlg.gridTemplates.GetRows.Where(Function(r) r.RowType = Janus.Windows.GridEX.RowType.Record).Select(Function(r) r.Cells("template_guid").Value.ToString))
+                                   dlg.Close()
+                               End Sub
+            Assert.Null(dm.CreateDoc())
+        End Using
+        Assert.Contains(tpl, listed)
+    End Sub
+
+    ' The desktop notices of the current user after the given one, as "key: message"; without one, the last notice's id.
+    Private Shared Function Notices(Optional after As Integer = -1) As String()
+        Return LibFilestorageTests.Sql(If(after < 0, "select coalesce(max(id), 0) from cerp_userconf.desktopnotifications",
+            "select notificationkey || ': ' || message from cerp_userconf.desktopnotifications where usersystemname = 'sa' and id > @p0 order by id"), after).Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString).ToArray
+    End Function
+
+    ''' <summary>The licence service, as a caller that keeps its process (it would end it with code 12).</summary>
+    Private Class LicenseServiceKeepingProcess
+        Inherits LicenseService
+        Public Overrides ReadOnly Property ExitOnError As Boolean = False
+    End Class
+
+    ''' <summary>
+    ''' Without a licence the licence service gives its start notice and then ends with its error: the licence that
+    ''' it reads the seats from is not there.
+    ''' </summary>
+    <Fact>
+    Public Sub LicenseService_WithoutLicenceEndsWithItsErrorAfterTheStartNotice()
+        Dim since As Integer = CInt(Notices().Single)
+        Dim shown As Exception = Nothing
+        Dim svc As New LicenseServiceKeepingProcess With {.Tracer = CERPTracing.GetInstance}
+        Using t As New Timer With {.Interval = 200, .Enabled = True}
+            ' the service shows its error in a dialog on its own thread: read it and close it there
+            AddHandler t.Tick, Sub()
+                                   For Each f In Application.OpenForms.OfType(Of CERPExceptionDialog).ToList
+                                       shown = f.CurrentException
+                                       f.BeginInvoke(Sub() f.Close())
+                                   Next
+                               End Sub
+            svc.ThreadStart()
+            Pump(Function() shown IsNot Nothing AndAlso Not svc.IsRunning)
+        End Using
+        Assert.False(svc.IsRunning)
+        Assert.IsType(Of NullReferenceException)(shown.InnerException)
+        Assert.Equal({"service.startup: Der Dienst 'License Service' wurde gestartet.", "service.shutdownerror: Der Dienst 'License Service' wurde unerwartet beendet."}, Notices(since))
+    End Sub
+
+    <Fact>
+    Public Sub BackupService_RefusesWithoutLicenceAndSaysSo()
+        Dim since As Integer = CInt(Notices().Single), started As Date = Now.AddSeconds(-1)
+        Dim svc As New BackupService With {.Tracer = CERPTracing.GetInstance}
+        svc.ThreadStart()
+        Assert.False(svc.IsRunning)
+        Assert.Empty(Notices(since))
+        Assert.Contains(CERPTracing.GetInstance.ReadLogToDataset.Tables(0).Rows.Cast(Of DataRow).Where(Function(r) CDate(r("date")) >= started).Select(Function(r) r("message").ToString),
+                        Function(m) m.StartsWith("BackupService: Dieser Dienst kann nur gestartet werden, wenn er für diese Installation lizensiert ist."))
+    End Sub
+
+    ''' <summary>The telephony service starts, gives its notice, is refused for want of a licence and stops.</summary>
+    <Fact>
+    Public Sub TapiService_StartsAndStopsRefusedWithoutLicence()
+        Dim since As Integer = CInt(Notices().Single)
+        Dim svc As New TAPIService With {.Tracer = CERPTracing.GetInstance}
+        svc.ThreadStart()
+        Pump(Function() Notices(since).Length = 2 AndAlso Not svc.IsRunning)
+        Assert.False(svc.IsRunning)
+        Assert.Equal({"service.startup: Der Dienst '" & svc.ServiceName & "' wurde gestartet.", "service.shutdownerror: Für den Dienst '" & svc.ServiceName & "' ist keine gültige Lizenz verfügbar. Der Dienst kann daher nicht gestartet werden."}, Notices(since))
+    End Sub
+
+End Class
