@@ -43,7 +43,8 @@ Public Class LibDataTests
     End Class
 
     Public Sub New()
-        If Not CERPTracing.IsInitialized Then CERPTracing.Initialize("libdatatests", TempDirs.CreateLocalTempDir())
+        ' a tracer of its own: another test class's may write to a folder that it has removed
+        CERPTracing.Initialize("libdatatests", TempDirs.CreateLocalTempDir())
         m_db = Connect()
         m_app = New TestApplication(m_db)
         CERPApplication.Instance = CType(m_app.GetTransparentProxy(), ICERPApplication)
@@ -280,13 +281,18 @@ Public Class LibDataTests
 
     <Fact>
     Public Sub BackupService_RefusesWithoutLicenceAndSaysSo()
-        Dim since As Integer = CInt(Notices().Single), started As Date = Now.AddSeconds(-1)
+        Dim since As Integer = CInt(Notices().Single)
         Dim svc As New BackupService With {.Tracer = CERPTracing.GetInstance}
-        svc.ThreadStart()
+        Dim traced As New List(Of String)
+        Dim cb As Guid = CERPTracing.GetInstance.RegisterCallBack(Sub(ds) traced.Add(ds.Tables(0).Rows(0)("message").ToString))
+        Try
+            svc.ThreadStart()
+        Finally
+            CERPTracing.GetInstance.UnregisterCallback(cb)
+        End Try
         Assert.False(svc.IsRunning)
         Assert.Empty(Notices(since))
-        Assert.Contains(CERPTracing.GetInstance.ReadLogToDataset.Tables(0).Rows.Cast(Of DataRow).Where(Function(r) CDate(r("date")) >= started).Select(Function(r) r("message").ToString),
-                        Function(m) m.StartsWith("BackupService: Dieser Dienst kann nur gestartet werden, wenn er für diese Installation lizensiert ist."))
+        Assert.Contains(traced, Function(m) m.StartsWith("BackupService: Dieser Dienst kann nur gestartet werden, wenn er für diese Installation lizensiert ist."))
     End Sub
 
     ''' <summary>The telephony service starts, gives its notice, is refused for want of a licence and stops.</summary>
