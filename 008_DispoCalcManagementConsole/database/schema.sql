@@ -832,3 +832,5 @@ insert into cerp_userconf.filestoragepartitions values ('object', 'Dokumente'), 
 
 create function cerp_userconf.xsel_valuelist_filestoragepartitions() returns setof cerp_userconf.filestoragepartitions language sql stable as
 $$ select * from cerp_userconf.filestoragepartitions order by partitionname $$;
+
+select cerp_admin.adm_sys_grantexec();
