@@ -86,8 +86,7 @@ Public Class ConsoleStartTests
     Private Function ShowOverview(win As WinMain, db As ApplicationDatabase) As FolderDatabaseContentOverview
         Dim folder As FolderBase = MakeFolder(NavRow(db, "FolderDatabaseContent"))
         win.ShowFolder(folder)
-        Dim shown As Date = Now
-        Pump(Function() Now > shown.AddSeconds(1) AndAlso Not folder.ReadOperationRunning)
+        Pump(Function() Not folder.ReadOperationRunning AndAlso Controls(win).OfType(Of FolderDatabaseContentOverview).Any)
         Dim page As FolderDatabaseContentOverview = Controls(win).OfType(Of FolderDatabaseContentOverview).Single
         Assert.NotEqual("wird ermittelt...", page.lblServerInstance.Text)
         Return page
