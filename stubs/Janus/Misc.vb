@@ -91,7 +91,7 @@ End Namespace
 
 Namespace Janus.Windows.GridEX.Export
 
-    ''' <summary>Stand-in: writes the shown rows of a grid to a stream as an Excel (SpreadsheetML 2003) workbook.</summary>
+    ''' <summary>Stand-in: writes the shown rows of a grid to a stream as an Excel workbook (Office Open XML, through NPOI).</summary>
     Public Class GridEXExporter
         Inherits Component
         Public Sub New()
@@ -106,19 +106,26 @@ Namespace Janus.Windows.GridEX.Export
         Public Property ExportMode As Janus.Windows.GridEX.ExportMode
         Public Sub Export(stream As IO.Stream)
             Dim cols = GridEX.RootTable.Columns.Where(Function(c) c.Visible).ToList
-            Dim ss As XNamespace = "urn:schemas-microsoft-com:office:spreadsheet"
-            Dim table As New XElement(ss + "Table")
-            If IncludeHeaders Then table.Add(New XElement(ss + "Row", cols.Select(Function(c) New XElement(ss + "Cell", New XElement(ss + "Data", New XAttribute(ss + "Type", "String"), c.Caption)))))
+            Dim wb As New NPOI.XSSF.UserModel.XSSFWorkbook
+            Dim sheet = wb.CreateSheet(SheetName)
+            If IncludeHeaders Then
+                Dim head = sheet.CreateRow(0)
+                For i = 0 To cols.Count - 1
+                    head.CreateCell(i).SetCellValue(cols(i).Caption)
+                Next
+            End If
             For Each r In GridEX.GetRows()
-                table.Add(New XElement(ss + "Row", cols.Select(Function(c)
-                                                                   Dim v = r.Cells(c).Value
-                                                                   Dim num = v IsNot Nothing AndAlso Not IsDBNull(v) AndAlso IsNumeric(v) AndAlso Not TypeOf v Is String
-                                                                   Return New XElement(ss + "Cell", New XElement(ss + "Data", New XAttribute(ss + "Type", If(num, "Number", "String")), If(num, Convert.ToString(v, Globalization.CultureInfo.InvariantCulture), r.Cells(c).Text)))
-                                                               End Function)))
+                Dim row = sheet.CreateRow(sheet.PhysicalNumberOfRows)
+                For i = 0 To cols.Count - 1
+                    Dim v = r.Cells(cols(i)).Value
+                    If v IsNot Nothing AndAlso Not IsDBNull(v) AndAlso IsNumeric(v) AndAlso Not TypeOf v Is String Then
+                        row.CreateCell(i).SetCellValue(Convert.ToDouble(v))
+                    Else
+                        row.CreateCell(i).SetCellValue(r.Cells(cols(i)).Text)
+                    End If
+                Next
             Next
-            Dim doc As New XDocument(New XProcessingInstruction("mso-application", "progid=""Excel.Sheet"""),
-                New XElement(ss + "Workbook", New XAttribute(XNamespace.Xmlns + "ss", ss.NamespaceName), New XElement(ss + "Worksheet", New XAttribute(ss + "Name", SheetName), table)))
-            doc.Save(stream)
+            wb.Write(stream, True)
         End Sub
     End Class
 
@@ -155,6 +162,11 @@ Namespace Janus.Windows.TimeLine
     ''' <summary>Stand-in: draws each item as a bar on a time axis from FirstDate to the last end time.</summary>
     Public Class TimeLine
         Inherits ScrollableControl
+        Implements ISupportInitialize
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+        End Sub
         Public Sub New()
             DoubleBuffered = True
             AutoScroll = True
@@ -287,6 +299,11 @@ Namespace Janus.Windows.Schedule
     ''' (all-day appointments on top); owner drawing through DrawScheduleArea.</summary>
     Public Class Schedule
         Inherits Control
+        Implements ISupportInitialize
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+        End Sub
         Public Event DatesChanged As EventHandler
         Public Event AppointmentDoubleClick As EventHandler(Of AppointmentEventArgs)
         Public Event AppointmentChanged As EventHandler(Of AppointmentChangeEventArgs)

@@ -1,5 +1,5 @@
 ' Stand-in for the Syncfusion libraries (Syncfusion.XlsIO): workbooks are made, read and written through NPOI
-' (new ones as Excel 97-2003 .xls; opened ones keep their format).
+' (new ones as Excel 97-2003 .xls; opened ones keep their format; templates are marked through DocumentFormat.OpenXml).
 Imports System.IO
 Imports System.Text.RegularExpressions
 Imports NPOI.SS.UserModel
@@ -61,6 +61,11 @@ Namespace Syncfusion.XlsIO
             Using fs As New FileStream(path, FileMode.Create)
                 Wb.Write(fs, True)
             End Using
+            If type = ExcelSaveType.SaveAsTemplate Then
+                Using d = DocumentFormat.OpenXml.Packaging.SpreadsheetDocument.Open(path, True)
+                    d.ChangeDocumentType(DocumentFormat.OpenXml.SpreadsheetDocumentType.Template)
+                End Using
+            End If
         End Sub
         Public Sub Close()
             Wb.Close()
