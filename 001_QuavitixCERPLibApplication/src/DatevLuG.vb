@@ -151,7 +151,7 @@ Public Class DatevLuG
                     Me.LohnZeilenInternal.RemoveAt(index)
                     Me.LohnZeilenInternal.Insert(index, x)
                 Else
-                    Me.LohnZeilenInternal.Add(lohnZeile)
+                    Me.LohnZeilenInternal.Add(lohnZeile.Copy)
                     personalTagLohnartList.Add(personalTagLohnart)
                 End If
 
@@ -182,7 +182,7 @@ Public Class DatevLuG
                     Me.LohnZeilenInternal.RemoveAt(index)
                     Me.LohnZeilenInternal.Insert(index, x)
                 Else
-                    Me.LohnZeilenInternal.Add(lohnZeile)
+                    Me.LohnZeilenInternal.Add(lohnZeile.Copy)
                     personalLohnartList.Add(personalLohnart)
                 End If
             Next

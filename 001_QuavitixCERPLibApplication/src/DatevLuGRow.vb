@@ -50,6 +50,7 @@ Public Class DatevLuGRow
         ' This must be set before any check runs, because the check methods read it to decide
         ' between clearing fields and throwing.
         Me.CorrectInconsistency = correctInconsistency
+        Me.IsWorkingDay = isWorkingDay
 
         If personalnummer >= 1 And personalnummer <= 99999 Then
             Me.Personalnummer = personalnummer
@@ -249,6 +250,10 @@ Public Class DatevLuGRow
         End If
         Return valid
 
+    End Function
+
+    Friend Function Copy() As DatevLuGRow
+        Return CType(MemberwiseClone(), DatevLuGRow)
     End Function
 
     ''' <summary>

@@ -295,7 +295,10 @@ Public Class Interpreter
                         mMemory(New ScopeLevel(mCurrentScopeString, mNestLevel)).Add(sp.SymbolName, Nothing)
                     End If
 
+                    ' The argument is evaluated in the caller's scope and nest level, as for procedures.
+                    mCurrentScopeString = beforeFunctionScopeString : mNestLevel -= 1
                     Dim vvalue As MemoryValue = VisitNode(vnode)
+                    mCurrentScopeString = fname & "." & fscope : mNestLevel += 1
 
                     If vvalue.ValueType <> sp.SymbolValueType Then
                         Throw New RuntimeException("Ungültige Umwandlung für Parameter " & sp.SymbolName, node.Position)
