@@ -148,6 +148,11 @@ Namespace Janus.Windows.GridEX.EditControls
     ''' <summary>Stand-in: a text box with a drop-down grid; choosing a row sets Value (ValueMember) and Text (DisplayMember).</summary>
     Public Class MultiColumnCombo
         Inherits EditBase
+        Implements ISupportInitialize
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+        End Sub
         Public Event ValueChanged As EventHandler
         Private m_drop As New ToolStripDropDown With {.AutoSize = False, .Padding = Padding.Empty}
         Private m_value As Object

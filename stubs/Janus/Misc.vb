@@ -155,6 +155,11 @@ Namespace Janus.Windows.TimeLine
     ''' <summary>Stand-in: draws each item as a bar on a time axis from FirstDate to the last end time.</summary>
     Public Class TimeLine
         Inherits ScrollableControl
+        Implements ISupportInitialize
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+        End Sub
         Public Sub New()
             DoubleBuffered = True
             AutoScroll = True
@@ -287,6 +292,11 @@ Namespace Janus.Windows.Schedule
     ''' (all-day appointments on top); owner drawing through DrawScheduleArea.</summary>
     Public Class Schedule
         Inherits Control
+        Implements ISupportInitialize
+        Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+        End Sub
+        Public Sub EndInit() Implements ISupportInitialize.EndInit
+        End Sub
         Public Event DatesChanged As EventHandler
         Public Event AppointmentDoubleClick As EventHandler(Of AppointmentEventArgs)
         Public Event AppointmentChanged As EventHandler(Of AppointmentChangeEventArgs)
