@@ -129,6 +129,8 @@ Public Class ConsoleStartTests
         Dim closer As Timer = CloseDialogs(dialogs)
         Try
             win.Show()
+            ' the tree's first selection shows the root folder
+            Pump(Function() win.Workplace.CurrentFolder IsNot Nothing)
             body(win, db, dialogs)
         Finally
             closer.Dispose()
