@@ -52,7 +52,8 @@ Public Class DatabaseBackup
         Dim dbbu As Microsoft.SqlServer.Management.Smo.Backup = New Microsoft.SqlServer.Management.Smo.Backup()
         dbName = srvconn.DatabaseName.ToString
 
-        dbDate = DateTime.Now.ToString("d")
+        ' The German short date: a culture whose short date holds "/" would make a path that cannot be created.
+        dbDate = DateTime.Now.ToString("dd.MM.yyyy")
 
         Try
 

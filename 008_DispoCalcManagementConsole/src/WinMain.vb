@@ -18,6 +18,7 @@ Public Class WinMain
     Private ReadOnly m_statustexts As New Dictionary(Of String, ToolStripStatusLabel)
     Private ReadOnly m_savechanges As New ToolStripStatusLabel("Nicht gespeicherte Änderungen") With {.Visible = False, .ForeColor = Color.DarkRed}
     Private m_root As FolderRoot
+    Private WithEvents m_quickaccess As New QuickAccessBar With {.Dock = DockStyle.Top}
 
     Public Sub New()
         Text = My.Application.Info.ProductName & " - " & My.Application.ContentDatabase.ServerName & "\" & My.Application.ContentDatabase.DatabaseName
@@ -27,6 +28,9 @@ Public Class WinMain
         m_status.Items.Add(m_savechanges)
         Controls.Add(m_split)
         Controls.Add(m_status)
+        m_quickaccess.AddButton("updatewizard", "Sicherung und Update", My.Resources.ico_database)
+        m_quickaccess.AddButton("updatewizardold", "Update (alter Assistent)", My.Resources.ico_database_schema)
+        Controls.Add(m_quickaccess)
         AddHandler m_tree.DrawNode, Sub(sender, e) e.DrawDefault = True
         AddHandler m_tree.AfterSelect, Sub(sender, e) ShowFolder(m_root.FindFolder(e.Node.Name))
     End Sub
@@ -61,6 +65,16 @@ Public Class WinMain
         folder.Show()
         folder.ShowData()
         Cursor = Cursors.Default
+    End Sub
+
+    ''' <summary>
+    ''' The quick access bar opens the update wizards; both work on the connected content database.
+    ''' </summary>
+    Private Sub QuickAccess_ButtonClick(key As String) Handles m_quickaccess.ButtonClick
+        Select Case key
+            Case "updatewizard" : Dim wizard As New WinUpdateWizard ' shows itself
+            Case "updatewizardold" : Call New WinUpdateWizardOld().Show(Me)
+        End Select
     End Sub
 
     ''' <summary>

@@ -292,9 +292,9 @@ Public Class WinUpdateWizard
             End If
 
         dcVersion = " DipoCalc Version nicht Verfügbar"
-        If File.Exists(publish & "/Dispocalc.Application") Then
+        If File.Exists(publish & "/DispoCalc.application") Then
 
-            xmlDoc.Load(publish & "/Dispocalc.Application")
+            xmlDoc.Load(publish & "/DispoCalc.application")
             ' The version comes from the first assemblyIdentity child of the manifest root.
             Dim node2 As XmlElement = xmlDoc.DocumentElement("assemblyIdentity")
             dcVersion = node2.GetAttribute("version")
@@ -467,8 +467,8 @@ Public Class WinUpdateWizard
 
                 ' Every file in the folder is listed, not only archives, and the last extension is
                 ' cut off, e.g. "1.2.3.zip" shows as "1.2.3". Each name needs a dot. Extracted
-                ' subfolders are not listed.
-                Dim updateFileFull As String = elements.Substring(elements.LastIndexOf("\") + 1)
+                ' subfolders are not listed. GetFileName cuts at the separator of the system.
+                Dim updateFileFull As String = Path.GetFileName(elements)
                 path1 = updateFileFull.Substring(0, updateFileFull.LastIndexOf("."))
                 gridUpdater.BoundMode = Janus.Windows.GridEX.BoundMode.Bound
                 gridUpdater.AddItem(New Object() {path1})
@@ -484,7 +484,7 @@ Public Class WinUpdateWizard
         End If
 
         publish = CERPRegistry.GetValue("paths", "publish", Nothing, CERPRegistry.Hives.CurrentUser)
-        If Not File.Exists(publish & "/Dispocalc.Application") Then
+        If Not File.Exists(publish & "/DispoCalc.application") Then
             availableUpdateFiles = availableUpdateFiles + 2
         End If
 
@@ -569,9 +569,8 @@ Public Class WinUpdateWizard
         ' tab-change handler.
         My.Computer.FileSystem.CopyDirectory(DispoCalcUpdateFiles & "\" & updateVersion & "\Applicationfiles", sourcePath & "\" & updateVersion, True)
         ' The manifest in the publish root is replaced only after all application files are
-        ' copied, so readers of it see the new version only once its files are in place. File
-        ' names compare case-insensitively on Windows, so this is the file
-        ' GetDcVersionAndDCApplication reads as Dispocalc.Application.
+        ' copied, so readers of it see the new version only once its files are in place. All
+        ' reads use this spelling too, as file names are case-sensitive off Windows.
         My.Computer.FileSystem.CopyFile((sourcePath & "\" & updateVersion & "\DispoCalc.application"), targetPath + "\DispoCalc.application", True)
         lblInstallUpdate.Text = "Update beendet"
         m_navbuttonlist.Item(1).Enabled = True
@@ -727,7 +726,7 @@ Public Class WinUpdateWizard
             CERPRegistry.SetValue("paths", "publish", objFolderdlg, Microsoft.Win32.RegistryValueKind.String, CERPRegistry.Hives.CurrentUser)
             lblApplicationPath.Text = objFolderdlg
 
-            If File.Exists(objFolderdlg & "/Dispocalc.Application") Then
+            If File.Exists(objFolderdlg & "/DispoCalc.application") Then
                 isApplicationFiles = True
                 m_navbuttonlist.Item(0).Enabled = True
                 m_navbuttonlist.Item(1).Enabled = True

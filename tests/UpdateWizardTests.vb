@@ -1,0 +1,107 @@
+Imports System.IO
+Imports System.IO.Compression
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports DispoCalc_Management_Console
+Imports Quavitix.CERP.LibApplication
+Imports Quavitix.CERP.LibDatabase.Sql
+Imports Quavitix.CERP.LibSystem
+Imports Xunit
+
+''' <summary>
+''' The jobs of the update wizards, opened from the main window's quick access bar on the database of the SQL Server
+''' stand-in (CERP_TEST_SQLSERVER): each backs the database up, unpacks an update package made here (one SQL script that
+''' changes the database's title, one file), runs the script and copies the file.
+''' </summary>
+Public Class UpdateWizardTests
+
+    <Fact>
+    Public Sub WinUpdateWizard_BacksUpAndInstallsAnUpdatePackage()
+        Dim dir As String = TempDirs.CreateLocalTempDir()
+        Dim title As String = "Update " & Guid.NewGuid.ToString("N")
+        Directory.CreateDirectory(dir & "/publish")
+        Directory.CreateDirectory(dir & "/updates")
+        File.WriteAllText(dir & "/publish/DispoCalc.application", Manifest("1.0.0"))
+        MakePackage(dir & "/updates/1.0.1.zip", {"1.0.1/Scripts/01.sql", TitleScript(title), "1.0.1/Applicationfiles/DispoCalc.application", Manifest("1.0.1")})
+        CERPRegistry.SetValue("paths", "publish", dir & "/publish", Microsoft.Win32.RegistryValueKind.String, CERPRegistry.Hives.CurrentUser)
+        CERPRegistry.SetValue("paths", "DispCalcDBBackup", dir & "/backup", Microsoft.Win32.RegistryValueKind.String, CERPRegistry.Hives.CurrentUser)
+        CERPRegistry.SetValue("paths", "DispoCalcUpdateFiles", dir & "/updates", Microsoft.Win32.RegistryValueKind.String, CERPRegistry.Hives.CurrentUser)
+        WithMainWindow(
+            Sub(win)
+                Dim wizard = CType(ClickQuickAccess(win, "updatewizard"), WinUpdateWizard)
+                wizard.cmdButton2.PerformClick()
+                Assert.Equal("DispoCalc Version: 1.0.0", wizard.lblVersionDC.Text)
+                wizard.btnDatabaseBackup.PerformClick()
+                Pump(Function() wizard.cmdButton2.Enabled)
+                Assert.Single(Directory.GetFiles(dir & "/backup", "*.bak"))
+                wizard.cmdButton2.PerformClick()
+                wizard.gridUpdater.MoveFirst()
+                wizard.cmdButton2.PerformClick()
+                Assert.Equal("Update beendet", wizard.lblInstallUpdate.Text)
+                Assert.Equal(Manifest("1.0.1"), File.ReadAllText(dir & "/publish/DispoCalc.application"))
+                Assert.Equal(title, DatabaseTitle())
+                wizard.Close()
+            End Sub)
+    End Sub
+
+    Private Shared Function Manifest(version As String) As String
+        Return "<?xml version=""1.0"" encoding=""utf-8""?><asmv1:assembly xmlns:asmv1=""urn:schemas-microsoft-com:asm.v1"" xmlns=""urn:schemas-microsoft-com:asm.v2""><assemblyIdentity name=""DispoCalc.application"" version=""" & version & """ /></asmv1:assembly>"
+    End Function
+
+    Private Shared Function TitleScript(title As String) As String
+        Return "update cerp_public.data set data_value = '" & title & "' where data_key = 'system.databasetitle'" & vbCrLf & "GO" & vbCrLf
+    End Function
+
+    Private Shared Function DatabaseTitle() As String
+        Using con As New SqlClient.SqlConnection(Environment.GetEnvironmentVariable("CERP_TEST_SQLSERVER")), cmd As New SqlClient.SqlCommand("select data_value from cerp_public.data where data_key = @key", con)
+            cmd.Parameters.AddWithValue("@key", "system.databasetitle")
+            con.Open()
+            Return CStr(cmd.ExecuteScalar())
+        End Using
+    End Function
+
+    ' A zip of the given entries: name, text, name, text ...
+    Private Shared Sub MakePackage(zip As String, entries As String())
+        Using archive As ZipArchive = ZipFile.Open(zip, ZipArchiveMode.Create)
+            For i As Integer = 0 To entries.Length - 1 Step 2
+                Using w As New StreamWriter(archive.CreateEntry(entries(i)).Open())
+                    w.Write(entries(i + 1))
+                End Using
+            Next
+        End Using
+    End Sub
+
+    ' Clicks the quick access bar's button and returns the wizard it opened.
+    Private Shared Function ClickQuickAccess(win As WinMain, key As String) As Form
+        Dim button = win.Controls.OfType(Of QuickAccessBar).Single.Controls.OfType(Of QuickAccessBarButton).Single(Function(b) CStr(b.Tag) = key)
+        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(button, {EventArgs.Empty})
+        Dim wizard As Form = Nothing
+        Pump(Function()
+                 wizard = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.GetType.Name.StartsWith("WinUpdateWizard"))
+                 Return wizard IsNot Nothing AndAlso wizard.Visible
+             End Function)
+        Assert.NotNull(wizard)
+        Return wizard
+    End Function
+
+    ' The main window on the connected database, as the program opens it.
+    Private Shared Sub WithMainWindow(job As Action(Of WinMain))
+        If Not CERPTracing.IsInitialized Then CERPTracing.Initialize("consoletests", TempDirs.CreateLocalTempDir())
+        Dim sync As Threading.SynchronizationContext = Threading.SynchronizationContext.Current
+        Dim app = DispoCalc_Management_Console.My.MyProject.Application
+        Dim db As ApplicationDatabase = Connect()
+        app.GetType.GetField("m_contentdatabase", BindingFlags.NonPublic Or BindingFlags.Static).SetValue(Nothing, db)
+        CERPApplication.Instance = app
+        app.GetType.GetMethod("OnCreateMainForm", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(app, Nothing)
+        Dim win As WinMain = app.WinMain
+        win.Show()
+        Try
+            job(win)
+        Finally
+            win.Dispose()
+            db.Dispose()
+            Threading.SynchronizationContext.SetSynchronizationContext(sync)
+        End Try
+    End Sub
+
+End Class
