@@ -22,7 +22,7 @@ Public Class UpdateWizardTests
         Directory.CreateDirectory(dir & "/publish")
         Directory.CreateDirectory(dir & "/updates")
         File.WriteAllText(dir & "/publish/DispoCalc.application", Manifest("1.0.0"))
-        MakePackage(dir & "/updates/1.0.1.zip", {"1.0.1/Scripts/01.sql", TitleScript(title), "1.0.1/Applicationfiles/DispoCalc.application", Manifest("1.0.1")})
+        MakePackage(dir & "/updates/1.0.1.zip", {"1.0.1/Scripts/01.sql", TitleScript(title) & vbCrLf & "GO" & vbCrLf, "1.0.1/Applicationfiles/DispoCalc.application", Manifest("1.0.1")})
         CERPRegistry.SetValue("paths", "publish", dir & "/publish", Microsoft.Win32.RegistryValueKind.String, CERPRegistry.Hives.CurrentUser)
         CERPRegistry.SetValue("paths", "DispCalcDBBackup", dir & "/backup", Microsoft.Win32.RegistryValueKind.String, CERPRegistry.Hives.CurrentUser)
         CERPRegistry.SetValue("paths", "DispoCalcUpdateFiles", dir & "/updates", Microsoft.Win32.RegistryValueKind.String, CERPRegistry.Hives.CurrentUser)
@@ -34,6 +34,7 @@ Public Class UpdateWizardTests
                 wizard.btnDatabaseBackup.PerformClick()
                 Pump(Function() wizard.cmdButton2.Enabled)
                 Assert.Single(Directory.GetFiles(dir & "/backup", "*.bak"))
+                Assert.Equal(100, Application.OpenForms.OfType(Of Quavitix.CERP.LibControls.WinProgress).Single.ProgressBar.Value)
                 wizard.cmdButton2.PerformClick()
                 wizard.gridUpdater.MoveFirst()
                 wizard.cmdButton2.PerformClick()
@@ -44,12 +45,34 @@ Public Class UpdateWizardTests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub WinUpdateWizardOld_BacksUpPatchesCopiesAndKeepsItsValues()
+        Dim dir As String = TempDirs.CreateLocalTempDir()
+        Dim title As String = "Update " & Guid.NewGuid.ToString("N")
+        ' The package's patch data brings a patch that adm_sys_patch applies.
+        MakePackage(dir & "/package.zip", {"DB/PatchData.sql", "insert into cerp_admin.patches (patchkey, sql) values ('" & title & "', '" & TitleScript(title).Replace("'", "''") & "')" & vbCrLf & "go" & vbCrLf,
+                                           "publish/DispoCalc.application", Manifest("1.0.1")})
+        WithMainWindow(
+            Sub(win)
+                Dim wizard = CType(ClickQuickAccess(win, "updatewizardold"), WinUpdateWizardOld)
+                wizard.txtBackupPath.Text = dir & "/backup/database.bak"
+                wizard.txtUpdateFilePath.Text = dir & "/package.zip"
+                wizard.txtPublishPath.Text = dir & "/publish"
+                wizard.btnStartUpdate.PerformClick()
+                Assert.True(File.Exists(dir & "/backup/database.bak"))
+                Assert.Equal(title, DatabaseTitle())
+                Assert.Equal(Manifest("1.0.1"), File.ReadAllText(dir & "/publish/DispoCalc.application"))
+                wizard.Close()
+                Assert.Equal(dir & "/package.zip", CType(ClickQuickAccess(win, "updatewizardold"), WinUpdateWizardOld).txtUpdateFilePath.Text)
+            End Sub)
+    End Sub
+
     Private Shared Function Manifest(version As String) As String
         Return "<?xml version=""1.0"" encoding=""utf-8""?><asmv1:assembly xmlns:asmv1=""urn:schemas-microsoft-com:asm.v1"" xmlns=""urn:schemas-microsoft-com:asm.v2""><assemblyIdentity name=""DispoCalc.application"" version=""" & version & """ /></asmv1:assembly>"
     End Function
 
     Private Shared Function TitleScript(title As String) As String
-        Return "update cerp_public.data set data_value = '" & title & "' where data_key = 'system.databasetitle'" & vbCrLf & "GO" & vbCrLf
+        Return "update cerp_public.data set data_value = '" & title & "' where data_key = 'system.databasetitle'"
     End Function
 
     Private Shared Function DatabaseTitle() As String
@@ -95,9 +118,24 @@ Public Class UpdateWizardTests
         app.GetType.GetMethod("OnCreateMainForm", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(app, Nothing)
         Dim win As WinMain = app.WinMain
         win.Show()
+        ' Message boxes (the wizards show their errors so) are closed at once and fail the test.
+        Dim messages As New List(Of String)
+        Dim closer As New Timer With {.Interval = 200, .Enabled = True}
+        AddHandler closer.Tick,
+            Sub()
+                For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.GetType.Assembly Is GetType(Form).Assembly).ToList
+                    messages.Add(f.Text & ": " & CStr(f.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)?.GetValue(f)))
+                    f.Close()
+                Next
+            End Sub
         Try
             job(win)
+            Assert.Empty(messages)
         Finally
+            closer.Dispose()
+            For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
+                f.Close()
+            Next
             win.Dispose()
             db.Dispose()
             Threading.SynchronizationContext.SetSynchronizationContext(sync)

@@ -186,9 +186,9 @@ Partial Public Class TdsSession
         m = Regex.Match(t, "^backup\s+database\s+(\S+)\s+to\s+disk\s*=\s*(?:N?'((?:[^']|'')*)'|@(\w+))", Ic)
         If m.Success AndAlso m.Groups(3).Success Then
             Dim p = DeclaredParam(pars, m.Groups(3).Value)
-            Backup(Unbracket(m.Groups(1).Value), CStr(p.Value)) : Return
+            Backup(Unbracket(m.Groups(1).Value), CStr(p.Value), Regex.IsMatch(t, "\bstats\b", Ic)) : Return
         End If
-        If m.Success Then Backup(Unbracket(m.Groups(1).Value), m.Groups(2).Value.Replace("''", "'")) : Return
+        If m.Success Then Backup(Unbracket(m.Groups(1).Value), m.Groups(2).Value.Replace("''", "'"), Regex.IsMatch(t, "\bstats\b", Ic)) : Return
         m = Regex.Match(t, "^exec(ute)?\s+(.+)$", Ic)
         If m.Success Then Exec(m.Groups(2).Value, pars) : Return
         If Not Regex.IsMatch(t, "^(select|insert|update|delete|with|create|alter|drop|truncate|grant|values|fetch|declare|if|merge)\b", Ic) AndAlso
@@ -409,8 +409,9 @@ Partial Public Class TdsSession
         Return New NpgsqlParameter(name, t) With {.Value = If(v, DBNull.Value)}
     End Function
 
-    ''' <summary>backup database [db] to disk = 'file': a custom-format pg_dump of the database into that file.</summary>
-    Private Sub Backup(db As String, file As String)
+    ''' <summary>backup database [db] to disk = 'file': a custom-format pg_dump of the database into that file; reports as
+    ''' SQL Server does, with WITH STATS the percent done (here only at the end) and then the size written.</summary>
+    Private Sub Backup(db As String, file As String, stats As Boolean)
         Dim b As New NpgsqlConnectionStringBuilder(PostgresConnectionString)
         Dim dump = IO.Directory.GetDirectories("/usr/lib/postgresql").OrderByDescending(Function(d) d).Select(Function(d) d & "/bin/pg_dump").FirstOrDefault(AddressOf IO.File.Exists)
         Dim psi As New ProcessStartInfo(If(dump, "pg_dump"), String.Format("-h {0} -p {1} -U {2} -Fc -f ""{3}"" ""{4}""", b.Host, b.Port, b.Username, file.Replace("\"c, "/"c), If({"master", "tempdb"}.Contains(db.ToLower()), DatabaseName, db.ToLower()))) With {.UseShellExecute = False, .RedirectStandardError = True}
@@ -420,6 +421,8 @@ Partial Public Class TdsSession
             p.WaitForExit()
             If p.ExitCode <> 0 Then Throw New TdsException(3201, "Cannot open backup device '" & file & "'. " & err.Trim())
         End Using
+        If stats Then WriteError(3211, "100 percent processed.", 0, &HAB)
+        WriteError(3014, "BACKUP DATABASE successfully processed " & New IO.FileInfo(file.Replace("\"c, "/"c)).Length & " bytes.", 0, &HAB)
         WriteDone(DoneToken, 1, &HE0, 0)
     End Sub
 
@@ -478,6 +481,7 @@ Partial Public Class TdsSession
         s = s.Trim()
         Dim top = Regex.Match(s, "^select\s+(distinct\s+)?top\s*\(?\s*(\d+)\s*\)?\s", Ic)
         If top.Success Then s = "select " & top.Groups(1).Value & s.Substring(top.Length) & " limit " & top.Groups(2).Value
+        s = Regex.Replace(s, "^alter\s+view\b", "create or replace view", Ic)
         Dim sb As New StringBuilder(), plain As New StringBuilder()
         Dim i = 0
         While i <= s.Length
@@ -488,6 +492,8 @@ Partial Public Class TdsSession
                 p = Regex.Replace(p, "\bgetdate\s*\(\s*\)", "localtimestamp", RegexOptions.IgnoreCase)
                 p = Regex.Replace(p, "\bisnull\s*\(", "coalesce(", RegexOptions.IgnoreCase)
                 p = Regex.Replace(p, "\bdbo\.", "public.", RegexOptions.IgnoreCase)
+                ' names with # inside (realsource#schema#table) are plain names in T-SQL
+                p = Regex.Replace(p, "\b\w+#[\w#]*", Function(x) QuoteName(x.Value.ToLower()))
                 sb.Append(p) : plain.Clear()
                 If i = s.Length Then Exit While
                 Dim j = QuotedEnd(s, i)
