@@ -43,6 +43,9 @@ Public Class UpdateWizardTests
                 Assert.Equal(title, DatabaseTitle())
                 wizard.Close()
             End Sub)
+        For Each name As String In {"publish", "DispCalcDBBackup", "DispoCalcUpdateFiles"}
+            CERPRegistry.DeleteValue("paths", name, CERPRegistry.Hives.CurrentUser)
+        Next
     End Sub
 
     <Fact>
@@ -104,6 +107,9 @@ Public Class UpdateWizardTests
                  Return wizard IsNot Nothing AndAlso wizard.Visible
              End Function)
         Assert.NotNull(wizard)
+        ' The window ends its showing on a thread of its own 100 ms later; closed before that, the thread fails.
+        Dim shown As Date = Now
+        Pump(Function() Now > shown.AddSeconds(1))
         Return wizard
     End Function
 
