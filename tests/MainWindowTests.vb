@@ -27,6 +27,8 @@ Public Class MainWindowTests
         Try
             win.Size = New Drawing.Size(1200, 800)
             win.Show()
+            ' the tree's first selection shows the root folder
+            Pump(Function() win.Workplace.CurrentFolder IsNot Nothing)
             Using navtree As CERPSqlDataObject = db.Database_GetNavTree()
                 Dim folder As FolderBase = MakeFolder(navtree.Dataset.Tables(0).Select("folder_title = '" & title & "'")(0))
                 win.ShowFolder(folder)
@@ -49,6 +51,30 @@ Public Class MainWindowTests
                 Assert.True(grid.Height > win.Workplace.Height * 2 \ 3, "grid height " & grid.Height)
                 Assert.True(grid.Width > win.Workplace.Width * 2 \ 3, "grid width " & grid.Width)
                 Assert.False(win.Workplace.uiAdditionalClient1.Visible)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub QuickAccessBar_PrintsTheListOfTheFolderShown()
+        WithFolder("Benutzer",
+            Sub(win, folder)
+                Dim pages As Integer = 0
+                Using closer As New Timer With {.Interval = 200, .Enabled = True}
+                    Dim until As Date = Now.AddSeconds(20)
+                    AddHandler closer.Tick,
+                        Sub()
+                            For Each preview In Application.OpenForms.OfType(Of PrintPreviewDialog).ToList
+                                pages = CType(preview.Document, GridEXPrintDocument).TotalPages
+                                If pages > 0 OrElse Now > until Then preview.Close()
+                            Next
+                        End Sub
+                    GetType(WinMain).GetMethod("QuickAccess_ButtonClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(win, {"print"})
+                End Using
+                ' Mono leaves its hidden print status dialog open, owned by this window
+                For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) Not TypeOf x Is WinMain).ToList
+                    f.Dispose()
+                Next
+                Assert.True(pages > 0, "no page printed")
             End Sub)
     End Sub
 
@@ -105,6 +131,7 @@ Public Class MainWindowTests
         WithFolder("Anmeldungen",
             Sub(win, folder)
                 Dim children = win.Workplace.uiContentClient1.InnerContainer.Controls.OfType(Of GridEX).Single.Controls.OfType(Of DataGridView).Single(Function(g) g.Dock = DockStyle.Bottom)
+                Pump(Function() children.Visible AndAlso children.Rows.Count > 0)
                 Assert.True(children.Visible)
                 Assert.NotEmpty(children.Rows)
             End Sub)

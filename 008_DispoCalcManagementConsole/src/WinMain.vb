@@ -30,6 +30,8 @@ Public Class WinMain
         Controls.Add(m_status)
         m_quickaccess.AddButton("updatewizard", "Sicherung und Update", My.Resources.ico_database)
         m_quickaccess.AddButton("updatewizardold", "Update (alter Assistent)", My.Resources.ico_database_schema)
+        m_quickaccess.AddButton("exportexcel", "Zu Excel exportieren", My.Resources.png_16_document_data)
+        m_quickaccess.AddButton("print", "Drucken", My.Resources.png_16_paper)
         Controls.Add(m_quickaccess)
         AddHandler m_tree.DrawNode, Sub(sender, e) e.DrawDefault = True
         AddHandler m_tree.AfterSelect, Sub(sender, e) ShowFolder(m_root.FindFolder(e.Node.Name))
@@ -84,12 +86,23 @@ Public Class WinMain
     End Sub
 
     ''' <summary>
-    ''' The quick access bar opens the update wizards; both work on the connected content database.
+    ''' The quick access bar opens the update wizards (both work on the connected content database), and exports or
+    ''' prints the list of the folder shown.
     ''' </summary>
     Private Sub QuickAccess_ButtonClick(key As String) Handles m_quickaccess.ButtonClick
         Select Case key
             Case "updatewizard" : Dim wizard As New WinUpdateWizard ' shows itself
             Case "updatewizardold" : Call New WinUpdateWizardOld().Show(Me)
+            Case "exportexcel"
+                Dim export As IFolderExportExcel = TryCast(Workplace.CurrentFolder, IFolderExportExcel)
+                If export IsNot Nothing AndAlso export.CanExport Then export.ExportExcel()
+            Case "print"
+                Dim print As IFolderPrint = TryCast(Workplace.CurrentFolder, IFolderPrint)
+                If print Is Nothing OrElse Not print.CanPrint Then Return
+                Using preview As New PrintPreviewDialog With {.Document = print.Print_GetDocument()}
+                    preview.ShowDialog(Me)
+                End Using
+                print.Print_DisposeDocument()
         End Select
     End Sub
 
