@@ -1,7 +1,7 @@
 # Sourced by tools/test.sh and tools/start.sh: installs what a fresh Debian machine lacks (Mono, Xvfb,
-# PostgreSQL, the NTLM mechanism for Windows sign-in, fonts, libgdiplus, the mail servers) and sets Mono's environment.
+# PostgreSQL, the NTLM mechanism for Windows sign-in, fonts, libgdiplus, the mail servers, a printer) and sets Mono's environment.
 need=""
-for p in mono-complete xvfb xauth postgresql gss-ntlmssp fonts-dejavu-core libgdiplus dovecot-imapd python3-aiosmtpd; do
+for p in mono-complete xvfb xauth postgresql gss-ntlmssp fonts-dejavu-core libgdiplus dovecot-imapd python3-aiosmtpd cups-bsd cups-pdf; do
   dpkg -s $p >/dev/null 2>&1 || need="$need $p"
 done
 if [ -n "$need" ]; then
@@ -12,3 +12,7 @@ export MONO_IOMAP=all
 # local user from this file; the SQL Server stand-in accepts the sign-in.
 export NTLM_USER_FILE=${NTLM_USER_FILE:-/tmp/dispocalc-ntlm-user}
 [ -f "$NTLM_USER_FILE" ] || echo "WORKGROUP:$(id -un):dispocalc" > "$NTLM_USER_FILE"
+# Printing (the lists' print preview): CUPS with its PDF printer as the default printer.
+pgrep -x cupsd >/dev/null || /usr/sbin/cupsd
+for i in $(seq 1 50); do lpstat -r >/dev/null 2>&1 && break; sleep 0.1; done
+lpstat -p PDF >/dev/null 2>&1 || { lpadmin -p PDF -E -v cups-pdf:/ -m lsb/usr/cups-pdf/CUPS-PDF_opt.ppd && lpadmin -d PDF; } 2>/dev/null
