@@ -954,6 +954,13 @@ Namespace Janus.Windows.GridEX
         Public Sub LoadLayout(layout As GridEXLayout)
             If layout Is Nothing OrElse String.IsNullOrEmpty(layout.LayoutString) Then Return
             Dim x = XElement.Parse(layout.LayoutString)
+            Dim fs = x.Element("FormatStyles")
+            If fs IsNot Nothing Then
+                For Each se In fs.Elements
+                    Dim k = If(CStr(se.Element("Key")), CStr(se.Attribute("ID")))
+                    If FormatStyles(k) Is Nothing Then FormatStyles.Add(New GridEXFormatStyle With {.Key = k})
+                Next
+            End If
             Dim rt = x.Element("RootTable")
             If rt Is Nothing Then Return
             Dim was = m_init
