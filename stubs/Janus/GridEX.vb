@@ -302,6 +302,8 @@ Namespace Janus.Windows.GridEX
 
         Private Sub Bind()
             If m_init Then Return
+            ' the selection changes only where a row was or is there (not when an empty grid ends its init)
+            Dim hadRows = m_bs.Count > 0
             m_building = True
             m_unbound.Clear() : m_loaded.Clear() : m_checked.Clear() : m_changed.Clear()
             Dgv.DataSource = Nothing
@@ -322,7 +324,7 @@ Namespace Janus.Windows.GridEX
             ApplySort()
             ApplyRowFilter()
             m_building = False
-            OnSelectionChanged(EventArgs.Empty)
+            If hadRows OrElse m_bs.Count > 0 Then OnSelectionChanged(EventArgs.Empty)
         End Sub
 
         Private Sub EnsureUnboundTable()

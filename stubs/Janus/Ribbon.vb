@@ -670,9 +670,9 @@ Namespace Janus.Windows.Ribbon
     End Class
 
     Public Class StatusBarPanel
-        Inherits CommandBase
+        Inherits ButtonCommand
         Private m_icon As Icon
-        Public Property Icon As Icon
+        Public Shadows Property Icon As Icon
             Get
                 Return m_icon
             End Get

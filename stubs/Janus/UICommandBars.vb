@@ -502,6 +502,10 @@ Namespace Janus.Windows.UI.CommandBars
             Me.New()
             CommandManager = manager : Me.Key = key
         End Sub
+        Public Sub New(key As String)
+            Me.New()
+            Me.Key = key
+        End Sub
         Public ReadOnly Property Commands As New UICommandCollection
         Public Property CommandManager As UICommandManager
         Public Property Key As String
