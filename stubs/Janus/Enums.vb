@@ -802,11 +802,12 @@ Namespace Janus.Windows.UI.Dock
         [VisualStudio2003Controlbackcolor]
     End Enum
     Public Enum PanelDockStyle
-        [Bottom]
-        [Fill]
-        [Left]
-        [Right]
-        [Top]
+        ' the designers give some docks as numbers: 1 the title and ribbon (top), 3 a side panel (right), 4 the content (fill)
+        [Left] = 0
+        [Top] = 1
+        [Bottom] = 2
+        [Right] = 3
+        [Fill] = 4
     End Enum
     Public Enum PanelGroupStyle
         [Default]
