@@ -1,0 +1,31 @@
+Imports Quavitix.CERP.LibApplication.ACPL
+Imports Xunit
+
+''' <summary>
+''' The ACPL IDE (WinIDE) opened as GetACPLEnvironment(showIDE) opens it: a new codeunit gets its program
+''' window (WinProgram) beside the start page, and a run writes into the environment's output.
+''' </summary>
+Public Class AcplIdeTests
+
+    <Fact>
+    Public Sub Ide_OpensCodeunitWindow_AndRunsIt()
+        Dim env As New Environment
+        env.IDE = New WinIDE With {.Environment = env}
+        Try
+            env.IDE.Show()
+            Pump(Function() env.IDE.MdiChildren.OfType(Of WinIDEStartPage).Any)
+
+            Dim p As Program = env.Create(Program.ProgramTypes.ACPL)
+            Dim w = env.IDE.MdiChildren.OfType(Of WinProgram).Single
+            Assert.Equal("[C] " & p.Name, w.Text)
+
+            p.ProgramCode = "PROGRAM Hallo; BEGIN WRITE(""Hallo IDE""); END."
+            env.Run(p)
+            Assert.Empty(p.Errors)
+            Assert.Equal("Hallo IDE", env.Output.ToString)
+        Finally
+            env.IDE.Dispose()
+        End Try
+    End Sub
+
+End Class
