@@ -23,8 +23,9 @@ Public Class AcplIdeTests
             env.Run(p)
             Assert.Empty(p.Errors)
             Assert.Equal("Hallo IDE", env.Output.ToString)
+            p.IsDirty = False
         Finally
-            env.IDE.Dispose()
+            env.IDE.Close()
         End Try
     End Sub
 

@@ -122,6 +122,9 @@ Namespace Janus.Windows.UI.Dock
         Private Sub ShowMdiTabs(f As Form)
             m_mdiTabs = New TabControl With {.Dock = DockStyle.Top, .Height = 24}
             f.Controls.Add(m_mdiTabs)
+            ' the MDI children show in front of a panel docked to fill the same area
+            Dim mc = f.Controls.OfType(Of MdiClient).FirstOrDefault
+            If mc IsNot Nothing Then mc.BringToFront()
             AddHandler f.MdiChildActivate, Sub() SyncMdiTabs(f)
             AddHandler m_mdiTabs.SelectedIndexChanged, Sub()
                                                            Dim c = TryCast(m_mdiTabs.SelectedTab?.Tag, Form)
@@ -201,7 +204,7 @@ Namespace Janus.Windows.UI.Dock
     Public Class UIPanelBase
         Inherits Panel
         Implements ISupportInitialize
-        Protected m_caption As New Label With {.Dock = DockStyle.Top, .Height = 20, .TextAlign = ContentAlignment.MiddleLeft, .BackColor = SystemColors.ActiveCaption, .ForeColor = SystemColors.ActiveCaptionText}
+        Protected m_caption As New Label With {.Dock = System.Windows.Forms.DockStyle.Top, .Height = 20, .TextAlign = ContentAlignment.MiddleLeft, .BackColor = SystemColors.ActiveCaption, .ForeColor = SystemColors.ActiveCaptionText}
         Private m_captionVisible As Janus.Windows.UI.InheritableBoolean
         Private m_closed As Boolean
         Public Sub New()
@@ -312,7 +315,7 @@ Namespace Janus.Windows.UI.Dock
                 If m_inner IsNot Nothing Then Controls.Remove(m_inner)
                 m_inner = value
                 If value IsNot Nothing Then
-                    value.Dock = DockStyle.Fill
+                    value.Dock = System.Windows.Forms.DockStyle.Fill
                     Controls.Add(value)
                     value.BringToFront()
                 End If
@@ -327,7 +330,7 @@ Namespace Janus.Windows.UI.Dock
     ''' <summary>Stand-in: a group of panels, shown as tabs (GroupStyle Tab) or stacked.</summary>
     Public Class UIPanelGroup
         Inherits UIPanelBase
-        Private m_tabs As New TabControl With {.Dock = DockStyle.Fill}
+        Private m_tabs As New TabControl With {.Dock = System.Windows.Forms.DockStyle.Fill}
         Public Sub New()
             Panels = New UIPanelCollection(Nothing, Me)
             Controls.Add(m_tabs)
@@ -349,7 +352,7 @@ Namespace Janus.Windows.UI.Dock
         End Property
         Friend Sub AddPanel(p As UIPanelBase)
             Dim page As New TabPage(p.Text)
-            p.Dock = DockStyle.Fill
+            p.Dock = System.Windows.Forms.DockStyle.Fill
             page.Controls.Add(p)
             m_tabs.TabPages.Add(page)
             AddHandler p.TextChanged, Sub() page.Text = p.Text
