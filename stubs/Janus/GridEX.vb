@@ -304,6 +304,8 @@ Namespace Janus.Windows.GridEX
 
         Private Sub Bind()
             If m_init Then Return
+            ' the selection changes only where a row was or is there (not when an empty grid ends its init)
+            Dim hadRows = m_bs.Count > 0
             m_building = True
             m_unbound.Clear() : m_loaded.Clear() : m_checked.Clear() : m_changed.Clear()
             Dgv.DataSource = Nothing
@@ -324,7 +326,7 @@ Namespace Janus.Windows.GridEX
             ApplySort()
             ApplyRowFilter()
             m_building = False
-            OnSelectionChanged(EventArgs.Empty)
+            If hadRows OrElse m_bs.Count > 0 Then OnSelectionChanged(EventArgs.Empty)
         End Sub
 
         Private Sub EnsureUnboundTable()
@@ -1034,6 +1036,13 @@ Namespace Janus.Windows.GridEX
         Public Sub LoadLayout(layout As GridEXLayout)
             If layout Is Nothing OrElse String.IsNullOrEmpty(layout.LayoutString) Then Return
             Dim x = XElement.Parse(layout.LayoutString)
+            Dim fs = x.Element("FormatStyles")
+            If fs IsNot Nothing Then
+                For Each se In fs.Elements
+                    Dim k = If(CStr(se.Element("Key")), CStr(se.Attribute("ID")))
+                    If FormatStyles(k) Is Nothing Then FormatStyles.Add(New GridEXFormatStyle With {.Key = k})
+                Next
+            End If
             Dim rt = x.Element("RootTable")
             If rt Is Nothing Then Return
             Dim was = m_init

@@ -122,6 +122,9 @@ Namespace Janus.Windows.UI.Dock
         Private Sub ShowMdiTabs(f As Form)
             m_mdiTabs = New TabControl With {.Dock = DockStyle.Top, .Height = 24}
             f.Controls.Add(m_mdiTabs)
+            ' the MDI children show in front of a panel docked to fill the same area
+            Dim mc = f.Controls.OfType(Of MdiClient).FirstOrDefault
+            If mc IsNot Nothing Then mc.BringToFront()
             AddHandler f.MdiChildActivate, Sub() SyncMdiTabs(f)
             AddHandler m_mdiTabs.SelectedIndexChanged, Sub()
                                                            Dim c = TryCast(m_mdiTabs.SelectedTab?.Tag, Form)
