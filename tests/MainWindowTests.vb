@@ -119,6 +119,7 @@ Public Class MainWindowTests
         WithFolder("Navigation",
             Sub(win, folder)
                 Dim grid As GridEX = win.Workplace.uiContentClient1.InnerContainer.Controls.OfType(Of FolderNavigationControl).Single.gridFolders
+                Pump(Function() grid.GetRows.Any)
                 Dim rows = grid.GetRows.Select(Function(r) CType(r.DataRow, DataRowView).Row).ToList
                 Assert.Equal(rows(0).Table.Rows.Count, rows.Count)
                 ' each folder under its parent: after it, and before the parent's next sibling
