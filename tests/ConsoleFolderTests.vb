@@ -15,16 +15,11 @@ Public Class ConsoleFolderTests
 
     <Fact>
     Public Sub WinMain_ShowFolder_OpensEachFolderOfTheNavigationTree()
-        If Not CERPTracing.IsInitialized Then CERPTracing.Initialize("consoletests", TempDirs.CreateLocalTempDir())
         ' The first control puts WinForms' synchronization context on this thread; xunit would post the test's end to it and
         ' wait forever, so the old one is put back at the end.
         Dim sync As Threading.SynchronizationContext = Threading.SynchronizationContext.Current
-        Dim app = DispoCalc_Management_Console.My.MyProject.Application
-        Dim db As ApplicationDatabase = Connect()
-        app.GetType.GetField("m_contentdatabase", BindingFlags.NonPublic Or BindingFlags.Static).SetValue(Nothing, db)
-        CERPApplication.Instance = app
-        app.GetType.GetMethod("OnCreateMainForm", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(app, Nothing)
-        Dim win As WinMain = app.WinMain
+        Dim win As WinMain = OpenMainWindow()
+        Dim db As ApplicationDatabase = DispoCalc_Management_Console.My.MyProject.Application.ContentDatabase
         win.Show()
         ' Errors traced by the folders, and error dialogs they open (closed at once, so that nothing blocks), fail the test.
         Dim errors As New List(Of String)

@@ -117,14 +117,9 @@ Public Class ConsoleStartTests
 
     ' The main window as the program opens it, on the test database (as ConsoleFolderTests does).
     Private Sub WithMainWindow(body As Action(Of WinMain, ApplicationDatabase, List(Of String)))
-        If Not CERPTracing.IsInitialized Then CERPTracing.Initialize("consoletests", TempDirs.CreateLocalTempDir())
         Dim sync As Threading.SynchronizationContext = Threading.SynchronizationContext.Current
-        Dim app = DispoCalc_Management_Console.My.MyProject.Application
-        Dim db As ApplicationDatabase = Connect()
-        app.GetType.GetField("m_contentdatabase", BindingFlags.NonPublic Or BindingFlags.Static).SetValue(Nothing, db)
-        CERPApplication.Instance = app
-        app.GetType.GetMethod("OnCreateMainForm", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(app, Nothing)
-        Dim win As WinMain = app.WinMain
+        Dim win As WinMain = OpenMainWindow()
+        Dim db As ApplicationDatabase = DispoCalc_Management_Console.My.MyProject.Application.ContentDatabase
         Dim dialogs As New List(Of String)
         Dim closer As Timer = CloseDialogs(dialogs)
         Try

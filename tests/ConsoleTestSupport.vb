@@ -2,6 +2,7 @@ Imports System.Data.SqlClient
 Imports DispoCalc_Management_Console
 Imports Quavitix.CERP.LibApplication
 Imports Quavitix.CERP.LibDatabase.Sql
+Imports Quavitix.CERP.LibSystem
 Imports Xunit
 
 ''' <summary>
@@ -17,6 +18,16 @@ Friend Module ConsoleTestSupport
         Pump(Function() db.ServerStatus = CERPSqlDatabase.ServerState.Connected)
         Assert.Equal(CERPSqlDatabase.ServerState.Connected, db.ServerStatus)
         Return db
+    End Function
+
+    ' The main window as the program opens it (OnCreateMainForm), on a new connection to the test database.
+    Function OpenMainWindow() As WinMain
+        If Not CERPTracing.IsInitialized Then CERPTracing.Initialize("consoletests", TempDirs.CreateLocalTempDir())
+        Dim app = DispoCalc_Management_Console.My.MyProject.Application
+        app.GetType.GetField("m_contentdatabase", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).SetValue(Nothing, Connect())
+        CERPApplication.Instance = app
+        app.GetType.GetMethod("OnCreateMainForm", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(app, Nothing)
+        Return app.WinMain
     End Function
 
     ' Makes the folder of a row of the navigation tree as FolderBase.LoadSubfolders does; without a licence

@@ -16,14 +16,9 @@ Public Class MainWindowTests
 
     ' Opens the main window on the test database and shows the folder of the navigation tree with this title.
     Private Shared Sub WithFolder(title As String, check As Action(Of WinMain, FolderBase))
-        If Not CERPTracing.IsInitialized Then CERPTracing.Initialize("consoletests", TempDirs.CreateLocalTempDir())
         Dim sync As Threading.SynchronizationContext = Threading.SynchronizationContext.Current
-        Dim app = DispoCalc_Management_Console.My.MyProject.Application
-        Dim db As ApplicationDatabase = Connect()
-        app.GetType.GetField("m_contentdatabase", BindingFlags.NonPublic Or BindingFlags.Static).SetValue(Nothing, db)
-        CERPApplication.Instance = app
-        app.GetType.GetMethod("OnCreateMainForm", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(app, Nothing)
-        Dim win As WinMain = app.WinMain
+        Dim win As WinMain = OpenMainWindow()
+        Dim db As ApplicationDatabase = DispoCalc_Management_Console.My.MyProject.Application.ContentDatabase
         Try
             win.Size = New Drawing.Size(1200, 800)
             win.Show()

@@ -115,14 +115,9 @@ Public Class UpdateWizardTests
 
     ' The main window on the connected database, as the program opens it.
     Private Shared Sub WithMainWindow(job As Action(Of WinMain))
-        If Not CERPTracing.IsInitialized Then CERPTracing.Initialize("consoletests", TempDirs.CreateLocalTempDir())
         Dim sync As Threading.SynchronizationContext = Threading.SynchronizationContext.Current
-        Dim app = DispoCalc_Management_Console.My.MyProject.Application
-        Dim db As ApplicationDatabase = Connect()
-        app.GetType.GetField("m_contentdatabase", BindingFlags.NonPublic Or BindingFlags.Static).SetValue(Nothing, db)
-        CERPApplication.Instance = app
-        app.GetType.GetMethod("OnCreateMainForm", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(app, Nothing)
-        Dim win As WinMain = app.WinMain
+        Dim win As WinMain = OpenMainWindow()
+        Dim db As ApplicationDatabase = DispoCalc_Management_Console.My.MyProject.Application.ContentDatabase
         win.Show()
         ' Message boxes (the wizards show their errors so) are closed at once and fail the test.
         Dim messages As New List(Of String)
