@@ -306,4 +306,32 @@ Public Class LibDataTests
         Assert.Equal({"service.startup: Der Dienst '" & svc.ServiceName & "' wurde gestartet.", "service.shutdownerror: Für den Dienst '" & svc.ServiceName & "' ist keine gültige Lizenz verfügbar. Der Dienst kann daher nicht gestartet werden."}, Notices(since))
     End Sub
 
+    ''' <summary>
+    ''' The scanner window opens for a storage; a scan tells that no scanner is there (the TWAIN stand-in has none),
+    ''' and its Close command returns to the caller without a file.
+    ''' </summary>
+    <Fact>
+    Public Sub Scanner_WindowSaysNoScannerIsThereAndClosesWithoutFile()
+        m_app.CacheManager = New FileStorageCacheManager
+        Dim fs As FileStorage = FileStorage.CreateFileStorage(FileStorage.FileStorageTypes.SQLInternal, "order", New Random().Next(100000, 999999), "")
+        Dim said As String = Nothing, scanned As Boolean
+        Using t As New Timer With {.Interval = 500, .Enabled = True}
+            ' first a scan (its message box is read and closed), then the window's Close command
+            AddHandler t.Tick, Sub()
+                                   Dim win = Application.OpenForms.OfType(Of WinScanner).SingleOrDefault
+                                   Dim box = Application.OpenForms.OfType(Of Quavitix.CERP.LibSystem.MessageBox).SingleOrDefault
+                                   If box IsNot Nothing Then
+                                       said = box.Prompt
+                                       box.Close()
+                                   ElseIf win IsNot Nothing AndAlso win.Enabled Then
+                                       Dim cmd As String = If(scanned, "actionclose", "actionscan")
+                                       scanned = True
+                                       win.BeginInvoke(Sub() win.Ribbon.GetAllCommands()(cmd).PerformClick())
+                                   End If
+                               End Sub
+            Assert.Null(Scanner.AddScanToFileStorage(fs))
+        End Using
+        Assert.Equal("Es ist kein TWAIN-Scanner vorhanden (no TWAIN data source is installed).", said)
+    End Sub
+
 End Class
