@@ -23,7 +23,7 @@ Friend Module ConsoleTestSupport
     ' LoadSubfolders adds no folder, so the tests begin behind its check.
     Function MakeFolder(row As DataRow) As FolderBase
         Dim p As New SortedList From {{"id", row("id").ToString}, {"title", row("folder_title")}, {"key", row("folder_key").ToString}, {"icon", row("folder_icon")}, {"description", row("folder_description").ToString}}
-        For Each kv In row("folder_params").ToString.Split(";"c).Select(Function(x) x.Split("="c)).Where(Function(x) x.Length = 2)
+        For Each kv In row("folder_params").ToString.Split(";"c).Select(Function(x) x.Split({"="c}, 2)).Where(Function(x) x.Length = 2)
             p(kv(0)) = kv(1)
         Next
         Return CType(Activator.CreateInstance(GetType(Folder).Assembly.GetType(GetType(Folder).Namespace & "." & row("folder_class").ToString, True, True), p, row("folder_filter").ToString), FolderBase)

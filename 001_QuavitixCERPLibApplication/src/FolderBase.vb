@@ -881,10 +881,10 @@ Partial Public Class FolderBase
                         ' folder_params holds "name=value" pairs separated by ";". The pairs
                         ' are applied after the fixed columns, so they can override id, title,
                         ' key or icon. Example: "expanded=True;graytext=1" sets both entries.
-                        ' "a=b=c" and "flag" do not split into exactly two parts and are
-                        ' skipped.
+                        ' A pair is split at its first "=", so "a=b=c" sets a to "b=c" (the
+                        ' formats of a tableconf hold "key=text"); "flag" is skipped.
                         For Each param As String In row("folder_params").ToString.Split(commaseparators)
-                            Dim values() As String = param.Split(valueseparators)
+                            Dim values() As String = param.Split(valueseparators, 2)
                             If values.Length = 2 Then
                                 p(values(0)) = values(1)
                             End If

@@ -538,3 +538,23 @@ insert into cerp_admin.navtree (id, folder_parentid, sorter, folder_title, folde
 select setval(pg_get_serial_sequence('cerp_admin.navtree', 'id'), 15);
 
 select cerp_admin.adm_sys_grantexec();
+
+-- issue 21: the table editor's column formats (tableconf of FolderListEditableDatabaseTable) on tables of the schema, and
+-- the editable account mapping (key "accountmapping", served by the program's LookupManager); the read-only list moves
+-- to another key
+update cerp_admin.navtree set folder_key = 'accountmappinglist' where id = 10;
+update cerp_admin.navtree set folder_params = replace(folder_params, '<caption>Beschreibung</caption>', '<caption>Beschreibung</caption><format>###texteditor</format>') where id = 6;
+insert into cerp_admin.translations (contextkey, valuekey, culture, value) values ('mail', 'signature', null, '<p>Mit freundlichen Grüßen</p>');
+insert into cerp_admin.navtree (id, folder_parentid, sorter, folder_title, folder_class, folder_key, folder_icon, folder_filter, folder_params, folder_schema, folder_description) overriding system value values
+  (2101, 7, 105, 'Kontenzuordnung bearbeiten', 'FolderListEditableDatabaseTable', 'accountmapping', 7, 'accounting',
+     'table=accounting2.classes_resulttypes_accountmappings;tableconf=<tableconf><allownew>true</allownew><allowdelete>true</allowdelete><columns><column><name>id</name><system>true</system></column><column><name>classtype</name><caption>Klassentyp</caption><sort>true</sort></column><column><name>classid</name><caption>Klasse</caption><format>###lookup</format></column><column><name>resulttype</name><caption>Buchungstyp</caption><format>###lookup</format><width>200</width></column><column><name>accountnumber</name><caption>Konto</caption><format>###lookup</format><width>250</width></column><column><name>mappedaccountnumber</name><caption>Gemapptes Konto</caption><format>###lookup</format><width>250</width></column></columns></tableconf>',
+     'accounting2', 'Buchungstypen der Klassen und ihre Konten bearbeiten'),
+  (2102, 3, 65, 'Objektrechte', 'FolderListEditableDatabaseTable', 'objectrights', 4, 'admin',
+     'table=cerp_admin.cerpuser_objectrights;filelist=true;tableconf=<tableconf><allownew>true</allownew><allowdelete>true</allowdelete><columns><column><name>id</name><system>true</system></column><column><name>userid</name><caption>Benutzer</caption><valuelist>select id, username from cerp_admin.cerpuser</valuelist><valuemember>id</valuemember><displaymember>username</displaymember></column><column><name>objecttype</name><caption>Objekttyp</caption><sort>true</sort></column><column><name>deny_delete</name><caption>Löschen verweigert</caption><format>###yesno</format><align>center</align><width>120</width></column><column><name>filelist</name><caption>Dateien</caption><format>###filelist</format><filestorage><partitionkey>objectrights</partitionkey></filestorage></column></columns></tableconf>',
+     'cerp_admin', 'Verweigerte Rechte der Benutzer an Objekttypen'),
+  (2103, 3, 45, 'Benutzerfarben', 'FolderListEditableDatabaseTable', 'usercolors', 2, 'admin',
+     'table=cerp_admin.cerpuser;tableconf=<tableconf><allownew>false</allownew><allowdelete>false</allowdelete><columns><column><name>id</name><system>true</system></column><column><name>usersystemname</name><caption>Anmeldename</caption><readonly>true</readonly><sort>true</sort></column><column><name>color</name><caption>Farbe</caption><format>###color-int</format><width>120</width></column><column><name>sysusn</name><visible>false</visible></column></columns></tableconf>',
+     'cerp_admin', 'Die Farben der Benutzer'),
+  (2104, 7, 125, 'Übersetzungen', 'FolderListEditableDatabaseTable', 'translations', 5, 'masterdata',
+     'table=cerp_admin.translations;tableconf=<tableconf><allownew>true</allownew><allowdelete>true</allowdelete><columns><column><name>id</name><system>true</system></column><column><name>contextkey</name><caption>Kontext</caption><sort>true</sort></column><column><name>valuekey</name><caption>Schlüssel</caption></column><column><name>culture</name><caption>Sprache</caption><format>###lookup_static</format><formats>de-DE=Deutsch</formats></column><column><name>value</name><caption>Text</caption><format>###htmleditor</format></column></columns></tableconf>',
+     'cerp_admin', 'Texte in den Sprachen der Benutzer');

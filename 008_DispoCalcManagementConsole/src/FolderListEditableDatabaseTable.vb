@@ -31,9 +31,10 @@ Public Class FolderListEditableDatabaseTable
         m_hasFileList = hasFileList
     End Sub
 
-    ' FolderBase creates folders reflectively with (Parameters, FolderFilter) only, which finds no optional parameters.
+    ' FolderBase creates folders reflectively with (Parameters, FolderFilter) only, which finds no optional parameters:
+    ' the navigation row's parameter "filelist" asks for the file list column.
     Public Sub New(ByVal Parameters As SortedList, ByVal FolderFilter As String)
-        Me.New(Parameters, FolderFilter, False)
+        Me.New(Parameters, FolderFilter, Conv.ToBool(Parameters("filelist"), False))
     End Sub
 
 

@@ -18,6 +18,7 @@ Public Class WinMain
     Private ReadOnly m_statustexts As New Dictionary(Of String, ToolStripStatusLabel)
     Private ReadOnly m_savechanges As New ToolStripStatusLabel("Nicht gespeicherte Änderungen") With {.Visible = False, .ForeColor = Color.DarkRed}
     Private m_root As FolderRoot
+    Private ReadOnly m_lookupmanager As New LookupManager
 
     Public Sub New()
         Text = My.Application.Info.ProductName & " - " & My.Application.ContentDatabase.ServerName & "\" & My.Application.ContentDatabase.DatabaseName
@@ -58,6 +59,7 @@ Public Class WinMain
         Next
         Workplace.CurrentFolder = folder
         folder.SetFolderHost(Workplace)
+        If TypeOf folder Is FolderListEditableDatabaseTable Then CType(folder, FolderListEditableDatabaseTable).LookupManager = m_lookupmanager
         folder.Show()
         folder.ShowData()
         Cursor = Cursors.Default

@@ -141,8 +141,8 @@ Namespace Janus.Windows.GridEX
         [Office2007]
     End Enum
     Public Enum ButtonStyle
-        [Ellipsis]
         [NoButton]
+        [Ellipsis]
     End Enum
     Public Enum CellButtonDisplayMode
         [OnMouseOverAndSelect]

@@ -370,6 +370,9 @@ Namespace Janus.Windows.GridEX
                     Case ColumnType.Image : dc = New DataGridViewImageColumn With {.ImageLayout = DataGridViewImageCellLayout.Zoom}
                     Case Else : dc = New DataGridViewTextBoxColumn
                 End Select
+                ' A column with a cell button is a button (its click raises ColumnButtonClick); a drop-down list of a value list is a combo box.
+                If c.ButtonStyle = ButtonStyle.Ellipsis AndAlso c.ColumnType = ColumnType.Text Then dc = New DataGridViewButtonColumn
+                If c.EditType = EditType.DropDownList AndAlso c.HasValueList Then dc = New DataGridViewComboBoxColumn With {.DataSource = c.ValueList.ToList, .ValueMember = "Value", .DisplayMember = "Text", .DisplayStyle = DataGridViewComboBoxDisplayStyle.Nothing}
                 dc.Name = c.Key
                 dc.HeaderText = c.Caption
                 dc.Width = Math.Max(c.Width, 2)
