@@ -44,7 +44,7 @@ Public Class ConsoleSaveTests
     End Sub
 
     ' The "restart": a value read (or a test's own state set) through a new connection.
-    Private Shared Function ReadBack(sql As String, id As Object) As Object
+    Friend Shared Function ReadBack(sql As String, id As Object) As Object
         SqlConnection.ClearAllPools()
         Using db As ApplicationDatabase = Connect()
             Dim c As SqlConnection = db.OpenConnection()
@@ -61,7 +61,7 @@ Public Class ConsoleSaveTests
 
     ' Makes the folder of a row of the navigation tree as FolderBase.LoadSubfolders does, shows it in the
     ' main window as a click in the tree does and waits for its data.
-    Private Shared Function ShowFolder(id As Integer) As FolderBase
+    Friend Shared Function ShowFolder(id As Integer) As FolderBase
         Dim folder As FolderBase
         Using navtree As CERPSqlDataObject = DispoCalc_Management_Console.My.MyProject.Application.ContentDatabase.Database_GetNavTree()
             folder = MakeFolder(navtree.Dataset.Tables(0).Select("id=" & id.ToString)(0))
@@ -76,11 +76,11 @@ Public Class ConsoleSaveTests
 
     ' Runs the action on the dialog of type F once it is open (the program opens it with ShowDialog), not before
     ' the dialog's own delayed start (CERPWindowOffice2016Base.OnShownDelayedInterval) has run.
-    Private Shared Sub OnDialog(Of F As Form)(action As Action(Of F))
+    Friend Shared Sub OnDialog(Of F As Form)(action As Action(Of F))
         Dim tmr As New Timer With {.Interval = 300}
         Dim seen As Boolean = False
         AddHandler tmr.Tick, Sub()
-                                 Dim dlg = Application.OpenForms.OfType(Of F)().FirstOrDefault()
+                                 Dim dlg = Application.OpenForms.OfType(Of F)().FirstOrDefault(Function(x) Not TypeOf x Is WinMain)
                                  If dlg Is Nothing OrElse Not seen Then seen = dlg IsNot Nothing : Return
                                  tmr.Stop()
                                  action(dlg)
@@ -88,7 +88,7 @@ Public Class ConsoleSaveTests
         tmr.Start()
     End Sub
 
-    Private Shared Function Member(o As Object, name As String) As Object
+    Friend Shared Function Member(o As Object, name As String) As Object
         Dim t As Type = o.GetType()
         Do
             Dim p = t.GetProperty(name, Flags Or BindingFlags.DeclaredOnly)

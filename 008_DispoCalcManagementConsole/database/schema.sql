@@ -558,3 +558,8 @@ insert into cerp_admin.navtree (id, folder_parentid, sorter, folder_title, folde
   (2104, 7, 125, 'Übersetzungen', 'FolderListEditableDatabaseTable', 'translations', 5, 'masterdata',
      'table=cerp_admin.translations;tableconf=<tableconf><allownew>true</allownew><allowdelete>true</allowdelete><columns><column><name>id</name><system>true</system></column><column><name>contextkey</name><caption>Kontext</caption><sort>true</sort></column><column><name>valuekey</name><caption>Schlüssel</caption></column><column><name>culture</name><caption>Sprache</caption><format>###lookup_static</format><formats>de-DE=Deutsch</formats></column><column><name>value</name><caption>Text</caption><format>###htmleditor</format></column></columns></tableconf>',
      'cerp_admin', 'Texte in den Sprachen der Benutzer');
+-- the partitions of the file storage with their names (001 FileStorage.CreateFileStorage): the object rights' files
+create table cerp_userconf.filestoragepartitions (partitionkey varchar(100) primary key, partitionname varchar(200));
+insert into cerp_userconf.filestoragepartitions values ('objectrights', 'Objektrechte');
+create function cerp_userconf.xsel_valuelist_filestoragepartitions() returns setof cerp_userconf.filestoragepartitions language sql stable as
+$$ select * from cerp_userconf.filestoragepartitions order by partitionname $$;

@@ -68,7 +68,6 @@ Namespace Janus.Windows.GridEX
             Dgv.SelectionMode = DataGridViewSelectionMode.FullRowSelect
             Dgv.MultiSelect = False
             Dgv.BackgroundColor = SystemColors.Window
-            Dgv.ReadOnly = True
             m_filterRow.Dock = DockStyle.Top
             m_filterRow.Height = 24
             m_filterRow.ColumnHeadersVisible = False
@@ -622,7 +621,8 @@ Namespace Janus.Windows.GridEX
             End Get
             Set(value As InheritableBoolean)
                 m_allowEdit = value
-                Dgv.ReadOnly = value <> InheritableBoolean.True
+                ' As in Janus, Default lets the user edit the cells of columns with an EditType.
+                Dgv.ReadOnly = value = InheritableBoolean.False
                 BuildColumns()
             End Set
         End Property
@@ -1131,8 +1131,11 @@ Namespace Janus.Windows.GridEX
 
         ''' <summary>Keeps what the user typed into an unbound column.</summary>
         Private Sub DgvCellParsing(sender As Object, e As DataGridViewCellParsingEventArgs)
-            If e.RowIndex < 0 OrElse Not String.IsNullOrEmpty(Dgv.Columns(e.ColumnIndex).DataPropertyName) Then Return
             Dim c = ColumnOf(e.ColumnIndex)
+            ' The text chosen in a drop-down list stands for its value of the value list.
+            Dim item = If(TypeOf Dgv.Columns(e.ColumnIndex) Is DataGridViewComboBoxColumn, c.ValueList.FirstOrDefault(Function(i) i.Text = Convert.ToString(e.Value)), Nothing)
+            If item IsNot Nothing Then e.Value = item.Value : e.ParsingApplied = True
+            If e.RowIndex < 0 OrElse Not String.IsNullOrEmpty(Dgv.Columns(e.ColumnIndex).DataPropertyName) Then Return
             Dim r = GetRow(e.RowIndex)
             If c IsNot Nothing AndAlso r IsNot Nothing Then SetCellValue(r, c, e.Value)
         End Sub
