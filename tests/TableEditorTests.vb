@@ -26,6 +26,12 @@ Public Class TableEditorTests
         Return folder
     End Function
 
+    ' The object rights (their flag and files) on a denied right of their own.
+    Private Shared Function ShowObjectRight(ByRef grid As GridEX) As FolderBase
+        ConsoleSaveTests.ReadBack("delete from cerp_admin.cerpuser_objectrights where objecttype = @id; insert into cerp_admin.cerpuser_objectrights (userid, objecttype, deny_delete) values (3, @id, 1)", "training")
+        Return ShowRow(2102, "training", grid, "objecttype")
+    End Function
+
     ' The grid's cell of that column in the current row, made the current cell.
     Private Shared Function Cell(grid As GridEX, key As String) As DataGridView
         Dim dgv = DirectCast(GetType(GridEX).GetField("Dgv", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(grid), DataGridView)
@@ -68,12 +74,11 @@ Public Class TableEditorTests
     ' ###yesno (the object rights' flag): "Nein" chosen in the cell's list.
     <Fact>
     Public Sub YesNo_ObjectRights_ListSetsFlag()
-        ConsoleSaveTests.ReadBack("update cerp_admin.cerpuser_objectrights set deny_delete = 1 where objecttype = @id", "report")
         Dim grid As GridEX = Nothing
-        Dim folder = ShowRow(2102, "report", grid, "objecttype")
+        Dim folder = ShowObjectRight(grid)
         PickInCell(grid, "deny_delete", 0)
         folder.ExecuteCommand("starteditsave")
-        Assert.Equal(0, CInt(ConsoleSaveTests.ReadBack("select max(deny_delete) from cerp_admin.cerpuser_objectrights where objecttype = @id", "report")))
+        Assert.Equal(0, CInt(ConsoleSaveTests.ReadBack("select deny_delete from cerp_admin.cerpuser_objectrights where objecttype = @id", "training")))
     End Sub
 
     ' ###lookup_static (the translations' language): "Deutsch" chosen in the cell's list.
@@ -137,13 +142,13 @@ Public Class TableEditorTests
     Public Sub FileList_ObjectRights_FileBrowserStoresFile()
         Dim name As String = "Regel " & Date.Now.Ticks.ToString.Substring(10) & ".txt"
         Dim grid As GridEX = Nothing
-        ShowRow(2102, "report", grid, "objecttype")
+        ShowObjectRight(grid)
         ConsoleSaveTests.OnDialog(Of WinFileStorageFileBrowser)(Sub(dlg)
                                                                     dlg.FileStorage.CreateFile(name)
                                                                     dlg.DialogResult = DialogResult.OK
                                                                 End Sub)
         ClickCell(grid, "filelist")
-        Assert.Equal("report", ConsoleSaveTests.ReadBack("select objecttype from cerp_userconf.filestorage where partitionkey = 'objectrights' and name = @id", name))
+        Assert.Equal("training", ConsoleSaveTests.ReadBack("select objecttype from cerp_userconf.filestorage where partitionkey = 'objectrights' and name = @id", name))
     End Sub
 
 End Class

@@ -371,7 +371,7 @@ Namespace Janus.Windows.GridEX
                 End Select
                 ' A column with a cell button is a button (its click raises ColumnButtonClick); a drop-down list of a value list is a combo box.
                 If c.ButtonStyle = ButtonStyle.Ellipsis AndAlso c.ColumnType = ColumnType.Text Then dc = New DataGridViewButtonColumn
-                If c.EditType = EditType.DropDownList AndAlso c.HasValueList Then dc = New DataGridViewComboBoxColumn With {.DataSource = c.ValueList.ToList, .ValueMember = "Value", .DisplayMember = "Text", .DisplayStyle = DataGridViewComboBoxDisplayStyle.Nothing}
+                If c.EditType = EditType.DropDownList AndAlso c.HasValueList Then dc = New DataGridViewComboBoxColumn With {.CellTemplate = New ValueListCell, .DataSource = c.ValueList.ToList, .ValueMember = "Value", .DisplayMember = "Text", .DisplayStyle = DataGridViewComboBoxDisplayStyle.Nothing}
                 dc.Name = c.Key
                 dc.HeaderText = c.Caption
                 dc.Width = Math.Max(c.Width, 2)
@@ -1131,11 +1131,8 @@ Namespace Janus.Windows.GridEX
 
         ''' <summary>Keeps what the user typed into an unbound column.</summary>
         Private Sub DgvCellParsing(sender As Object, e As DataGridViewCellParsingEventArgs)
-            Dim c = ColumnOf(e.ColumnIndex)
-            ' The text chosen in a drop-down list stands for its value of the value list.
-            Dim item = If(TypeOf Dgv.Columns(e.ColumnIndex) Is DataGridViewComboBoxColumn, c.ValueList.FirstOrDefault(Function(i) i.Text = Convert.ToString(e.Value)), Nothing)
-            If item IsNot Nothing Then e.Value = item.Value : e.ParsingApplied = True
             If e.RowIndex < 0 OrElse Not String.IsNullOrEmpty(Dgv.Columns(e.ColumnIndex).DataPropertyName) Then Return
+            Dim c = ColumnOf(e.ColumnIndex)
             Dim r = GetRow(e.RowIndex)
             If c IsNot Nothing AndAlso r IsNot Nothing Then SetCellValue(r, c, e.Value)
         End Sub
@@ -1173,6 +1170,16 @@ Namespace Janus.Windows.GridEX
             m_init = False
             Bind()
         End Sub
+    End Class
+
+    ''' <summary>The cell of a drop-down list of a value list: the text chosen stands for its value (Mono's combo cell would
+    ''' keep the text).</summary>
+    Friend Class ValueListCell
+        Inherits DataGridViewComboBoxCell
+        Public Overrides Function ParseFormattedValue(formattedValue As Object, cellStyle As DataGridViewCellStyle, formattedValueTypeConverter As TypeConverter, valueTypeConverter As TypeConverter) As Object
+            Dim item = DirectCast(OwningColumn.Tag, GridEXColumn).ValueList.FirstOrDefault(Function(i) i.Text = Convert.ToString(formattedValue))
+            Return If(item Is Nothing, MyBase.ParseFormattedValue(formattedValue, cellStyle, formattedValueTypeConverter, valueTypeConverter), item.Value)
+        End Function
     End Class
 
     ''' <summary>Stand-in: prints the rows of a grid as a plain table.</summary>
