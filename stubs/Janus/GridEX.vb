@@ -1180,6 +1180,11 @@ Namespace Janus.Windows.GridEX
             Dim item = DirectCast(OwningColumn.Tag, GridEXColumn).ValueList.FirstOrDefault(Function(i) i.Text = Convert.ToString(formattedValue))
             Return If(item Is Nothing, MyBase.ParseFormattedValue(formattedValue, cellStyle, formattedValueTypeConverter, valueTypeConverter), item.Value)
         End Function
+        ' Mono's combo cell opens its list on the first entry: it opens on the cell's value.
+        Public Overrides Sub InitializeEditingControl(rowIndex As Integer, initialFormattedValue As Object, dataGridViewCellStyle As DataGridViewCellStyle)
+            MyBase.InitializeEditingControl(rowIndex, initialFormattedValue, dataGridViewCellStyle)
+            DirectCast(DataGridView.EditingControl, ComboBox).SelectedValue = GetValue(rowIndex)
+        End Sub
     End Class
 
     ''' <summary>Stand-in: prints the rows of a grid as a plain table.</summary>
