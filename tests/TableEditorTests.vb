@@ -22,7 +22,10 @@ Public Class TableEditorTests
     Private Shared Function ShowRow(folderid As Integer, id As Object, ByRef grid As GridEX, Optional key As String = "id") As FolderBase
         Dim folder = ConsoleSaveTests.ShowFolder(folderid)
         grid = DirectCast(ConsoleSaveTests.Member(folder, "m_List"), GridEX)
-        Assert.True(grid.Find(grid.RootTable.Columns(key), ConditionOperator.Equal, id))
+        ' The rows are bound after the read has ended.
+        Dim g = grid
+        Pump(Function() g.Find(g.RootTable.Columns(key), ConditionOperator.Equal, id))
+        Assert.Equal(id.ToString, g.GetRow.Cells(key).Value.ToString)
         Return folder
     End Function
 
@@ -57,6 +60,7 @@ Public Class TableEditorTests
     ' the LookupManager's pick dialogs.
     <Fact>
     Public Sub Lookup_AccountMapping_PickDialogsSetClassResultTypeAndAccounts()
+        ConsoleSaveTests.ReadBack("update accounting2.classes_resulttypes_accountmappings set classid = 'transport', resulttype = 'cost', accountnumber = '3400', mappedaccountnumber = null where id = @id", 2)
         Dim grid As GridEX = Nothing
         Dim folder = ShowRow(2101, 2, grid)
         For Each pick In {({"classid", "classid", "storage"}), ({"resulttype", "resulttype", "revenue"}), ({"accountnumber", "number", "8300"}), ({"mappedaccountnumber", "number", "8400"})}
@@ -95,6 +99,7 @@ Public Class TableEditorTests
     ' ###color-int (the users' colours): a colour set in the colour dialog.
     <Fact>
     Public Sub ColorInt_UserColors_ColorDialogSetsColour()
+        ConsoleSaveTests.ReadBack("update cerp_admin.cerpuser set color = null where id = @id", 2)
         Dim grid As GridEX = Nothing
         Dim folder = ShowRow(2103, 2, grid)
         ConsoleSaveTests.OnDialog(Of Form)(Sub(dlg)
