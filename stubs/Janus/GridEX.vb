@@ -68,7 +68,6 @@ Namespace Janus.Windows.GridEX
             Dgv.SelectionMode = DataGridViewSelectionMode.FullRowSelect
             Dgv.MultiSelect = False
             Dgv.BackgroundColor = SystemColors.Window
-            Dgv.ReadOnly = True
             m_filterRow.Dock = DockStyle.Top
             m_filterRow.Height = 24
             m_filterRow.ColumnHeadersVisible = False
@@ -374,6 +373,9 @@ Namespace Janus.Windows.GridEX
                     Case ColumnType.Image : dc = New DataGridViewImageColumn With {.ImageLayout = DataGridViewImageCellLayout.Zoom}
                     Case Else : dc = New DataGridViewTextBoxColumn
                 End Select
+                ' A column with a cell button is a button (its click raises ColumnButtonClick); a drop-down list of a value list is a combo box.
+                If c.ButtonStyle = ButtonStyle.Ellipsis AndAlso c.ColumnType = ColumnType.Text Then dc = New DataGridViewButtonColumn
+                If c.EditType = EditType.DropDownList AndAlso c.HasValueList Then dc = New DataGridViewComboBoxColumn With {.CellTemplate = New ValueListCell, .DataSource = c.ValueList.ToList, .ValueMember = "Value", .DisplayMember = "Text", .DisplayStyle = DataGridViewComboBoxDisplayStyle.Nothing}
                 dc.Name = c.Key
                 dc.HeaderText = c.Caption
                 dc.Width = Math.Max(c.Width, 2)
@@ -623,7 +625,8 @@ Namespace Janus.Windows.GridEX
             End Get
             Set(value As InheritableBoolean)
                 m_allowEdit = value
-                Dgv.ReadOnly = value <> InheritableBoolean.True
+                ' As in Janus, Default lets the user edit the cells of columns with an EditType.
+                Dgv.ReadOnly = value = InheritableBoolean.False
                 BuildColumns()
             End Set
         End Property
@@ -1257,6 +1260,21 @@ Namespace Janus.Windows.GridEX
         Public Sub EndInit() Implements ISupportInitialize.EndInit
             m_init = False
             Bind()
+        End Sub
+    End Class
+
+    ''' <summary>The cell of a drop-down list of a value list: the text chosen stands for its value (Mono's combo cell would
+    ''' keep the text).</summary>
+    Friend Class ValueListCell
+        Inherits DataGridViewComboBoxCell
+        Public Overrides Function ParseFormattedValue(formattedValue As Object, cellStyle As DataGridViewCellStyle, formattedValueTypeConverter As TypeConverter, valueTypeConverter As TypeConverter) As Object
+            Dim item = DirectCast(OwningColumn.Tag, GridEXColumn).ValueList.FirstOrDefault(Function(i) i.Text = Convert.ToString(formattedValue))
+            Return If(item Is Nothing, MyBase.ParseFormattedValue(formattedValue, cellStyle, formattedValueTypeConverter, valueTypeConverter), item.Value)
+        End Function
+        ' Mono's combo cell opens its list on the first entry: it opens on the cell's value.
+        Public Overrides Sub InitializeEditingControl(rowIndex As Integer, initialFormattedValue As Object, dataGridViewCellStyle As DataGridViewCellStyle)
+            MyBase.InitializeEditingControl(rowIndex, initialFormattedValue, dataGridViewCellStyle)
+            DirectCast(DataGridView.EditingControl, ComboBox).SelectedValue = GetValue(rowIndex)
         End Sub
     End Class
 
