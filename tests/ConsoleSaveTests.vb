@@ -30,6 +30,8 @@ Public Class ConsoleSaveTests
         app.GetType().GetField("m_contentdatabase", Flags).SetValue(app, Connect())
         app.GetType().GetField("m_winmain", Flags).SetValue(app, New WinMain)
         app.WinMain.Show()
+        ' the tree's first selection shows the root folder
+        Pump(Function() app.WinMain.Workplace.CurrentFolder IsNot Nothing)
         AddHandler m_guard.Tick, Sub() Application.OpenForms.Cast(Of Form).Where(Function(f) f IsNot app.WinMain).ToList().ForEach(Sub(f) f.Close())
         m_guard.Start()
     End Sub
@@ -74,6 +76,12 @@ Public Class ConsoleSaveTests
         Return folder
     End Function
 
+    ' Puts the grid on the row with that id, once the folder has bound its rows.
+    Private Shared Function FindId(grid As GridEX, id As Integer) As Boolean
+        Pump(Function() grid.Find(grid.RootTable.Columns("id"), ConditionOperator.Equal, id))
+        Return grid.GetRow IsNot Nothing AndAlso CInt(grid.GetRow.Cells("id").Value) = id
+    End Function
+
     ' Runs the action on the dialog of type F once it is open (the program opens it with ShowDialog), not before
     ' the dialog's own delayed start (CERPWindowOffice2016Base.OnShownDelayedInterval) has run.
     Friend Shared Sub OnDialog(Of F As Form)(action As Action(Of F))
@@ -109,7 +117,7 @@ Public Class ConsoleSaveTests
     Public Sub Users_EditDialogOk_SavesUser()
         Dim folder = ShowFolder(4)
         Dim grid = DirectCast(Member(folder, "m_List"), GridEX)
-        Assert.True(grid.Find(grid.RootTable.Columns("id"), ConditionOperator.Equal, 3))
+        Assert.True(FindId(grid, 3))
         Dim phone As String = "+49 40 " & Date.Now.Ticks.ToString.Substring(10)
         OnDialog(Of WinUser)(Sub(dlg)
                                  dlg.txtUserPhone.Text = phone
@@ -125,7 +133,7 @@ Public Class ConsoleSaveTests
         ReadBack("delete from cerp_admin.cerpuser_roles where rolename = 'Kalkulation' and username = @id", "DISPOCALC\mmueller")
         Dim folder = ShowFolder(4)
         Dim grid = DirectCast(Member(folder, "m_List"), GridEX)
-        Assert.True(grid.Find(grid.RootTable.Columns("id"), ConditionOperator.Equal, 2))
+        Assert.True(FindId(grid, 2))
         OnDialog(Of WinUser)(Sub(dlg)
                                  OnDialog(Of WinSelectEx_UserRoles)(Sub(sel)
                                                                         Dim roles = DirectCast(Member(sel, "grid"), GridEX)
@@ -151,7 +159,7 @@ Public Class ConsoleSaveTests
     Public Sub Navigation_FolderEdit_SavesFolder()
         Dim folder = ShowFolder(13)
         Dim grid = DirectCast(Member(folder, "m_navigationcontrol"), FolderNavigationControl).gridFolders
-        Assert.True(grid.Find(grid.RootTable.Columns("id"), ConditionOperator.Equal, 11))
+        Assert.True(FindId(grid, 11))
         Dim title As String = "Konten " & Date.Now.Ticks.ToString.Substring(10)
         OnDialog(Of FolderNavigationFolderEdit)(Sub(dlg)
                                                     dlg.txtFolderTitle.Text = title
@@ -167,7 +175,7 @@ Public Class ConsoleSaveTests
     Public Sub LookupTable_Save_SavesChangedRow()
         Dim folder = ShowFolder(8)
         Dim grid = DirectCast(Member(folder, "m_List"), GridEX)
-        Assert.True(grid.Find(grid.RootTable.Columns("id"), ConditionOperator.Equal, 5))
+        Assert.True(FindId(grid, 5))
         Dim name As String = "Werkstatt " & Date.Now.Ticks.ToString.Substring(10)
         grid.GetRow.Cells("name").Value = name
         folder.ExecuteCommand("starteditcopynew")

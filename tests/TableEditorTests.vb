@@ -66,6 +66,7 @@ Public Class TableEditorTests
         For Each pick In {({"classid", "classid", "storage"}), ({"resulttype", "resulttype", "revenue"}), ({"accountnumber", "number", "8300"}), ({"mappedaccountnumber", "number", "8400"})}
             ConsoleSaveTests.OnDialog(Of WinSelectDataRow)(Sub(dlg)
                                                               Dim rows = DirectCast(dlg.gridData, GridEX)
+                                                              Pump(Function() rows.Find(rows.RootTable.Columns(pick(1)), ConditionOperator.Equal, pick(2)))
                                                               Assert.True(rows.Find(rows.RootTable.Columns(pick(1)), ConditionOperator.Equal, pick(2)))
                                                               dlg.DialogResult = DialogResult.OK
                                                           End Sub)
