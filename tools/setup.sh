@@ -13,6 +13,6 @@ export MONO_IOMAP=all
 export NTLM_USER_FILE=${NTLM_USER_FILE:-/tmp/dispocalc-ntlm-user}
 [ -f "$NTLM_USER_FILE" ] || echo "WORKGROUP:$(id -un):dispocalc" > "$NTLM_USER_FILE"
 # Printing (the lists' print preview): CUPS with its PDF printer as the default printer.
-pgrep -x cupsd >/dev/null || /usr/sbin/cupsd
+pgrep -x cupsd >/dev/null || /usr/sbin/cupsd || true
 for i in $(seq 1 50); do lpstat -r >/dev/null 2>&1 && break; sleep 0.1; done
-lpstat -p PDF >/dev/null 2>&1 || { lpadmin -p PDF -E -v cups-pdf:/ -m lsb/usr/cups-pdf/CUPS-PDF_opt.ppd && lpadmin -d PDF; } 2>/dev/null
+lpstat -p PDF >/dev/null 2>&1 || { lpadmin -p PDF -E -v cups-pdf:/ -m lsb/usr/cups-pdf/CUPS-PDF_opt.ppd && lpadmin -d PDF; } 2>/dev/null || true
