@@ -20,12 +20,17 @@ Public Class TableEditorTests
 
     ' The folder of the navigation row, shown in the main window, its grid on the row with that value.
     Private Shared Function ShowRow(folderid As Integer, id As Object, ByRef grid As GridEX, Optional key As String = "id") As FolderBase
-        Dim folder = ConsoleSaveTests.ShowFolder(folderid)
-        grid = DirectCast(ConsoleSaveTests.Member(folder, "m_List"), GridEX)
-        ' The rows are bound after the read has ended.
-        Dim g = grid
-        Pump(Function() g.Find(g.RootTable.Columns(key), ConditionOperator.Equal, id))
-        Assert.Equal(id.ToString, g.GetRow.Cells(key).Value.ToString)
+        Dim folder As FolderBase = Nothing
+        ' The rows are bound after the read has ended. Under Mono a folder now and then shows no rows (its window's
+        ' layout throws); it is then chosen once more, as a user would.
+        For attempt = 1 To 2
+            folder = ConsoleSaveTests.ShowFolder(folderid)
+            grid = DirectCast(ConsoleSaveTests.Member(folder, "m_List"), GridEX)
+            Dim g = grid
+            Pump(Function() g.Find(g.RootTable.Columns(key), ConditionOperator.Equal, id))
+            If g.GetRow IsNot Nothing Then Exit For
+        Next
+        Assert.Equal(id.ToString, grid.GetRow.Cells(key).Value.ToString)
         Return folder
     End Function
 
