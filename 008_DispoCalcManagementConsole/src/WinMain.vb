@@ -155,6 +155,8 @@ Public Class WinMain
         If Not m_statustexts.ContainsKey(key) Then
             m_statustexts(key) = New ToolStripStatusLabel
             m_status.Items.Insert(m_statustexts.Count - 1, m_statustexts(key))
+            ' Mono's status strip lays its fields out in a table whose columns are made only by its own layout
+            m_status.PerformLayout()
         End If
         m_statustexts(key).Text = text
     End Sub
