@@ -117,10 +117,22 @@ Public Class ConsoleStartTests
 
     ' The main window as the program opens it, on the test database (as ConsoleFolderTests does).
     Private Sub WithMainWindow(body As Action(Of WinMain, ApplicationDatabase, List(Of String)))
+        Dim sync As Threading.SynchronizationContext = Threading.SynchronizationContext.Current
+        Dim win As WinMain = OpenMainWindow()
+        Dim db As ApplicationDatabase = DispoCalc_Management_Console.My.MyProject.Application.ContentDatabase
         Dim dialogs As New List(Of String)
-        Using closer As Timer = CloseDialogs(dialogs)
-            ConsoleTestSupport.WithMainWindow(Sub(win) body(win, DispoCalc_Management_Console.My.MyProject.Application.ContentDatabase, dialogs))
-        End Using
+        Dim closer As Timer = CloseDialogs(dialogs)
+        Try
+            win.Show()
+            ' the tree's first selection shows the root folder
+            Pump(Function() win.Workplace.CurrentFolder IsNot Nothing)
+            body(win, db, dialogs)
+        Finally
+            closer.Dispose()
+            win.Dispose()
+            db.Dispose()
+            Threading.SynchronizationContext.SetSynchronizationContext(sync)
+        End Try
     End Sub
 
 End Class

@@ -20,28 +20,15 @@ Friend Module ConsoleTestSupport
         Return db
     End Function
 
-    ' Runs the body on the main window as the program opens it (OnCreateMainForm) and shows it, on a new connection to
-    ' the test database; then closes the window and the connection. The first control puts WinForms' synchronization
-    ' context on this thread; xunit would post the test's end to it and wait forever, so the old one is put back.
-    Sub WithMainWindow(body As Action(Of WinMain))
+    ' The main window as the program opens it (OnCreateMainForm), on a new connection to the test database.
+    Function OpenMainWindow() As WinMain
         If Not CERPTracing.IsInitialized Then CERPTracing.Initialize("consoletests", TempDirs.CreateLocalTempDir())
-        Dim sync As Threading.SynchronizationContext = Threading.SynchronizationContext.Current
         Dim app = DispoCalc_Management_Console.My.MyProject.Application
         app.GetType.GetField("m_contentdatabase", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).SetValue(Nothing, Connect())
         CERPApplication.Instance = app
         app.GetType.GetMethod("OnCreateMainForm", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(app, Nothing)
-        Dim win As WinMain = app.WinMain
-        Try
-            win.Show()
-            ' the tree's first selection shows the root folder
-            Pump(Function() win.Workplace.CurrentFolder IsNot Nothing)
-            body(win)
-        Finally
-            win.Dispose()
-            app.ContentDatabase.Dispose()
-            Threading.SynchronizationContext.SetSynchronizationContext(sync)
-        End Try
-    End Sub
+        Return app.WinMain
+    End Function
 
     ' Makes the folder of a row of the navigation tree as FolderBase.LoadSubfolders does; without a licence
     ' LoadSubfolders adds no folder, so the tests begin behind its check.

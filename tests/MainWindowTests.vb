@@ -16,17 +16,26 @@ Public Class MainWindowTests
 
     ' Opens the main window on the test database and shows the folder of the navigation tree with this title.
     Private Shared Sub WithFolder(title As String, check As Action(Of WinMain, FolderBase))
-        WithMainWindow(
-            Sub(win)
-                win.Size = New Drawing.Size(1200, 800)
-                Using navtree As CERPSqlDataObject = DispoCalc_Management_Console.My.MyProject.Application.ContentDatabase.Database_GetNavTree()
-                    Dim folder As FolderBase = MakeFolder(navtree.Dataset.Tables(0).Select("folder_title = '" & title & "'")(0))
-                    win.ShowFolder(folder)
-                    Dim shown As Date = Now
-                    Pump(Function() Now > shown.AddSeconds(1) AndAlso Not folder.ReadOperationRunning)
-                    check(win, folder)
-                End Using
-            End Sub)
+        Dim sync As Threading.SynchronizationContext = Threading.SynchronizationContext.Current
+        Dim win As WinMain = OpenMainWindow()
+        Dim db As ApplicationDatabase = DispoCalc_Management_Console.My.MyProject.Application.ContentDatabase
+        Try
+            win.Size = New Drawing.Size(1200, 800)
+            win.Show()
+            ' the tree's first selection shows the root folder
+            Pump(Function() win.Workplace.CurrentFolder IsNot Nothing)
+            Using navtree As CERPSqlDataObject = db.Database_GetNavTree()
+                Dim folder As FolderBase = MakeFolder(navtree.Dataset.Tables(0).Select("folder_title = '" & title & "'")(0))
+                win.ShowFolder(folder)
+                Dim shown As Date = Now
+                Pump(Function() Now > shown.AddSeconds(1) AndAlso Not folder.ReadOperationRunning)
+                check(win, folder)
+            End Using
+        Finally
+            win.Dispose()
+            db.Dispose()
+            Threading.SynchronizationContext.SetSynchronizationContext(sync)
+        End Try
     End Sub
 
     <Fact>

@@ -115,28 +115,32 @@ Public Class UpdateWizardTests
 
     ' The main window on the connected database, as the program opens it.
     Private Shared Sub WithMainWindow(job As Action(Of WinMain))
-        ConsoleTestSupport.WithMainWindow(
-            Sub(win)
-                ' Message boxes (the wizards show their errors so) are closed at once and fail the test.
-                Dim messages As New List(Of String)
-                Dim closer As New Timer With {.Interval = 200, .Enabled = True}
-                AddHandler closer.Tick,
-                    Sub()
-                        For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.GetType.Assembly Is GetType(Form).Assembly).ToList
-                            messages.Add(f.Text & ": " & CStr(f.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)?.GetValue(f)))
-                            f.Close()
-                        Next
-                    End Sub
-                Try
-                    job(win)
-                    Assert.Empty(messages)
-                Finally
-                    closer.Dispose()
-                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
-                        f.Close()
-                    Next
-                End Try
-            End Sub)
+        Dim sync As Threading.SynchronizationContext = Threading.SynchronizationContext.Current
+        Dim win As WinMain = OpenMainWindow()
+        Dim db As ApplicationDatabase = DispoCalc_Management_Console.My.MyProject.Application.ContentDatabase
+        win.Show()
+        ' Message boxes (the wizards show their errors so) are closed at once and fail the test.
+        Dim messages As New List(Of String)
+        Dim closer As New Timer With {.Interval = 200, .Enabled = True}
+        AddHandler closer.Tick,
+            Sub()
+                For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.GetType.Assembly Is GetType(Form).Assembly).ToList
+                    messages.Add(f.Text & ": " & CStr(f.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)?.GetValue(f)))
+                    f.Close()
+                Next
+            End Sub
+        Try
+            job(win)
+            Assert.Empty(messages)
+        Finally
+            closer.Dispose()
+            For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
+                f.Close()
+            Next
+            win.Dispose()
+            db.Dispose()
+            Threading.SynchronizationContext.SetSynchronizationContext(sync)
+        End Try
     End Sub
 
 End Class
