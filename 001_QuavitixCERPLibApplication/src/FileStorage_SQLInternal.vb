@@ -86,6 +86,9 @@ Public Class FileStorage_SQLInternal
         Memory.DisposeObject(Me.AllFiles)
         Me.AllFiles = New DataSet
         Me.AllFiles.Tables.Add(Query(SelectColumns & "where " & Scope & " order by name"))
+        ' the extension with its dot (".pdf"), on which the file dialog filters
+        Me.AllFiles.Tables(0).Columns.Add("filetype")
+        For Each r As DataRow In Me.AllFiles.Tables(0).Rows : r("filetype") = IO.Path.GetExtension(r("name").ToString) : Next
     End Sub
 
     Protected Overrides Sub OnUpdateCurrentFiles()
