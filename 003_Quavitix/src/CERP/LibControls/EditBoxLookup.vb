@@ -36,15 +36,15 @@ Public Class EditBoxLookup
 
     Public Sub SetDataBinding(ByVal ownrow As DataRow, ByVal ownvaluemember As String, Optional ByVal externaldatabases As CERPSqlExternalDatabaseConnections = Nothing, Optional externalquery As String = "", Optional externalvaluemember As String = "", Optional externaldisplaymember As String = "", Optional externaladditionaldisplaymembers As String = "")
         OwnDataRow = ownrow
-        OwnValueMember = ownvaluemember
+        Me.OwnValueMember = ownvaluemember
         ' The source column name comes from the value column, e.g. "customer" becomes
         ' "customer_source". The row must hold both columns.
         OwnDataSourceMember = ownvaluemember + "_source"
-        ExternalDatabases = externaldatabases
-        ExternalValueMember = externalvaluemember
-        ExternalDisplayMember = externaldisplaymember
-        ExternalAdditionalDisplayMembers = externaladditionaldisplaymembers
-        ExternalQuery = externalquery
+        Me.ExternalDatabases = externaldatabases
+        Me.ExternalValueMember = externalvaluemember
+        Me.ExternalDisplayMember = externaldisplaymember
+        Me.ExternalAdditionalDisplayMembers = externaladditionaldisplaymembers
+        Me.ExternalQuery = externalquery
         Update()
     End Sub
 
