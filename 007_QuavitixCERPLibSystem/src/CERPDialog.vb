@@ -86,6 +86,7 @@ Public Class CERPDialog
         End Get
         Set(ByVal value As String)
             mCaptionText = value
+            lblDialogCaption.Text = value
             InitializeDialogAppearance()
         End Set
     End Property
@@ -96,6 +97,7 @@ Public Class CERPDialog
         End Get
         Set(ByVal value As String)
             mCaptionDescription = value
+            lblDialogCaptionDescription.Text = value
             InitializeDialogAppearance()
         End Set
     End Property

@@ -836,7 +836,9 @@ Namespace Janus.Windows.GridEX
                     ApplyTree(tree, String.Join(", ", parts))
                     parts = New List(Of String) From {TreeColumn}
                 End If
-                m_bs.Sort = If(parts.Count = 0, Nothing, String.Join(", ", parts))
+                ' a DataView's own sort stays where the grid has none
+                Dim sort = If(parts.Count = 0, Nothing, String.Join(", ", parts))
+                If sort IsNot Nothing OrElse m_bs.Sort IsNot Nothing Then m_bs.Sort = sort
             Catch
             Finally
                 m_treeing = False
@@ -923,7 +925,9 @@ Namespace Janus.Windows.GridEX
             End If
             If m_bs.SupportsFiltering Then
                 Try
-                    m_bs.Filter = If(parts.Count = 0, Nothing, String.Join(" AND ", parts))
+                    ' a DataView's own row filter stays where the grid has none
+                    Dim filter = If(parts.Count = 0, Nothing, String.Join(" AND ", parts))
+                    If filter IsNot Nothing OrElse m_bs.Filter IsNot Nothing Then m_bs.Filter = filter
                 Catch
                 End Try
             End If
