@@ -371,7 +371,7 @@ Public Class Activity
     Public ReadOnly Property PollItems(ByVal categoryid As Integer) As SortedList(Of Integer, ActivityPollItem)
         Get
             Dim lst_pollitems As New SortedList(Of Integer, ActivityPollItem)
-            For Each pi As ActivityPollItem In PollItems.Values
+            For Each pi As ActivityPollItem In Me.PollItems.Values
                 If pi.CategoryID = categoryid Then
                     lst_pollitems.Add(pi.Sorter, pi)
                 End If
