@@ -314,7 +314,11 @@ Namespace Janus.Windows.GridEX
                 m_bs.DataSource = m_unboundTable
             Else
                 m_bs.DataMember = ""
+                ' Mono's BindingSource clears the row filter of a DataView that it takes: the view keeps its own
+                Dim view = TryCast(m_dataSource, DataView)
+                Dim viewFilter = If(view Is Nothing, Nothing, view.RowFilter)
                 m_bs.DataSource = m_dataSource
+                If view IsNot Nothing Then view.RowFilter = viewFilter
                 If m_dataSource IsNot Nothing AndAlso m_dataMember <> "" Then m_bs.DataMember = m_dataMember
             End If
             If m_root.Columns.Count = 0 AndAlso m_dataSource IsNot Nothing AndAlso m_boundMode <> BoundMode.Unbound Then
