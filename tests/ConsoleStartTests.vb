@@ -17,6 +17,8 @@ Public Class ConsoleStartTests
     <Fact>
     Public Sub Start_RefusesAnUnsignedLicenceAndGoesOn()
         Dim dir As String = TempDirs.CreateLocalTempDir()
+        ' the start traces before it loads the licence
+        If Not CERPTracing.IsInitialized Then CERPTracing.Initialize("consoletests", dir)
         File.WriteAllText(Path.Combine(dir, "DispoCalcManagementConsole.license.xml"), "<license><appname>DispoCalc Management Console</appname><appedition>Advanced</appedition></license>")
         Dim dialogs As New List(Of String)
         Dim sync As Threading.SynchronizationContext = Threading.SynchronizationContext.Current

@@ -15,7 +15,10 @@ Friend Module ConsoleTestSupport
     Function Connect() As ApplicationDatabase
         Dim csb As New SqlConnectionStringBuilder(Environment.GetEnvironmentVariable("CERP_TEST_SQLSERVER"))
         Dim db As New ApplicationDatabase With {.DatabaseIsIntegratedSecurity = False, .DatabaseUser = csb.UserID, .DatabasePassword = csb.Password, .ServerName = csb.DataSource, .DatabaseName = csb.InitialCatalog}
-        Pump(Function() db.ServerStatus = CERPSqlDatabase.ServerState.Connected)
+        ' the check raises ConnectionStatus once it has also loaded the preloaded settings, which a test may then set
+        Dim connected As Boolean
+        AddHandler db.ConnectionStatus, Sub(state) connected = (state = CERPSqlDatabase.ServerState.Connected)
+        Pump(Function() connected)
         Assert.Equal(CERPSqlDatabase.ServerState.Connected, db.ServerStatus)
         Return db
     End Function
