@@ -59,4 +59,52 @@ Public Class ConsoleFolderTests
         End Try
     End Sub
 
+    ' "Änderungsverfolgung", module "Benutzer": "Aktivieren" makes the tracking table and trigger of each of its tables
+    ' (state 1), a change to a user lands in the tracking table, "Deaktivieren" removes them again (state 0). The page's
+    ' buttons run the folder's ActivateCurrentModule / DeactivateCurrentModule and reload the list when they are done.
+    <Fact>
+    Public Sub FolderChangeTrackingAdministration_ActivatesTracksAndDeactivatesAModule()
+        Dim sync As Threading.SynchronizationContext = Threading.SynchronizationContext.Current
+        Dim win As WinMain = OpenMainWindow()
+        Dim db As ApplicationDatabase = DispoCalc_Management_Console.My.MyProject.Application.ContentDatabase
+        win.Show()
+        Try
+            Dim folder As FolderChangeTrackingAdministration
+            Using navtree As CERPSqlDataObject = db.Database_GetNavTree()
+                folder = CType(MakeFolder(navtree.Dataset.Tables(0).Select("folder_class = 'FolderChangeTrackingAdministration'")(0)), FolderChangeTrackingAdministration)
+            End Using
+            win.ShowFolder(folder)
+            Dim grid = folder.FolderPanel.gridChangeTrackingModules
+            Pump(Function() Not folder.ReadOperationRunning AndAlso grid.Find(grid.RootTable.Columns("modulekey"), Janus.Windows.GridEX.ConditionOperator.Equal, "users"))
+            Assert.Equal("users", folder.CurrentModule.ModuleKey)
+            Dim log As TextBox = folder.FolderPanel.Controls.OfType(Of TextBox).Single
+            ' clicks the command and returns the module's state in the list reloaded at the end
+            Dim run = Function(command As String) As FolderChangeTrackingAdministration.ModuleStates
+                          Dim shown As Object = grid.DataSource
+                          folder.FolderPanel.Controls.OfType(Of ToolStrip).Single.Items.Cast(Of ToolStripItem).Single(Function(i) i.Text = command).PerformClick()
+                          Pump(Function() grid.DataSource IsNot shown)
+                          Return CType(CType(grid.DataSource, DataTable).Select("modulekey = 'users'")(0)("state"), FolderChangeTrackingAdministration.ModuleStates)
+                      End Function
+            Assert.Equal(FolderChangeTrackingAdministration.ModuleStates.Active, run("Aktivieren"))
+            Dim fax As String = "fax " & Guid.NewGuid.ToString("N")
+            Dim c As SqlClient.SqlConnection = db.OpenConnection()
+            Using change As New SqlClient.SqlCommand("update cerp_admin.cerpuser set userfax = @fax where usersystemname = 'sa'; select ct_action, ct_date, ct_user from ct.cerp_admin_cerpuser_ct where userfax = @fax", c)
+                change.Parameters.AddWithValue("@fax", fax)
+                Using r As SqlClient.SqlDataReader = change.ExecuteReader()
+                    Assert.True(r.Read())
+                    Assert.Equal("U sa", r("ct_action").ToString & " " & r("ct_user").ToString)
+                    Assert.True(CDate(r("ct_date")) > Now.AddMinutes(-1))
+                    Assert.False(r.Read())
+                End Using
+            End Using
+            db.CloseConnection(c)
+            Assert.Equal(FolderChangeTrackingAdministration.ModuleStates.Inactive, run("Deaktivieren"))
+            Assert.DoesNotContain("ERROR", log.Text)
+        Finally
+            win.Dispose()
+            db.Dispose()
+            Threading.SynchronizationContext.SetSynchronizationContext(sync)
+        End Try
+    End Sub
+
 End Class

@@ -52,8 +52,10 @@ Public Class UpdateWizardTests
     Public Sub WinUpdateWizardOld_BacksUpPatchesCopiesAndKeepsItsValues()
         Dim dir As String = TempDirs.CreateLocalTempDir()
         Dim title As String = "Update " & Guid.NewGuid.ToString("N")
-        ' The package's patch data brings a patch that adm_sys_patch applies.
-        MakePackage(dir & "/package.zip", {"DB/PatchData.sql", "insert into cerp_admin.patches (patchkey, sql) values ('" & title & "', '" & TitleScript(title).Replace("'", "''") & "')" & vbCrLf & "go" & vbCrLf,
+        ' The package's patch data brings a patch that adm_sys_patch applies: two statements one a line without ";", as SQL
+        ' Server takes them (a patch, then its script).
+        MakePackage(dir & "/package.zip", {"DB/PatchData.sql", "insert into cerp_admin.patches (patchkey, sql) values ('" & title & "', '')" & vbCrLf &
+                                           "update cerp_admin.patches set sql = '" & TitleScript(title).Replace("'", "''") & "' where patchkey = '" & title & "'" & vbCrLf & "go" & vbCrLf,
                                            "publish/DispoCalc.application", Manifest("1.0.1")})
         WithMainWindow(
             Sub(win)

@@ -406,6 +406,17 @@ create function public.object_id(name text) returns oid language sql stable as $
   select coalesce(to_regclass($1)::oid, (select p.oid from pg_proc p join pg_namespace n on n.oid = p.pronamespace
     where lower(n.nspname || '.' || p.proname) = lower(replace(replace($1, '[', ''), ']', '')) limit 1)) $$;
 
+-- OBJECT_ID(name, type): an object of that type only ('U' table, 'V' view, 'TR' trigger given as schema.triggername)
+create function public.object_id(name text, type text) returns oid language sql stable as $$
+  select case upper(trim($2))
+    when 'TR' then (select t.oid from pg_trigger t join pg_class c on c.oid = t.tgrelid join pg_namespace n on n.oid = c.relnamespace
+                    where not t.tgisinternal and lower(n.nspname || '.' || t.tgname) = lower(replace(replace($1, '[', ''), ']', '')) limit 1)
+    else (select c.oid from pg_class c where c.oid = to_regclass($1) and c.relkind = case upper(trim($2)) when 'U' then 'r' when 'V' then 'v' else c.relkind end) end $$;
+
+-- T-SQL's SCHEMA_ID() and SUSER_SNAME()
+create function public.schema_id(name text) returns oid language sql stable as $$ select to_regnamespace($1)::oid $$;
+create function public.suser_sname() returns text language sql stable as $$ select cerp_public.current_login() $$;
+
 create function public.permissions(objectid oid) returns int language sql stable as $$
   select case when exists (select 1 from pg_class c where c.oid = $1) then
       has_table_privilege($1, 'select')::int | (has_table_privilege($1, 'update')::int * 2) | (has_table_privilege($1, 'insert')::int * 8) | (has_table_privilege($1, 'delete')::int * 16)

@@ -1,6 +1,7 @@
 ' Stand-in for SQL Server: a TDS front end to PostgreSQL. This file runs the statements: it rewrites the T-SQL forms that
 ' the program sends ([names], exec schema.proc args, SCOPE_IDENTITY(), SET FMTONLY / NO_BROWSETABLE, use [db],
-' master.sys.databases, sp_spaceused, backup database, transactions) into PostgreSQL and runs them through Npgsql.
+' master.sys.databases, sp_spaceused, backup database, transactions, statements without ";", IF / BEGIN ... END,
+' EXEC('...'), triggers) into PostgreSQL and runs them through Npgsql.
 ' Stored procedures are PostgreSQL functions of the same schema and name; one that returns refcursors gives several results.
 Imports System.Text
 Imports System.Text.RegularExpressions
@@ -28,6 +29,7 @@ End Class
 Partial Public Class TdsSession
 
     Private Const Ic As RegexOptions = RegexOptions.IgnoreCase Or RegexOptions.Singleline
+    Private Const ObjectName As String = "(?:\[[^\]]+\]|""[^""]+""|\w+)(?:\.(?:\[[^\]]+\]|""[^""]+""|\w+))?"
     Private m_conn As NpgsqlConnection
     Private m_tx As NpgsqlTransaction
     Private m_txId As Long
@@ -120,7 +122,10 @@ Partial Public Class TdsSession
     End Function
 
     Private Function ExecuteText(text As String, pars As List(Of TdsParam)) As Boolean
-        For Each s In SplitStatements(text)
+        Dim statements = SplitStatements(text)
+        ' control flow (IF, BEGIN ... END, DECLARE, RETURN) makes the batch one script
+        If statements.Any(AddressOf IsControl) Then statements = New List(Of String) From {text}
+        For Each s In statements
             If Not ExecuteStatement(s, pars) Then Return False
         Next
         Return True
@@ -149,9 +154,10 @@ Partial Public Class TdsSession
     End Function
 
     Private Sub RunStatement(t As String, pars As List(Of TdsParam))
-        t = Regex.Replace(t, "^(\s*--[^\n]*\n|\s*/\*.*?\*/)*\s*", "", RegexOptions.Singleline)
-        If t = "" Then Return
-        If Regex.IsMatch(t, "^\s*(declare\s+@\w+|if\s.*\sbegin)\s*$", Ic Or RegexOptions.Multiline) AndAlso t.Contains(vbLf) Then RunScript(t, pars) : Return
+        Dim pieces = SplitStatements(t)
+        If pieces.Count = 0 Then Return
+        If pieces.Count > 1 OrElse IsControl(pieces(0)) Then RunScript(pieces, pars) : Return
+        t = pieces(0)
         Dim m = Regex.Match(t, "^set\s+(fmtonly|no_browsetable)\s+(on|off)$", Ic)
         If m.Success Then
             If m.Groups(1).Value.ToLower() = "fmtonly" Then m_fmtOnly = m.Groups(2).Value.ToLower() = "on" Else m_browse = m.Groups(2).Value.ToLower() = "on"
@@ -190,11 +196,24 @@ Partial Public Class TdsSession
             Backup(Unbracket(m.Groups(1).Value), CStr(p.Value), Regex.IsMatch(t, "\bstats\b", Ic)) : Return
         End If
         If m.Success Then Backup(Unbracket(m.Groups(1).Value), m.Groups(2).Value.Replace("''", "'"), Regex.IsMatch(t, "\bstats\b", Ic)) : Return
+        ' EXEC('statements'): the string runs as a batch of its own
+        m = Regex.Match(t, "^exec(?:ute)?\s*\(\s*N?'((?:[^']|'')*)'\s*\)$", Ic)
+        If m.Success Then RunStatement(m.Groups(1).Value.Replace("''", "'"), pars) : Return
+        m = Regex.Match(t, "^(create|alter)\s+trigger\s+(" & ObjectName & ")\s+on\s+(" & ObjectName & ")\s+(?:after|for)\s+(\w+(?:\s*,\s*\w+)*)(?:\s+not\s+for\s+replication)?\s+as\s+(.+)$", Ic)
+        If m.Success Then
+            Query(If(m.Groups(1).Value.ToLower() = "alter", DropTriggerSql(m.Groups(2).Value), "") & CreateTriggerSql(m.Groups(2).Value, m.Groups(3).Value, m.Groups(4).Value, m.Groups(5).Value), New List(Of TdsParam), 0, True)
+            Return
+        End If
+        m = Regex.Match(t, "^drop\s+trigger\s+(" & ObjectName & ")$", Ic)
+        If m.Success Then Query(DropTriggerSql(m.Groups(1).Value), New List(Of TdsParam), 0, True) : Return
         m = Regex.Match(t, "^exec(ute)?\s+(.+)$", Ic)
         If m.Success Then Exec(m.Groups(2).Value, pars) : Return
         If Not Regex.IsMatch(t, "^(select|insert|update|delete|with|create|alter|drop|truncate|grant|values|fetch|declare|if|merge)\b", Ic) AndAlso
            Regex.IsMatch(t, "^[\w\.\[\]""]+(\s|$)") Then Exec(t, pars) : Return
         Dim sql = Translate(t)
+        ' ALTER TABLE t ADD c type NULL, c type NULL: PostgreSQL takes an ADD for each column, and its own type names
+        m = Regex.Match(sql, "^(alter\s+table\s+(?:""[^""]+""|\w+)(?:\.(?:""[^""]+""|\w+))?\s+)add\s+(.+)$", Ic)
+        If m.Success Then sql = m.Groups(1).Value & String.Join(", ", SplitTopLevel(m.Groups(2).Value, ","c).Select(Function(c) "add " & PgTypes(c.Trim())))
         ' INSERT into a table with an identity column: keep the new value for SCOPE_IDENTITY()
         m = Regex.Match(sql, "^insert\s+into\s+((?:""[^""]+""|[\w]+)(?:\.(?:""[^""]+""|[\w]+))?)", Ic)
         If m.Success AndAlso Not m_fmtOnly Then
@@ -211,42 +230,100 @@ Partial Public Class TdsSession
     End Sub
 
     ''' <summary>
-    ''' A batch with control flow, one statement a line (as the licence check sends it): DECLARE @v type, SELECT @v = ...,
-    ''' IF cond BEGIN / END ELSE BEGIN / END, RETURN; the other lines run as statements with the variables as parameters.
+    ''' A batch with control flow (as the licence check and the change tracking scripts send it): DECLARE @v type,
+    ''' SELECT @v = ..., IF cond followed by a statement or by BEGIN ... END [ELSE ...], RETURN; the other statements run
+    ''' with the variables as parameters.
     ''' </summary>
-    Private Sub RunScript(text As String, pars As List(Of TdsParam))
+    Private Sub RunScript(pieces As List(Of String), pars As List(Of TdsParam))
         Dim vars As New List(Of TdsParam)(pars)
-        Dim blocks As New Stack(Of Boolean()) ' per IF: (runs, its condition held)
-        Dim running = Function() blocks.All(Function(b) b(0))
-        For Each line In text.Split({vbCr(0), vbLf(0)}).Select(Function(l) Regex.Replace(l, "--.*$", "").Trim()).Where(Function(l) l <> "")
-            Dim m = Regex.Match(line, "^if\s+(.+)\s+begin$", Ic)
-            If m.Success Then
-                Dim held = running() AndAlso CInt(Query("select case when " & Translate(m.Groups(1).Value) & " then 1 else 0 end", vars, 0, False).Item2(0)(0)) = 1
-                blocks.Push({held, held})
-            ElseIf Regex.IsMatch(line, "^end\s+else\s+begin$", Ic) Then
-                Dim b = blocks.Pop()
-                blocks.Push({running() AndAlso Not b(1), True})
-            ElseIf Regex.IsMatch(line, "^end$", Ic) Then
-                blocks.Pop()
-            ElseIf Not running() Then
-                Continue For
-            ElseIf Regex.IsMatch(line, "^return$", Ic) Then
-                Return
-            Else
-                m = Regex.Match(line, "^declare\s+@(\w+)\s+(\w+)", Ic)
-                Dim a = Regex.Match(line, "^select\s+@(\w+)\s*=\s*(.+)$", Ic)
-                If m.Success Then
-                    vars.Add(New TdsParam With {.Name = "@" & m.Groups(1).Value, .Value = DBNull.Value,
-                             .Type = If(m.Groups(2).Value.ToLower() = "int", New TdsType(&H26, 4), New TdsType(&HE7, &HFFFF))})
-                ElseIf a.Success Then
-                    Dim r = Query("select " & Translate(a.Groups(2).Value), vars, 0, False).Item2
-                    DeclaredParam(vars, a.Groups(1).Value).Value = If(r.Count > 0, r(0)(0), DBNull.Value)
-                Else
-                    RunStatement(line, vars)
-                End If
-            End If
-        Next
+        Dim returned = False
+        Dim i = 0
+        While i < pieces.Count
+            i = RunUnit(pieces, i, vars, True, returned)
+        End While
     End Sub
+
+    ''' <summary>Runs (when run is set) the statement at pieces(i), a BEGIN ... END block or IF ... [ELSE ...]; returns the index after it.</summary>
+    Private Function RunUnit(pieces As List(Of String), i As Integer, vars As List(Of TdsParam), run As Boolean, ByRef returned As Boolean) As Integer
+        Dim t = pieces(i)
+        run = run AndAlso Not returned
+        Dim m = Regex.Match(t, "^if\s+(.+)$", Ic)
+        If m.Success Then
+            Dim held = run AndAlso CInt(Query("select case when " & Translate(m.Groups(1).Value) & " then 1 else 0 end", vars, 0, False).Item2(0)(0)) = 1
+            i = If(i + 1 < pieces.Count, RunUnit(pieces, i + 1, vars, held, returned), i + 1)
+            If i < pieces.Count AndAlso Regex.IsMatch(pieces(i), "^else$", Ic) Then i = RunUnit(pieces, i + 1, vars, run AndAlso Not held, returned)
+            Return i
+        End If
+        If Regex.IsMatch(t, "^begin$", Ic) Then
+            i += 1
+            While i < pieces.Count AndAlso Not Regex.IsMatch(pieces(i), "^end$", Ic)
+                i = RunUnit(pieces, i, vars, run, returned)
+            End While
+            Return i + 1
+        End If
+        If Not run Then Return i + 1
+        m = Regex.Match(t, "^declare\s+@(\w+)\s+(\w+)", Ic)
+        Dim a = Regex.Match(t, "^select\s+@(\w+)\s*=\s*(.+)$", Ic)
+        If Regex.IsMatch(t, "^return$", Ic) Then
+            returned = True
+        ElseIf m.Success Then
+            vars.Add(New TdsParam With {.Name = "@" & m.Groups(1).Value, .Value = DBNull.Value,
+                     .Type = If(m.Groups(2).Value.ToLower() = "int", New TdsType(&H26, 4), New TdsType(&HE7, &HFFFF))})
+        ElseIf a.Success Then
+            Dim r = Query("select " & Translate(a.Groups(2).Value), vars, 0, False).Item2
+            DeclaredParam(vars, a.Groups(1).Value).Value = If(r.Count > 0, r(0)(0), DBNull.Value)
+        Else
+            RunStatement(t, vars)
+        End If
+        Return i + 1
+    End Function
+
+    ''' <summary>
+    ''' CREATE TRIGGER [s].[n] ON [s].[t] AFTER events AS body: the body becomes the trigger function s.n, run once a
+    ''' statement over its transition tables inserted and deleted. PostgreSQL takes these only on a trigger of one event:
+    ''' the first event's trigger has the name, each other one the name and its event (n$update); in an event that has
+    ''' only one of the two, the other is empty. NOT FOR REPLICATION is left out (nothing replicates here).
+    ''' </summary>
+    Private Shared Function CreateTriggerSql(name As String, table As String, events As String, body As String) As String
+        Dim tbl = Translate(table), ts = Unbracket(table).ToLower().Split("."c)
+        Dim n = Unbracket(name).ToLower().Split("."c).Last()
+        Dim fn = QuoteName(If(ts.Length > 1, ts(0), "public")) & "." & QuoteName(n)
+        Dim statements = SplitStatements(Regex.Replace(body.Trim(), "^begin\b(.*)\bend$", "$1", Ic)).Where(Function(x) Not Regex.IsMatch(x, "^set\s", Ic))
+        Dim evs = events.ToLower().Split(","c).Select(Function(e) e.Trim()).ToList()
+        Dim sql As New StringBuilder("create function " & fn & "() returns trigger language plpgsql as $tds$ begin" & vbLf)
+        For Each e In evs
+            Dim empty = If(e = "insert", "deleted", If(e = "delete", "inserted", ""))
+            sql.Append("if tg_op = '" & e.ToUpper() & "' then" & vbLf)
+            For Each x In statements
+                sql.Append(If(empty = "", "", "with " & empty & " as (select * from " & tbl & " where false) ") & Translate(x) & ";" & vbLf)
+            Next
+            sql.Append("end if;" & vbLf)
+        Next
+        sql.Append("return null; end $tds$;" & vbLf)
+        For k = 0 To evs.Count - 1
+            sql.Append("create trigger " & QuoteName(n & If(k = 0, "", "$" & evs(k))) & " after " & evs(k) & " on " & tbl & " referencing " &
+                       If(evs(k) = "insert", "", "old table as deleted ") & If(evs(k) = "delete", "", "new table as inserted ") & "for each statement execute function " & fn & "();" & vbLf)
+        Next
+        Return sql.ToString()
+    End Function
+
+    ''' <summary>DROP TRIGGER [s].[n]: the triggers of that name in the schema (n and n$event, see CreateTriggerSql) and their function.</summary>
+    Private Function DropTriggerSql(name As String) As String
+        Dim n = Unbracket(name).ToLower().Split("."c)
+        Dim s = If(n.Length > 1, n(0), "public")
+        Dim drops = Query("select format('drop trigger %I on %s;', t.tgname, t.tgrelid::regclass) from pg_trigger t join pg_class c on c.oid = t.tgrelid " &
+            "join pg_namespace s on s.oid = c.relnamespace where not t.tgisinternal and lower(s.nspname) = @s and lower(split_part(t.tgname, '$', 1)) = @n",
+            New List(Of TdsParam) From {New TdsParam With {.Name = "@s", .Value = s, .Type = New TdsType(&HE7, &HFFFF)}, New TdsParam With {.Name = "@n", .Value = n.Last(), .Type = New TdsType(&HE7, &HFFFF)}}, 0, False).Item2
+        If drops.Count = 0 Then Throw New TdsException(3701, "Cannot drop the trigger '" & Unbracket(name) & "', because it does not exist or you do not have permission.")
+        Return String.Concat(drops.Select(Function(r) CStr(r(0)) & vbLf)) & "drop function if exists " & QuoteName(s) & "." & QuoteName(n.Last()) & "();" & vbLf
+    End Function
+
+    ''' <summary>SQL Server's type names in a column definition: datetime (datetime2, smalldatetime), nvarchar, nchar, ntext, (max).</summary>
+    Private Shared Function PgTypes(s As String) As String
+        s = Regex.Replace(s, "\b(datetime2|smalldatetime|datetime)\b(\s*\(\s*\d+\s*\))?", "timestamp", RegexOptions.IgnoreCase)
+        s = Regex.Replace(s, "\bn(varchar|char|text)\b", "$1", RegexOptions.IgnoreCase)
+        Return Regex.Replace(s, "\(\s*max\s*\)", "", RegexOptions.IgnoreCase)
+    End Function
 
     ''' <summary>The parameter @name of the batch; an undeclared name is SQL Server's error 137.</summary>
     Private Shared Function DeclaredParam(pars As List(Of TdsParam), name As String) As TdsParam
@@ -511,9 +588,80 @@ Partial Public Class TdsSession
         Return l
     End Function
 
-    ''' <summary>The statements of a batch; SqlClient appends " SET FMTONLY OFF;" without a separator.</summary>
+    ''' <summary>
+    ''' The statements of a batch, as SQL Server's parser finds them: at ";" and where a statement starts without one
+    ''' (insert ... insert ..., one a line). IF with its condition, BEGIN, END and ELSE are pieces of their own; CREATE or
+    ''' ALTER of a view, trigger, procedure or function runs to the end of the batch. Comments are left out.
+    ''' SqlClient appends " SET FMTONLY OFF;" without a separator.
+    ''' </summary>
+    Private Shared ReadOnly WordAt As New Regex("\G[A-Za-z_]\w*"), NextWordAt As New Regex("\G\s*(\w*)")
     Private Shared Function SplitStatements(text As String) As List(Of String)
-        Return SplitTopLevel(Regex.Replace(text, "\s+(SET\s+(FMTONLY|NO_BROWSETABLE)\s+(ON|OFF))", ";$1", RegexOptions.IgnoreCase), ";"c)
+        Dim s = Regex.Replace(text, "\s+(SET\s+(FMTONLY|NO_BROWSETABLE)\s+(ON|OFF))", ";$1", RegexOptions.IgnoreCase)
+        Dim starts = {"select", "insert", "update", "delete", "create", "alter", "drop", "truncate", "exec", "execute", "declare", "set", "use", "grant", "if", "begin", "end", "else", "return", "print", "backup", "commit", "rollback", "merge"}
+        Dim objects = {"table", "view", "trigger", "proc", "procedure", "function", "schema", "index", "unique", "clustered", "nonclustered", "database", "login", "user", "role", "type", "sequence", "synonym"}
+        Dim l As New List(Of String), cur As New StringBuilder()
+        Dim depth = 0, caseDepth = 0, i = 0
+        Dim kind = "", prev = "", toEnd = False, query = False
+        Dim add = Sub()
+                      If cur.ToString().Trim() <> "" Then l.Add(cur.ToString().Trim())
+                      cur.Clear() : kind = "" : prev = "" : toEnd = False : query = False : caseDepth = 0
+                  End Sub
+        While i < s.Length
+            Dim c = s(i)
+            Dim w = If(depth = 0 AndAlso (i = 0 OrElse Not (Char.IsLetterOrDigit(s(i - 1)) OrElse "_@#$.".Contains(s(i - 1)))), WordAt.Match(s, i).Value, "")
+            If c = "'"c OrElse c = "["c OrElse c = """"c Then
+                Dim j = QuotedEnd(s, i)
+                cur.Append(s, i, j - i + 1) : i = j + 1
+            ElseIf String.CompareOrdinal(s, i, "--", 0, 2) = 0 OrElse String.CompareOrdinal(s, i, "/*", 0, 2) = 0 Then
+                Dim j = If(c = "-"c, s.IndexOf(vbLf, i), s.IndexOf("*/", i + 2) + 1)
+                cur.Append(" "c) : i = If(j <= 0, s.Length, j + 1)
+            ElseIf c = ";"c AndAlso depth = 0 Then
+                add() : i += 1
+            ElseIf w <> "" Then
+                Dim word = w.ToLower()
+                Dim nextWord = NextWordAt.Match(s, i + w.Length).Groups(1).Value.ToLower()
+                Dim split As Boolean
+                If kind = "" OrElse toEnd Then
+                    split = False
+                ElseIf {"begin", "end", "else"}.Contains(kind) Then
+                    split = Not (kind = "begin" AndAlso {"tran", "transaction"}.Contains(word))
+                ElseIf Not starts.Contains(word) Then
+                    split = False
+                ElseIf {"grant", "revoke"}.Contains(kind) AndAlso {"select", "insert", "update", "delete", "exec", "execute", "create", "alter", "drop"}.Contains(word) Then
+                    split = False
+                Else
+                    Select Case word
+                        Case "end", "else" : split = caseDepth = 0
+                        Case "select" : split = Not ({"union", "all", "except", "intersect"}.Contains(prev) OrElse kind = "with" OrElse (kind = "insert" AndAlso Not query))
+                        Case "set" : split = Not {"update", "alter"}.Contains(kind)
+                        Case "insert", "update", "delete" : split = Not ({"merge", "with"}.Contains(kind) OrElse ({"alter", "create", "declare"}.Contains(kind) AndAlso {"on", "for", "of"}.Contains(prev)))
+                        Case "create", "alter", "drop" : split = objects.Contains(nextWord)
+                        Case "if" : split = Not objects.Contains(prev)
+                        Case "exec", "execute" : split = Not (kind = "insert" AndAlso Not query)
+                        Case Else : split = True
+                    End Select
+                End If
+                If split Then add()
+                If kind = "" Then
+                    kind = word
+                    toEnd = {"create", "alter"}.Contains(word) AndAlso {"view", "trigger", "proc", "procedure", "function", "or"}.Contains(nextWord)
+                End If
+                If word = "case" Then caseDepth += 1 Else If word = "end" AndAlso caseDepth > 0 Then caseDepth -= 1
+                If kind = "insert" AndAlso {"select", "values", "exec", "execute"}.Contains(word) Then query = True
+                prev = word
+                cur.Append(w) : i += w.Length
+            Else
+                If c = "("c Then depth += 1 Else If c = ")"c Then depth -= 1
+                cur.Append(c) : i += 1
+            End If
+        End While
+        add()
+        Return l
+    End Function
+
+    ''' <summary>A piece of control flow: IF, BEGIN (not BEGIN TRAN), END, ELSE, DECLARE @v, RETURN.</summary>
+    Private Shared Function IsControl(piece As String) As Boolean
+        Return Regex.IsMatch(piece, "^(if\s|begin$|end$|else$|declare\s+@|return$)", Ic)
     End Function
 
     ''' <summary>T-SQL to PostgreSQL: [names], TOP n, SCOPE_IDENTITY(), GETDATE(), ISNULL(), DATEADD(unit, ...), master.sys.databases.</summary>
