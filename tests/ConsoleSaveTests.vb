@@ -112,19 +112,32 @@ Public Class ConsoleSaveTests
         form.GetType().GetMethod(name, Flags).Invoke(form, {Nothing, Nothing})
     End Sub
 
-    ' The user list (navtree 4): the user dialog's fields are saved on OK.
+    ' The user list (navtree 4): the user dialog's fields are saved on OK, the list read again shows them while the grid
+    ' repaints during the read, and the next user opens and saves right after.
     <Fact>
     Public Sub Users_EditDialogOk_SavesUser()
         Dim folder = ShowFolder(4)
         Dim grid = DirectCast(Member(folder, "m_List"), GridEX)
-        Assert.True(FindId(grid, 3))
-        Dim phone As String = "+49 40 " & Date.Now.Ticks.ToString.Substring(10)
-        OnDialog(Of WinUser)(Sub(dlg)
-                                 dlg.txtUserPhone.Text = phone
-                                 dlg.DialogResult = DialogResult.OK
-                             End Sub)
-        folder.ExecuteCommand("starteditopen")
-        Assert.Equal(phone, ReadBack("select userphone from cerp_admin.cerpuser where id = @id", 3))
+        ' an exception on the UI thread ends the program (its application framework rethrows it)
+        Dim fault As Exception = Nothing
+        Dim onFault As Threading.ThreadExceptionEventHandler = Sub(s, e) fault = e.Exception
+        AddHandler Application.ThreadException, onFault
+        For Each id In {3, 2}
+            Assert.True(FindId(grid, id))
+            Dim position As String = "Disponent " & Date.Now.Ticks.ToString.Substring(10)
+            OnDialog(Of WinUser)(Sub(dlg)
+                                     dlg.txtUserPosition.Text = position
+                                     dlg.DialogResult = DialogResult.OK
+                                 End Sub)
+            folder.ExecuteCommand("starteditopen")
+            ' the grid repaints (as where the dialog covered it) while the list is read again
+            grid.Invalidate(True)
+            Pump(Function() grid.Find(grid.RootTable.Columns("userposition"), ConditionOperator.Equal, position) AndAlso Not folder.ReadOperationRunning)
+            Assert.Equal(id, CInt(grid.GetRow.Cells("id").Value))
+            Assert.Equal(position, ReadBack("select userposition from cerp_admin.cerpuser where id = @id", id))
+        Next
+        RemoveHandler Application.ThreadException, onFault
+        Assert.Null(fault)
     End Sub
 
     ' The user dialog's rights: a role from the role picker and a denied delete right of the object rights.

@@ -54,7 +54,8 @@ Namespace Janus.Windows.GridEX
         Private m_building As Boolean
         Private m_unbound As New Dictionary(Of Object, Dictionary(Of GridEXColumn, Object))
         Private m_checked As New HashSet(Of Object)
-        Private m_loaded As New HashSet(Of Object)
+        ' the records loaded (LoadingRow raised), each with its row as FormattingRow formatted it (Nothing: to format anew)
+        Private m_loaded As New Dictionary(Of Object, GridEXRow)
         Private m_changed As New HashSet(Of KeyValuePair(Of Object, GridEXColumn))
         Private m_allowEdit As InheritableBoolean
         Private m_selectionMode As SelectionMode
@@ -122,6 +123,8 @@ Namespace Janus.Windows.GridEX
             AddHandler m_filterRow.CellEndEdit, Sub() ApplyFilterRow()
             AddHandler m_bs.ListChanged, Sub(s, e)
                                              If e.ListChangedType = ListChangedType.Reset Then m_loaded.Clear()
+                                             Dim changed = If(e.ListChangedType = ListChangedType.ItemChanged, ItemAt(e.NewIndex), Nothing)
+                                             If changed IsNot Nothing AndAlso m_loaded.ContainsKey(changed) Then m_loaded(changed) = Nothing
                                              If e.ListChangedType = ListChangedType.ItemAdded AndAlso Not m_building Then RaiseEvent RecordAdded(Me, EventArgs.Empty)
                                              If e.ListChangedType <> ListChangedType.ItemMoved AndAlso Not m_building AndAlso Not m_treeing AndAlso TreeTable IsNot Nothing Then ApplySort()
                                          End Sub
@@ -1143,16 +1146,19 @@ Namespace Janus.Windows.GridEX
             RaiseEvent LoadingRow(Me, e)
         End Sub
 
-        Private m_formatted As New Dictionary(Of Integer, GridEXRow)
-
-        ''' <summary>Raises LoadingRow (once per record) and FormattingRow before a row is painted.</summary>
+        ''' <summary>Raises LoadingRow (once per record) and FormattingRow when a row is first painted after its record was
+        ''' loaded, refetched or changed (or it moved), as Janus formats a row: a repaint shows the row as formatted.</summary>
         Private Sub DgvRowPrePaint(sender As Object, e As DataGridViewRowPrePaintEventArgs)
             Dim item = ItemAt(e.RowIndex)
             If item Is Nothing Then Return
-            Dim r = GetRow(e.RowIndex)
-            If m_loaded.Add(item) Then OnLoadingRow(New RowLoadEventArgs(r))
-            OnFormattingRow(New RowLoadEventArgs(r))
-            m_formatted(e.RowIndex) = r
+            Dim r As GridEXRow = Nothing
+            Dim loaded = m_loaded.TryGetValue(item, r)
+            If r Is Nothing OrElse r.Position <> e.RowIndex Then
+                r = GetRow(e.RowIndex)
+                m_loaded(item) = r
+                If Not loaded Then OnLoadingRow(New RowLoadEventArgs(r))
+                OnFormattingRow(New RowLoadEventArgs(r))
+            End If
             Dim dr = Dgv.Rows(e.RowIndex)
             If r.RowStyle IsNot Nothing Then r.RowStyle.ApplyTo(dr.DefaultCellStyle, Dgv.Font)
             For Each fc In m_root.FormatConditions
@@ -1171,7 +1177,8 @@ Namespace Janus.Windows.GridEX
             Dim c = ColumnOf(e.ColumnIndex)
             If c Is Nothing OrElse e.RowIndex < 0 Then Return
             Dim r As GridEXRow = Nothing
-            m_formatted.TryGetValue(e.RowIndex, r)
+            Dim item = ItemAt(e.RowIndex)
+            If item IsNot Nothing Then m_loaded.TryGetValue(item, r)
             If r Is Nothing OrElse r.Position <> e.RowIndex Then r = GetRow(e.RowIndex)
             If r Is Nothing Then Return
             If TreeTable IsNot Nothing AndAlso c Is If(m_root.SelfReferencingSettings.ExpandColumn, m_root.Columns.Where(Function(x) x.Visible).OrderBy(Function(x) x.DgvColumn?.DisplayIndex).FirstOrDefault) Then e.CellStyle.Padding = New Padding(16 * TreeLevel(e.RowIndex), 0, 0, 0)
