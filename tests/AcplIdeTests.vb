@@ -29,4 +29,23 @@ Public Class AcplIdeTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub Ide_ErrorListShowsTheLineOfATypedError()
+        Dim env As New Environment
+        env.IDE = New WinIDE With {.Environment = env}
+        Try
+            env.IDE.Show()
+            Dim p As Program = env.Create(Program.ProgramTypes.ACPL)
+            Dim editor = env.IDE.MdiChildren.OfType(Of WinProgram).Single.Controls.Find("EditControl1", True).Single
+            ' typed with Enter: the text box keeps LF
+            editor.Text = "PROGRAM E;" & vbLf & "BEGIN" & vbLf & "  x := 1;" & vbLf & "END."
+            env.IDE.ExecuteCommand("runprogram")
+            p.IsDirty = False
+            Dim grid = CType(env.IDE.Controls.Find("gridErrorList", True).Single, Quavitix.CERP.LibControls.CERPGridEX)
+            Assert.Equal(3, CInt(grid.GetDataRows.First.Cells("position_row").Value))
+        Finally
+            env.IDE.Close()
+        End Try
+    End Sub
+
 End Class

@@ -1,10 +1,11 @@
 Imports Quavitix.CERP.LibApplication
 Imports Quavitix.CERP.LibApplication.ACPL
+Imports Quavitix.CERP.LibSystem
 Imports Xunit
 
 ''' <summary>
 ''' The jobs of part 001 (LibApplication): ACPL scripts parsed and run through Program.Run in an
-''' environment without IDE; objects of the environment reached by GETOBJECTVALUE.
+''' environment without IDE; objects of the environment reached by GETOBJECTVALUE; the cover pages of archives.
 ''' </summary>
 Public Class LibApplicationTests
 
@@ -42,6 +43,25 @@ Public Class LibApplicationTests
 
         p = RunProgram(env, "PROGRAM E; BEGIN x := 1; END.")
         Assert.NotEmpty(p.Errors)
+    End Sub
+
+    <Fact>
+    Public Sub Archive_CoverPagesShippedInTheRepository()
+        ' the Archiver's calls end at their licence check here (no licence): the cover page is made as they make it
+        CERPApplication.Instance = DispoCalc_Management_Console.My.MyProject.Application
+        CERPRegistry.SetValue("Paths", "repository", IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "repository"))
+        Try
+            For Each tpl In {"containerfile.coverpage.html", "archivefile.coverpage.html"}
+                Dim archive As New ArchiveFile("Lieferschein 4711", "PDF-Container", Archiver.ArchiveTypes.PDF)
+                Dim cover As TempFile = PdfHelper.CreatePDFFromHTMLTemplate(tpl, "Lieferschein 4711.pdf", archive.FileMetaData, False, "", "language-default", 40)
+                Using d = UglyToad.PdfPig.PdfDocument.Open(cover.Path)
+                    Assert.Contains("Titel: Lieferschein 4711", d.GetPage(1).Text)
+                    Assert.Contains("Nummer: " & archive.FileNumber, d.GetPage(1).Text)
+                End Using
+            Next
+        Finally
+            CERPRegistry.DeleteValue("Paths", "repository")
+        End Try
     End Sub
 
 End Class

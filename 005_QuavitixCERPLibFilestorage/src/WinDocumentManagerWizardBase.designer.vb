@@ -9,6 +9,8 @@ Partial Public Class WinDocumentManagerWizardBase
             If disposing AndAlso components IsNot Nothing Then
                 components.Dispose()
             End If
+            '// the pages OnLoad took out of the tab control and did not show again
+            If disposing Then m_tabpages.Values.Where(Function(p) p.Parent Is Nothing).ToList.ForEach(Sub(p) p.Dispose())
         Finally
             MyBase.Dispose(disposing)
         End Try

@@ -292,10 +292,11 @@ Namespace Syncfusion.Windows.Forms.Edit
         End Sub
         Private m_undo As New Stack(Of String), m_redo As New Stack(Of String)
         Private m_last As String = "", m_restoring As Boolean
-        ''' <summary>Text set from code starts a new undo history.</summary>
+        ''' <summary>Text set from code starts a new undo history. The text comes with CRLF line breaks, as the
+        ''' editor's does (Mono's text box keeps typed line breaks as LF).</summary>
         Public Overrides Property Text As String
             Get
-                Return MyBase.Text
+                Return MyBase.Text.Replace(vbCrLf, vbLf).Replace(vbLf, vbCrLf)
             End Get
             Set(value As String)
                 Restore(value)
