@@ -23,6 +23,7 @@ Public Class LibDataTests
         Public ReadOnly User As New UserInfo With {.ID = 1, .UserSystemName = "sa", .UsernameFull = "Administrator"}
         Public ReadOnly ValueLists As New Dictionary(Of String, CERPSqlDataObject)
         Public CacheManager As FileStorageCacheManager
+        Public ReadOnly Customization As New ApplicationCustomization
         Public Sub New(db As CERPSqlDatabase)
             MyBase.New(GetType(ICERPApplication))
             Me.Db = db
@@ -33,6 +34,7 @@ Public Class LibDataTests
             Select Case c.MethodName
                 Case "get_ContentDatabase", "get_MasterDatabase" : r = Db
                 Case "get_UserInfo" : r = User
+                Case "get_Customization" : r = Customization
                 Case "get_ApplicationShortName" : r = "DispoCalcTests"
                 Case "GetFileStorageCacheManager" : r = CacheManager
                 Case "get_ValueList" : r = ValueLists(CStr(c.Args(0)))
@@ -161,6 +163,29 @@ Public Class LibDataTests
         ' removed as the social thread removes a post
         m_db.ExecuteScalarCommand("exec cerp_userconf.xdel_activity " & act.ID, CERPSqlDatabase.ConnectionModes.Default)
         Assert.Throws(Of DataException)(Function() Activity.LoadActivity(act.ID))
+    End Sub
+
+    ''' <summary>An appointment opened in its window and closed without input keeps its times: nothing is asked.</summary>
+    <Fact>
+    Public Sub Activity_AppointmentWindowClosedWithoutInputKeepsItsTimes()
+        m_app.ValueLists("activitiescategories") = m_db.GetData("select 4 as id, 2 as activitytype, 1 as isdefault, 'Termin' as category, 255 as color, 0 as ismultiview, 0 as ispoll, null as workflow_state_next, null as objecttype")
+        Dim act As Activity = Activity.CreateActivity(Activity.ActivityTypes.Appointment)
+        act.Date_Start = #6/5/2024 10:00#
+        act.Date_End = #6/5/2024 11:30#
+        act.Save()
+        act.Open()
+        Dim asked As String = Nothing
+        Using t As New Timer With {.Interval = 200, .Enabled = True}
+            AddHandler t.Tick, Sub()
+                                   Dim box = Application.OpenForms.OfType(Of Quavitix.CERP.LibSystem.MessageBox).SingleOrDefault
+                                   If box IsNot Nothing Then asked = box.Prompt : box.Close()
+                               End Sub
+            Dim win = Application.OpenForms.OfType(Of WinActivityAppointment).Single
+            Application.DoEvents()
+            win.Close()
+        End Using
+        Assert.Null(asked)
+        Assert.Equal({#6/5/2024 10:00#, #6/5/2024 11:30#}, {act.Date_Start, act.Date_End})
     End Sub
 
     ''' <summary>A note's attachment is stored with its file and read back from the database.</summary>

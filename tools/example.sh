@@ -8,6 +8,8 @@ source tools/setup.sh
 dotnet build DispoCalc.sln -nologo -v:q -clp:"NoSummary;ErrorsOnly"
 eval "$(bash tools/start-db.sh --env)"
 eval "$(bash tools/start-mail.sh --env)"
+# the libraries' texts and formats are German: Mono (with its own culture data) runs the example in de-DE
+export LANG=de_DE.UTF-8
 CS="Data Source=$DISPOCALC_SQLSERVER;Initial Catalog=${DISPOCALC_DATABASE}_content;User Id=sa;Password=sa"
 cd example/bin/Debug/net48
 if [ -n "$DISPLAY" ]; then exec mono LibraryCaller.exe "$CS"; fi

@@ -12,6 +12,8 @@ fi
 eval "$(bash tools/start-mail.sh --env)"
 cd tests/bin/Debug/net48
 rc=0
+# the program's texts and formats are German: Mono (with its own culture data) runs the tests in de-DE
+export LANG=de_DE.UTF-8
 timeout 1200 xvfb-run -a mono xunit.console.exe Tests.dll -noshadow -parallel none -xml ../../../results.xml || rc=$?
 # Mono's WinForms fails a window test now and then for timing alone: each failed test runs once more on its own,
 # and counts as passed only when that run passes.

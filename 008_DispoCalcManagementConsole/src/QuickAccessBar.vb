@@ -5,12 +5,19 @@ Public Class QuickAccessBar
     ''' wide plus a 4 px gap).
     ''' </summary>
     Private m_left As Int32 = 8
+    ''' <summary>
+    ''' Shows each button's text (AddButton's lbl) as its tooltip, as the Janus quick access bar does. ShowAlways: Mono
+    ''' shows a tooltip otherwise only while the bar itself holds the focus.
+    ''' </summary>
+    Private m_tooltip As ToolTip
 
     Public Delegate Sub ButtonClickEventHandler(key As String)
     Public Event ButtonClick As ButtonClickEventHandler
 
     Public Sub New()
         InitializeComponent()
+        components = New System.ComponentModel.Container()
+        m_tooltip = New ToolTip(components) With {.ShowAlways = True}
 
         ' Height is fixed at 30 px, enough for 22 px buttons placed at Top 5.
         MaximumSize = New Size(10000, 30)
@@ -37,6 +44,7 @@ Public Class QuickAccessBar
         button.Top = 5
         button.Left = m_left
         button.Image = New Icon(ico, 16, 16).ToBitmap()
+        m_tooltip.SetToolTip(button, lbl)
         AddHandler button.Click, AddressOf ButtonClickInternal
         m_buttons.Add(button)
         Controls.Add(button)
@@ -60,6 +68,7 @@ Public Class QuickAccessBar
             g.DrawImage(img, 0, 0, 16, 16)
         End Using
         button.Image = resized
+        m_tooltip.SetToolTip(button, lbl)
         AddHandler button.Click, AddressOf ButtonClickInternal
         m_buttons.Add(button)
         Controls.Add(button)

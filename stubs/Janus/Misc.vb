@@ -51,7 +51,8 @@ Namespace Janus.Windows.CalendarCombo
         End Sub
         Protected Overrides Sub OnValidating(e As CancelEventArgs)
             Dim p As New ParseEventArgs(Text) With {.IsNullDate = m_null}
-            Date.TryParse(Text, p.Value)
+            ' the box shows only the date: the time of Value is kept, as Janus does
+            If Date.TryParse(Text, p.Value) AndAlso (MyBase.Format = DateTimePickerFormat.Long OrElse MyBase.Format = DateTimePickerFormat.Short) Then p.Value = p.Value.Date.Add(Value.TimeOfDay)
             OnParse(p)
             If p.IsNullDate Then IsNullDate = True Else If p.Value <> Date.MinValue Then Value = p.Value : IsNullDate = False
             MyBase.OnValidating(e)
