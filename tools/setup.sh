@@ -1,7 +1,7 @@
 # Sourced by tools/test.sh and tools/start.sh: installs what a fresh Debian machine lacks (Mono, Xvfb,
 # PostgreSQL, the NTLM mechanism for Windows sign-in, fonts, libgdiplus, gcc for the shell32 stand-in, the mail servers, a printer) and sets Mono's environment.
 need=""
-for p in mono-complete xvfb xauth postgresql gss-ntlmssp fonts-dejavu-core libgdiplus gcc libc6-dev dovecot-imapd python3-aiosmtpd cups-bsd cups-pdf locales; do
+for p in mono-complete xvfb xauth postgresql gss-ntlmssp fonts-dejavu-core libgdiplus gcc libc6-dev dovecot-imapd python3-aiosmtpd cups-bsd printer-driver-cups-pdf locales; do
   dpkg -s $p >/dev/null 2>&1 || need="$need $p"
 done
 if [ -n "$need" ]; then
