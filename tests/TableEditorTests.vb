@@ -162,4 +162,40 @@ Public Class TableEditorTests
         Assert.Equal("training", ConsoleSaveTests.ReadBack("select objecttype from cerp_userconf.filestorage where partitionkey = 'objectrights' and name = @id", name))
     End Sub
 
+    ' AllowAddNew (the cost centres): a cost centre typed into the grid's new-row line, its parent chosen in the line's
+    ' list, becomes a new row when the line is left and is saved.
+    <Fact>
+    Public Sub NewRow_CostCenters_TypedRowIsSaved()
+        Dim name As String = "Kostenstelle " & Date.Now.Ticks.ToString.Substring(10)
+        Dim grid As GridEX = Nothing
+        Dim folder = ShowRow(8, 1, grid)
+        Dim line = DirectCast(GetType(GridEX).GetField("m_newRow", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(grid), DataGridView)
+        line.Focus()
+        For Each value In {({"number", "900"}), ({"name", name}), ({"parentid", 2})}
+            line.CurrentCell = line(CStr(value(0)), 0)
+            line.BeginEdit(True)
+            If TypeOf line.EditingControl Is ComboBox Then DirectCast(line.EditingControl, ComboBox).SelectedValue = value(1) Else line.EditingControl.Text = CStr(value(1))
+            line.EndEdit()
+        Next
+        Cell(grid, "number").Focus()
+        folder.ExecuteCommand("starteditsave")
+        Assert.Equal("2/900", ConsoleSaveTests.ReadBack("select concat_ws('/', parentid, number) from cerp_admin.costcenters where name = @id", name))
+    End Sub
+
+    ' "Löschen" (the object rights) on a row in the middle of the list while its cell is in edit: the row is deleted and
+    ' the row moving up keeps its values.
+    <Fact>
+    Public Sub Delete_ObjectRights_MiddleRowInEditIsDeleted()
+        ConsoleSaveTests.ReadBack("delete from cerp_admin.cerpuser_objectrights where objecttype like @id; insert into cerp_admin.cerpuser_objectrights (userid, objecttype) values (3, 'tool1'), (3, 'tool2'), (3, 'tool3')", "tool_")
+        Dim grid As GridEX = Nothing
+        Dim folder = ShowRow(2102, "tool2", grid, "objecttype")
+        Dim dgv = Cell(grid, "objecttype")
+        dgv.BeginEdit(True)
+        dgv.EditingControl.Text = "tool2x"
+        ConsoleSaveTests.OnDialog(Of Quavitix.CERP.LibSystem.MessageBox)(Sub(dlg) dlg.DialogResult = DialogResult.Yes)
+        folder.ExecuteCommand("starteditdelete")
+        folder.ExecuteCommand("starteditsave")
+        Assert.Equal("tool1,tool3", ConsoleSaveTests.ReadBack("select string_agg(objecttype, ',' order by objecttype) from cerp_admin.cerpuser_objectrights where objecttype like @id", "tool_"))
+    End Sub
+
 End Class

@@ -41,6 +41,11 @@ Namespace Janus.Windows.GridEX
 
         Friend ReadOnly Dgv As New DataGridView
         Private ReadOnly m_filterRow As New DataGridView
+        ' The new-row line (AllowAddNew), in a panel below the rows: what is typed into it becomes a new record when the
+        ' user leaves it. Mono's own new row of a bound grid adds a record for each cell typed.
+        Private ReadOnly m_newRow As New DataGridView With {.Dock = DockStyle.Fill, .ColumnHeadersVisible = False, .RowHeadersVisible = False, .AllowUserToAddRows = False, .ScrollBars = System.Windows.Forms.ScrollBars.None}
+        Private ReadOnly m_newRowLine As New Panel With {.Dock = DockStyle.Bottom, .Height = 24, .Visible = False}
+        Private m_editItem As IEditableObject
         Private ReadOnly m_bs As New BindingSource
         Private m_root As GridEXTable
         Private m_dataSource As Object
@@ -79,6 +84,16 @@ Namespace Janus.Windows.GridEX
             Controls.Add(Dgv)
             Controls.Add(m_filterRow)
             Controls.Add(m_childRows)
+            m_newRowLine.Controls.Add(m_newRow)
+            m_newRow.DefaultCellStyle.SelectionBackColor = SystemColors.Window : m_newRow.DefaultCellStyle.SelectionForeColor = SystemColors.WindowText
+            Controls.Add(m_newRowLine)
+            AddHandler m_newRow.Leave, Sub() AddNewRecord()
+            AddHandler m_newRow.CellFormatting, Sub(s, e)
+                                                    Dim c = TryCast(m_newRow.Columns(e.ColumnIndex).Tag, GridEXColumn)
+                                                    Dim t = If(c IsNot Nothing AndAlso c.HasValueList, c.ValueList.TextOf(e.Value), Nothing)
+                                                    If t IsNot Nothing Then e.Value = t : e.FormattingApplied = True
+                                                End Sub
+            AddHandler Dgv.ColumnWidthChanged, Sub(s, e) If e.Column.Index < m_newRow.Columns.Count Then m_newRow.Columns(e.Column.Index).Width = e.Column.Width
             RootTable = New GridEXTable
             AddHandler Dgv.SelectionChanged, Sub() If Not m_building Then OnSelectionChanged(EventArgs.Empty)
             AddHandler Dgv.CurrentCellChanged, Sub() If Not m_building Then RaiseEvent CurrentCellChanged(Me, EventArgs.Empty)
@@ -90,7 +105,23 @@ Namespace Janus.Windows.GridEX
             AddHandler Dgv.CellValidating, AddressOf DgvCellValidating
             AddHandler Dgv.CellValueChanged, AddressOf DgvCellValueChanged
             AddHandler Dgv.CellBeginEdit, AddressOf DgvCellBeginEdit
-            AddHandler Dgv.CellEndEdit, Sub(s, e) OnCellEdited(New ColumnActionEventArgs(ColumnOf(e.ColumnIndex)))
+            ' The record stays in edit while the cell's value is written and is ended after the cell's edit: a sorted view
+            ' moves an ended record at once, and Mono's grid would write the value again into the record moving into place
+            ' (or, moving to another cell, lose the cell it moves to when it renews its rows).
+            AddHandler Dgv.CellValidated, Sub(s, e)
+                                              m_editItem = TryCast(ItemAt(e.RowIndex), IEditableObject)
+                                              If m_editItem IsNot Nothing Then m_editItem.BeginEdit()
+                                          End Sub
+            AddHandler Dgv.CellEndEdit, Sub(s, e)
+                                            OnCellEdited(New ColumnActionEventArgs(ColumnOf(e.ColumnIndex)))
+                                            Dim item = m_editItem
+                                            m_editItem = Nothing
+                                            If item Is Nothing Then Return
+                                            m_bs.RaiseListChangedEvents = False
+                                            item.EndEdit()
+                                            m_bs.RaiseListChangedEvents = True
+                                            Dgv.Invalidate()
+                                        End Sub
             AddHandler Dgv.ColumnDisplayIndexChanged, Sub(s, e) If Not m_building Then RaiseEvent ColumnMoved(Me, New ColumnActionEventArgs(TryCast(e.Column.Tag, GridEXColumn)))
             AddHandler Dgv.ColumnWidthChanged, Sub(s, e) If Not m_building Then RaiseEvent SizingColumn(Me, New SizingColumnEventArgs(TryCast(e.Column.Tag, GridEXColumn), e.Column.Width))
             AddHandler Dgv.Scroll, Sub(s, e) OnScroll(EventArgs.Empty)
@@ -199,7 +230,17 @@ Namespace Janus.Windows.GridEX
         Public Property AllowRemoveColumns As InheritableBoolean
         Public Property AllowCardSizing As Boolean
         Public Property AllowDelete As InheritableBoolean
+        Private m_allowAddNew As InheritableBoolean
+        ''' <summary>True shows the new-row line below the rows, where a record is typed in.</summary>
         Public Property AllowAddNew As InheritableBoolean
+            Get
+                Return m_allowAddNew
+            End Get
+            Set(value As InheritableBoolean)
+                m_allowAddNew = value
+                ShowNewRow()
+            End Set
+        End Property
         Public Property AllowEditRows As Object
         Public Property AllowDrop As Boolean
         Public Property BuiltInTexts As New Dictionary(Of GridEXBuiltInText, String)
@@ -335,11 +376,20 @@ Namespace Janus.Windows.GridEX
             If hadRows OrElse m_bs.Count > 0 Then OnSelectionChanged(EventArgs.Empty)
         End Sub
 
+        ' The values each unbound row was added with: a column added later shows the value at its place.
+        Private Const ItemValues As String = "__gridexvalues"
+
         Private Sub EnsureUnboundTable()
-            If m_unboundTable Is Nothing Then m_unboundTable = New DataTable("GridEX")
+            If m_unboundTable Is Nothing Then m_unboundTable = New DataTable("GridEX") : m_unboundTable.Columns.Add(ItemValues, GetType(Object()))
             For Each c In m_root.Columns
                 Dim n = If(String.IsNullOrEmpty(c.DataMember), c.Key, c.DataMember)
-                If Not m_unboundTable.Columns.Contains(n) Then m_unboundTable.Columns.Add(n, If(c.ColumnType = ColumnType.CheckBox, GetType(Boolean), GetType(Object)))
+                If Not m_unboundTable.Columns.Contains(n) Then
+                    m_unboundTable.Columns.Add(n, If(c.ColumnType = ColumnType.CheckBox, GetType(Boolean), GetType(Object)))
+                    For Each r As DataRow In m_unboundTable.Rows
+                        Dim values = TryCast(r(ItemValues), Object())
+                        If values IsNot Nothing AndAlso c.Index < values.Length Then r(n) = If(values(c.Index), DBNull.Value)
+                    Next
+                End If
             Next
         End Sub
 
@@ -372,6 +422,7 @@ Namespace Janus.Windows.GridEX
             Dgv.DataSource = Nothing
             Dgv.Columns.Clear()
             m_filterRow.Columns.Clear()
+            m_newRow.Columns.Clear()
             If m_boundMode = BoundMode.Unbound Then EnsureUnboundTable()
             For Each c In m_root.Columns.OrderBy(Function(x) If(x.Position < 0, 10000 + x.Index, x.Position)).ToList
                 Dim dc As DataGridViewColumn
@@ -398,8 +449,13 @@ Namespace Janus.Windows.GridEX
                 c.DgvColumn = dc
                 Dgv.Columns.Add(dc)
                 m_filterRow.Columns.Add(New DataGridViewTextBoxColumn With {.Name = c.Key, .Width = dc.Width, .Visible = c.Visible})
+                Dim nc = If(TypeOf dc Is DataGridViewButtonColumn, New DataGridViewTextBoxColumn With {.Name = c.Key, .Width = dc.Width, .Visible = c.Visible, .ReadOnly = True, .Tag = c}, CType(dc.Clone, DataGridViewColumn))
+                nc.DataPropertyName = ""
+                m_newRow.Columns.Add(nc)
             Next
             If m_filterRow.Columns.Count > 0 Then m_filterRow.Rows.Add()
+            If m_newRow.Columns.Count > 0 Then m_newRow.Rows.Add()
+            ShowNewRow()
             Dgv.DataSource = m_bs
             m_building = was
         End Sub
@@ -470,7 +526,34 @@ Namespace Janus.Windows.GridEX
         End Sub
 
         Friend Sub DeleteAt(position As Integer)
+            ' a cell in edit is left unwritten: Mono's grid would write its text into the row that moves up
+            If Dgv.IsCurrentCellInEditMode Then Dgv.CancelEdit()
             If position >= 0 AndAlso position < m_bs.Count Then m_bs.RemoveAt(position)
+        End Sub
+
+        Private Sub ShowNewRow()
+            m_newRowLine.Visible = m_allowAddNew = InheritableBoolean.True AndAlso m_newRow.Columns.Count > 0 AndAlso m_bs.DataSource IsNot Nothing AndAlso m_bs.AllowNew
+        End Sub
+
+        ''' <summary>Adds what was typed into the new-row line as a new record (then raises RecordAdded) and empties the line.</summary>
+        Private Sub AddNewRecord()
+            If m_newRow.Rows.Count = 0 OrElse Not m_newRow.EndEdit() Then Return
+            Dim cells = m_newRow.Rows(0).Cells.Cast(Of DataGridViewCell).Where(Function(c) c.Value IsNot Nothing AndAlso Convert.ToString(c.Value) <> "").ToList
+            If cells.Count = 0 Then Return
+            ' Mono's grid would show the new record twice (for AddNew and for its end): it reads the rows anew after
+            m_bs.RaiseListChangedEvents = False
+            Dim position = m_bs.IndexOf(m_bs.AddNew())
+            For Each c In cells
+                SetCellValue(GetRow(position), DirectCast(c.OwningColumn.Tag, GridEXColumn), c.Value)
+                c.Value = Nothing
+            Next
+            ' Mono's BindingSource.EndEdit leaves the new item pending: it is ended itself
+            CType(m_bs, ICancelAddNew).EndNew(position)
+            Dim item = TryCast(m_bs(position), IEditableObject)
+            If item IsNot Nothing Then item.EndEdit()
+            m_bs.RaiseListChangedEvents = True
+            m_bs.ResetBindings(False)
+            RaiseEvent RecordAdded(Me, EventArgs.Empty)
         End Sub
 
         Public ReadOnly Property RowCount As Integer
@@ -652,6 +735,7 @@ Namespace Janus.Windows.GridEX
             EnsureUnboundTable()
             If m_bs.DataSource IsNot m_unboundTable Then m_boundMode = BoundMode.Unbound : Bind()
             Dim r = m_unboundTable.NewRow
+            r(ItemValues) = values
             For i = 0 To Math.Min(values.Length, m_root.Columns.Count) - 1
                 Dim c = m_root.Columns(i)
                 r(If(String.IsNullOrEmpty(c.DataMember), c.Key, c.DataMember)) = If(values(i), DBNull.Value)
@@ -1289,7 +1373,7 @@ Namespace Janus.Windows.GridEX
         ' Mono's combo cell opens its list on the first entry: it opens on the cell's value.
         Public Overrides Sub InitializeEditingControl(rowIndex As Integer, initialFormattedValue As Object, dataGridViewCellStyle As DataGridViewCellStyle)
             MyBase.InitializeEditingControl(rowIndex, initialFormattedValue, dataGridViewCellStyle)
-            DirectCast(DataGridView.EditingControl, ComboBox).SelectedValue = GetValue(rowIndex)
+            DirectCast(DataGridView.EditingControl, ComboBox).SelectedValue = If(GetValue(rowIndex), DBNull.Value)
         End Sub
     End Class
 
