@@ -1,4 +1,4 @@
-Imports System.Reflection
+﻿Imports System.Reflection
 Imports DispoCalc_Management_Console
 Imports Janus.Windows.GridEX
 Imports Quavitix.CERP.LibApplication
@@ -182,20 +182,21 @@ Public Class TableEditorTests
         Assert.Equal("2/900", ConsoleSaveTests.ReadBack("select concat_ws('/', parentid, number) from cerp_admin.costcenters where name = @id", name))
     End Sub
 
-    ' "Löschen" (the object rights) on a row in the middle of the list while its cell is in edit: the row is deleted and
-    ' the row moving up keeps its values.
+    ' "Löschen" (the object rights) on two rows in the middle of the list, one with its cell in edit: both are deleted
+    ' and the rows moving up keep their values.
     <Fact>
     Public Sub Delete_ObjectRights_MiddleRowInEditIsDeleted()
-        ConsoleSaveTests.ReadBack("delete from cerp_admin.cerpuser_objectrights where objecttype like @id; insert into cerp_admin.cerpuser_objectrights (userid, objecttype) values (3, 'tool1'), (3, 'tool2'), (3, 'tool3')", "tool_")
+        ConsoleSaveTests.ReadBack("delete from cerp_admin.cerpuser_objectrights where objecttype like @id; insert into cerp_admin.cerpuser_objectrights (userid, objecttype) values (3, 'tool1'), (3, 'tool2'), (3, 'tool3'), (3, 'tool4')", "tool_")
         Dim grid As GridEX = Nothing
         Dim folder = ShowRow(2102, "tool2", grid, "objecttype")
         Dim dgv = Cell(grid, "objecttype")
+        dgv.Rows(grid.Row + 1).Selected = True ' tool3 as well: the rows are deleted one after the other
         dgv.BeginEdit(True)
         dgv.EditingControl.Text = "tool2x"
         ConsoleSaveTests.OnDialog(Of Quavitix.CERP.LibSystem.MessageBox)(Sub(dlg) dlg.DialogResult = DialogResult.Yes)
         folder.ExecuteCommand("starteditdelete")
         folder.ExecuteCommand("starteditsave")
-        Assert.Equal("tool1,tool3", ConsoleSaveTests.ReadBack("select string_agg(objecttype, ',' order by objecttype) from cerp_admin.cerpuser_objectrights where objecttype like @id", "tool_"))
+        Assert.Equal("tool1,tool4", ConsoleSaveTests.ReadBack("select string_agg(objecttype, ',' order by objecttype) from cerp_admin.cerpuser_objectrights where objecttype like @id", "tool_"))
     End Sub
 
 End Class

@@ -462,6 +462,10 @@ Namespace Janus.Windows.GridEX
 #End Region
 
 #Region "Rows"
+        Friend Function PositionOf(item As Object) As Integer
+            Return m_bs.IndexOf(item)
+        End Function
+
         Friend Function ItemAt(position As Integer) As Object
             If position < 0 OrElse position >= m_bs.Count Then Return Nothing
             Return m_bs(position)

@@ -1,4 +1,4 @@
-' Stand-in for the Janus WinForms controls: Janus.Windows.GridEX object model (tables, columns, rows, cells, filters, layouts).
+﻿' Stand-in for the Janus WinForms controls: Janus.Windows.GridEX object model (tables, columns, rows, cells, filters, layouts).
 Imports System.ComponentModel
 
 Namespace Janus.Windows.GridEX
@@ -692,7 +692,10 @@ Namespace Janus.Windows.GridEX
         Friend Sub New(grid As GridEX, position As Integer, rowType As RowType)
             Me.Grid = grid : Me.Position = position : Me.RowType = rowType
             m_cells = New GridEXCellCollection(Me)
+            m_item = grid.ItemAt(position)
         End Sub
+        ' the record of the row: deleting rows one by one finds each where it stands after the others went
+        Private ReadOnly m_item As Object
         Public ReadOnly Property Position As Integer
         Public ReadOnly Property RowType As RowType
         Public ReadOnly Property GridEX As GridEX
@@ -789,7 +792,7 @@ Namespace Janus.Windows.GridEX
             If e IsNot Nothing Then e.CancelEdit()
         End Sub
         Public Sub Delete()
-            Grid.DeleteAt(Position)
+            Grid.DeleteAt(If(m_item Is Nothing, Position, Grid.PositionOf(m_item)))
         End Sub
         Public Overrides Function Equals(obj As Object) As Boolean
             Dim r = TryCast(obj, GridEXRow)
