@@ -1,4 +1,4 @@
-Imports System.Reflection
+﻿Imports System.Reflection
 Imports System.Windows.Forms
 Imports DispoCalc_Management_Console
 Imports Quavitix.CERP.LibApplication
@@ -75,8 +75,9 @@ Public Class ConsoleFolderTests
             End Using
             win.ShowFolder(folder)
             Dim grid = folder.FolderPanel.gridChangeTrackingModules
-            Pump(Function() Not folder.ReadOperationRunning AndAlso grid.Find(grid.RootTable.Columns("modulekey"), Janus.Windows.GridEX.ConditionOperator.Equal, "users"))
-            Assert.Equal("users", folder.CurrentModule.ModuleKey)
+            ' "Benutzer", the first row, is shown selected after the read: the command is clicked at once
+            Pump(Function() Not folder.ReadOperationRunning AndAlso grid.RowCount > 0)
+            Assert.Equal("users", grid.GetRow.Cells("modulekey").Value)
             Dim log As TextBox = folder.FolderPanel.Controls.OfType(Of TextBox).Single
             ' clicks the command and returns the module's state in the list reloaded at the end
             Dim run = Function(command As String) As FolderChangeTrackingAdministration.ModuleStates

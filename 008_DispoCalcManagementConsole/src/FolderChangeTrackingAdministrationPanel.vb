@@ -33,6 +33,8 @@ Public Class FolderChangeTrackingAdministrationPanel
     End Sub
 
     Private Sub Perform(job As Action(Of FolderChangeTrackingAdministration.StatusCallback))
+        ' the row shown selected after the first read (its selection came while the grid was bound) is the module
+        If Folder.CurrentModule Is Nothing Then gridChangeTrackingModules_SelectionChanged(Me, EventArgs.Empty)
         If Folder.CurrentModule Is Nothing Then Return
         bar.Enabled = False
         txtLog.AppendText(Folder.CurrentModule.ModuleName & vbCrLf)
