@@ -64,48 +64,27 @@ Public Class ConsoleFolderTests
     ' buttons run the folder's ActivateCurrentModule / DeactivateCurrentModule and reload the list when they are done.
     <Fact>
     Public Sub FolderChangeTrackingAdministration_ActivatesTracksAndDeactivatesAModule()
-        Dim sync As Threading.SynchronizationContext = Threading.SynchronizationContext.Current
-        Dim win As WinMain = OpenMainWindow()
-        Dim db As ApplicationDatabase = DispoCalc_Management_Console.My.MyProject.Application.ContentDatabase
-        win.Show()
-        Try
-            Dim folder As FolderChangeTrackingAdministration
-            Using navtree As CERPSqlDataObject = db.Database_GetNavTree()
-                folder = CType(MakeFolder(navtree.Dataset.Tables(0).Select("folder_class = 'FolderChangeTrackingAdministration'")(0)), FolderChangeTrackingAdministration)
-            End Using
-            win.ShowFolder(folder)
-            Dim grid = folder.FolderPanel.gridChangeTrackingModules
-            ' "Benutzer", the first row, is shown selected after the read: the command is clicked at once
-            Pump(Function() Not folder.ReadOperationRunning AndAlso grid.RowCount > 0)
-            Assert.Equal("users", grid.GetRow.Cells("modulekey").Value)
-            Dim log As TextBox = folder.FolderPanel.Controls.OfType(Of TextBox).Single
-            ' clicks the command and returns the module's state in the list reloaded at the end
-            Dim run = Function(command As String) As FolderChangeTrackingAdministration.ModuleStates
-                          Dim shown As Object = grid.DataSource
-                          folder.FolderPanel.Controls.OfType(Of ToolStrip).Single.Items.Cast(Of ToolStripItem).Single(Function(i) i.Text = command).PerformClick()
-                          Pump(Function() grid.DataSource IsNot shown)
-                          Return CType(CType(grid.DataSource, DataTable).Select("modulekey = 'users'")(0)("state"), FolderChangeTrackingAdministration.ModuleStates)
-                      End Function
-            Assert.Equal(FolderChangeTrackingAdministration.ModuleStates.Active, run("Aktivieren"))
-            Dim fax As String = "fax " & Guid.NewGuid.ToString("N")
-            Dim c As SqlClient.SqlConnection = db.OpenConnection()
-            Using change As New SqlClient.SqlCommand("update cerp_admin.cerpuser set userfax = @fax where usersystemname = 'sa'; select ct_action, ct_date, ct_user from ct.cerp_admin_cerpuser_ct where userfax = @fax", c)
-                change.Parameters.AddWithValue("@fax", fax)
-                Using r As SqlClient.SqlDataReader = change.ExecuteReader()
-                    Assert.True(r.Read())
-                    Assert.Equal("U sa", r("ct_action").ToString & " " & r("ct_user").ToString)
-                    Assert.True(CDate(r("ct_date")) > Now.AddMinutes(-1))
-                    Assert.False(r.Read())
-                End Using
-            End Using
-            db.CloseConnection(c)
-            Assert.Equal(FolderChangeTrackingAdministration.ModuleStates.Inactive, run("Deaktivieren"))
-            Assert.DoesNotContain("ERROR", log.Text)
-        Finally
-            win.Dispose()
-            db.Dispose()
-            Threading.SynchronizationContext.SetSynchronizationContext(sync)
-        End Try
+        MainWindowTests.WithFolder("Änderungsverfolgung",
+            Sub(win, shown)
+                Dim folder = CType(shown, FolderChangeTrackingAdministration)
+                Dim grid = folder.FolderPanel.gridChangeTrackingModules
+                ' "Benutzer", the first row, is shown selected after the read: the command is clicked at once
+                Pump(Function() grid.RowCount > 0)
+                Assert.Equal("users", grid.GetRow.Cells("modulekey").Value)
+                Dim log As TextBox = folder.FolderPanel.Controls.OfType(Of TextBox).Single
+                ' clicks the command and returns the module's state in the list reloaded at the end
+                Dim run = Function(command As String) As FolderChangeTrackingAdministration.ModuleStates
+                              Dim before As Object = grid.DataSource
+                              folder.FolderPanel.Controls.OfType(Of ToolStrip).Single.Items.Cast(Of ToolStripItem).Single(Function(i) i.Text = command).PerformClick()
+                              Pump(Function() grid.DataSource IsNot before)
+                              Return CType(CType(grid.DataSource, DataTable).Select("modulekey = 'users'")(0)("state"), FolderChangeTrackingAdministration.ModuleStates)
+                          End Function
+                Assert.Equal(FolderChangeTrackingAdministration.ModuleStates.Active, run("Aktivieren"))
+                ' one row: the action, the login, and a date of the last minute
+                Assert.Equal("U sa True", ConsoleSaveTests.ReadBack("update cerp_admin.cerpuser set userfax = @id where usersystemname = 'sa'; select string_agg(concat_ws(' ', ct_action, ct_user, case when ct_date > now() - interval '1 minute' then 'True' end), ',') from ct.cerp_admin_cerpuser_ct where userfax = @id", "fax " & Guid.NewGuid.ToString("N")))
+                Assert.Equal(FolderChangeTrackingAdministration.ModuleStates.Inactive, run("Deaktivieren"))
+                Assert.DoesNotContain("ERROR", log.Text)
+            End Sub)
     End Sub
 
 End Class

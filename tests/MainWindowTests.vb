@@ -15,7 +15,7 @@ Imports Xunit
 Public Class MainWindowTests
 
     ' Opens the main window on the test database and shows the folder of the navigation tree with this title.
-    Private Shared Sub WithFolder(title As String, check As Action(Of WinMain, FolderBase))
+    Friend Shared Sub WithFolder(title As String, check As Action(Of WinMain, FolderBase))
         Dim sync As Threading.SynchronizationContext = Threading.SynchronizationContext.Current
         Dim win As WinMain = OpenMainWindow()
         Dim db As ApplicationDatabase = DispoCalc_Management_Console.My.MyProject.Application.ContentDatabase
