@@ -62,11 +62,16 @@ Public Class ConsoleFolderTests
     ' "Änderungsverfolgung", module "Benutzer": "Aktivieren" makes the tracking table and trigger of each of its tables
     ' (state 1), a change to a user lands in the tracking table, "Deaktivieren" removes them again (state 0). The page's
     ' buttons run the folder's ActivateCurrentModule / DeactivateCurrentModule and reload the list when they are done.
+    ' The folder is left for "Benutzer" and chosen again first, as in the tree: its page is built anew.
     <Fact>
     Public Sub FolderChangeTrackingAdministration_ActivatesTracksAndDeactivatesAModule()
         MainWindowTests.WithFolder("Änderungsverfolgung",
             Sub(win, shown)
                 Dim folder = CType(shown, FolderChangeTrackingAdministration)
+                Using navtree As CERPSqlDataObject = DispoCalc_Management_Console.My.MyProject.Application.ContentDatabase.Database_GetNavTree()
+                    win.ShowFolder(MakeFolder(navtree.Dataset.Tables(0).Select("folder_title = 'Benutzer'")(0)))
+                End Using
+                win.ShowFolder(folder)
                 Dim grid = folder.FolderPanel.gridChangeTrackingModules
                 ' "Benutzer", the first row, is shown selected after the read: the command is clicked at once
                 Pump(Function() grid.RowCount > 0)
