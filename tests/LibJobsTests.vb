@@ -89,17 +89,23 @@ Public Class LibJobsTests
         CERPApplication.Instance = app
         Using db = Connect()
             app.GetType().GetField("m_contentdatabase", BindingFlags.NonPublic Or BindingFlags.Static).SetValue(app, db)
-            Dim objectid As Integer = New Random().Next(1, 1000000)
-            Dim a As New ArchiveFile("Lieferschein", "PDFA/3B-Container", Archiver.ArchiveTypes.PDFA3B) With {.ObjectType = "job", .ObjectID = objectid, .File = New TempFile("", "archiv.pdf", "")}
-            IO.File.WriteAllBytes(a.File.Path, New Byte() {37, 80, 68, 70})
-            a.Save()
-            ' listed as the archive browser lists them, and opened again
-            Using d = db.GetData("cerp_userconf.xsel_archivefiles", {DBNull.Value, DBNull.Value, "job", objectid}, {"archivedfiles"})
-                Dim row As DataRow = d.Dataset.Tables("archivedfiles").Rows.Cast(Of DataRow).Single
-                Assert.Equal(a.ID, CInt(row("id")))
-                Assert.Equal("PDFA3B", row("archivetype"))
-            End Using
-            Assert.Equal(New Byte() {37, 80, 68, 70}, IO.File.ReadAllBytes(New ArchiveFile(a.ID).File.Path))
+            ' a PDF/A-3B archive and a ZIP container (its file is the ZIP) come back with their type and extension
+            For Each t In {Archiver.ArchiveTypes.PDFA3B, Archiver.ArchiveTypes.ZIP}
+                Dim objectid As Integer = New Random().Next(1, 1000000)
+                Dim a As New ArchiveFile("Lieferschein", t.ToString & "-Container", t) With {.ObjectType = "job", .ObjectID = objectid, .File = New TempFile("", "archiv", "")}
+                IO.File.WriteAllBytes(a.File.Path, New Byte() {37, 80, 68, 70})
+                a.Save()
+                ' listed as the archive browser lists them, and opened again
+                Using d = db.GetData("cerp_userconf.xsel_archivefiles", {DBNull.Value, DBNull.Value, "job", objectid}, {"archivedfiles"})
+                    Dim row As DataRow = d.Dataset.Tables("archivedfiles").Rows.Cast(Of DataRow).Single
+                    Assert.Equal(a.ID, CInt(row("id")))
+                    Assert.Equal(t.ToString, row("archivetype"))
+                End Using
+                Dim back As New ArchiveFile(a.ID)
+                Assert.Equal(t, back.ArchiveType)
+                Assert.Equal(If(t = Archiver.ArchiveTypes.ZIP, "Lieferschein.zip", "Lieferschein.pdf"), IO.Path.GetFileName(back.File.Path))
+                Assert.Equal(New Byte() {37, 80, 68, 70}, IO.File.ReadAllBytes(back.File.Path))
+            Next
         End Using
     End Sub
 

@@ -157,7 +157,7 @@ Public Class Archiver
         Dim cert As PdfCertificate = Nothing
         Dim image As PdfBitmap = Nothing
         If Not targetfilename.Trim.EndsWith(".pdf") Then targetfilename &= ".pdf"
-        archive = New ArchiveFile(targetfilename, "ZIP-Container", ArchiveTypes.PDFA3B)
+        archive = New ArchiveFile(targetfilename, "ZIP-Container", ArchiveTypes.ZIP)
         Dim coverpagefile As TempFile = PdfHelper.CreatePDFFromHTMLTemplate(coverpagetemplate, targetfilename, archive.FileMetaData, False, "", "language-default", 40)
         Dim pdf As TempFile = New TempFile("", targetfilename, "")
         Dim documentPDF As New PdfDocument(PdfConformanceLevel.Pdf_A3B)
