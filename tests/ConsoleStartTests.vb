@@ -131,8 +131,9 @@ Public Class ConsoleStartTests
             body(win, db, dialogs)
         Finally
             closer.Dispose()
+            ' "Beenden" closes the window and has disposed the database itself
+            If Not win.IsDisposed Then db.Dispose()
             win.Dispose()
-            db.Dispose()
             Threading.SynchronizationContext.SetSynchronizationContext(sync)
         End Try
     End Sub

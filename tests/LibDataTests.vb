@@ -253,7 +253,8 @@ Public Class LibDataTests
         Dim tpl As String = Guid.NewGuid.ToString
         LibFilestorageTests.Sql("insert into global.documents_templates (template_guid, template_name, template_type, template_objecttypes) values (@p0, 'Angebot', 'docx', 'offer')", tpl)
         Dim listed As New List(Of String)
-        Using dm As New Quavitix.CERP.LibFilestorage.DocumentManagerBase(TempDirs.CreateLocalTempDir(), "offer", Nothing, Sub(d) Return, m_db, Nothing, Nothing, New Quavitix.CERP.LibFilestorage.WinDocumentManagerSelectTemplateBase),
+        ' the manager disposes the database it is given: it gets one of its own
+        Using dm As New Quavitix.CERP.LibFilestorage.DocumentManagerBase(TempDirs.CreateLocalTempDir(), "offer", Nothing, Sub(d) Return, Connect(), Nothing, Nothing, New Quavitix.CERP.LibFilestorage.WinDocumentManagerSelectTemplateBase),
               t As New Timer With {.Interval = 1000, .Enabled = True}
             ' the window lists the templates of the object type; the timer reads the list and cancels
             AddHandler t.Tick, Sub()
