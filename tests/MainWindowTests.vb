@@ -133,4 +133,21 @@ Public Class MainWindowTests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub LoginStatistics_ChildRows_ShowOpenSessionOnline_AndClosedItsLogout()
+        WithFolder("Anmeldungen",
+            Sub(win, folder)
+                Dim grid = win.Workplace.uiContentClient1.InnerContainer.Controls.OfType(Of GridEX).Single
+                Dim children = grid.Controls.OfType(Of DataGridView).Single(Function(g) g.Dock = DockStyle.Bottom)
+                Dim logout = Function(user As String)
+                                 grid.Row = grid.GetRows.Single(Function(r) r.Cells("usersysname").Value.Equals(user)).Position
+                                 Return children.Rows(0).Cells("date_logout")
+                             End Function
+                Assert.Equal("aktuell online", logout("DISPOCALC\mmueller").FormattedValue)
+                Dim closed = logout("sa")
+                Assert.NotEqual("", closed.Value)
+                Assert.Equal(closed.Value, closed.FormattedValue)
+            End Sub)
+    End Sub
+
 End Class

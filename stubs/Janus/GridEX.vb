@@ -99,6 +99,7 @@ Namespace Janus.Windows.GridEX
             AddHandler Dgv.CurrentCellChanged, Sub() If Not m_building Then RaiseEvent CurrentCellChanged(Me, EventArgs.Empty)
             AddHandler Dgv.CellDoubleClick, Sub(s, e) If e.RowIndex >= 0 Then OnRowDoubleClick(New RowActionEventArgs(GetRow(e.RowIndex)))
             AddHandler Dgv.CellFormatting, AddressOf DgvCellFormatting
+            AddHandler m_childRows.CellFormatting, AddressOf ChildRowsCellFormatting
             AddHandler Dgv.CellPainting, AddressOf DgvCellPainting
             AddHandler Dgv.RowPrePaint, AddressOf DgvRowPrePaint
             AddHandler Dgv.CellParsing, AddressOf DgvCellParsing
@@ -480,6 +481,7 @@ Namespace Janus.Windows.GridEX
 
         Friend Function GetCellValue(row As GridEXRow, col As GridEXColumn) As Object
             If row.RowType = RowType.TotalRow Then Return Nothing
+            If row.Table IsNot m_root Then Return TypeDescriptor.GetProperties(row.m_item).Find(col.DataMember, True)?.GetValue(row.m_item)
             If row.RowType = RowType.FilterRow Then Return If(col.DgvColumn Is Nothing OrElse m_filterRow.Rows.Count = 0, Nothing, m_filterRow.Rows(0).Cells(col.DgvColumn.Index).Value)
             Dim item = ItemAt(row.Position)
             If item Is Nothing Then Return Nothing
@@ -1036,6 +1038,8 @@ Namespace Janus.Windows.GridEX
         Private Const TreeColumn As String = "__gridextree"
         Private m_treeing As Boolean
         Private ReadOnly m_childRows As New DataGridView With {.Dock = DockStyle.Bottom, .Height = 150, .Visible = False, .ReadOnly = True, .AllowUserToAddRows = False, .RowHeadersVisible = False, .AutoGenerateColumns = False, .BackgroundColor = SystemColors.Window}
+        ' the child records shown, each with its row as FormattingRow formatted it
+        Private ReadOnly m_childLoaded As New Dictionary(Of Object, GridEXRow)
 
         ''' <summary>The data table of a hierarchical grid whose root table refers to itself (Nothing otherwise).</summary>
         Private ReadOnly Property TreeTable As DataTable
@@ -1092,10 +1096,26 @@ Namespace Janus.Windows.GridEX
             If e.ParentRow IsNot Nothing Then RaiseEvent GetChildList(Me, e)
             m_childRows.DataSource = Nothing
             m_childRows.Columns.Clear()
+            m_childLoaded.Clear()
             For Each c In t.Columns
                 m_childRows.Columns.Add(New DataGridViewTextBoxColumn With {.Name = c.Key, .HeaderText = c.Caption, .DataPropertyName = c.DataMember, .Visible = c.Visible, .Width = Math.Max(c.Width, 2)})
             Next
             m_childRows.DataSource = e.ChildList
+        End Sub
+
+        ''' <summary>Raises FormattingRow for a child row when it is first shown after its list was read (or it moved), as for
+        ''' the rows of the root table, and shows the texts set then.</summary>
+        Private Sub ChildRowsCellFormatting(sender As Object, e As DataGridViewCellFormattingEventArgs)
+            Dim item = If(e.RowIndex < 0, Nothing, m_childRows.Rows(e.RowIndex).DataBoundItem)
+            If item Is Nothing Then Return
+            Dim r As GridEXRow = Nothing
+            If Not m_childLoaded.TryGetValue(item, r) OrElse r.Position <> e.RowIndex Then
+                r = New GridEXRow(Me, e.RowIndex, RowType.Record, m_root.ChildTables(0), item)
+                m_childLoaded(item) = r
+                OnFormattingRow(New RowLoadEventArgs(r))
+            End If
+            Dim c = r.Cells(m_childRows.Columns(e.ColumnIndex).Name)
+            If c.Text <> Convert.ToString(c.Value) Then e.Value = c.Text : e.FormattingApplied = True
         End Sub
 #End Region
 

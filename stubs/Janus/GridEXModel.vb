@@ -689,13 +689,15 @@ Namespace Janus.Windows.GridEX
     Public Class GridEXRow
         Friend Grid As GridEX
         Private m_cells As GridEXCellCollection
-        Friend Sub New(grid As GridEX, position As Integer, rowType As RowType)
-            Me.Grid = grid : Me.Position = position : Me.RowType = rowType
+        Friend Sub New(grid As GridEX, position As Integer, rowType As RowType, Optional table As GridEXTable = Nothing, Optional item As Object = Nothing)
+            Me.Grid = grid : Me.Position = position : Me.RowType = rowType : m_table = table
             m_cells = New GridEXCellCollection(Me)
-            m_item = grid.ItemAt(position)
+            m_item = If(table Is Nothing, grid.ItemAt(position), item)
         End Sub
+        ' the child table of a row of a child table (its record: an item of the child list)
+        Private ReadOnly m_table As GridEXTable
         ' the record of the row: deleting rows one by one finds each where it stands after the others went
-        Private ReadOnly m_item As Object
+        Friend ReadOnly m_item As Object
         Public ReadOnly Property Position As Integer
         Public ReadOnly Property RowType As RowType
         Public ReadOnly Property GridEX As GridEX
@@ -714,7 +716,7 @@ Namespace Janus.Windows.GridEX
         End Property
         Public ReadOnly Property Table As GridEXTable
             Get
-                Return Grid.RootTable
+                Return If(m_table, Grid.RootTable)
             End Get
         End Property
         ''' <summary>The text of the table's PreviewRowMember column in this row.</summary>
