@@ -19,10 +19,23 @@ Namespace Janus.Windows.EditControls
         Public Property WordWrap As Boolean
         Public Property StateStyles As New UIStateStyles
         Public Property DropDownContextMenu As Janus.Windows.UI.CommandBars.UIContextMenu
-        ''' <summary>A button with a drop-down menu shows it below itself when clicked.</summary>
+        Private m_onArrow As Boolean
+        ''' <summary>A button with a drop-down menu shows it below itself when clicked; in the DropDown style only its arrow
+        ''' part at the right does, and the rest raises Click alone.</summary>
         Protected Overrides Sub OnClick(e As EventArgs)
-            MyBase.OnClick(e)
-            If DropDownContextMenu IsNot Nothing Then DropDownContextMenu.Show(Me, New Point(0, Height))
+            If Not m_onArrow Then MyBase.OnClick(e)
+            If DropDownContextMenu IsNot Nothing AndAlso (m_onArrow OrElse ButtonStyle <> ButtonStyle.DropDown) Then DropDownContextMenu.Show(Me, New Point(0, Height))
+        End Sub
+        Protected Overrides Sub OnMouseUp(e As MouseEventArgs)
+            m_onArrow = ButtonStyle = ButtonStyle.DropDown AndAlso DropDownContextMenu IsNot Nothing AndAlso e.X >= Width - 16
+            MyBase.OnMouseUp(e)
+            m_onArrow = False
+        End Sub
+        Protected Overrides Sub OnPaint(e As PaintEventArgs)
+            MyBase.OnPaint(e)
+            If ButtonStyle <> ButtonStyle.DropDown OrElse DropDownContextMenu Is Nothing Then Return
+            e.Graphics.DrawLine(SystemPens.ControlDark, Width - 16, 4, Width - 16, Height - 5)
+            e.Graphics.FillPolygon(SystemBrushes.ControlText, {New Point(Width - 12, Height \ 2 - 1), New Point(Width - 5, Height \ 2 - 1), New Point(Width - 9, Height \ 2 + 3)})
         End Sub
     End Class
 
