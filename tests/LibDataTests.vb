@@ -188,6 +188,31 @@ Public Class LibDataTests
         Assert.Equal({#6/5/2024 10:00#, #6/5/2024 11:30#}, {act.Date_Start, act.Date_End})
     End Sub
 
+    ''' <summary>A date typed in short into a CERPCalendarCombo is read as the user leaves the box; '99' is warned about.</summary>
+    <Fact>
+    Public Sub CalendarCombo_TypedDateIsReadWhenTheBoxIsLeft()
+        Using f As New Form, c As New Quavitix.CERP.LibControls.CERPCalendarCombo With {.Value = #6/5/2024 10:00#}, other As New TextBox With {.Top = 40}
+            f.Controls.AddRange({c, other})
+            f.Show()
+            Dim warned As String = Nothing
+            ConsoleSaveTests.OnDialog(Of Quavitix.CERP.LibSystem.MessageBox)(Sub(box)
+                                                                     warned = box.Prompt
+                                                                     box.Close()
+                                                                 End Sub)
+            For Each typed In {"241224", "99"}
+                c.Focus()
+                f.ActiveControl.Text = typed
+                other.Focus()
+            Next
+            Dim until = Date.Now.AddSeconds(5)
+            Do While warned Is Nothing AndAlso Date.Now < until
+                Application.DoEvents()
+            Loop
+            Assert.Equal(#12/24/2024#, c.Value)
+            Assert.StartsWith("Das eingegebene Datum ist ungültig", warned)
+        End Using
+    End Sub
+
     ''' <summary>A note's attachment is stored with its file and read back from the database.</summary>
     <Fact>
     Public Sub Activity_NoteWithAttachmentIsSavedAndItsFileReadBack()

@@ -20,8 +20,10 @@ Namespace Janus.Windows.CalendarCombo
         [Tuesday]
         [Wednesday]
     End Enum
-    Public Enum DateFormat
-        [Custom]
+    Public Enum DateFormat ' the values of the picker's Format
+        [Custom] = DateTimePickerFormat.Custom
+        [Long] = DateTimePickerFormat.Long
+        [Short] = DateTimePickerFormat.Short
     End Enum
     Public Enum EditStyle
         [DropDownList]

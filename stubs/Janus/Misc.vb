@@ -24,10 +24,38 @@ Namespace Janus.Windows.CalendarCombo
     Public Class CalendarCombo
         Inherits DateTimePicker
         Private m_null As Boolean
+        Private ReadOnly m_edit As New TextBox With {.BorderStyle = BorderStyle.None, .Bounds = New Rectangle(3, 3, Width - 24, Height - 6), .Anchor = AnchorStyles.Left Or AnchorStyles.Right Or AnchorStyles.Top}
+        Public Sub New()
+            DateFormat = DateFormat.Short
+        End Sub
         Public Property VisualStyle As VisualStyle
         Public Property Office2007ColorScheme As Object
+        ''' <summary>The picker's Format: Short (24.12.2024), Long, or Custom through CustomFormat.</summary>
         Public Property DateFormat As DateFormat
+            Get
+                Return CType(MyBase.Format, DateFormat)
+            End Get
+            Set(value As DateFormat)
+                MyBase.Format = CType(value, DateTimePickerFormat)
+            End Set
+        End Property
+        ''' <summary>Free: a text box over the picker's text takes what is typed, read when the box is left.</summary>
         Public Property EditStyle As EditStyle
+            Get
+                Return If(m_edit.Parent Is Me, EditStyle.Free, EditStyle.DropDownList)
+            End Get
+            Set(value As EditStyle)
+                If value = EditStyle.Free Then Controls.Add(m_edit) Else Controls.Remove(m_edit)
+            End Set
+        End Property
+        Protected Overrides Sub OnHandleCreated(e As EventArgs)
+            MyBase.OnHandleCreated(e)
+            m_edit.Text = MyBase.Text
+        End Sub
+        Protected Overrides Sub OnGotFocus(e As EventArgs)
+            MyBase.OnGotFocus(e)
+            m_edit.Focus()
+        End Sub
         Public Property FirstDayOfWeek As CalendarDayOfWeek
         Public Property Nullable As Boolean
         Public Property ShowTodayButton As Boolean
@@ -50,11 +78,12 @@ Namespace Janus.Windows.CalendarCombo
         Protected Overridable Sub OnParse(e As ParseEventArgs)
         End Sub
         Protected Overrides Sub OnValidating(e As CancelEventArgs)
-            Dim p As New ParseEventArgs(Text) With {.IsNullDate = m_null}
-            ' the box shows only the date: the time of Value is kept, as Janus does
-            If Date.TryParse(Text, p.Value) AndAlso (MyBase.Format = DateTimePickerFormat.Long OrElse MyBase.Format = DateTimePickerFormat.Short) Then p.Value = p.Value.Date.Add(Value.TimeOfDay)
+            Dim p As New ParseEventArgs(If(m_edit.Parent Is Me, m_edit.Text, Text)) With {.IsNullDate = m_null}
+            ' a box that shows only the date keeps the time of Value, as Janus does
+            If Date.TryParse(p.Text, p.Value) AndAlso Not (DateFormat = DateFormat.Custom AndAlso CustomFormat Like "*[Hh]*") Then p.Value = p.Value.Date.Add(Value.TimeOfDay)
             OnParse(p)
             If p.IsNullDate Then IsNullDate = True Else If p.Value <> Date.MinValue Then Value = p.Value : IsNullDate = False
+            m_edit.Text = MyBase.Text
             MyBase.OnValidating(e)
         End Sub
         Public Property IsNullDate As Boolean
@@ -84,6 +113,7 @@ Namespace Janus.Windows.CalendarCombo
         End Property
         Protected Overrides Sub OnValueChanged(e As EventArgs)
             If ShowCheckBox Then m_null = Not Checked
+            m_edit.Text = MyBase.Text
             MyBase.OnValueChanged(e)
         End Sub
     End Class
