@@ -271,6 +271,11 @@ Public Class LibDataTests
         Assert.Equal("angebot.txt", back.Name)
         Assert.Equal("Endfassung", Text.Encoding.UTF8.GetString(fs.ReadItem(f.UniqueId.ToString)))
         Assert.True(IsDBNull(back.Flag_CheckedOut))
+        ' the item properties' follow-up (with its time) is saved; its empty valid-until stays empty
+        CType(back, FileStorageFile).FollowUpDate = #12/24/2024 14:30#
+        fs.SaveItemsProperties({back}, FileStorage.MetadataSave.FollowUpDate Or FileStorage.MetadataSave.ValidUntil)
+        Dim saved = CType(fs.GetItemByUniqueId(f.UniqueId.ToString), FileStorageFile)
+        Assert.Equal({#12/24/2024 14:30#, DBNull.Value}, {saved.FollowUpDate, saved.ValidUntil})
     End Sub
 
     <Fact>

@@ -9,7 +9,7 @@ Imports Quavitix.CERP.LibSystem
 Public Class FileStorage_SQLInternal
     Inherits FileStorage
 
-    Private Const SelectColumns As String = "select id, guid, guid as uniqueid, name, name as filename, cast(id as varchar(20)) as path, cast(parentid as varchar(20)) as parentpath, parentid, type, type as filebasetype, flag_system, flag_readonly, flag_checkedout, datecreated, datemodified, usercreated, userchanged from cerp_userconf.filestorage "
+    Private Const SelectColumns As String = "select id, guid, guid as uniqueid, name, name as filename, cast(id as varchar(20)) as path, cast(parentid as varchar(20)) as parentpath, parentid, type, type as filebasetype, flag_system, flag_readonly, flag_checkedout, datecreated, datemodified, usercreated, userchanged, followupdate, validuntil from cerp_userconf.filestorage "
     Private Const Scope As String = "partitionkey = @p0 and objecttype = @p1 and objectid = @p2"
 
     Private m_RootFolder As FileStorageFolder
@@ -241,6 +241,21 @@ Public Class FileStorage_SQLInternal
     ''' </summary>
     Protected Overrides Sub OnSetFileCheckoutState(fileguid As String, checkoutState As Boolean)
         Query("update cerp_userconf.filestorage set flag_checkedout = nullif(@p4, '') where " & Scope & " and guid = @p3", fileguid, If(checkoutState, CERPApplication.Instance.UserInfo.UserSystemName, ""))
+    End Sub
+
+    ''' <summary>
+    ''' Saves the follow-up date and the valid-until date of the files, as the metadata flags ask.
+    ''' </summary>
+    Protected Overrides Sub OnSaveItemsProperties(fsis() As FileStorageItem, metadata As MetadataSave)
+        For Each fsf As FileStorageFile In fsis.OfType(Of FileStorageFile)
+            If (metadata And MetadataSave.FollowUpDate) > 0 Then SaveDate(fsf, "followupdate", fsf.FollowUpDate)
+            If (metadata And MetadataSave.ValidUntil) > 0 Then SaveDate(fsf, "validuntil", fsf.ValidUntil)
+        Next
+    End Sub
+
+    ' An empty date is written as null: Query hands a null value on as an integer, which a date column doesn't take.
+    Private Sub SaveDate(fsf As FileStorageFile, column As String, value As Object)
+        Query("update cerp_userconf.filestorage set " & column & " = " & If(IsDBNull(value) OrElse value Is Nothing, "null", "@p4") & " where " & Scope & " and guid = @p3", fsf.UniqueId, value)
     End Sub
 
     Private Function Insert(parentid As Object, type As String, name As String, data As Object, flagsystem As Boolean) As String
