@@ -43,6 +43,40 @@ Friend Module ConsoleTestSupport
         Return CType(Activator.CreateInstance(GetType(Folder).Assembly.GetType(GetType(Folder).Namespace & "." & row("folder_class").ToString, True, True), p, row("folder_filter").ToString), FolderBase)
     End Function
 
+    ' The message loop's queue of a UI thread: awaits post their continuations to it. (Mono's WinForms context posts to
+    ' the thread that made the first control, which need not be this one.)
+    Private Class UIThreadContext
+        Inherits Threading.SynchronizationContext
+        Public ReadOnly Posted As New Concurrent.ConcurrentQueue(Of Action)
+        Public Overrides Sub Post(d As Threading.SendOrPostCallback, state As Object)
+            Posted.Enqueue(Sub() d(state))
+        End Sub
+    End Class
+
+    ' Runs an async job as the program runs it: on a UI thread of its own, where its awaits come back through the message
+    ' loop and the WinForms timers it starts tick. The thread ends with the job, so no timer of it ticks in a later test
+    ' (on the runner's threads a keep-alive tick in a later test made the runner wait for it forever).
+    Sub RunOnUIThread(job As Func(Of Task))
+        Dim t As Task = Nothing
+        Dim ui As New Threading.Thread(Sub()
+                                           Dim ctx As New UIThreadContext
+                                           Threading.SynchronizationContext.SetSynchronizationContext(ctx)
+                                           t = job()
+                                           Pump(Function()
+                                                    Dim a As Action = Nothing
+                                                    Do While ctx.Posted.TryDequeue(a)
+                                                        a()
+                                                    Loop
+                                                    Return t.IsCompleted
+                                                End Function)
+                                       End Sub)
+        ui.SetApartmentState(Threading.ApartmentState.STA)
+        ui.Start()
+        ui.Join()
+        Assert.True(t.IsCompleted, "the job did not end within 30 s")
+        t.GetAwaiter.GetResult()
+    End Sub
+
     ' Pumps messages until done, for at most 30 seconds.
     Sub Pump(done As Func(Of Boolean))
         Dim until As Date = Now.AddSeconds(30)

@@ -105,7 +105,7 @@ Public Class LibDataTests
 
     ''' <summary>The mail client syncs an account's folders and messages over IMAP into the schema and lists them from there.</summary>
     <Fact>
-    Public Async Function MailClient_ListsFoldersAndMessagesOfAccountAfterSync() As Task
+    Public Sub MailClient_ListsFoldersAndMessagesOfAccountAfterSync()
         Dim user As String = "c" & Guid.NewGuid.ToString("N")
         Using smtp As New Net.Mail.SmtpClient(Env("MAIL_HOST"), CInt(Env("MAIL_SMTP_PORT")))
             smtp.Send("sender@localhost", user & "@localhost", "Abgleich " & user, "Inhalt")
@@ -118,20 +118,22 @@ Public Class LibDataTests
         End Using
         LibFilestorageTests.Sql("update cerp_userconf.mailclient_accounts set is_disabled = 1; insert into cerp_userconf.mailclient_accounts (accountname, servername, serverport, username, password, is_default) values (@p0, @p1, @p2, @p0, @p3, 1)",
                                 user, Env("MAIL_HOST"), CInt(Env("MAIL_IMAP_PORT")), Env("MAIL_PASSWORD"))
-        Using mc As New MailClient(False) With {.SilentOnException = True}
-            Await mc.UpdateAccounts()
-            Dim acc As MailClientAccount = mc.CurrentAccount
-            Assert.Equal(user, acc.AccountName)
-            Await acc.SyncFolders()
-            Await acc.SyncMessages()
-            Assert.Null(acc.LastSyncException)
-            Assert.Contains("Posteingang", mc.FolderHierarchy.Rows.Cast(Of DataRow).Select(Function(r) r("name").ToString))
-            acc.SelectFolder("INBOX")
-            Dim msg As DataRow = acc.Messages.GetFirstTableSelect.Single
-            Assert.Equal("Abgleich " & user, msg("subject"))
-            Assert.Contains("sender@localhost", msg("sender").ToString)
-        End Using
-    End Function
+        RunOnUIThread(Async Function()
+                          Using mc As New MailClient(False) With {.SilentOnException = True}
+                              Await mc.UpdateAccounts()
+                              Dim acc As MailClientAccount = mc.CurrentAccount
+                              Assert.Equal(user, acc.AccountName)
+                              Await acc.SyncFolders()
+                              Await acc.SyncMessages()
+                              Assert.Null(acc.LastSyncException)
+                              Assert.Contains("Posteingang", mc.FolderHierarchy.Rows.Cast(Of DataRow).Select(Function(r) r("name").ToString))
+                              acc.SelectFolder("INBOX")
+                              Dim msg As DataRow = acc.Messages.GetFirstTableSelect.Single
+                              Assert.Equal("Abgleich " & user, msg("subject"))
+                              Assert.Contains("sender@localhost", msg("sender").ToString)
+                          End Using
+                      End Function)
+    End Sub
 
     ' Loads the activity as another session would: through a new connection.
     Private Function LoadThroughNewConnection(id As Integer) As Activity
@@ -283,18 +285,25 @@ Public Class LibDataTests
         Dim tpl As String = Guid.NewGuid.ToString
         LibFilestorageTests.Sql("insert into global.documents_templates (template_guid, template_name, template_type, template_objecttypes) values (@p0, 'Angebot', 'docx', 'offer')", tpl)
         Dim listed As New List(Of String)
-        ' the manager disposes the database it is given: it gets one of its own
-        Using dm As New Quavitix.CERP.LibFilestorage.DocumentManagerBase(TempDirs.CreateLocalTempDir(), "offer", Nothing, Sub(d) Return, Connect(), Nothing, Nothing, New Quavitix.CERP.LibFilestorage.WinDocumentManagerSelectTemplateBase),
-              t As New Timer With {.Interval = 1000, .Enabled = True}
-            ' the window lists the templates of the object type; the timer reads the list and cancels
-            AddHandler t.Tick, Sub()
-                                   Dim dlg = Application.OpenForms.OfType(Of Quavitix.CERP.LibFilestorage.WinDocumentManagerSelectTemplateBase).SingleOrDefault
-                                   If dlg Is Nothing Then Return
-                                   listed.AddRange(dlg.gridTemplates.GetRows.Where(Function(r) r.RowType = Janus.Windows.GridEX.RowType.Record).Select(Function(r) r.Cells("template_guid").Value.ToString))
-                                   dlg.Close()
-                               End Sub
-            Assert.Null(dm.CreateDoc())
-        End Using
+        ' The window puts WinForms' synchronization context on this thread. The manager's own database (it disposes the
+        ' one it is given) ends its server check only after the test; xunit would post its wait for that to the window's
+        ' context and wait forever, so the old one is put back at the end.
+        Dim sync As Threading.SynchronizationContext = Threading.SynchronizationContext.Current
+        Try
+            Using dm As New Quavitix.CERP.LibFilestorage.DocumentManagerBase(TempDirs.CreateLocalTempDir(), "offer", Nothing, Sub(d) Return, Connect(), Nothing, Nothing, New Quavitix.CERP.LibFilestorage.WinDocumentManagerSelectTemplateBase),
+                  t As New Timer With {.Interval = 1000, .Enabled = True}
+                ' the window lists the templates of the object type; the timer reads the list and cancels
+                AddHandler t.Tick, Sub()
+                                       Dim dlg = Application.OpenForms.OfType(Of Quavitix.CERP.LibFilestorage.WinDocumentManagerSelectTemplateBase).SingleOrDefault
+                                       If dlg Is Nothing Then Return
+                                       listed.AddRange(dlg.gridTemplates.GetRows.Where(Function(r) r.RowType = Janus.Windows.GridEX.RowType.Record).Select(Function(r) r.Cells("template_guid").Value.ToString))
+                                       dlg.Close()
+                                   End Sub
+                Assert.Null(dm.CreateDoc())
+            End Using
+        Finally
+            Threading.SynchronizationContext.SetSynchronizationContext(sync)
+        End Try
         Assert.Contains(tpl, listed)
     End Sub
 

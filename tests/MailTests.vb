@@ -75,7 +75,7 @@ Public Class MailTests
     End Sub
 
     <Fact>
-    Public Async Function MailClientAccount_FetchesMessageOverImap() As Task
+    Public Sub MailClientAccount_FetchesMessageOverImap()
         Dim user As String = "f" & Guid.NewGuid.ToString("N")
         Using smtp As New Net.Mail.SmtpClient(Env("MAIL_HOST"), CInt(Env("MAIL_SMTP_PORT")))
             smtp.Send("sender@localhost", user & "@localhost", "Abruf " & user, "Inhalt " & user)
@@ -86,15 +86,15 @@ Public Class MailTests
             t.Columns.Add(c)
         Next
         Dim row As DataRow = t.Rows.Add(user, user, "Standard", Env("MAIL_HOST"), Env("MAIL_IMAP_PORT"), user, Env("MAIL_PASSWORD"), 0)
-        Using acc As New MailClientAccount(Nothing, row)
-            ' the new mailbox's first message has UID 1
-            Dim fetch As Task(Of MailBee.Mime.MailMessage) = acc.SelectMessageAsync(1)
-            Assert.Same(fetch, Await Task.WhenAny(fetch, Task.Delay(60000)))
-            Dim msg As MailBee.Mime.MailMessage = Await fetch
-            Assert.Equal("Abruf " & user, msg.Subject)
-            Assert.Equal("sender@localhost", msg.From.Email)
-            Assert.Contains("Inhalt " & user, msg.BodyPlainText)
-        End Using
-    End Function
+        RunOnUIThread(Async Function()
+                          Using acc As New MailClientAccount(Nothing, row)
+                              ' the new mailbox's first message has UID 1
+                              Dim msg As MailBee.Mime.MailMessage = Await acc.SelectMessageAsync(1)
+                              Assert.Equal("Abruf " & user, msg.Subject)
+                              Assert.Equal("sender@localhost", msg.From.Email)
+                              Assert.Contains("Inhalt " & user, msg.BodyPlainText)
+                          End Using
+                      End Function)
+    End Sub
 
 End Class
