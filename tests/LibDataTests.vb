@@ -280,6 +280,29 @@ Public Class LibDataTests
         Assert.Equal({#12/24/2024 14:30#, DBNull.Value}, {saved.FollowUpDate, saved.ValidUntil})
     End Sub
 
+    ''' <summary>
+    ''' The properties window of two files shows the first one's dates: OK with nothing changed leaves each its own.
+    ''' </summary>
+    <Fact>
+    Public Sub FileStorage_PropertiesOfTwoFilesKeepEachFilesDates()
+        Dim id As Integer = New Random().Next(100000, 999999), dir As String = TempDirs.CreateLocalTempDir()
+        Dim fs As FileStorage = FileStorage.CreateFileStorage(FileStorage.FileStorageTypes.SQLInternal, "order", id, "")
+        For Each n In {"a.txt", "b.txt"}
+            IO.File.WriteAllText(IO.Path.Combine(dir, n), n)
+            fs.AddSingleFile(IO.Path.Combine(dir, n), "")
+        Next
+        Dim files = fs.GetItems(New FileStorageQuery("", "type = 'file'")).Cast(Of FileStorageFile).OrderBy(Function(f) f.Name).ToArray
+        files(0).FollowUpDate = #12/24/2024 14:30#
+        files(1).ValidUntil = #1/31/2025 18:00#
+        fs.SaveItemsProperties(files, FileStorage.MetadataSave.FollowUpDate Or FileStorage.MetadataSave.ValidUntil)
+        Using t As New Timer With {.Interval = 500, .Enabled = True}
+            AddHandler t.Tick, Sub() Application.OpenForms.OfType(Of WinFileStorageItemProperties).SingleOrDefault?.AcceptButton.PerformClick()
+            fs.SetProperties(files, Nothing)
+        End Using
+        Dim r = LibFilestorageTests.Sql("select followupdate, validuntil from cerp_userconf.filestorage where objectid = @p0 and type = 'file' order by name", id).Rows
+        Assert.Equal({#12/24/2024 14:30#, DBNull.Value, DBNull.Value, #1/31/2025 18:00#}, {r(0)(0), r(0)(1), r(1)(0), r(1)(1)})
+    End Sub
+
     <Fact>
     Public Sub DocumentManager_SelectTemplateWindowListsStoredTemplate()
         Dim tpl As String = Guid.NewGuid.ToString

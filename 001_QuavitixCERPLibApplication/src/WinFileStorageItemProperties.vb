@@ -14,6 +14,7 @@ Public Class WinFileStorageItemProperties
     Protected m_tabs As New TabControl With {.Dock = DockStyle.Top}
     Protected m_common As New TabPage_WinFileStorageItemProperties_Common With {.Dock = DockStyle.Fill}
     Protected m_extended As New TabPage_WinFileStorageItemProperties_Extended With {.Dock = DockStyle.Fill}
+    Private ReadOnly m_pagesize As Size = m_common.Size
 
     Public Sub AddContentTypes(attachmenttypes As SortedList(Of String, String))
         If attachmenttypes Is Nothing Then Return
@@ -53,16 +54,27 @@ Public Class WinFileStorageItemProperties
         End If
     End Sub
 
+    ' The window grows by what the tabs lack to show the pages whole at their own size (605 x 487 in the designer).
+    Protected Overrides Sub OnLoad(e As EventArgs)
+        Me.Size += m_pagesize - m_tabs.DisplayRectangle.Size
+        m_tabs.Height = Me.cmdOk.Top - 8
+        MyBase.OnLoad(e)
+    End Sub
+
     Protected Overrides Sub OnDialogButtonClicked(sender As Janus.Windows.EditControls.UIButton)
         If sender Is Me.cmdOk AndAlso FileStorageItems.Count > 0 Then
             If FileStorageItems.Count = 1 AndAlso m_common.txtName.Text <> FileStorageItems(0).Name Then
                 Filestorage.RenameItem(FileStorageItems(0), m_common.txtName.Text)
             End If
+            ' The window shows the first file's dates: only a date changed here goes to every file, the others keep their own.
+            Dim shown As FileStorageFile = TryCast(FileStorageItems(0), FileStorageFile), save As FileStorage.MetadataSave = 0
+            If shown IsNot Nothing AndAlso Not Object.Equals(m_extended.cmbFollowup.BindableValue, shown.FollowUpDate) Then save = save Or FileStorage.MetadataSave.FollowUpDate
+            If shown IsNot Nothing AndAlso Not Object.Equals(m_extended.cmbValidUntil.BindableValue, shown.ValidUntil) Then save = save Or FileStorage.MetadataSave.ValidUntil
             For Each fsf As FileStorageFile In FileStorageItems.OfType(Of FileStorageFile)
-                fsf.FollowUpDate = m_extended.cmbFollowup.BindableValue
-                fsf.ValidUntil = m_extended.cmbValidUntil.BindableValue
+                If (save And FileStorage.MetadataSave.FollowUpDate) > 0 Then fsf.FollowUpDate = m_extended.cmbFollowup.BindableValue
+                If (save And FileStorage.MetadataSave.ValidUntil) > 0 Then fsf.ValidUntil = m_extended.cmbValidUntil.BindableValue
             Next
-            Filestorage.SaveItemsProperties(FileStorageItems.ToArray, FileStorage.MetadataSave.FollowUpDate Or FileStorage.MetadataSave.ValidUntil)
+            Filestorage.SaveItemsProperties(FileStorageItems.ToArray, save)
         End If
         MyBase.OnDialogButtonClicked(sender)
     End Sub
