@@ -244,12 +244,12 @@ Public Class FileStorage_SQLInternal
     End Sub
 
     ''' <summary>
-    ''' Saves the follow-up date and the valid-until date of the files, as the metadata flags ask.
+    ''' Saves the follow-up date and the valid-until date of the files, as the metadata flags ask (All asks for both).
     ''' </summary>
     Protected Overrides Sub OnSaveItemsProperties(fsis() As FileStorageItem, metadata As MetadataSave)
         For Each fsf As FileStorageFile In fsis.OfType(Of FileStorageFile)
-            If (metadata And MetadataSave.FollowUpDate) > 0 Then SaveDate(fsf, "followupdate", fsf.FollowUpDate)
-            If (metadata And MetadataSave.ValidUntil) > 0 Then SaveDate(fsf, "validuntil", fsf.ValidUntil)
+            If (metadata And (MetadataSave.FollowUpDate Or MetadataSave.All)) > 0 Then SaveDate(fsf, "followupdate", fsf.FollowUpDate)
+            If (metadata And (MetadataSave.ValidUntil Or MetadataSave.All)) > 0 Then SaveDate(fsf, "validuntil", fsf.ValidUntil)
         Next
     End Sub
 
