@@ -190,10 +190,11 @@ Public Class LibDataTests
         Assert.Equal({#6/5/2024 10:00#, #6/5/2024 11:30#}, {act.Date_Start, act.Date_End})
     End Sub
 
-    ''' <summary>A date typed in short into a CERPCalendarCombo is read as the user leaves the box; '99' is warned about.</summary>
+    ''' <summary>A date typed in short into a CERPCalendarCombo is read on Enter; '99' is warned about as the user leaves the
+    ''' box; the null button empties the box and its ticked check box takes the shown date again.</summary>
     <Fact>
-    Public Sub CalendarCombo_TypedDateIsReadWhenTheBoxIsLeft()
-        Using f As New Form, c As New Quavitix.CERP.LibControls.CERPCalendarCombo With {.Value = #6/5/2024 10:00#}, other As New TextBox With {.Top = 40}
+    Public Sub CalendarCombo_TypedDateIsReadOnEnterOrWhenTheBoxIsLeft()
+        Using f As New Form, c As New Quavitix.CERP.LibControls.CERPCalendarCombo With {.Value = #6/5/2024 10:00#, .ShowNullButton = True}, other As New TextBox With {.Top = 40}
             f.Controls.AddRange({c, other})
             f.Show()
             Dim warned As String = Nothing
@@ -204,7 +205,7 @@ Public Class LibDataTests
             For Each typed In {"241224", "99"}
                 c.Focus()
                 f.ActiveControl.Text = typed
-                other.Focus()
+                If typed = "99" Then other.Focus() Else GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.ActiveControl, {New KeyEventArgs(Keys.Enter)})
             Next
             Dim until = Date.Now.AddSeconds(5)
             Do While warned Is Nothing AndAlso Date.Now < until
@@ -212,6 +213,10 @@ Public Class LibDataTests
             Loop
             Assert.Equal(#12/24/2024#, c.Value)
             Assert.StartsWith("Das eingegebene Datum ist ungültig", warned)
+            c.Controls.OfType(Of Button).Single.PerformClick()
+            Assert.Equal(DBNull.Value, c.BindableValue)
+            c.Checked = True
+            Assert.Equal(#12/24/2024#, c.BindableValue)
         End Using
     End Sub
 

@@ -20,13 +20,17 @@ Namespace Janus.Windows.CalendarCombo
         Public Property Handled As Boolean
     End Class
 
-    ''' <summary>Stand-in: a DateTimePicker whose value may be empty (IsNullDate, BindableValue DBNull).</summary>
+    ''' <summary>Stand-in: a DateTimePicker whose value may be empty (IsNullDate, BindableValue DBNull): an empty box shows
+    ''' its check box unticked, ticking it takes the shown date, and the null button (ShowNullButton) empties the box.</summary>
     Public Class CalendarCombo
         Inherits DateTimePicker
-        Private m_null As Boolean
         Private ReadOnly m_edit As New TextBox With {.BorderStyle = BorderStyle.None, .Bounds = New Rectangle(3, 3, Width - 24, Height - 6), .Anchor = AnchorStyles.Left Or AnchorStyles.Right Or AnchorStyles.Top}
+        ' the null button: Mono's button shows no text at the default size in the picker's height
+        Private ReadOnly m_none As New Button With {.Anchor = AnchorStyles.Right Or AnchorStyles.Top, .TabStop = False, .Font = New Font(DefaultFont.FontFamily, 6), .BackColor = SystemColors.Control}
         Public Sub New()
             DateFormat = DateFormat.Short
+            AddHandler m_edit.KeyDown, Sub(s, e) If e.KeyCode = Keys.Enter Then ParseText() : OnKeyDown(e)
+            AddHandler m_none.Click, Sub() IsNullDate = True
         End Sub
         Public Property VisualStyle As VisualStyle
         Public Property Office2007ColorScheme As Object
@@ -39,7 +43,7 @@ Namespace Janus.Windows.CalendarCombo
                 MyBase.Format = CType(value, DateTimePickerFormat)
             End Set
         End Property
-        ''' <summary>Free: a text box over the picker's text takes what is typed, read when the box is left.</summary>
+        ''' <summary>Free: a text box over the picker's text takes what is typed, read when the box is left or on Enter (then handed to OnKeyDown).</summary>
         Public Property EditStyle As EditStyle
             Get
                 Return If(m_edit.Parent Is Me, EditStyle.Free, EditStyle.DropDownList)
@@ -51,6 +55,7 @@ Namespace Janus.Windows.CalendarCombo
         Protected Overrides Sub OnHandleCreated(e As EventArgs)
             MyBase.OnHandleCreated(e)
             m_edit.Text = MyBase.Text
+            m_none.Text = If(NullButtonText, "Kein")
         End Sub
         Protected Overrides Sub OnGotFocus(e As EventArgs)
             MyBase.OnGotFocus(e)
@@ -60,6 +65,13 @@ Namespace Janus.Windows.CalendarCombo
         Public Property Nullable As Boolean
         Public Property ShowTodayButton As Boolean
         Public Property ShowNullButton As Boolean
+            Get
+                Return m_none.Parent Is Me
+            End Get
+            Set(value As Boolean)
+                If value Then m_none.Bounds = New Rectangle(Width - 72, 1, 48, Height - 2) : Controls.Add(m_none) Else Controls.Remove(m_none)
+            End Set
+        End Property
         Public Property ReadOnlyStyle As Object
         Public Property [ReadOnly] As Boolean
             Get
@@ -74,25 +86,28 @@ Namespace Janus.Windows.CalendarCombo
             Return Strings.Format(expression, style)
         End Function
         Public ReadOnly Property DropDownCalendar As New DropDownCalendarSettings
-        ''' <summary>Reads the typed text when the box is left; a handler may set Value or IsNullDate.</summary>
+        ''' <summary>Reads the typed text when the box is left or on Enter; a handler may set Value or IsNullDate.</summary>
         Protected Overridable Sub OnParse(e As ParseEventArgs)
         End Sub
         Protected Overrides Sub OnValidating(e As CancelEventArgs)
-            Dim p As New ParseEventArgs(If(m_edit.Parent Is Me, m_edit.Text, Text)) With {.IsNullDate = m_null}
+            ParseText()
+            MyBase.OnValidating(e)
+        End Sub
+        Private Sub ParseText()
+            Dim p As New ParseEventArgs(If(m_edit.Parent Is Me, m_edit.Text, Text)) With {.IsNullDate = IsNullDate}
             ' a box that shows only the date keeps the time of Value, as Janus does
             If Date.TryParse(p.Text, p.Value) AndAlso Not (DateFormat = DateFormat.Custom AndAlso CustomFormat Like "*[Hh]*") Then p.Value = p.Value.Date.Add(Value.TimeOfDay)
             OnParse(p)
             If p.IsNullDate Then IsNullDate = True Else If p.Value <> Date.MinValue Then Value = p.Value : IsNullDate = False
             m_edit.Text = MyBase.Text
-            MyBase.OnValidating(e)
         End Sub
+        ''' <summary>Empty while the check box is shown unticked (the picker raises nothing when it is ticked).</summary>
         Public Property IsNullDate As Boolean
             Get
-                Return m_null
+                Return ShowCheckBox AndAlso Not Checked
             End Get
             Set(value As Boolean)
-                If m_null = value Then Return
-                m_null = value
+                If IsNullDate = value Then Return
                 ShowCheckBox = ShowCheckBox OrElse value
                 Checked = Not value
                 OnValueChanged(EventArgs.Empty)
@@ -100,7 +115,7 @@ Namespace Janus.Windows.CalendarCombo
         End Property
         Public Property BindableValue As Object
             Get
-                Return If(m_null, DBNull.Value, CObj(Value))
+                Return If(IsNullDate, DBNull.Value, CObj(Value))
             End Get
             Set(v As Object)
                 If v Is Nothing OrElse IsDBNull(v) Then
@@ -112,7 +127,6 @@ Namespace Janus.Windows.CalendarCombo
             End Set
         End Property
         Protected Overrides Sub OnValueChanged(e As EventArgs)
-            If ShowCheckBox Then m_null = Not Checked
             m_edit.Text = MyBase.Text
             MyBase.OnValueChanged(e)
         End Sub
