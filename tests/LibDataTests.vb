@@ -190,14 +190,16 @@ Public Class LibDataTests
         Assert.Equal({#6/5/2024 10:00#, #6/5/2024 11:30#}, {act.Date_Start, act.Date_End})
     End Sub
 
-    ''' <summary>A date typed in short into a CERPCalendarCombo is read on Enter; '99' is warned about as the user leaves the
-    ''' box; the null button empties the box and its ticked check box takes the shown date again.</summary>
+    ''' <summary>A date typed in short into a CERPCalendarCombo is read once on Enter and the focus moves on; after '99' and
+    ''' Enter it warns and keeps the focus; a date typed is read as the user leaves the box; the null button empties the box
+    ''' and its ticked check box takes the shown date again.</summary>
     <Fact>
     Public Sub CalendarCombo_TypedDateIsReadOnEnterOrWhenTheBoxIsLeft()
         Using f As New Form, c As New Quavitix.CERP.LibControls.CERPCalendarCombo With {.Value = #6/5/2024 10:00#, .ShowNullButton = True}, other As New TextBox With {.Top = 40}
             f.Controls.AddRange({c, other})
             f.Show()
-            Dim warned As String = Nothing
+            Dim warned As String = Nothing, parsed As Integer = 0
+            AddHandler c.ValueParsedAndChanged, Sub() parsed += 1
             ConsoleSaveTests.OnDialog(Of Quavitix.CERP.LibSystem.MessageBox)(Sub(box)
                                                                      warned = box.Prompt
                                                                      box.Close()
@@ -205,18 +207,26 @@ Public Class LibDataTests
             For Each typed In {"241224", "99"}
                 c.Focus()
                 f.ActiveControl.Text = typed
-                If typed = "99" Then other.Focus() Else GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.ActiveControl, {New KeyEventArgs(Keys.Enter)})
+                GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.ActiveControl, {New KeyEventArgs(Keys.Enter)})
+                ' the Tab that Enter sends
+                other.Focus()
+                Assert.Equal(typed = "241224", other.Focused)
             Next
+            Assert.Equal(1, parsed)
             Dim until = Date.Now.AddSeconds(5)
             Do While warned Is Nothing AndAlso Date.Now < until
                 Application.DoEvents()
             Loop
             Assert.Equal(#12/24/2024#, c.Value)
             Assert.StartsWith("Das eingegebene Datum ist ungültig", warned)
+            c.Focus()
+            f.ActiveControl.Text = "311225"
+            other.Focus()
+            Assert.Equal(#12/31/2025#, c.Value)
             c.Controls.OfType(Of Button).Single.PerformClick()
             Assert.Equal(DBNull.Value, c.BindableValue)
             c.Checked = True
-            Assert.Equal(#12/24/2024#, c.BindableValue)
+            Assert.Equal(#12/31/2025#, c.BindableValue)
         End Using
     End Sub
 

@@ -43,7 +43,7 @@ Namespace Janus.Windows.CalendarCombo
                 MyBase.Format = CType(value, DateTimePickerFormat)
             End Set
         End Property
-        ''' <summary>Free: a text box over the picker's text takes what is typed, read when the box is left or on Enter (then handed to OnKeyDown).</summary>
+        ''' <summary>Free: a text box over the picker's text takes what is typed, read once: on Enter (then handed to OnKeyDown) or when the box is left with text typed since.</summary>
         Public Property EditStyle As EditStyle
             Get
                 Return If(m_edit.Parent Is Me, EditStyle.Free, EditStyle.DropDownList)
@@ -90,7 +90,8 @@ Namespace Janus.Windows.CalendarCombo
         Protected Overridable Sub OnParse(e As ParseEventArgs)
         End Sub
         Protected Overrides Sub OnValidating(e As CancelEventArgs)
-            ParseText()
+            ' only text typed since the last parse: not again the text that the box put there itself
+            If m_edit.Text <> MyBase.Text Then ParseText()
             MyBase.OnValidating(e)
         End Sub
         Private Sub ParseText()
