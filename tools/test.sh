@@ -14,7 +14,16 @@ cd tests/bin/Debug/net48
 rc=0
 # the program's texts and formats are German: Mono (with its own culture data) runs the tests in de-DE
 export LANG=de_DE.UTF-8
-timeout 1200 xvfb-run -a mono xunit.console.exe Tests.dll -noshadow -parallel none -xml ../../../results.xml || rc=$?
+rm -f ../../../results.xml
+timeout 600 xvfb-run -a mono xunit.console.exe Tests.dll -noshadow -parallel none -xml ../../../results.xml || rc=$?
+# Mono hangs now and then as it unloads the tests' domain after the last test (its timer thread, aborted while it
+# sorts, raises an unhandled exception, and the runner's exit waits on the unload): then no results are written, and
+# the whole run goes once more.
+if [ $rc -eq 124 ] && [ ! -f ../../../results.xml ]; then
+  echo "== the runner did not end: once more"
+  rc=0
+  timeout 600 xvfb-run -a mono xunit.console.exe Tests.dll -noshadow -parallel none -xml ../../../results.xml || rc=$?
+fi
 # Mono's WinForms fails a window test now and then for timing alone: each failed test runs once more on its own,
 # and counts as passed only when that run passes.
 again=$(python3 -c "
