@@ -109,9 +109,13 @@ Public Class Lexer
     Private ReadOnly _tokens As Dictionary(Of Tokens, String)
     ''' <summary>
     ''' Holds all matches of each pattern over the whole input, built once per InputString
-    ''' assignment and scanned by GetToken.
+    ''' assignment. GetToken takes only its keys, in order, and matches at _index itself.
     ''' </summary>
     Private ReadOnly _regExMatchCollection As Dictionary(Of Tokens, MatchCollection)
+    ''' <summary>
+    ''' Each pattern anchored with \G, built once per kind on first use by GetToken.
+    ''' </summary>
+    Private ReadOnly _anchoredRegex As New Dictionary(Of Tokens, Regex)
 
     Private _inputString As String
     Private _index As Int32
@@ -141,19 +145,19 @@ Public Class Lexer
         _tokens.Add(Tokens.PROGRAM, "\b[Pp][Rr][Oo][Gg][Rr][Aa][Mm]\b")
         _tokens.Add(Tokens.SYM_VAR, "\b[Vv][Aa][Rr]\b")
         _tokens.Add(Tokens.SYM_CONST, "\b[Cc][Oo][Nn][Ss][Tt]\b")
-        _tokens.Add(Tokens.SYM_IF, "[Ii][Ff]")
-        _tokens.Add(Tokens.SYM_THEN, "[Tt][Hh][Ee][Nn]")
+        _tokens.Add(Tokens.SYM_IF, "\b[Ii][Ff]\b")
+        _tokens.Add(Tokens.SYM_THEN, "\b[Tt][Hh][Ee][Nn]\b")
         _tokens.Add(Tokens.SYM_MESSAGE, "\b[Mm][Ee][Ss][Ss][Aa][Gg][Ee]\b")
-        _tokens.Add(Tokens.SYM_STRING, "[Ss][Tt][Rr][Ii][Nn][Gg]")
-        _tokens.Add(Tokens.SYM_REAL, "[Ff][Ll][Oo][Aa][Tt]")
+        _tokens.Add(Tokens.SYM_STRING, "\b[Ss][Tt][Rr][Ii][Nn][Gg]\b")
+        _tokens.Add(Tokens.SYM_REAL, "\b[Ff][Ll][Oo][Aa][Tt]\b")
         _tokens.Add(Tokens.SYM_INTEGER, "\b[Ii][Nn][Tt]\b")
-        _tokens.Add(Tokens.SYM_BOOLEAN, "[Bb][Oo][Oo][Ll][Ee][Aa][Nn]")
+        _tokens.Add(Tokens.SYM_BOOLEAN, "\b[Bb][Oo][Oo][Ll][Ee][Aa][Nn]\b")
         _tokens.Add(Tokens.SYM_BEGIN, "\b[Bb][Ee][Gg][Ii][Nn]\b")
-        _tokens.Add(Tokens.SYM_END, "[Ee][Nn][Dd]")
-        _tokens.Add(Tokens.SYM_PROCEDURE, "[Pp][Rr][Oo][Cc][Ee][Dd][Uu][Rr][Ee]")
-        _tokens.Add(Tokens.SYM_FUNCTION, "[Ff][Uu][Nn][Cc][Tt][Ii][Oo][Nn]")
-        _tokens.Add(Tokens.SYM_TRUE, "[Tt][Rr][Uu][Ee]")
-        _tokens.Add(Tokens.SYM_FALSE, "[Ff][Aa][Ll][Ss][Ee]")
+        _tokens.Add(Tokens.SYM_END, "\b[Ee][Nn][Dd]\b")
+        _tokens.Add(Tokens.SYM_PROCEDURE, "\b[Pp][Rr][Oo][Cc][Ee][Dd][Uu][Rr][Ee]\b")
+        _tokens.Add(Tokens.SYM_FUNCTION, "\b[Ff][Uu][Nn][Cc][Tt][Ii][Oo][Nn]\b")
+        _tokens.Add(Tokens.SYM_TRUE, "\b[Tt][Rr][Uu][Ee]\b")
+        _tokens.Add(Tokens.SYM_FALSE, "\b[Ff][Aa][Ll][Ss][Ee]\b")
         _tokens.Add(Tokens.SYM_WHILE, "\b[Ww][Hh][Ii][Ll][Ee]\b")
         _tokens.Add(Tokens.SYM_DO, "\b[Dd][Oo]\b")
         _tokens.Add(Tokens.SYM_FOR, "\b[Ff][Oo][Rr]\b")
@@ -182,7 +186,7 @@ Public Class Lexer
         ' "<>" and "<=" before LESS, ">=" before GREATER.
         _tokens.Add(Tokens.BECOMES, "\:=")
         _tokens.Add(Tokens.MUL, "\*")
-        _tokens.Add(Tokens.DIVREAL, "\/")
+        _tokens.Add(Tokens.DIVREAL, "\/(?!\/)")
         _tokens.Add(Tokens.PLUS, "\+")
         _tokens.Add(Tokens.MINUS, "\-")
         _tokens.Add(Tokens.NOTEQUAL, "<>")
@@ -280,15 +284,16 @@ Public Class Lexer
         For Each regExKeyValuePair In _regExMatchCollection
 
             Dim match As Match
-            ' Matches come in ascending index order and never overlap. A pattern is found here
-            ' only if a left-to-right scan from the start of the text lands exactly on _index.
-            For Each match In regExKeyValuePair.Value
+            ' \G anchors the match at _index, so an earlier overlapping match cannot hide a token
+            ' here and the rest of the text is not scanned.
+            If Not _anchoredRegex.ContainsKey(regExKeyValuePair.Key) Then _anchoredRegex.Add(regExKeyValuePair.Key, New Regex("\G(?:" & _tokens(regExKeyValuePair.Key) & ")"))
+            For Each match In _anchoredRegex(regExKeyValuePair.Key).Matches(_inputString, _index)
 
                 If match.Index = _index Then
                     _index += match.Length
-                    ' Only COMMENT and COMMENT2 are always dropped; every other kind is returned
-                    ' unless a flag skips it.
-                    If regExKeyValuePair.Key = Tokens.COMMENT Or regExKeyValuePair.Key = Tokens.COMMENT2 Then
+                    ' Only COMMENT, COMMENT2 and COMMENT3 are always dropped; every other kind is
+                    ' returned unless a flag skips it.
+                    If regExKeyValuePair.Key = Tokens.COMMENT Or regExKeyValuePair.Key = Tokens.COMMENT2 Or regExKeyValuePair.Key = Tokens.COMMENT3 Then
                         Return Me.GetToken(ignoreNewLine, ignoreWhiteSpace)
                     ElseIf ignoreNewLine AndAlso regExKeyValuePair.Key = Tokens.NEWLINE Then
                         Return Me.GetToken(ignoreNewLine, ignoreWhiteSpace)
@@ -332,8 +337,7 @@ Public Class Lexer
 
         For Each regExKeyValuePair As KeyValuePair(Of Tokens, String) In _tokens
             ' This is compiled per call and matched from _index onward, so an earlier overlapping
-            ' match cannot hide a token here the way it can in GetToken. The two may disagree on
-            ' the same text.
+            ' match cannot hide a token here, as in GetToken.
             Dim regex As New Regex(regExKeyValuePair.Value)
             Dim match As Match = regex.Match(_inputString, _index)
             If match.Success AndAlso match.Index = _index Then
