@@ -370,7 +370,7 @@ Namespace ACPL
                     End If
 
                     If Accept(REAL) Then
-                        constval = New MemoryValue(ValueTypes.m.Real, Conv.ToDouble(mCurrentToken.TokenValue.Replace(",", "."), 0.0))
+                        constval = New MemoryValue(ValueTypes.m.Real, Conv.ToDouble(mCurrentToken.TokenValue.Replace(".", ","), 0.0))
                     End If
 
                     If Accept(BOOL) Then
@@ -412,7 +412,7 @@ Namespace ACPL
 
             ' Additive operators fold left, so "a - b - c" is (a - b) - c. ParseTerm groups * and
             ' / first.
-            While (Me.mNextToken.TokenName = PLUS) Or (Me.mNextToken.TokenName = Tokens.MINUS)
+            While Me.mNextToken IsNot Nothing AndAlso ((Me.mNextToken.TokenName = PLUS) Or (Me.mNextToken.TokenName = Tokens.MINUS))
                 ' Always succeeds. It only moves the operator into mCurrentToken so the operator
                 ' can be passed to the node.
                 Accept(Me.mNextToken.TokenName)
@@ -422,7 +422,7 @@ Namespace ACPL
             ' Comparisons bind weakest and take a whole expression as their right operand, so they
             ' group to the right. "a + b = c + d" parses as (a + b) = (c + d), and "a = b < c" as
             ' a = (b < c).
-            While (Me.mNextToken.TokenName = EQUAL) Or (Me.mNextToken.TokenName = NOTEQUAL) Or (Me.mNextToken.TokenName = LESS) Or (Me.mNextToken.TokenName = GREATER) Or (Me.mNextToken.TokenName = LESSEQUAL) Or (Me.mNextToken.TokenName = GREATEREQUAL)
+            While Me.mNextToken IsNot Nothing AndAlso ((Me.mNextToken.TokenName = EQUAL) Or (Me.mNextToken.TokenName = NOTEQUAL) Or (Me.mNextToken.TokenName = LESS) Or (Me.mNextToken.TokenName = GREATER) Or (Me.mNextToken.TokenName = LESSEQUAL) Or (Me.mNextToken.TokenName = GREATEREQUAL))
                 Accept(Me.mNextToken.TokenName)
                 t = New ASTNodeBinOp(mCurrentToken.TokenPosition, mScope.ScopeString, t, mCurrentToken, ParseExpression())
             End While
@@ -434,7 +434,7 @@ Namespace ACPL
             Dim f As ASTNode = ParseFactor()
 
             ' Only * and / count as multiplicative here, and both fold left.
-            While (Me.mNextToken.TokenName = Tokens.MUL) Or (Me.mNextToken.TokenName = Tokens.DIVREAL)
+            While Me.mNextToken IsNot Nothing AndAlso ((Me.mNextToken.TokenName = Tokens.MUL) Or (Me.mNextToken.TokenName = Tokens.DIVREAL))
                 Accept(Me.mNextToken.TokenName)
                 f = New ASTNodeBinOp(mCurrentToken.TokenPosition, mScope.ScopeString, f, mCurrentToken, ParseFactor)
             End While
@@ -497,7 +497,7 @@ Namespace ACPL
                     Else
                         ' The error skips the undefined identifier. A bare ASTNode stands in so
                         ' the enclosing expression can still be built.
-                        AddError(New ParserException(IDENTIFIER_UNDEFINED, New String(0) {identToken.TokenValue.ToLower}, mCurrentToken.TokenPosition))
+                        AddError(New ParserException(IDENTIFIER_UNDEFINED, New String(0) {identToken.TokenValue.ToLower}, identToken.TokenPosition))
                         Return New ASTNode(mCurrentToken.TokenPosition, mScope.ScopeString)
                     End If
                 End If
@@ -607,7 +607,7 @@ Namespace ACPL
                     Else
                         result = Nothing
                     End If
-                ElseIf mNextToken.TokenName = IDENTIFIER Then
+                ElseIf mNextToken IsNot Nothing AndAlso mNextToken.TokenName = IDENTIFIER Then
 
                     Dim identToken As Token = mNextToken
 
@@ -637,6 +637,10 @@ Namespace ACPL
                     If isProcedureCall Or mLexer.Peek.TokenPeek.TokenName = Tokens.LPAREN Then
                         'Prüfen, ob Bezeichner eine Prozedur ist
                         Expect(IDENTIFIER)
+
+                        If mSymbols.ContainsKey(tempScope.ScopeString) AndAlso mSymbols(tempScope.ScopeString).ContainsKey(identToken.TokenValue.ToLower) AndAlso mSymbols(tempScope.ScopeString).Item(identToken.TokenValue.ToLower).Usage = Symbol.UsageTypes.RetValue Then
+                            tempScope.Pop()
+                        End If
 
                         ' After the search, tempScope is the scope where the name was found. If
                         ' nothing matched, it has been popped down. Skipping up to ")" lets the
@@ -762,7 +766,7 @@ Namespace ACPL
                     ' "begin x := 1; end" parses, while "begin x := 1 end" reports a missing
                     ' SEMICOLON. An empty "begin end" is allowed.
                     Do
-                        If Me.mNextToken.TokenName = Tokens.SYM_END Then
+                        If Me.mNextToken Is Nothing OrElse Me.mNextToken.TokenName = Tokens.SYM_END Then
                             Exit Do
                         End If
 
@@ -784,8 +788,8 @@ Namespace ACPL
                 Else
 
                     ' At end of input the error is placed at position 0. The error also skips one
-                    ' token.
-                    AddError(New ParserException(SYNTAX_ERROR_TERM, Nothing, If(Me.mNextToken Is Nothing, 0, Me.mNextToken.TokenPosition)))
+                    ' token, if there is one.
+                    AddError(New ParserException(SYNTAX_ERROR_TERM, Nothing, If(Me.mNextToken Is Nothing, 0, Me.mNextToken.TokenPosition)), Me.mNextToken Is Nothing)
 
                 End If
             End If
@@ -888,7 +892,7 @@ Namespace ACPL
                 symbollist.Add(New Symbol("valuestring", Symbol.SymbolTypes.Var_String, Nothing, Nothing, False))
                 ASTlist = ParseParams(symbollist)
 
-                ReturnType = Symbol.SymbolTypes.Var_String
+                ReturnType = Symbol.SymbolTypes.Var_Real
                 Expect(Tokens.RPAREN)
 
             ElseIf Accept(Tokens.SYM_STRTOREALEX) Then
@@ -899,7 +903,7 @@ Namespace ACPL
                 symbollist.Add(New Symbol("interpretation", Symbol.SymbolTypes.Var_String, Nothing, Nothing, False))
                 ASTlist = ParseParams(symbollist)
 
-                ReturnType = Symbol.SymbolTypes.Var_String
+                ReturnType = Symbol.SymbolTypes.Var_Real
                 Expect(Tokens.RPAREN)
             ElseIf Accept(Tokens.SYM_READLN) Then
                 f = mCurrentToken.TokenName
@@ -1088,7 +1092,7 @@ Namespace ACPL
 
             'Zuviel Übergabeparameter
             If Not breaked Then
-                Dim errorPos As Integer = mNextToken.TokenPosition
+                Dim errorPos As Integer = If(mNextToken Is Nothing, Me.mProgram.ProgramCode.Length, mNextToken.TokenPosition)
                 Dim cnt As Integer = 0
 
                 ' Surplus arguments are skipped up to ")" without consuming it. For message('a',
