@@ -14,6 +14,9 @@ Public Class PreProcessor
 
 		If code IsNot Nothing AndAlso code.Length > 0 Then
 			Dim m As System.Text.RegularExpressions.Match
+			' Files whose inserted text still encloses the current search position, each with the
+			' length of the code that follows that text.
+			Dim includeStack As New System.Collections.Generic.List(Of System.Collections.Generic.KeyValuePair(Of String, Integer))
 			' Each pass replaces only the first directive and then searches again, so directives
 			' inside included files are expanded too.
 			Do
@@ -34,6 +37,11 @@ Public Class PreProcessor
 					If Not file.StartsWith(includesRoot, StringComparison.OrdinalIgnoreCase) Then
 						Throw New UnauthorizedAccessException("Die Include-Datei liegt außerhalb des Include-Ordners: " & fileMatch.Value)
 					End If
+					includeStack.RemoveAll(Function(e) code.Length - e.Value <= m.Index)
+					If includeStack.Exists(Function(e) String.Equals(e.Key, file, StringComparison.OrdinalIgnoreCase)) Then
+						Throw New InvalidOperationException("Die Include-Datei bindet sich selbst ein: " & fileMatch.Value)
+					End If
+					includeStack.Add(New System.Collections.Generic.KeyValuePair(Of String, Integer)(file, code.Length - (m.Index + m.Length)))
 					Dim content As String = My.Computer.FileSystem.ReadAllText(file)
 
 					code = code.Substring(0, m.Index) & content & code.Substring(m.Index + m.Length)
