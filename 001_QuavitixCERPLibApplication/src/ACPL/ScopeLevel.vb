@@ -19,7 +19,6 @@ Public Class ScopeLevel
 	Public Sub New(scope As String, level As Integer)
 		CurrentScope = scope
 		CurrentLevel = level
-		If level = 0 Then Stop
 	End Sub
 
 
