@@ -129,7 +129,7 @@ Partial Public Class WinIDE
                         If PanelErrorlist.ParentGroup IsNot Nothing Then
                             PanelErrorlist.ParentGroup.SelectedPanel = Me.PanelErrorlist
                         Else
-                            PanelErrorlist.ParentGroup.SelectedPanel = Me.PanelErrorlist
+                            Me.PanelErrorlist.Activate()
                         End If
                     Else
                         If PanelErrorlist.ParentGroup.SelectedPanel Is PanelDirect Then
@@ -146,9 +146,9 @@ Partial Public Class WinIDE
             Case "object_addidentifier"
                 If GetCurrentProgramWindow() IsNot Nothing Then
                     ' Root nodes of the object tree are type groups; only their children are
-                    ' objects that can be inserted. A node must be selected, or
-                    ' SelectedNode.Parent fails.
-                    If treeObjectExplorer.SelectedNode.Parent Is Nothing Then
+                    ' objects that can be inserted. Without a selected node nothing is
+                    ' inserted.
+                    If treeObjectExplorer.SelectedNode Is Nothing OrElse treeObjectExplorer.SelectedNode.Parent Is Nothing Then
                         Return
                     End If
                     Dim line As Integer = GetCurrentProgramWindow.EditControl1.CurrentLine
@@ -166,10 +166,16 @@ Partial Public Class WinIDE
                     ' again when the delay ends, not captured now.
                     Dim t As Threading.Thread = New Threading.Thread(Sub()
                                                                          Threading.Thread.Sleep(200)
-                                                                         GetCurrentProgramWindow.Invoke(New MethodInvoker(Sub()
-                                                                                                                              GetCurrentProgramWindow.Activate()
-                                                                                                                              GetCurrentProgramWindow.EditControl1.Focus()
-                                                                                                                          End Sub))
+                                                                         Try
+                                                                             Me.Invoke(New MethodInvoker(Sub()
+                                                                                                             Dim w As WinProgram = GetCurrentProgramWindow()
+                                                                                                             If w IsNot Nothing Then
+                                                                                                                 w.Activate()
+                                                                                                                 w.EditControl1.Focus()
+                                                                                                             End If
+                                                                                                         End Sub))
+                                                                         Catch ex As InvalidOperationException
+                                                                         End Try
                                                                      End Sub)
                     t.Start()
 
@@ -179,7 +185,7 @@ Partial Public Class WinIDE
 
             Case "object_addgetobject"
                 If GetCurrentProgramWindow() IsNot Nothing Then
-                    If treeObjectExplorer.SelectedNode.Parent Is Nothing Then
+                    If treeObjectExplorer.SelectedNode Is Nothing OrElse treeObjectExplorer.SelectedNode.Parent Is Nothing Then
                         Return
                     End If
                     Dim line As Integer = GetCurrentProgramWindow.EditControl1.CurrentLine
@@ -193,10 +199,16 @@ Partial Public Class WinIDE
 
                     Dim t As Threading.Thread = New Threading.Thread(Sub()
                                                                          Threading.Thread.Sleep(200)
-                                                                         GetCurrentProgramWindow.Invoke(New MethodInvoker(Sub()
-                                                                                                                              GetCurrentProgramWindow.Activate()
-                                                                                                                              GetCurrentProgramWindow.EditControl1.Focus()
-                                                                                                                          End Sub))
+                                                                         Try
+                                                                             Me.Invoke(New MethodInvoker(Sub()
+                                                                                                             Dim w As WinProgram = GetCurrentProgramWindow()
+                                                                                                             If w IsNot Nothing Then
+                                                                                                                 w.Activate()
+                                                                                                                 w.EditControl1.Focus()
+                                                                                                             End If
+                                                                                                         End Sub))
+                                                                         Catch ex As InvalidOperationException
+                                                                         End Try
                                                                      End Sub)
                     t.Start()
 
@@ -209,7 +221,7 @@ Partial Public Class WinIDE
 
 
     Protected Sub AddObject(ByVal objecttype As String, ByVal scopename As String)
-        Dim dlg As New WinAddObject
+        Using dlg As New WinAddObject
         Dim newObj As ACPLObject = Nothing
 
         Select Case objecttype
@@ -281,6 +293,7 @@ Partial Public Class WinIDE
             End Try
         End If
 
+        End Using
 
     End Sub
 
