@@ -58,7 +58,7 @@ Namespace ACPL
             If Me.Program.IsDirty Then
                 Select Case LibSystem.MessageBox.Show($"Die Codeunit '{Me.Program.Name}' wurde geändert." & vbNewLine & vbNewLine &
                                       "Sollen die Änderungen gespeichert werden?",
-                                      MsgBoxStyle.Question Or MsgBoxStyle.Critical Or MsgBoxStyle.YesNoCancel,
+                                      MsgBoxStyle.Question Or MsgBoxStyle.YesNoCancel,
                                       "Speichern")
                     ' Cancel keeps the window open. No falls through and closes without saving.
                     Case DialogResult.Cancel
@@ -67,7 +67,13 @@ Namespace ACPL
                     Case DialogResult.Yes
 
                         ' If saving fails, the window stays open so the changes are not lost.
-                        If Not Me.Environment.Save(Me.Program) Then
+                        If Me.Program.IsNew Then
+                            Me.Save()
+                            If Me.Program.IsNew Then
+                                e.Cancel = True
+                                Exit Sub
+                            End If
+                        ElseIf Not Me.Environment.Save(Me.Program) Then
                             e.Cancel = True
                             Exit Sub
                         End If
@@ -116,19 +122,28 @@ Namespace ACPL
                     If ofn.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
                         ' The ID and name are taken from the chosen file before saving, so the
                         ' unit is stored under that file.
+                        Dim oldIsNew As Boolean = Me.Program.IsNew
+                        Dim oldId As String = Me.Program.ProgramID
+                        Dim oldName As String = Me.Program.Name
                         Me.Program.IsNew = False
                         Me.Program.ProgramID = ofn.SelectedFile.UniqueId.ToString
                         Me.Program.Name = ofn.SelectedFile.Name
-                        Me.Environment.Save(Me.Program)
-                        Me.EditControl1.FlushChanges()
+                        If Me.Environment.Save(Me.Program) Then
+                            Me.EditControl1.FlushChanges()
+                        Else
+                            Me.Program.IsNew = oldIsNew
+                            Me.Program.ProgramID = oldId
+                            Me.Program.Name = oldName
+                        End If
                     End If
                 Finally
                     ' The storage is disposed even if the dialog throws.
                     If Not dstore Is Nothing Then CType(dstore, IDisposable).Dispose()
                 End Try
             Else
-                Me.Environment.Save(Me.Program)
-                Me.EditControl1.FlushChanges()
+                If Me.Environment.Save(Me.Program) Then
+                    Me.EditControl1.FlushChanges()
+                End If
             End If
         End Sub
 
