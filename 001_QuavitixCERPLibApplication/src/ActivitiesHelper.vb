@@ -191,7 +191,7 @@ Public Class ActivitiesHelper
                 .SelectedFormatStyle.ForeColor = Color.Empty
                 .SelectedInactiveFormatStyle.ForeColor = Color.Empty
 
-                .RootTable.Columns("date_due").CellStyle.FontBold = Janus.Windows.GridEX.TriState.True
+                .RootTable.Columns("date_due_display").CellStyle.FontBold = Janus.Windows.GridEX.TriState.True
             End If
             .RootTable.Columns("date_created_display").CellToolTip = Janus.Windows.GridEX.CellToolTip.VisibleTruncated
 
@@ -250,6 +250,7 @@ Public Class ActivitiesHelper
             ' RowPositionFromPoint without arguments takes the current cursor position, which
             ' is the row under the drop point.
             Dim index_to As Integer = _grid.RowPositionFromPoint
+            If index_to < 0 Then Exit Sub
             Dim gexcollection As Janus.Windows.GridEX.GridEXSelectedItemCollection = DirectCast(e.Data.GetData(GetType(Janus.Windows.GridEX.GridEXSelectedItemCollection)), Janus.Windows.GridEX.GridEXSelectedItemCollection)
             Dim targetrow As Janus.Windows.GridEX.GridEXRow = _grid.GetRow(index_to)
             Dim targetparentid As Integer = Conv.ToInteger(targetrow.Cells("id").Value, 0)
@@ -459,10 +460,11 @@ Public Class ActivitiesHelper
                 ' The indent walks up the parentid chain in the source table and adds 16 px
                 ' for each ancestor, on top of the first 16 px added in tree mode. A row with
                 ' a parent and a grandparent gets 48, so its icon lands at Left + 50 and its
-                ' text at Left + 88. The walk ends only at a null parentid or at an id that is
-                ' not in the table.
+                ' text at Left + 88. The walk ends at a null parentid, at an id that is not in
+                ' the table, or at a row it has already passed.
                 Dim row As DataRow = DirectCast(e.Row.DataRow, DataRowView).Row
-                While Not IsDBNull(row("parentid"))
+                Dim visited As New HashSet(Of DataRow)
+                While Not IsDBNull(row("parentid")) AndAlso visited.Add(row)
                     Dim rows = sourcetable.Select("id=" & row("parentid").ToString)
                     If rows.Length = 0 Then Exit While
                     row = rows(0)
