@@ -103,9 +103,11 @@ Public Class ActivityAnnouncement : Inherits Activity
             Else
                 body_elements(0).InnerHtml = value
             End If
-            ' Rebuilds Text from the edited HTML alone, whereas DocumentHTML edits the stored MIME
-            ' message in place.
-            Text = MailHelper.GetMimeStringFromHTML(html_engine.Dom.OuterHtml, "")
+            ' Replaces only the HTML body of the stored MIME message, like DocumentHTML does.
+            Using mailbee_doc As MailBee.Mime.MailMessage = MailHelper.GetMailBeeMessageFromMimeString(Conv.ToString(m_text, ""))
+                mailbee_doc.BodyHtmlText = html_engine.Dom.OuterHtml
+                Text = MailHelper.GetMimeString(mailbee_doc)
+            End Using
         End Set
     End Property
 
@@ -233,8 +235,8 @@ Public Class ActivityAnnouncement : Inherits Activity
 
     Protected Overrides Sub Print_Begin(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs)
         MyBase.Print_Begin(sender, e)
-        ' Text is taken once when the print job starts, and every page draws from this copy.
-        m_ptext = Conv.ToString(Text, "")
+        ' The readable text is taken once when the print job starts, and every page draws from this copy.
+        m_ptext = Conv.ToString(TextReadable, "")
     End Sub
 #End Region
 
