@@ -1760,8 +1760,8 @@ Public Class Activity
             For Each _u_ In users
                 If _u_.Trim.Length > 0 Then
                     ' Wenn Benutzer nicht Clerk ist, dann Nachricht senden
-                    If Not clerklist.Contains(_u_) Then
-                        NotifyHelper.Notify("activity.pushchange", LocalizationHelper.LocalizeParameters(My.Resources.GlobalStrings.activitiy_type_name_added_or_changed, Me.ActivityTypeName), LocalizationHelper.LocalizeParameters(My.Resources.GlobalStrings.activity_with_title_added_changed_for, Me.ActivityTypeName, Me.Subject, memberstring.GetString(",")), _u_, "activity", Me.ID)
+                    If Not clerklist.Contains(_u_.Trim) Then
+                        NotifyHelper.Notify("activity.pushchange", LocalizationHelper.LocalizeParameters(My.Resources.GlobalStrings.activitiy_type_name_added_or_changed, Me.ActivityTypeName), LocalizationHelper.LocalizeParameters(My.Resources.GlobalStrings.activity_with_title_added_changed_for, Me.ActivityTypeName, Me.Subject, memberstring.GetString(",")), _u_.Trim, "activity", Me.ID)
                     End If
                 End If
             Next
