@@ -143,6 +143,7 @@ Public Class ActivityAttachmentSelector
                     RaiseEvent AttachmentDelete(id)
                 End If
         End Select
+        frm.Dispose()
     End Sub
 
     Private Sub CmdSelect_Click(sender As Object, e As EventArgs) Handles cmdSelect.Click
@@ -163,6 +164,6 @@ Public Class ActivityAttachmentSelector
     End Sub
 
     Public Sub PerformInsertFiles()
-        Me.ExecuteCommand("insert")
+        Me.ExecuteCommand("insertfilesfromfolder")
     End Sub
 End Class
