@@ -293,7 +293,7 @@ Public Class ActivityCircular
 
         'Erstelle Daten
 
-        m_ptext = Conv.ToString(Text, "")
+        m_ptext = Conv.ToString(TextReadable, "")
     End Sub
 
     Protected Overrides Sub SendNotifies()
