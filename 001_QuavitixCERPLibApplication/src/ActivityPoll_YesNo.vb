@@ -34,23 +34,23 @@ Public Class ActivityPoll_YesNo
         End Using
     End Sub
     ''' <summary>
-    ''' Also fires for the button being cleared, so one switch raises two events.
+    ''' Also fires for the button being cleared; only a checked box raises the value.
     ''' </summary>
     Private Sub chkyes_CheckedChanged(sender As Object, e As EventArgs) Handles chkyes.CheckedChanged
-        If Not Me.IsLoading Then
+        If Not Me.IsLoading AndAlso chkyes.Checked Then
             RaiseEvent ValueChanged(Me.ID, "1")
         End If
     End Sub
 
     Private Sub chkno_CheckedChanged(sender As Object, e As EventArgs) Handles chkno.CheckedChanged
-        If Not Me.IsLoading Then
+        If Not Me.IsLoading AndAlso chkno.Checked Then
             RaiseEvent ValueChanged(Me.ID, "2")
         End If
 
     End Sub
 
     Private Sub chkunknown_CheckedChanged(sender As Object, e As EventArgs) Handles chkunknown.CheckedChanged
-        If Not Me.IsLoading Then
+        If Not Me.IsLoading AndAlso chkunknown.Checked Then
             RaiseEvent ValueChanged(Me.ID, "3")
         End If
     End Sub
