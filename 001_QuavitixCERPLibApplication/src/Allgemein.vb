@@ -103,6 +103,18 @@ Public Class Allgemein
             result += "Stringbegrenzer=" + Me.Stringbegrenzer + vbCrLf
         End If
 
+        If Not Me.Zahlenkomma.Equals(",") Then
+            result += "Zahlenkomma=" + Me.Zahlenkomma + vbCrLf
+        End If
+
+        If Not Me.Kommentarkennzeichen.Equals("*") Then
+            result += "Kommentarkennzeichen=" + Me.Kommentarkennzeichen + vbCrLf
+        End If
+
+        If Me.BetrieblichePNrVerwenden <> DatevYesNo.nein Then
+            result += "BetrieblichePNrVerwenden=" + Me.BetrieblichePNrVerwenden.ToString() + vbCrLf
+        End If
+
 
         ' Each line ends in CRLF. With defaults, BeraterNr "1" and MandantenNr "2", this gives
         ' "[Allgemein]", "Ziel=LODAS", "BeraterNr=1", "MandantenNr=2".
