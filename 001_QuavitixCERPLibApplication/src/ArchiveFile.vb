@@ -112,6 +112,7 @@ Public Class ArchiveFile
             IO.File.WriteAllBytes(tf.Path, dat)
 
             Me.File = tf
+            Me.m_id = archiveid
         End Using
     End Sub
 
