@@ -137,6 +137,8 @@ Public Class CERPDatabaseSetting
 
 #Region "Laden und Speichern und Resetten"
     Public Sub Load(Optional settingstable As CERPSqlDataObject = Nothing)
+        m_iserror = False
+        m_errormsg = ""
         If settingstable IsNot Nothing Then
             Dim drow As DataRow = settingstable.GetFirstTableRow("data_key='" & SettingKey & "'")
             ' Only return_code "250" counts as a successful load. Any other code, or no matching
@@ -172,7 +174,7 @@ Public Class CERPDatabaseSetting
                     ' The type names are matched case-sensitively. An unlisted type leaves
                     ' DataType and CurrentValue as they were, which is Unknown and Nothing on a
                     ' first load. If a conversion fails, the type drops back to Text and keeps the
-                    ' raw string. CDbl and CDate parse with the current culture, and CInt rounds
+                    ' raw string. CDbl and CDate parse with the current culture, and CLng rounds
                     ' to even, so "2.5" gives 2.
                     Select Case datatype
                         Case "text"
@@ -180,7 +182,7 @@ Public Class CERPDatabaseSetting
                             Me.m_currentvalue = datavalue
                         Case "bigint"
                             Me.m_datatype = SettingDataTypes.Bigint
-                            Me.m_currentvalue = CInt(datavalue)
+                            Me.m_currentvalue = CLng(datavalue)
                         Case "float"
                             Me.m_datatype = SettingDataTypes.Float
                             Me.m_currentvalue = CDbl(datavalue)
@@ -253,7 +255,7 @@ Public Class CERPDatabaseSetting
                                         Me.m_currentvalue = datavalue
                                     Case "bigint"
                                         Me.m_datatype = SettingDataTypes.Bigint
-                                        Me.m_currentvalue = CInt(datavalue)
+                                        Me.m_currentvalue = CLng(datavalue)
                                     Case "float"
                                         Me.m_datatype = SettingDataTypes.Float
                                         Me.m_currentvalue = CDbl(datavalue)
@@ -295,7 +297,7 @@ Public Class CERPDatabaseSetting
         ' With nothing changed or without write rights, nothing is sent to the database and
         ' Save_OK is still returned.
         If CanSave And IsChanged Then
-            ' IsError is never reset to False within this instance, so after one failed Load every
+            ' IsError reflects the most recent Load, so after a failed Load every
             ' changed save returns Save_Error.
             If m_iserror Then
                 Return ApplicationSettingsTypes.SaveResult.Save_Error
