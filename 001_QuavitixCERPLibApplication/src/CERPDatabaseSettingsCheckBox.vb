@@ -225,7 +225,9 @@ Public Class CERPDatabaseSettingsCheckBox : Inherits Janus.Windows.EditControls.
                 ' Reset auf no Value
                 m_setting.Reset()
                 ' Reloads the value, colour and menu after the reset.
+                m_IsChangeDetection = False
                 Me.UpdateControl()
+                m_IsChangeDetection = True
         End Select
     End Sub
 
