@@ -120,8 +120,8 @@ Public Class CERPDatabaseUserSetting
                     Dim ret_code As String = ds.Dataset.Tables(0).Rows(0)("return_code").ToString()
                     Dim ret_msg As String = ds.Dataset.Tables(0).Rows(0)("return_msg").ToString()
 
-                    ' "250" is the only code taken as success; any other code becomes the error
-                    ' message.
+                    ' "250" is the only code taken as success; any other code, with the server's
+                    ' message, becomes the error message.
                     If ret_code = "250" Then
 
                         'Einstellung existiert
@@ -138,9 +138,9 @@ Public Class CERPDatabaseUserSetting
                                     m_currentvalue = data_value
                                 Case "bigint"
                                     m_datatype = SettingDataTypes.Bigint
-                                    ' A value outside the Integer range, e.g. "3000000000", throws
-                                    ' here and is kept as text below.
-                                    m_currentvalue = CType(data_value, Integer)
+                                    ' A value outside the Long range throws here and is kept as
+                                    ' text below.
+                                    m_currentvalue = CType(data_value, Long)
                                 Case "float"
                                     m_datatype = SettingDataTypes.Float
                                     m_currentvalue = CType(data_value, Double)
@@ -162,7 +162,7 @@ Public Class CERPDatabaseUserSetting
 
                     Else
                         m_iserror = True
-                        m_errormsg = ret_code
+                        m_errormsg = If(String.IsNullOrEmpty(ret_msg), ret_code, ret_code & ": " & ret_msg)
                     End If
 
                 Else
@@ -181,6 +181,10 @@ Public Class CERPDatabaseUserSetting
             If m_iserror = True Then Return ApplicationSettingsTypes.SaveResult.Save_Error
 
             Using ds As CERPSqlDataObject = Database.SaveUserSetting(Me.SettingKey, m_newvalue, Me.DatabaseConnection)
+
+                If ds Is Nothing OrElse ds.Dataset.Tables.Count = 0 OrElse ds.Dataset.Tables(0).Rows.Count = 0 Then
+                    Return ApplicationSettingsTypes.SaveResult.Save_Error
+                End If
 
                 Dim ret_code As String = ds.Dataset.Tables(0).Rows(0).Item("return_code")
 
