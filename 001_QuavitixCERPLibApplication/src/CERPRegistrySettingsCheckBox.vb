@@ -88,7 +88,9 @@ Public Class CERPRegistrySettingsCheckBox
       MyBase.OnMouseClick(e)
 
       ' Toggling here raises CheckedChanged, which saves at once when SaveOnChange is True.
-      Me.Checked = Not Me.Checked
+      If e.Button = Windows.Forms.MouseButtons.Left Then
+        Me.Checked = Not Me.Checked
+      End If
     End If
   End Sub
 #End Region
