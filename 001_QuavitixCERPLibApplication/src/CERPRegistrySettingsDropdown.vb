@@ -48,8 +48,8 @@ Public Class CERPRegistrySettingsDropdown
 
     If Me.DesignMode = False AndAlso ComponentModel.LicenseManager.UsageMode <> ComponentModel.LicenseUsageMode.Designtime Then
       m_IsChangeDetection = False
-      ' The stored value is always handed over as a string, whatever RegistryValueKind is.
-      Me.SelectedValue = Quavitix.CERP.LibSystem.Conv.ToString(Quavitix.CERP.LibSystem.CERPRegistry.GetValue(RegistryPath, RegistryValueKey, RegistrySettingDefault, RegistryHive))
+      ' The stored value is handed over with the type it was read as, so integer keys match DWord values.
+      Me.SelectedValue = Quavitix.CERP.LibSystem.CERPRegistry.GetValue(RegistryPath, RegistryValueKey, RegistrySettingDefault, RegistryHive)
       UpdateControl()
       m_IsChangeDetection = True
     End If
