@@ -44,9 +44,9 @@ Public Class DatevLodas
     End Sub
 
     Public Sub WriteFile(filepath As String, Optional openFile As Boolean = True)
-        ' The second argument is append=True, so an existing file is extended, not replaced.
-        ' Characters outside ASCII, such as umlauts, are written as "?".
-        Dim sw = My.Computer.FileSystem.OpenTextFileWriter(filepath, True, System.Text.Encoding.ASCII)
+        ' The second argument is append=False, so an existing file is replaced, not extended.
+        ' The system default encoding is used, so umlauts are kept.
+        Dim sw = My.Computer.FileSystem.OpenTextFileWriter(filepath, False, System.Text.Encoding.Default)
         sw.WriteLine(ResultString)
         sw.Close()
         If openFile Then
