@@ -90,10 +90,12 @@ Public Class DatevLuG
                 ' Example: "D:\out\lohn.txt" yields "D:\out/lohn_Kalender.txt" and
                 ' "D:\out/lohn_Monat.txt", and each file gets its own header.
                 filePathCalendar = fiFilepathCal.DirectoryName & "/" & IO.Path.GetFileNameWithoutExtension(fiFilepathCal.Name) & "_Kalender" & fiFilepathCal.Extension
+                IO.File.Delete(filePathCalendar)
                 ExecuteInternalFileWriter(filePathCalendar, False, DatevLuGRow.DatevRowTypes.calendar)
 
                 Dim filePathMonth As String = filePath
                 filePathMonth = fiFilepathCal.DirectoryName & "/" & IO.Path.GetFileNameWithoutExtension(fiFilepathCal.Name) & "_Monat" & fiFilepathCal.Extension
+                IO.File.Delete(filePathMonth)
                 ExecuteInternalFileWriter(filePathMonth, False, DatevLuGRow.DatevRowTypes.month)
         End Select
     End Sub
@@ -102,8 +104,11 @@ Public Class DatevLuG
         ' The writer always opens in append mode. ASCII encoding turns any non-ASCII character,
         ' such as an umlaut in a cost centre, into "?".
         Dim w As IO.StreamWriter = My.Computer.FileSystem.OpenTextFileWriter(filepath, True, System.Text.Encoding.ASCII)
-        w.WriteLine(ExecuteInternal(appendToExistingFile, datevRowType))
-        w.Close()
+        Try
+            w.WriteLine(ExecuteInternal(appendToExistingFile, datevRowType))
+        Finally
+            w.Close()
+        End Try
     End Sub
 
     Private Function ExecuteInternal(ByVal appendToExistingFile As Boolean, ByVal datevRowType As DatevLuGRow.DatevRowTypes) As String
@@ -130,6 +135,7 @@ Public Class DatevLuG
             ' summed, and all other fields come from the first row seen. The day of month alone is
             ' the key, so days from different months with the same number are merged.
             For Each lohnZeile In Me.LohnZeilen
+                If lohnZeile.RowType <> DatevLuGRow.DatevRowTypes.calendar Then Continue For
                 Dim personalTagLohnart As New PersonalTagLohnart(lohnZeile.Kalendertag.Day, lohnZeile.Lohnartennummer, lohnZeile.Personalnummer)
                 Dim exists As Boolean = False
                 For Each ptl In personalTagLohnartList
@@ -165,6 +171,7 @@ Public Class DatevLuG
                 ' Month rows are merged by wage type and personnel number, with Wert summed. Zero
                 ' values are skipped before merging, so they produce no lines.
                 If lohnZeile.Wert = 0 Then Continue For ' Monatswerte ist 0 -> der Eintrag kann übersprungen werden
+                If lohnZeile.RowType <> DatevLuGRow.DatevRowTypes.month Then Continue For
                 Dim personalLohnart As New PersonalLohnart(lohnZeile.Lohnartennummer, lohnZeile.Personalnummer)
                 Dim exists As Boolean = False
                 For Each pl In personalLohnartList
