@@ -125,6 +125,8 @@ Public Class FileStorageFile
 		n.VersionMinor = VersionMinor
 
 		n.ItemID = ItemID
+		n.ObjectType = ObjectType
+		n.ObjectID = ObjectID
 		n.SubObjectID = SubObjectID
 		n.SubObjectType = SubObjectType
 		n.TemplateType = TemplateType
