@@ -87,6 +87,7 @@ Public Class FileStorageCacheManager
 
             'If filename changed (e.g. extension) during session, we should try to checkout again
             If My.Computer.FileSystem.FileExists(fscf.FileCachedPath) = False Then
+                Me.RemoveFileFromCache(fscf)
                 Return Me.Checkout(fs, fsf, binaryData, checkoutmode)
             End If
         End If
@@ -171,6 +172,7 @@ Public Class FileStorageCacheManager
                     filestoragelocal_created = True
                 End If
 
+                Try
                 'Datei comparen
                 If GetMD5HashFromFile(fscf.FileCachedPath, fscf.FileHash) <> fscf.FileHash Then
                     Dim binaryContent() As Byte
@@ -186,9 +188,11 @@ Public Class FileStorageCacheManager
                 ' Notifies other views so they refresh the store's listing.
                 CERPApplication.Instance.SendApplicationMessage(ApplicationMessage.MessageTypes.MSG_FILESTORAGE_UPDATE, fscf.PartitionKey, fscf.ObjectType, fscf.ObjectID, fscf.ModuleName, fscf.FileStorageKey)
 
-                ' Only a FileStorage created here is disposed. A caller-supplied instance
-                ' stays open.
-                If filestoragelocal_created Then fs.Dispose()
+                Finally
+                    ' Only a FileStorage created here is disposed. A caller-supplied instance
+                    ' stays open.
+                    If filestoragelocal_created Then fs.Dispose()
+                End Try
             Else
                 Debug.Assert(False)
                 Throw New InvalidOperationException("Die Datei '" & fscf.FileCachedPath & "' ist aktuell noch in einer Anwendung geöffnet und kann daher nicht eingecheckt werden (Zusatzversuche: " & counter.ToString & ").")
@@ -266,8 +270,8 @@ Public Class FileStorageCacheManager
     Public Sub CancelCheckout(fileguid As String, Optional fs As FileStorage = Nothing)
         Me.ReloadCacheFile()
 
-        ' Entries are visited in key order. Any cached file still locked before the target is
-        ' reached stops the loop with an exception. Content is never saved back here, so local
+        ' Entries are visited in key order. Only the target file being locked stops the loop
+        ' with an exception. Content is never saved back here, so local
         ' changes are discarded.
         For Each fscf_check As FileStorageCacheFile In Me.m_cachedfiles.Values
             Dim processes As List(Of Process) = ProcessManager.WhoIsLocking(fscf_check.FileCachedPath)
@@ -301,7 +305,7 @@ Public Class FileStorageCacheManager
                     'Nicht die richtige Datei
                     Continue For
                 End If
-            Else
+            ElseIf fscf_check.FileGuid = fileguid Then
                 Throw New InvalidOperationException("Die Datei '" & fscf_check.FileCachedPath & "' ist aktuell noch in einer Anwendung geöffnet. Der Auscheck-Vorgang kann daher nicht abgebrochen werden.")
             End If
         Next
