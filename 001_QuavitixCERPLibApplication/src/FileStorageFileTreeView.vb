@@ -12,6 +12,7 @@ Public Class FileStorageFileTreeView
 
     Public ReadOnly Property CurrentItemGuid As String
         Get
+            If gridFiles.GetRow Is Nothing Then Return ""
             Return Conv.ToString(gridFiles.GetRow.Cells("uniqueid").Value, "")
         End Get
     End Property
