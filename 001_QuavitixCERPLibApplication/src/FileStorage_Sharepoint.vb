@@ -253,8 +253,8 @@ Public Class FileStorage_SharePoint
             For Each dr As DataRow In dt.Select("uniqueid='" & If(uid, "").Replace("'", "''") & "'")   ' Alle Rows zum uniqueid aus dem Datatable filtern
                 items.Add(FileStorageItem.CreateItem(Me, dr))                               ' FileStorageItem zur Rowd erzeugen und der zu öffnenden Liste hinzufügen
             Next
-            OpenItems(items.ToArray(), forceEdit)                                           ' Die Dateien öffnen
         Next
+        OpenItems(items.ToArray(), forceEdit)                                               ' Die Dateien öffnen
     End Sub
 
     ''' <summary>
@@ -369,12 +369,12 @@ Public Class FileStorage_SharePoint
         Dim i As Integer = 1
         Do While My.Computer.FileSystem.FileExists(tmpName)                                 ' Bei allen Files die nicht den aktuellen Namen tragen
             Dim sext As String = ""
-            If FolderUrl.Contains(".") Then
+            If IO.Path.GetFileName(FolderUrl).Contains(".") Then
                 sext = FolderUrl.Substring(FolderUrl.LastIndexOf("."))
             End If
             ' For example, if "a.txt" exists, the next tries are "a (1).txt", then "a
             ' (2).txt".
-            tmpName = FolderUrl.Substring(0, FolderUrl.LastIndexOf(".")) & " (" & i.ToString & ")" & sext
+            tmpName = FolderUrl.Substring(0, FolderUrl.Length - sext.Length) & " (" & i.ToString & ")" & sext
             i += 1
         Loop
         ' File.Create returns an open stream. Disposing it closes the handle, so the new empty
@@ -454,7 +454,7 @@ Public Class FileStorage_SharePoint
                 Do While My.Computer.FileSystem.FileExists(the_new_full_path)                                 ' Bei allen Files die nicht den aktuellen Namen tragen
                     Dim sext As String = ""
                     If newname.Contains(".") Then sext = newname.Substring(newname.LastIndexOf("."))
-                    the_new_filename = newname.Substring(0, newname.LastIndexOf(".")) + " (" & i.ToString & ")" & sext
+                    the_new_filename = newname.Substring(0, newname.Length - sext.Length) + " (" & i.ToString & ")" & sext
                     the_new_full_path = My.Computer.FileSystem.CombinePath(FolderUrl, the_new_filename)
                     the_new_folder_wo_file_path = foldername_wo_file & If(foldername_wo_file.EndsWith("/"), "", "/") & the_new_filename
 
