@@ -543,6 +543,7 @@ Partial Public Class FolderBase
         ' A background thread does not keep the process alive, so an unfinished read ends with
         ' the application.
         m_ReadDataThread.IsBackground = True
+        m_ReadOperationRunning = True
         m_ReadDataThread.Start()
     End Sub
     Private m_ReadDataThread As System.Threading.Thread
@@ -632,6 +633,7 @@ Partial Public Class FolderBase
     ''' </summary>
     Protected Overridable Sub AsyncFolderReadDataFinished()
         m_suspenditemtracking = True
+        Try
         ' Invoke is synchronous. The background thread waits until ReadDataFinished and then
         ' UpdateStatusBar have run on the UI thread, and item tracking stays suspended for
         ' that whole time. MainWindow must already have a window handle, or Invoke throws.
@@ -640,7 +642,9 @@ Partial Public Class FolderBase
         'Globale Statusleiste aktualisieren
         CERPApplication.Instance.MainWindow.Invoke(New MethodInvoker(AddressOf UpdateStatusBar))
 
-        m_suspenditemtracking = False
+        Finally
+            m_suspenditemtracking = False
+        End Try
     End Sub
     Protected Overridable Sub UpdateStatusBar()
     End Sub
