@@ -203,22 +203,30 @@ Public Class MailClient
     End Sub
 
     Public Async Function UpdateAccounts(Optional keepSelectedAccount As Boolean = True) As Task
-        ' Accounts are connected one after another. If a connect fails, the list keeps only the
-        ' accounts added so far and AccountsUpdated is not raised.
+        ' Accounts are connected one after another; the accounts of an earlier call are disposed.
+        ' A failed connect shows its error and the account is listed all the same.
+        For Each oldaccount As MailClientAccount In m_accounts.Values
+            Memory.DisposeObject(oldaccount)
+        Next
         m_accounts.Clear()
         Using data As CERPSqlDataObject = CERPApplication.Instance.ContentDatabase.GetData("cerp_userconf.xsel_mailclient_accounts")
             ' A null is_disabled counts as enabled.
             For Each row As DataRow In data.GetFirstTableSelect("isnull(is_disabled,0)=0")
-                Dim account As MailClientAccount = New MailClientAccount(Me, row, "Posteingang")
-                Await account.ConnectAsync()
-                m_accounts.Add(account.AccountGUID, account)
+                Dim account As MailClientAccount = New MailClientAccount(Me, row, InboxName)
+                Try
+                    Await account.ConnectAsync()
+                    m_accounts.Add(account.AccountGUID, account)
+                Catch
+                    Memory.DisposeObject(account)
+                    Throw
+                End Try
             Next
         End Using
         ' Selection order: keep the current account if it is still loaded. Otherwise take the
         ' first account marked default in GUID order. Otherwise take the first account. With no
         ' accounts, the selection stays Nothing.
         If keepSelectedAccount AndAlso CurrentAccount IsNot Nothing AndAlso m_accounts.ContainsKey(CurrentAccount.AccountGUID) Then
-            'ok
+            CurrentAccount = m_accounts(CurrentAccount.AccountGUID)
         Else
             CurrentAccount = Nothing
             Dim anyDefaultAccountFound As Boolean = False
@@ -244,7 +252,7 @@ Public Class MailClient
         Return Nothing
     End Function
 
-    Protected Async Sub SyncTask(SyncMode As SyncModes, OnlyCurrentFolderMessages As Boolean, OnlyCurrentAccount As Boolean)
+    Protected Async Function SyncTask(SyncMode As SyncModes, OnlyCurrentFolderMessages As Boolean, OnlyCurrentAccount As Boolean) As Task
         'Syncroniuse Account-Folderhierachies
         If (SyncMode And SyncModes.Folders) > 0 Then
             OnAllAccountsFoldersSyncing(New MailClientAccountSyncEventArgs(Me))
@@ -264,7 +272,7 @@ Public Class MailClient
         End If
         ' A cancel during the folder phase also skips the whole message phase.
         If m_cancelsync Then
-            Exit Sub
+            Exit Function
         End If
 
 
@@ -291,7 +299,7 @@ Public Class MailClient
         End If
         ' SyncAsync also resets this flag in its Finally block.
         m_issyncing = False
-    End Sub
+    End Function
 
     Public Async Function SyncAsync(Optional SyncMode As SyncModes = SyncModes.Folders Or SyncModes.Messages, Optional OnlyCurrentFolderMessages As Boolean = False, Optional OnlyCurrentAccount As Boolean = False) As Task
         ' A call made while a sync is running returns at once and raises neither SyncBegin nor
@@ -303,8 +311,7 @@ Public Class MailClient
                 OnSyncBegin(New EventArgs)
                 ' The sync runs on a thread-pool thread, so the All* events raised directly inside
                 ' SyncTask reach handlers on that thread and not on the UI thread.
-                m_synctask = New Task(Sub() SyncTask(SyncMode, OnlyCurrentFolderMessages, OnlyCurrentAccount))
-                m_synctask.Start()
+                m_synctask = Task.Run(Function() SyncTask(SyncMode, OnlyCurrentFolderMessages, OnlyCurrentAccount))
                 Await m_synctask
             Catch ex As Exception
                 Throw ex
@@ -322,7 +329,11 @@ Public Class MailClient
             ' Cancellation is cooperative: the flag is only read between accounts and between the
             ' folder and message phases.
             m_cancelsync = True
-            Await m_synctask
+            Try
+                Await m_synctask
+            Catch
+                ' The sync's error goes to the caller of SyncAsync.
+            End Try
         End If
     End Function
 
