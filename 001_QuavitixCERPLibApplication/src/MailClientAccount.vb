@@ -72,14 +72,14 @@ Public Class MailClientAccount
             End If
 
             foldershortname = ReplaceFolderName(foldershortname)
-            Return foldername & "/" & foldershortname
+            Return If(CurrentFolderName.Contains("/"), foldername & "/", "") & foldershortname
         End Get
     End Property
 
     Public ReadOnly Property CurrentFolderNameShort As String
         Get
             Dim foldername = m_currentfolder_name
-            If foldername.Contains("/") Then foldername = foldername.Substring(foldername.LastIndexOf("/"))
+            If foldername.Contains("/") Then foldername = foldername.Substring(foldername.LastIndexOf("/") + 1)
 
             Return foldername
         End Get
@@ -228,7 +228,7 @@ Public Class MailClientAccount
                 ' The parent is looked up only among rows added so far, so a parent folder has
                 ' to come before its children in m_folders. Otherwise the child falls back to
                 ' the account row.
-                Dim lastrow = dt.Select("path like '" & LibSystem.Conv.ToString(lastfoldername, "").ToLower & "'")
+                Dim lastrow = dt.Select("path like '" & LibSystem.Conv.ToString(lastfoldername, "").ToLower.Replace("'", "''") & "'")
                 If lastrow.Length <> 0 Then
                     lastguid = LibSystem.Conv.ToString(lastrow(0)("guid"), "")
                 End If
@@ -269,7 +269,7 @@ Public Class MailClientAccount
 
         ' Only the folder list and the tree are reloaded here. m_messages keeps its rows until
         ' UpdateMessages runs.
-        Dim folder = m_folders.GetFirstTableRow("foldername like '" & m_currentfolder_name & "'")
+        Dim folder = m_folders.GetFirstTableRow("foldername like '" & m_currentfolder_name.Replace("'", "''") & "'")
 
         If folder Is Nothing Then
             If m_folders.GetFirstTableSelect.Count > 0 Then
@@ -291,7 +291,7 @@ Public Class MailClientAccount
                 UpdateMessages()
             End If
         Else
-            Dim rows As DataRow() = m_folders.GetFirstTableSelect(("foldername='" + name + "'"))
+            Dim rows As DataRow() = m_folders.GetFirstTableSelect(("foldername='" + name.Replace("'", "''") + "'"))
             If rows.Length = 0 Then Throw New InvalidOperationException("Ordner nicht gefunden")
             ' Set before UpdateMessages, because the message query reads CurrentFolderName.
             m_currentfolder_name = name
@@ -406,6 +406,7 @@ Public Class MailClientAccount
         If Not Me.disposedValue Then
             If disposing Then
                 IMAP_Disconnect()
+                IMAP2_Disconnect()
                 LibSystem.Memory.DisposeObject(m_folders)
                 LibSystem.Memory.DisposeObject(m_messages)
             End If
@@ -424,7 +425,10 @@ Public Class MailClientAccount
         Dim conntask = IMAP_ConnectAsync()
         Dim conntask2 = IMAP2_ConnectAsync()
         Dim alltask = Task.WhenAll(conntask, conntask2)
-        Await alltask
+        Try
+            Await alltask
+        Catch
+        End Try
 
         If Not alltask.Exception Is Nothing Then
             ErrorHandler.ShowError(alltask.Exception, ErrorHandler.ErrorDisplayModes.Hard, "", "Fehler", True)
@@ -514,7 +518,7 @@ Public Class MailClientAccount
                 If Not m_mailclient.IsSyncCancelled Then
                     For Each rfolder As MailBee.ImapMail.Folder In folders
 
-                        Dim local_folder() = local_folders.GetFirstTableSelect(("foldername like '" & rfolder.Name & "'"))
+                        Dim local_folder() = local_folders.GetFirstTableSelect(("foldername like '" & rfolder.Name.Replace("'", "''") & "'"))
                         If local_folder.Length = 0 Then
                             m_imap.ExamineFolder(rfolder.Name)
                             CERPApplication.Instance.ContentDatabase.ExecuteProcedure("cerp_userconf.xupd_mailclient_folder", {Me.AccountGUID, rfolder.Name, rfolder.ShortName, m_imap.UidValidity})
@@ -562,7 +566,7 @@ Public Class MailClientAccount
             ' An empty foldername gives an empty filter, so every known folder is
             ' synchronized.
             If foldername <> "" Then
-                whereselection = "foldername like '" & foldername & "'"
+                whereselection = "foldername like '" & foldername.Replace("'", "''") & "'"
             End If
 
             Dim folders = Me.Folders.GetFirstTableSelect(whereselection)
@@ -590,7 +594,7 @@ Public Class MailClientAccount
                         ' from the server's search result is deleted before new messages are
                         ' fetched.
                         m_imap.ExamineFolder(foldername_readable)
-                        Dim uids = m_imap.Search
+                        Dim uids = m_imap.Search(True, "ALL")
                         Dim uidsmsg = uids.ToArray().ToList
 
                         If Not m_mailclient.IsSyncCancelled Then
