@@ -146,7 +146,7 @@ Public Class MailClientFolderView
     End Sub
     Private Sub gridFolderView_SelectionChanged(sender As Object, e As EventArgs) Handles gridFolderView.SelectionChanged
         If Not Me.m_isinitializing And Not m_disableupdate Then
-            ' Only a folder record fills in FolderName. The Else branch handles an account row and
+            ' Only a folder record fills in FolderName. The ElseIf branch handles an account row and
             ' sends only the account guid with empty names.
             If Me.gridFolderView.GetRow IsNot Nothing AndAlso Me.gridFolderView.GetRow.RowType = Janus.Windows.GridEX.RowType.Record AndAlso Not Conv.ToBool(Me.gridFolderView.GetRow.Cells("is_account").Value, False) Then
                 Dim a As New MailClientFolderViewFolderChangedEventArgs
@@ -158,7 +158,7 @@ Public Class MailClientFolderView
                 ' Invoke raises FolderChanged on the main window's thread and waits until the
                 ' handlers return.
                 CERPApplication.Instance.MainWindow.Invoke(d, New Object() {a})
-            Else
+            ElseIf Me.gridFolderView.GetRow IsNot Nothing AndAlso Me.gridFolderView.GetRow.RowType = Janus.Windows.GridEX.RowType.Record Then
                 ' Account geklickt
                 Dim a As New MailClientFolderViewFolderChangedEventArgs
                 a.AccountGUID = Conv.ToString(Me.gridFolderView.GetRow.Cells("accountguid").Value, "")
