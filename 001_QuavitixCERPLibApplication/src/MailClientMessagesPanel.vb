@@ -284,8 +284,11 @@ Public Class MailClientMessagesPanel
 
     Public Async Function SyncAsync(ByVal SyncMode As MailClient.SyncModes, Optional ByVal OnlyCurrentFolderMessages As Boolean = False, Optional ByVal OnlyCurrentAccount As Boolean = False) As Task
         SetCursor(Me, Cursors.AppStarting)
-        Await MailClient.SyncAsync(SyncMode, OnlyCurrentFolderMessages, OnlyCurrentAccount)
-        SetCursor(Me, Cursors.Default)
+        Try
+            Await MailClient.SyncAsync(SyncMode, OnlyCurrentFolderMessages, OnlyCurrentAccount)
+        Finally
+            SetCursor(Me, Cursors.Default)
+        End Try
     End Function
 
     Public Async Function CancelSyncAsync() As Task
@@ -308,12 +311,24 @@ Public Class MailClientMessagesPanel
                 Await MailClient.CancelSyncAsync()
                 LibSystem.MessageBox.ShowWarning("Die Synchronisierung wurde abgebrochen.", "Warnung", Nothing)
             Case "startaccountssync_folders"
-                Await SyncAsync(MailClient.SyncModes.Folders)
+                Try
+                    Await SyncAsync(MailClient.SyncModes.Folders)
+                Catch ex As Exception
+                    LibSystem.MessageBox.ShowWarning(ex.Message, "Warnung", Nothing)
+                End Try
             Case "startaccountssync_all"
-                Await SyncAsync(MailClient.SyncModes.Folders Or MailClient.SyncModes.Messages)
+                Try
+                    Await SyncAsync(MailClient.SyncModes.Folders Or MailClient.SyncModes.Messages)
+                Catch ex As Exception
+                    LibSystem.MessageBox.ShowWarning(ex.Message, "Warnung", Nothing)
+                End Try
             Case "startaccountssync_folder"
                 ' True limits the sync to the current folder's messages, across all accounts.
-                Await SyncAsync(MailClient.SyncModes.Folders Or MailClient.SyncModes.Messages, True)
+                Try
+                    Await SyncAsync(MailClient.SyncModes.Folders Or MailClient.SyncModes.Messages, True)
+                Catch ex As Exception
+                    LibSystem.MessageBox.ShowWarning(ex.Message, "Warnung", Nothing)
+                End Try
 
             Case "startviewmessages_details"
                 View = MailClientMessagesView.Views.Details
@@ -341,18 +356,23 @@ Public Class MailClientMessagesPanel
                 ' If any selected row is already seen, every selected row is marked unseen. Only
                 ' when none is seen are all marked seen. With three rows selected and one of them
                 ' seen, all three end up unseen.
-                Dim doset As Boolean = True
-                For Each drv As GridEXRow In MessagesView.gridMessagesView.GetSelectedRecords()
-                    If Conv.ToBool(drv.Cells("flag_seen").Value, False) Then doset = False
-                Next
-                For Each drv As GridEXRow In MessagesView.gridMessagesView.GetSelectedRecords()
-                    Dim muid As Integer = Conv.ToInteger(drv.Cells("uid").Value, 0)
-                    ' Flags are set one message at a time, each awaited before the next, and the
-                    ' grid is refreshed only after the last one.
-                    Await MailClient.CurrentAccount.SetMessageFlag(muid, MailBee.ImapMail.SystemMessageFlags.Seen, doset)
-                Next
-                MessagesView.Update()
-                SetCursor(Me, Cursors.Default)
+                Try
+                    Dim doset As Boolean = True
+                    For Each drv As GridEXRow In MessagesView.gridMessagesView.GetSelectedRecords()
+                        If Conv.ToBool(drv.Cells("flag_seen").Value, False) Then doset = False
+                    Next
+                    For Each drv As GridEXRow In MessagesView.gridMessagesView.GetSelectedRecords()
+                        Dim muid As Integer = Conv.ToInteger(drv.Cells("uid").Value, 0)
+                        ' Flags are set one message at a time, each awaited before the next, and the
+                        ' grid is refreshed only after the last one.
+                        Await MailClient.CurrentAccount.SetMessageFlag(muid, MailBee.ImapMail.SystemMessageFlags.Seen, doset)
+                    Next
+                Catch ex As Exception
+                    LibSystem.MessageBox.ShowWarning(ex.Message, "Warnung", Nothing)
+                Finally
+                    MessagesView.Update()
+                    SetCursor(Me, Cursors.Default)
+                End Try
             Case "startactionsmailpick"
                 ' Exactly one row must be selected, so a selection of zero rows also gets this
                 ' warning.
