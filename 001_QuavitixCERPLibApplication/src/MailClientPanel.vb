@@ -143,7 +143,7 @@ Public Class MailClientPanel
 
         ' The panel is refreshed only when the synced folder is the one on display. The status is
         ' cleared for every account.
-        If e.Account.AccountGUID = Me.MailClient.CurrentAccount.AccountGUID AndAlso e.FolderName = Me.MailClient.CurrentAccount.CurrentFolderName Then
+        If Me.MailClient.CurrentAccount IsNot Nothing AndAlso e.Account.AccountGUID = Me.MailClient.CurrentAccount.AccountGUID AndAlso e.FolderName = Me.MailClient.CurrentAccount.CurrentFolderName Then
             Me.Update()
         End If
         ' An empty status tells the host that this sync step has ended.
@@ -155,14 +155,14 @@ Public Class MailClientPanel
     End Sub
 
     Private Sub m_MailClient_AccountAllMessagesSynced(sender As Object, e As MailClientAccountSyncEventArgs) Handles m_MailClient.AccountAllMessagesSynced
-        If e.Account.AccountGUID = Me.MailClient.CurrentAccount.AccountGUID AndAlso e.FolderName = Me.MailClient.CurrentAccount.CurrentFolderName Then
+        If Me.MailClient.CurrentAccount IsNot Nothing AndAlso e.Account.AccountGUID = Me.MailClient.CurrentAccount.AccountGUID AndAlso e.FolderName = Me.MailClient.CurrentAccount.CurrentFolderName Then
             Me.Update()
         End If
         RaiseEvent SyncStatusChanged(Me, New MailClientPanelSyncStatusChangedEventArgs With {.NewStatus = ""})
     End Sub
 
     Private Sub m_MailClient_AccountFolderMessagesSyncing(sender As Object, e As MailClientAccountSyncEventArgs) Handles m_MailClient.AccountFolderMessagesSyncing
-        If e.Account.AccountGUID = Me.MailClient.CurrentAccount.AccountGUID AndAlso e.FolderName = Me.MailClient.CurrentAccount.CurrentFolderName Then
+        If Me.MailClient.CurrentAccount IsNot Nothing AndAlso e.Account.AccountGUID = Me.MailClient.CurrentAccount.AccountGUID AndAlso e.FolderName = Me.MailClient.CurrentAccount.CurrentFolderName Then
             ' True refreshes the message list only. The folder tree is untouched while one folder
             ' syncs.
             Me.Update(True)
