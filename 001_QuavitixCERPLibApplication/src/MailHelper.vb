@@ -140,10 +140,10 @@ Public Class MailHelper
         If body.Count() = 0 Then
             ' If the template has no body element, a body is appended after the whole
             ' template.
-            Return My.Resources.MailEditorDocumentHTML + "<body>" + txt.Replace(vbCrLf, "<br/>") + "</body>"
+            Return My.Resources.MailEditorDocumentHTML + "<body>" + System.Net.WebUtility.HtmlEncode(txt).Replace(vbCrLf, "<br/>") + "</body>"
         Else
             ' Only CRLF becomes <br/>. A lone LF stays as it is.
-            body(0).InnerHtml = "<p>" + txt.Replace(vbCrLf, "<br/>") + "</p>"
+            body(0).InnerHtml = "<p>" + System.Net.WebUtility.HtmlEncode(txt).Replace(vbCrLf, "<br/>") + "</p>"
             Return proc.Dom.OuterHtml
         End If
 
