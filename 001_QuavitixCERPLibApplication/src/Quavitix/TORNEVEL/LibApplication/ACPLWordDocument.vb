@@ -9,6 +9,7 @@ Public Class ACPLWordDocument
     Private mWo As Object
     Private mWoDoc As Object
     Private oMissing As Object = Missing.Value
+    Private mOwnsWo As Boolean
 
     Public Property Wo() As Object
         Get
@@ -36,11 +37,13 @@ Public Class ACPLWordDocument
         MyBase.New(Guid.NewGuid().ToString(), "ACPLWordDocument", True)
         ' Word started through automation stays hidden until "show" makes it visible.
         mWo = CreateObject("Word.Application")
+        mOwnsWo = True
         mWoDoc = Wo.Documents.Add
     End Sub
     Sub New(ByVal cf As ACPLObject.CreateInstanceConstructorFlags, p1 As String)
         MyBase.New(Guid.NewGuid().ToString(), "ACPLWordDocument", True)
         mWo = CreateObject("Word.Application")
+        mOwnsWo = True
         mWoDoc = Wo.Documents.Open(p1)
     End Sub
 
@@ -106,6 +109,11 @@ Public Class ACPLWordDocument
                     ' Later calls that use the document fail after this, until a new one is
                     ' assigned.
                     Me.mWoDoc = Nothing
+                    ' Word started here and never shown is quit with it; a shown Word stays to the user.
+                    If mOwnsWo AndAlso Not mWo.Visible Then
+                        mOwnsWo = False
+                        mWo.Quit(False, oMissing, oMissing)
+                    End If
                     Return Nothing
                 Case "show"
                     mWo.Visible = True
