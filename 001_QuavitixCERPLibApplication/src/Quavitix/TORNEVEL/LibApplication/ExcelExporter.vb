@@ -26,10 +26,11 @@ Namespace Global.Quavitix.TORNEVEL.LibApplication
                     exporter.ExportMode = Janus.Windows.GridEX.ExportMode.AllRows
                     exporter.GridEX = grid
 
-                    Dim st As New IO.FileStream(file.Path, IO.FileMode.Open)
-                    exporter.Export(st)
-                    ' Closed before XlsIO opens the same path.
-                    st.Close()
+                    Using st As New IO.FileStream(file.Path, IO.FileMode.Open)
+                        exporter.Export(st)
+                        ' Closed before XlsIO opens the same path.
+                        st.Close()
+                    End Using
 
                     Using excelEngine As New Syncfusion.XlsIO.ExcelEngine
                         Dim workbook As Syncfusion.XlsIO.IWorkbook
