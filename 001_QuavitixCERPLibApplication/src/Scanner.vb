@@ -8,14 +8,14 @@ Public Class Scanner
   ''' storage is of Legacy type.
   ''' </summary>
   Shared Function AddScanToFileStorage(ByVal fs As FileStorage, Optional ByVal fldr As FileStorageFolder = Nothing, Optional ByVal ProposedFileName As String = "", Optional ByVal parent As Form = Nothing)
-    Dim WinScanner As New WinScanner
+    Using WinScanner As New WinScanner
     If WinScanner.ShowDialog(parent) <> System.Windows.Forms.DialogResult.OK Then
       Return Nothing
     Else
       ' The temp file is disposed on every exit from this block, including the cancel and Legacy
       ' paths.
       Using ResultFile As TempFile = WinScanner.ResultFile
-        Dim dlgRename As New WinRenameFile
+        Using dlgRename As New WinRenameFile
         dlgRename.DialogCaption.Text = "Zieldateinamen festlegen"
         dlgRename.txtDocName.Text = If(ProposedFileName.Length > 0, ProposedFileName, ResultFile.Name)
         If dlgRename.ShowDialog(parent) = DialogResult.OK Then
@@ -28,6 +28,7 @@ Public Class Scanner
         Else
           Return Nothing
         End If
+        End Using
 
         If Not parent Is Nothing Then parent.Activate()
 
@@ -38,6 +39,7 @@ Public Class Scanner
         Return Nothing
       End Using
     End If
+    End Using
   End Function
 
 
