@@ -288,11 +288,11 @@ Public Class ServiceGeneric
 
     Public Overridable Sub WaitForCommand(ByVal cmd As String)
         ' Returns at once when the service is not running. Otherwise it polls every 100 ms and
-        ' pumps UI messages until the last completed command matches, ignoring case and
-        ' surrounding whitespace.
+        ' pumps UI messages until the service stops or the last completed command matches,
+        ' ignoring case and surrounding whitespace.
         If Not Me.IsRunning Then Exit Sub
 
-        Do While mCommandLastCompleted.ToLower.Trim <> cmd.ToLower.Trim
+        Do While Me.IsRunning AndAlso mCommandLastCompleted.ToLower.Trim <> cmd.ToLower.Trim
             Thread.Sleep(100)
             Application.DoEvents()
         Loop
