@@ -217,8 +217,8 @@ Public Class SocialThread
             For Each _user As String In _like_usersystemname
                 If Not data.Likes.ContainsKey(_user.Trim()) Then
                     data.Likes.Add(_user.Trim(), _like_username(_i).Trim())
-                    _i += 1
                 End If
+                _i += 1
             Next
         End If
 
@@ -245,7 +245,9 @@ Public Class SocialThread
                 Dim _c As New MemoryStream(CType(CERPApplication.Instance.GetUserData(CType(row("ownerid"), Integer))("user_picture"), Byte()))
                 ' Copying into a new 32x32 Bitmap detaches the image from the stream, so the
                 ' stream can be disposed right after.
-                Dim _b As New Bitmap(Bitmap.FromStream(_c), 32, 32)
+                Dim _img As Image = Bitmap.FromStream(_c)
+                Dim _b As New Bitmap(_img, 32, 32)
+                _img.Dispose()
                 data.UserPic = _b
                 _c.Dispose()
             Else
@@ -429,8 +431,8 @@ Public Class SocialThread
             Dim _likes As New List(Of String)
             For Each _like As String In _likesArr
                 If _like.Trim.Length > 0 Then
-                    If Not _likes.Contains(_like) Then
-                        _likes.Add(_like)
+                    If Not _likes.Contains(_like.Trim) Then
+                        _likes.Add(_like.Trim)
                     End If
                 End If
             Next
@@ -566,11 +568,17 @@ Public Class SocialThread
         Me.Cursor = Cursors.WaitCursor
 
         SuspendDrawing()
-        Dim sql As String
-        sql = "exec cerp_userconf.xdel_activity " & id.ToString()
-        CERPApplication.Instance.ContentDatabase.ExecuteScalarCommand(sql, Quavitix.CERP.LibDatabase.Sql.CERPSqlDatabase.ConnectionModes.Default)
+        Try
+            Dim sql As String
+            sql = "exec cerp_userconf.xdel_activity " & id.ToString()
+            CERPApplication.Instance.ContentDatabase.ExecuteScalarCommand(sql, Quavitix.CERP.LibDatabase.Sql.CERPSqlDatabase.ConnectionModes.Default)
 
-        UpdatePanel()
+            UpdatePanel()
+        Catch
+            ResumeDrawing(False)
+            Me.Cursor = Cursors.Default
+            Throw
+        End Try
 
         ResumeDrawing(False)
 
@@ -582,12 +590,18 @@ Public Class SocialThread
 
         SuspendDrawing()
 
-        Dim sql As String
-        ' Single quotes in the text are doubled so the text stays inside the SQL string literal.
-        sql = "exec cerp_userconf.xupd_activity '" & id.ToString() & "','" & Replace(text, "'", "''") & "'"
-        CERPApplication.Instance.ContentDatabase.ExecuteScalarCommand(sql, Quavitix.CERP.LibDatabase.Sql.CERPSqlDatabase.ConnectionModes.Default)
+        Try
+            Dim sql As String
+            ' Single quotes in the text are doubled so the text stays inside the SQL string literal.
+            sql = "exec cerp_userconf.xupd_activity '" & id.ToString() & "','" & Replace(text, "'", "''") & "'"
+            CERPApplication.Instance.ContentDatabase.ExecuteScalarCommand(sql, Quavitix.CERP.LibDatabase.Sql.CERPSqlDatabase.ConnectionModes.Default)
 
-        UpdatePanel()
+            UpdatePanel()
+        Catch
+            ResumeDrawing(True)
+            Me.Cursor = Cursors.Default
+            Throw
+        End Try
 
         ResumeDrawing(True)
 
