@@ -136,7 +136,9 @@ Public Class SocialThread2
     Protected Overrides Sub OnLoad(ByVal e As System.EventArgs)
         MyBase.OnLoad(e)
         PanelThread.SuppressFocusScroll = True
-        Me.m_postsbackcolor = System.Drawing.SystemColors.Window
+        If Me.m_postsbackcolor.IsEmpty Then
+            Me.m_postsbackcolor = System.Drawing.SystemColors.Window
+        End If
 
         ' Without an application instance, the default name from the field stays in place.
         If Not CERPApplication.Instance Is Nothing Then
@@ -195,8 +197,8 @@ Public Class SocialThread2
             For Each likeuser As String In likes
                 If Not msg.Likes.ContainsKey(likeuser.Trim) Then
                     msg.Likes.Add(likeuser.Trim, likenames(c).Trim)
-                    c += 1
                 End If
+                c += 1
             Next
         End If
 
@@ -223,7 +225,9 @@ Public Class SocialThread2
             If Not CERPApplication.Instance.GetUserData(CInt(row("ownerid"))) Is Nothing AndAlso _
             Not IsDBNull(CERPApplication.Instance.GetUserData(CInt(row("ownerid")))("user_picture")) Then
                 Dim mss As New System.IO.MemoryStream(CType(CERPApplication.Instance.GetUserData(CInt(row("ownerid")))("user_picture"), Byte()))
-                Dim bitres As Bitmap = New Bitmap(System.Drawing.Image.FromStream(mss), 32, 32)
+                Dim srcimg As System.Drawing.Image = System.Drawing.Image.FromStream(mss)
+                Dim bitres As Bitmap = New Bitmap(srcimg, 32, 32)
+                srcimg.Dispose()
                 msg.UserPic = bitres
                 mss.Dispose()
             Else
@@ -300,7 +304,7 @@ Public Class SocialThread2
             c += 1
             ' Stops after m_maxcount posts and adds the "more" control. With m_maxcount 5 and 12
             ' posts, five posts are shown followed by "more".
-            If c > (Me.m_maxcount - 1) Then
+            If c > (Me.m_maxcount - 1) AndAlso c < Me.m_messages.Count Then
                 Dim c3 As New SocialThreadMore
                 c3.Dock = DockStyle.Top
                 AddHandler c3.ShowMoreEntries, AddressOf Me.SocialThreadMore_ShowMoreEntries
