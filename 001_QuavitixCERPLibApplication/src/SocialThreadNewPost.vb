@@ -6,7 +6,7 @@ Public Class SocialThreadNewPost
   Protected Overrides Sub OnLoad(e As EventArgs)
     MyBase.OnLoad(e)
 
-    Me.txtPost.CueText = My.Resources.GlobalStrings.share_news_with_your_colleagues
+    If Not m_promptcueset Then Me.txtPost.CueText = My.Resources.GlobalStrings.share_news_with_your_colleagues
     ' Sizes the box once before any typing; the handler ignores sender and e, so Nothing is
     ' passed.
     Me.txtPost_TextChanged(Nothing, Nothing)
@@ -14,6 +14,7 @@ Public Class SocialThreadNewPost
   End Sub
 
   Protected m_iswriting As Boolean = False
+  Protected m_promptcueset As Boolean = False
 
   ''' <summary>
   ''' True while the box has focus; cleared on focus loss, Enter or Escape.
@@ -30,6 +31,7 @@ Public Class SocialThreadNewPost
     End Get
     Set(value As String)
       Me.txtPost.CueText = value
+      m_promptcueset = True
     End Set
   End Property
 
