@@ -133,10 +133,13 @@ Public Class TAPIService
         Do
             For i As Integer = 1 To 10
                 Thread.Sleep(150)
-                If mIsStopped Then Exit Sub
+                If mIsStopped Then Exit Do
                 ' execute commands
-                If mCommandQueue.Count > 0 Then
-                    Dim cmd As String = mCommandQueue.Dequeue
+                Dim cmd As String = Nothing
+                SyncLock mCommandQueue
+                    If mCommandQueue.Count > 0 Then cmd = mCommandQueue.Dequeue
+                End SyncLock
+                If cmd IsNot Nothing Then
 
                     ' Commands without the "makecall:" prefix are dequeued and dropped.
                     If cmd.StartsWith("makecall:") Then
@@ -190,6 +193,9 @@ Public Class TAPIService
 
             Next
         Loop While Not mIsStopped
+
+        ' Shutting the manager down also closes the lines opened above.
+        myTAPI.Shutdown()
 #End Region
 
     End Sub
@@ -288,7 +294,9 @@ Public Class TAPIService
         ' The command is only queued here. The worker dials it on a later pass. When the
         ' service is not running, nothing is queued and the user sees a message.
         If mIsRunning Then
-            mCommandQueue.Enqueue("makecall:" & number)
+            SyncLock mCommandQueue
+                mCommandQueue.Enqueue("makecall:" & number)
+            End SyncLock
         Else
             MessageBox.Show( _
                 CERPApplication.Instance.ApplicationShortName & _
