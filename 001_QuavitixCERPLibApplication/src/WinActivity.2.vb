@@ -82,7 +82,7 @@ Partial Public Class WinActivity
         With Me.gridTextfields
             .BoundMode = Janus.Windows.GridEX.BoundMode.Unbound
             Dim mColumn As Janus.Windows.GridEX.GridEXColumn
-            mColumn = .AddColumn("category", "GlobalStrings.category", 100)
+            mColumn = .AddColumn("category", My.Resources.GlobalStrings.category, 100)
             mColumn.DefaultGroupPrefix = ""
             .AddColumn("field", My.Resources.GlobalStrings.field, 100)
             .RootTable.Groups.Add(mColumn)
