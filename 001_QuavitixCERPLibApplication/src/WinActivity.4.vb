@@ -340,6 +340,7 @@ Partial Public Class WinActivity
                     If attachadd.ShowDialog(Me) = DialogResult.OK Then
                         UpdateAttachments()
                     End If
+                    attachadd.Dispose()
                 End If
             Case AttachmentInsertModes.FilesFromFilestorage
                 ' The storage is disposed when the Using block ends; the selected files are copied
@@ -363,7 +364,9 @@ Partial Public Class WinActivity
                         If attachadd.ShowDialog(Me) = DialogResult.OK Then
                             UpdateAttachments()
                         End If
+                        attachadd.Dispose()
                     End If
+                    view.Dispose()
                 End Using
             ' An unknown mode throws here, before the final attachment refresh.
             Case Else
