@@ -76,7 +76,7 @@ Partial Public Class WinActivity
     ''' CharSet Auto lets the runtime choose the Unicode or ANSI entry point.
     ''' </summary>
     <System.Runtime.InteropServices.DllImport("User32.dll", EntryPoint:="SendMessage", CharSet:=System.Runtime.InteropServices.CharSet.Auto)>
-    Private Shared Function SendMessageRefRect(ByVal hWnd As IntPtr, ByVal msg As Int64, ByVal wParam As Int32, ByRef rect As RECT) As Int32
+    Private Shared Function SendMessageRefRect(ByVal hWnd As IntPtr, ByVal msg As Int32, ByVal wParam As Int32, ByRef rect As RECT) As Int32
     End Function
 
 End Class
