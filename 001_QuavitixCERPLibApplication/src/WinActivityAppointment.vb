@@ -158,6 +158,7 @@ Public Class WinActivityAppointment
                 ' Only the check state flips here; UpdateView reads it to decide whether the
                 ' optional list is shown.
                 rtgCmdStartViewOptionalAttendees.Checked = Not rtgCmdStartViewOptionalAttendees.Checked
+                UpdateView()
                 Return
             Case "startviewcommon"
                 m_currentview = Views.Common
