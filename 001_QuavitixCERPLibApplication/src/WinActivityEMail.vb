@@ -122,8 +122,8 @@ Public Class WinActivityEMail
             CheckBoxCommandConfirmationRequest.Checked = False
         End If
 
-        CheckBoxCommandBCC.Checked = LibSystem.CERPRegistry.GetBoolValue("EMail", "ShowBCC", False)
-        ' From here mShowBcc follows the stored preference. It replaces the True that
+        CheckBoxCommandBCC.Checked = LibSystem.CERPRegistry.GetBoolValue("EMail", "ShowBCC", False) OrElse mShowBcc
+        ' From here mShowBcc follows the stored preference. It keeps the True that
         ' UpdateEMailBCC set above for existing BCC members.
         mShowBcc = CheckBoxCommandBCC.Checked
 
@@ -327,6 +327,7 @@ Public Class WinActivityEMail
             UpdateOwner()
 
         End If
+        frm.Dispose()
     End Sub
 
 
@@ -359,6 +360,7 @@ Public Class WinActivityEMail
             m_activity.InsertMember(1, "externalmail", Activity.ActivityMemberTypes.EMailTo, externalmail)
             UpdateEMailTo()
         End If
+        frm.Dispose()
     End Sub
 
 
@@ -388,6 +390,7 @@ Public Class WinActivityEMail
             m_activity.InsertMember(1, "externalmail", Activity.ActivityMemberTypes.EMailCC, externalmail)
             UpdateEMailCC()
         End If
+        frm.Dispose()
     End Sub
 
     Private Sub lstEMailBCC_ObjectExternalMailSelect() Handles lstEMailBCC.ObjectExternalMailSelect
@@ -415,6 +418,7 @@ Public Class WinActivityEMail
             m_activity.InsertMember(1, "externalmail", Activity.ActivityMemberTypes.EMailBCC, externalmail)
             UpdateEMailBCC()
         End If
+        frm.Dispose()
     End Sub
 
     Private Sub lst_ObjectOpen(key As String) Handles lstRegarding.ObjectOpen, lstEMailTo.ObjectOpen, lstEMailCC.ObjectOpen, lstEMailBCC.ObjectOpen
