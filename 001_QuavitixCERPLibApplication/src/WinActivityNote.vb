@@ -198,7 +198,7 @@ Public Class WinActivityNote
                     ' The category no longer fits the first regarding member's object type, so it
                     ' is reset on the activity itself. The bar still shows in this call, as an
                     ' unknown category.
-                    Me.m_activity.CategoryID = 0
+                    Me.m_activity.CategoryID = DBNull.Value
                     Me.lblInfobar.GradientColorTwo = Color.Gray
                     Me.lblInfobar.TextBold = "Unbekannte Kategorie"
                 Else
