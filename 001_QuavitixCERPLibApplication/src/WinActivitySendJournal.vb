@@ -51,12 +51,13 @@ Public Class WinActivitySendJournal
     Private Sub gridProtocol_ColumnButtonClick(sender As Object, e As Janus.Windows.GridEX.ColumnActionEventArgs) Handles gridProtocol.ColumnButtonClick
         Select Case e.Column.Key
             Case "sentdata"
-                Dim win As New WinCommonText()
-                ' The button click acts on the current row, so the text is read from its hidden
-                ' cell.
-                win.txtText.Text = Conv.ToStringT(gridProtocol.GetRow.Cells("sentdatastream").Value, "")
+                Using win As New WinCommonText()
+                    ' The button click acts on the current row, so the text is read from its hidden
+                    ' cell.
+                    win.txtText.Text = Conv.ToStringT(gridProtocol.GetRow.Cells("sentdatastream").Value, "")
 
-                win.ShowDialog(Me)
+                    win.ShowDialog(Me)
+                End Using
         End Select
     End Sub
 End Class
