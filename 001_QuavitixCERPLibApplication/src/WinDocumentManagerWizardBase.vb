@@ -469,12 +469,12 @@ Public Class WinDocumentManagerWizardBase
 	End Property
 
 	Protected Sub UpdateAddressView()
-		' 0 means no address is chosen, and the view is left as it is. Otherwise the combo's
-		' selected value replaces the current number.
+		' The combo's selected value replaces the current number; 0 means no address is chosen,
+		' and the view is left as it is.
+		CurrentAddressNumber = CInt(cmbLetterAddress.SelectedValue)
 		If CurrentAddressNumber = 0 Then
 			Exit Sub
 		End If
-		CurrentAddressNumber = CInt(cmbLetterAddress.SelectedValue)
 
 		Dim adr As Address = Addresses.Item(CurrentAddressNumber)
 		With AdrLetter1
@@ -550,7 +550,7 @@ Public Class WinDocumentManagerWizardBase
 	End Sub
 
 	Private Sub txtSigner_ButtonClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtSigner.ButtonClick
-		Dim win As New WinFloatingSigner()
+		Using win As New WinFloatingSigner()
 		win.StartPosition = FormStartPosition.Manual
 		win.Width = Me.txtSigner.Width
 		win.Left = Me.TabPageStart.PointToScreen(Me.txtSigner.Location).X
@@ -579,6 +579,7 @@ Public Class WinDocumentManagerWizardBase
 			Me.txtLetterSigner_Fax.Text = win.txtLetterSigner_Fax.Text
 			UpdateSigner()
 		End If
+		End Using
 
 	End Sub
 
