@@ -96,12 +96,12 @@ Public Class WinEventViewerExOpen
 
         Dim sessions As New SortedList(Of String, DateTime) 'kann auch leer sein
 
-        For Each filename As String In My.Computer.FileSystem.GetFiles(LogPath, Microsoft.VisualBasic.FileIO.SearchOption.SearchTopLevelOnly, "acescerplog_" & Me.cmbAPpId.SelectedValue.ToString() & "*.log")
+        For Each filename As String In My.Computer.FileSystem.GetFiles(LogPath, Microsoft.VisualBasic.FileIO.SearchOption.SearchTopLevelOnly, "acescerplog_" & Me.cmbAPpId.SelectedValue.ToString() & "_*.log")
             Dim fi As New FileInfo(filename)
             Dim chunks As String() = fi.Name.Split("_"c)
             ' Only names with exactly six underscore parts count: prefix, app, session, date
             ' (yyyy-MM-dd), time (HH-mm-ss), and a last part. Other matching files are skipped.
-            If chunks.Length = 6 Then
+            If chunks.Length = 6 AndAlso chunks(1) = Me.cmbAPpId.SelectedValue.ToString() Then
                 Dim sessionKey As String = chunks(2)
                 Dim timestamp As String = chunks(3) & " " & chunks(4)
                 ' ParseExact throws if the date or time part does not match this exact format.
