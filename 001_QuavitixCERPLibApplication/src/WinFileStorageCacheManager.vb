@@ -208,6 +208,7 @@ Public Class WinFileStorageCacheManager
         End If
 
         Dim fileTypeKey As String = Convert.ToString(reg.GetValue(Nothing))
+        reg.Close()
         Dim fileTypeKeyReg As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.ClassesRoot.OpenSubKey(fileTypeKey)
 
         If fileTypeKeyReg Is Nothing Then
@@ -218,11 +219,13 @@ Public Class WinFileStorageCacheManager
 
         If defaultIconReg Is Nothing Then
             Dim classId As Microsoft.Win32.RegistryKey = fileTypeKeyReg.OpenSubKey("CLSID")
+            fileTypeKeyReg.Close()
             If classId Is Nothing Then
                 Return Nothing
             End If
 
             Dim classIdKey As String = Convert.ToString(classId.GetValue(Nothing))
+            classId.Close()
             Dim classIdPath As String = "CLSID\\" & classIdKey & "\\DefaultIcon"
 
             defaultIconReg = Microsoft.Win32.Registry.ClassesRoot.OpenSubKey(classIdPath)
@@ -232,7 +235,9 @@ Public Class WinFileStorageCacheManager
             End If
         End If
 
+        fileTypeKeyReg.Close()
         Dim iconPathAndIndex As String = Convert.ToString(defaultIconReg.GetValue(Nothing))
+        defaultIconReg.Close()
         ' The value has the form "path,index". Integer.Parse throws if the part after the comma is
         ' not an integer, and the caller's Try swallows that.
         Dim iconPathAndIndexArray As String() = iconPathAndIndex.Split(CChar(","))
@@ -243,12 +248,12 @@ Public Class WinFileStorageCacheManager
             iconIndex = Integer.Parse(iconPathAndIndexArray(1))
         End If
 
-        ' A one-element array with the large array set to Nothing means only the first small icon
-        ' is extracted.
+        ' A one-element array with the large array set to Nothing means only one small icon, the
+        ' one at iconIndex, is extracted.
         Dim iconArray As IntPtr() = New IntPtr(0) {}
         Dim iconCount As Integer = 0
 
-        iconCount = ExtractIconEx(iconPathAndIndexArray(0), 0, Nothing, iconArray, 1)
+        iconCount = ExtractIconEx(iconPathAndIndexArray(0), iconIndex, Nothing, iconArray, 1)
 
         If iconCount > 0 Then
             Return iconArray(0)
@@ -286,16 +291,21 @@ Public Class WinFileStorageCacheManager
                 Next
                 Return
             Case "filecheckin"
-                ' Check-in failures are swallowed per file so the remaining selected files are
+                ' Check-in failures are counted per file so the remaining selected files are
                 ' still processed.
+                Dim iCheckinErrorCount As Integer = 0
                 For Each row As Janus.Windows.GridEX.GridEXRow In gridFiles.GetSelectedRecords()
                     Dim strGuid As String = LibSystem.Conv.ToString(row.Cells("fileguid").Value, "")
                     Try
                         CacheManager.Checkin(strGuid, Nothing, False)
                     Catch ex As Exception
+                        iCheckinErrorCount += 1
                     End Try
                 Next
                 UpdateFiles()
+                If iCheckinErrorCount > 0 Then
+                    LibSystem.MessageBox.ShowWarning("Das Einchecken konnte nicht für alle Dateien problemlos durchgeführt werden.", "Warnung", Nothing)
+                End If
                 Return
             Case "filecancel"
                 Try
