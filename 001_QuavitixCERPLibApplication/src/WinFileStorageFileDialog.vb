@@ -42,6 +42,8 @@ Public Class WinFileStorageFileDialog
     Private m_disableupdate As Boolean = False
     Private m_png_16_folder_closed As Image
     Private m_png_16_folder_closed_system As Image
+    Private m_png_16_folders As Image
+    Private m_png_16_file_generic_small As Image
     Private m_dv_folder As DataView
     Private m_dv_files As DataView
     Private m_selectedfile As FileStorageItem
@@ -73,6 +75,8 @@ Public Class WinFileStorageFileDialog
         ' The images are kept in fields so that Dispose releases them.
         m_png_16_folder_closed = My.Resources.png_16_folder_closed
         m_png_16_folder_closed_system = My.Resources.png_16_folder_closed_system1
+        m_png_16_folders = My.Resources.png_16_folders
+        m_png_16_file_generic_small = My.Resources.png_16_file_generic_small
 
         Dim col As GridEXColumn
 
@@ -166,7 +170,7 @@ Public Class WinFileStorageFileDialog
         ' Filter keys are the entry count as three digits plus the extension list, e.g.
         ' "001pdf,docx". The SortedList then keeps the filters in the order they were added.
         Dim key = i.ToString("000")
-        If Not m_filter.ContainsKey(text) Then
+        If Not m_filter.ContainsValue(text) Then
             m_filter.Add(key + extension, text)
         End If
     End Sub
@@ -272,11 +276,11 @@ Public Class WinFileStorageFileDialog
 
             Select Case Conv.ToString(e.Row.Cells("type").Value, "").ToLower.Trim
                 Case "folder"
-                    e.Row.Cells("name").Image = If(isroot, My.Resources.png_16_folders, My.Resources.png_16_folder_closed)
+                    e.Row.Cells("name").Image = If(isroot, m_png_16_folders, m_png_16_folder_closed)
                     ' Folder rows show no ID. Only file IDs are meant to be visible or copied.
                     e.Row.Cells("uniqueid").Text = ""
                 Case "file"
-                    e.Row.Cells("name").Image = My.Resources.png_16_file_generic_small
+                    e.Row.Cells("name").Image = m_png_16_file_generic_small
             End Select
         End If
 
@@ -289,6 +293,7 @@ Public Class WinFileStorageFileDialog
 
     End Sub
     Private Sub gridFolderView_SelectionChanged(sender As Object, e As EventArgs) Handles gridFolderView.SelectionChanged
+        If m_disableupdate Then Exit Sub
         Call UpdateFiles()
     End Sub
 
