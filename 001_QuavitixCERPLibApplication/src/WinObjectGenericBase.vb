@@ -94,10 +94,9 @@ Public Class WinObjectGenericBase
         End If
         If grid.FilterRow Is Nothing Then Return
         For Each cell As Janus.Windows.GridEX.GridEXCell In grid.FilterRow.Cells
-            Dim celldtype As Object = cell.Text
+            Dim celldtype As Object = cell.Value
 
-            ' Only cells whose Text is Nothing are skipped; a cell with empty text still adds a
-            ' condition.
+            ' Only cells whose Value is Nothing are skipped; every other cell adds a condition.
             If celldtype IsNot Nothing Then
                 filterset = True
                 ' The first cell with text becomes the root condition and later cells are attached
@@ -486,8 +485,8 @@ Public Class WinObjectGenericBase
         ctl.ValueMember = valuemember
 
         ctl.DataBindings.Clear()
-        ctl.DataBindings.Add(propertyname, ds, bindingtable & "." & bindingmember)
         ctl.DataBindings.DefaultDataSourceUpdateMode = DataSourceUpdateMode.OnPropertyChanged
+        ctl.DataBindings.Add(propertyname, ds, bindingtable & "." & bindingmember)
 
         'bindingcontext stuff
         Dim jtab As New BoundControl
