@@ -108,7 +108,7 @@ Public Class WinObjectGenericBaseEx
         ' A grid without a filter row keeps its existing filter unchanged.
         If grid.FilterRow Is Nothing Then Return
         For Each gridCell In grid.FilterRow.Cells
-            w = gridCell.Text
+            w = gridCell.Value
             If Not w Is Nothing Then
                 bFilterRowEnabled = True
                 If first Then
@@ -465,8 +465,8 @@ Public Class WinObjectGenericBaseEx
         ctl.ValueMember = valuemember
 
         ctl.DataBindings.Clear()
-        ctl.DataBindings.Add(propertyname, ds, bindingtable & "." & bindingmember)
         ctl.DataBindings.DefaultDataSourceUpdateMode = DataSourceUpdateMode.OnPropertyChanged
+        ctl.DataBindings.Add(propertyname, ds, bindingtable & "." & bindingmember)
 
         ' Add Control to the list of bound Controls
         ' Conditions for valid Binding:
