@@ -72,6 +72,11 @@ Public Class WinScanner
             RemoveHandler twain.TransferImage, TransferImageSub
             RemoveHandler twain.ScanningComplete, ScanningCompleteSub
         End If
+        If images IsNot Nothing Then
+            For Each bmp As System.Drawing.Image In images
+                bmp.Dispose()
+            Next
+        End If
         GC.Collect()
     End Sub
 
@@ -135,6 +140,12 @@ Public Class WinScanner
 
         ' Each scan starts a fresh list, so pages from an earlier scan are not carried into the
         ' PDF.
+        If images IsNot Nothing Then
+            Me.picScan.Image = Nothing
+            For Each bmp As System.Drawing.Image In images
+                bmp.Dispose()
+            Next
+        End If
         images = New List(Of Drawing.Bitmap)()
 
 
@@ -177,7 +188,7 @@ Public Class WinScanner
                 Try
                     Me.twain.SelectSource()
                 Catch ex As Exception
-
+                    CERPException.ShowException(ex, Me, False, Nothing)
                 End Try
             Case "scannerdiagnostics"
                 Dim doa As New TwainDotNet.Diagnostics(New WinFormsWindowMessageHook(Me))
@@ -185,7 +196,7 @@ Public Class WinScanner
                 m_isscan = StartScan()
             Case "actionstore"
                 If Me.picScan.Image Is Nothing = False Then
-                    Dim tf As New TempFile("", System.Guid.NewGuid.ToString & "_" & Date.Now.ToString("d") & "_Scan.pdf", "")
+                    Dim tf As New TempFile("", System.Guid.NewGuid.ToString & "_" & FileHelper.FileNameNormalize(Date.Now.ToString("d"), "_") & "_Scan.pdf", "")
                     ' The images list exists here. The only thing that sets picScan.Image is
                     ' TransferImageSub, which also adds to the list created by StartScan.
                     ConvertImagesToPDF(images, tf)
