@@ -90,7 +90,7 @@ Public Class WinSelectEx_ActivitiesOfObject
 			If .RowCount > 0 Then
 				.Row = 0
 			End If
-			If IsDBNull(Me.m_objectid) = False Then
+			If Me.m_activityid IsNot Nothing AndAlso IsDBNull(Me.m_activityid) = False Then
 				.Find(.RootTable.Columns("id"), Janus.Windows.GridEX.ConditionOperator.Equal, Me.m_activityid, -1, 1)
 			End If
 		End With
