@@ -107,7 +107,7 @@ Public Class WinSelectEx_DatabaseRoles
                 .Row = 0
             End If
             ' Select an Item
-            If Not IsDBNull(m_objectid) Then
+            If Not IsDBNull(m_rolename) Then
                 ' Matches the rolename column against the value given to the RoleName setter.
                 .Find(.RootTable.Columns("rolename"), ConditionOperator.Equal, m_rolename)
             End If
