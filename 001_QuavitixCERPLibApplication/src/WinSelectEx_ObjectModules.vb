@@ -88,8 +88,8 @@ Public Class WinSelectEx_ObjectModules
 			.BindingContext = New BindingContext
 			If .RowCount > 0 Then .Row = 0
 
-            If Not IsDBNull(ObjectModuleName) Then
-				.Find(.RootTable.Columns("modulename"), Janus.Windows.GridEX.ConditionOperator.Equal, ObjectModuleName.ToString(), -1, 1)
+            If m_rolename IsNot Nothing AndAlso Not IsDBNull(m_rolename) Then
+				.Find(.RootTable.Columns("modulename"), Janus.Windows.GridEX.ConditionOperator.Equal, m_rolename.ToString(), -1, 1)
 			End If
 
 		End With
