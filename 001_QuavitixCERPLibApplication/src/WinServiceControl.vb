@@ -46,6 +46,21 @@ Public Class WinServiceControl
         End If
     End Sub
 
+    Private Sub WinServiceControl_FormClosed(sender As Object, e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
+        mTimer.Stop()
+    End Sub
+
+    Private Sub WinServiceControl_VisibleChanged(sender As Object, e As System.EventArgs) Handles MyBase.VisibleChanged
+        If Me.Visible AndAlso Not Me.IsDisposed Then
+            mTimer.Start()
+        End If
+    End Sub
+
+    Private Sub WinServiceControl_Disposed(sender As Object, e As System.EventArgs) Handles MyBase.Disposed
+        mTimer.Stop()
+        mTimer.Dispose()
+    End Sub
+
     Private Sub cmdStart_Click(sender As System.Object, e As System.EventArgs) Handles cmdStart.Click
         mService.ThreadStart()
     End Sub
