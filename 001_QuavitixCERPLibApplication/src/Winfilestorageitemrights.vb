@@ -380,6 +380,8 @@ Public Class WinFileStorageItemRights
             Case "approval"
                 If Me.FileStorageItem.Roles4Approval.Contains(rolename) Then Me.FileStorageItem.Roles4Approval.Remove(rolename) Else Me.FileStorageItem.Roles4Approval.Add(rolename)
                 Me.UpdateRolesRights()
+            Case Else
+                Return
         End Select
 
         m_isdirty = True
@@ -492,6 +494,7 @@ Public Class WinFileStorageItemRights
                 Me.UpdateRolesRights()
             End If
         End If
+        db.Dispose()
 
     End Sub
 
@@ -502,7 +505,7 @@ Public Class WinFileStorageItemRights
             ' The "~" prefix marks a module entry, the same marker checked in
             ' gridACL_FormattingRow. An empty selection is ignored.
             Dim srole As String = "~" & Conv.ToString(db.ObjectModuleName, "").Trim()
-            If srole = "~" Then Return
+            If srole = "~" Then db.Dispose() : Return
 
             If m_roles.Contains(srole) Then
                 MessageBox.ShowWarning("Das ausgewählte Modul ist bereits in der Liste enthalten.", "Warnung")
@@ -511,6 +514,7 @@ Public Class WinFileStorageItemRights
                 Me.UpdateRolesRights()
             End If
         End If
+        db.Dispose()
 
     End Sub
 
@@ -529,6 +533,7 @@ Public Class WinFileStorageItemRights
         Dim wi As New WinFileStorageItemRightsEffective
         wi.FileStorageItem = Me.FileStorageItem
         wi.ShowDialog(Me)
+        wi.Dispose()
 
     End Sub
 
