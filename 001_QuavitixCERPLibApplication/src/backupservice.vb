@@ -178,10 +178,10 @@ Inherits ServiceGeneric
 
               BackupFinish()
 
-              ' The next run is computed only after a run without exceptions, and an unreachable
+              ' With LateStart on, the next run is computed only after a run without exceptions, and an unreachable
               ' target also sets one. Otherwise ScheduleNext stays in the past, and with LateStart
               ' on the next pass, about two minutes later, tries again.
-              If (mBackupFileException Is Nothing And mBackupDatabaseException Is Nothing) Then
+              If CInt(CERPApplicationSettings.GetInstance.GetSettingValue("services\" & Me.ServiceCode, "latestart", 1)) = 0 OrElse (mBackupFileException Is Nothing And mBackupDatabaseException Is Nothing) Then
                 If CInt(CERPApplicationSettings.GetInstance.GetSettingValue("services\" & Me.ServiceCode, "latestart", 1)) Then
 
                   If mTargetDatabaseInvalid = False And mTargetFileInvalid = False Then
@@ -197,7 +197,7 @@ Inherits ServiceGeneric
 
           End If
 
-        Else
+        ElseIf mCommandList.Count = 0 Then
           CERPTracing.GetInstance.Trace(Me.ServiceCode + ": Der Backup-Dienst kann kein Backup durchführen, da dem aktuell angemeldeten Benutzer die Anwendungsadministrator-Berechtigungen für die Datenbank fehlen oder die Datenbank nicht verbunden ist. Der Dienst wird für 2 Minuten unterbrochen, bevor ein neuer Versuch gestartet wird", CERPTracing.TraceLevels.Warning, 1, False)
           ' Ends the outer loop after this pass.
           mIsStopped = True
@@ -842,25 +842,29 @@ Inherits ServiceGeneric
   ''' Writes the source path plus .gz and replaces an existing one. The source file stays in place.
   ''' </summary>
   Public Sub Compress(ByVal source As String)
-    Dim infile As FileStream = New FileStream(source, FileMode.Open)
-    ' CInt throws for a file larger than Integer.MaxValue bytes, and the caller then treats the
-    ' compression as failed. The whole file is held in memory.
-    Dim buf(CInt(infile.Length - 1)) As Byte
-    infile.Read(buf, 0, buf.Length)
-    infile.Close()
+    Dim buf() As Byte = Nothing
+    Using infile As FileStream = New FileStream(source, FileMode.Open)
+      ' CInt throws for a file larger than Integer.MaxValue bytes, and the caller then treats the
+      ' compression as failed. The whole file is held in memory.
+      ReDim buf(CInt(infile.Length - 1))
+      infile.Read(buf, 0, buf.Length)
+      infile.Close()
+    End Using
 
     Dim compfile As String = source & ".gz"
 
     Dim outstream As FileStream = New FileStream(compfile, FileMode.Create)
-    Dim outfilestream As New GZipStream(outstream, CompressionMode.Compress)
-    outfilestream.Write(buf, 0, buf.Length)
+    Try
+      Dim outfilestream As New GZipStream(outstream, CompressionMode.Compress)
+      outfilestream.Write(buf, 0, buf.Length)
 
-    ' Closing the GZipStream writes the gzip trailer, so it has to come before the file stream is
-    ' closed.
-    outfilestream.Flush()
-    outfilestream.Close()
-
-    outstream.Close()
+      ' Closing the GZipStream writes the gzip trailer, so it has to come before the file stream is
+      ' closed.
+      outfilestream.Flush()
+      outfilestream.Close()
+    Finally
+      outstream.Close()
+    End Try
 
   End Sub
 
