@@ -258,7 +258,12 @@ Public Class Barcode
                     barcode128.NarrowBarWidth = barcodeSettings.NarrowBarWidth
                     barcode128.TextDisplayLocation = barcodeSettings.TextDisplayLocation
                     barcode128.Draw(page, barcodeSettings.Location)
-                    document.Save(sourcefilename)
+                    Try
+                        document.Save(sourcefilename)
+                    Catch
+                        document.Close(True)
+                        Throw
+                    End Try
                 End If
                 document.Close(True)
             End If
@@ -363,8 +368,12 @@ Public Class Barcode
             Dim iC As Integer = 0
 
             Try
-                Dim Imagesfromdoc As System.Drawing.Image() = page.ExtractImages()
-                loadedPdf.Close(True)
+                Dim Imagesfromdoc As System.Drawing.Image() = Nothing
+                Try
+                    Imagesfromdoc = page.ExtractImages()
+                Finally
+                    loadedPdf.Close(True)
+                End Try
                 For Each ibitmap As Image In Imagesfromdoc
                     If ibitmap IsNot Nothing Then
                         Dim filename As String = Guid.NewGuid.ToString
@@ -476,7 +485,9 @@ Public Class Barcode
                         ' Values below 0.25 turn black, values above 0.75 turn white, and mid gray
                         ' stays 0.5. The result is then enlarged five times, so a 100x40 crop
                         ' becomes 500x200 before decoding.
-                        barcodeBitmap = New Bitmap(SetBrightnessContrastGamma(cropped, 0.0, 1.0, 1.0), New Size(cropped.Width * 5, cropped.Height * 5))
+                        Using adjusted As Bitmap = SetBrightnessContrastGamma(cropped, 0.0, 1.0, 1.0)
+                            barcodeBitmap = New Bitmap(adjusted, New Size(cropped.Width * 5, cropped.Height * 5))
+                        End Using
 
                     End Using
                 End Using
