@@ -53,6 +53,7 @@ Public Class OCR
             Dim imagePDF = RenderPDFtoImagePDF(Setting.Path)
             ' OCR runs on the image-only PDF, so every page is read from its rendered image.
             Dim loadedDocument As New PdfLoadedDocument(imagePDF)
+            Try
             'Set OCR Process settings.
             ocr.Settings.Language = Setting.Language
             ocr.Settings.TesseractVersion = Setting.TesseractVersion
@@ -77,6 +78,7 @@ Public Class OCR
                         ' found at index 5 with TargetLength 8 gives Substring(15, 8). Substring
                         ' throws if fewer than TargetLength characters follow the match.
                         tmp = cleanResult.Substring(cleanResult.IndexOf(FieldSetting.TargetPreText) + FieldSetting.TargetPreText.Length, FieldSetting.TargetLength)
+                        FieldSetting.TargetValue = tmp
 
                     End If
 
@@ -90,7 +92,6 @@ Public Class OCR
             Dim targetPath = m_tempDir & "/ocr_result_" & Guid.NewGuid.ToString() & ".pdf"
             ' Save the result into a PDF.
             loadedDocument.Save(targetPath)
-            loadedDocument.Close(True)
 
             Dim res As New OCRResult
             ' RawData gets the joined text before cleaning, not cleanResult.
@@ -98,6 +99,9 @@ Public Class OCR
 
             Return res
 
+            Finally
+                loadedDocument.Close(True)
+            End Try
         End Using
     End Function
     Private Function RenderPDFtoImagePDF(path As String) As String
@@ -112,10 +116,12 @@ Public Class OCR
         'Save every Bitmap (every page) to the local storage
         Dim renderDir = m_tempDir
         Dim doc = New PdfDocument()
+        Dim imgs As New List(Of PdfBitmap)
         For Each bmp In bmps
             Dim filePath As String = IO.Path.Combine(renderDir, Guid.NewGuid.ToString() + ".png")
             ' Each page is written to disk because PdfBitmap is created from the file path.
             bmp.Save(filePath, ImageFormat.Png)
+            bmp.Dispose()
             'Create a new EMPTY page in a new document we generated before
             Dim pageX As PdfPage = doc.Pages.Add()
             'Get page size
@@ -127,14 +133,19 @@ Public Class OCR
             ' The image is stretched to the full client area of a default-size page, so its aspect
             ' ratio may change.
             g.DrawImage(img, New RectangleF(0, 0, size.Width, size.Height))
+            imgs.Add(img)
 
         Next
+        pdfViewerControl.Dispose()
         loadedDoc.Dispose()
         loadedDoc = Nothing
 
         Dim targetPath = IO.Path.Combine(renderDir, Guid.NewGuid.ToString() + ".pdf")
         doc.Save(targetPath)
         doc.Close(True)
+        For Each i In imgs
+            i.Dispose()
+        Next
 
         Return targetPath
     End Function
@@ -153,7 +164,7 @@ Public Class OCR
 
     Public Class OCRFieldSetting
         Public Property TargetName As String
-        Public ReadOnly Property TargetValue As String
+        Public Property TargetValue As String
         Public Property TargetLength As Integer
         Private _targetPreText As String
         Public Property TargetPreText As String
