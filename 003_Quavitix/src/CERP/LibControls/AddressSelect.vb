@@ -171,9 +171,9 @@ Public Class AddressSelect
 
       End If
 
-      ' Assigns the field, not the property, so the button caption and which field is visible stay
-      ' as they were; only CurrentAddressField updates them.
-      Me.m_currentAddressField = Me.AddressField1
+      ' Assigns through the property, so the button caption and which field is visible follow
+      ' the current field.
+      Me.CurrentAddressField = Me.AddressField1
 
    End Sub
 
@@ -190,7 +190,7 @@ Public Class AddressSelect
    Public Sub New()
       ' This call initializes the designer.
       InitializeComponent()
-      ' No data object is set yet, so this only points the current field at AddressField1.
+      ' No data object is set yet, so this only selects AddressField1 as the current field.
       InitializeAddressFields()
       ' Fügen Sie Initialisierungen nach dem InitializeComponent()-Aufruf hinzu.
 
