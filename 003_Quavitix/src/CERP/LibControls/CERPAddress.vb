@@ -11,6 +11,8 @@ Public Class CERPAddress
 
     Private m_VisualStyleManager As Janus.Windows.Common.VisualStyleManager
 
+    Private Shared ReadOnly m_BlockFont As New Font("Tahoma", 8.0!, FontStyle.Regular)
+
 #Region " Properties "
     ''' <summary>
     ''' Title of the Control
@@ -175,40 +177,40 @@ Public Class CERPAddress
         ' TrimStart skips fields that hold only blanks. Font and colour are set before every
         ' insert because SelectedText takes the current selection formatting.
         If Me.txtStreet.Text.TrimStart.Length > 0 Then
-            rtb.SelectionFont = New Font("Tahoma", 8.0!, FontStyle.Regular)
+            rtb.SelectionFont = m_BlockFont
             rtb.SelectionColor = SystemColors.HotTrack
 
             rtb.SelectedText = Me.txtStreet.Text.Trim & vbNewLine
         End If
         If Me.txtZipcode.Text.TrimStart.Length > 0 Then
-            rtb.SelectionFont = New Font("Tahoma", 8.0!, FontStyle.Regular)
+            rtb.SelectionFont = m_BlockFont
             rtb.SelectionColor = SystemColors.HotTrack
             ' The zip code ends with a space, not a line break, so the town stays on the same
             ' line. Example: "12345" and "Town" give "12345 Town".
             rtb.SelectedText = Me.txtZipcode.Text.Trim & " "
         End If
         If Me.txtTown.Text.TrimStart.Length > 0 Then
-            rtb.SelectionFont = New Font("Tahoma", 8.0!, FontStyle.Regular)
+            rtb.SelectionFont = m_BlockFont
             rtb.SelectionColor = SystemColors.HotTrack
             rtb.SelectedText = Me.txtTown.Text.Trim & vbNewLine
         ElseIf Me.txtState.Text.TrimStart.Length > 0 Or Me.txtCountry.Text.TrimStart.Length > 0 Then
-            rtb.SelectionFont = New Font("Tahoma", 8.0!, FontStyle.Regular)
+            rtb.SelectionFont = m_BlockFont
             rtb.SelectionColor = SystemColors.HotTrack
             rtb.SelectedText = vbNewLine
         End If
         If Me.txtState.Text.TrimStart.Length > 0 Then
-            rtb.SelectionFont = New Font("Tahoma", 8.0!, FontStyle.Regular)
+            rtb.SelectionFont = m_BlockFont
             rtb.SelectionColor = SystemColors.HotTrack
             rtb.SelectedText = Me.MakeStateCaption(Me.txtState.Text.Trim) & vbNewLine
         End If
         If Me.txtCountry.Text.TrimStart.Length > 0 Then
-            rtb.SelectionFont = New Font("Tahoma", 8.0!, FontStyle.Regular)
+            rtb.SelectionFont = m_BlockFont
             rtb.SelectionColor = SystemColors.HotTrack
             rtb.SelectedText = Me.MakeCountryCaption(Me.txtCountry.Text.Trim) & vbNewLine
         End If
         ' When every field is empty, a grey placeholder is written so the block never stays empty.
         If rtb.TextLength = 0 Then
-            rtb.SelectionFont = New Font("Tahoma", 8.0!, FontStyle.Regular)
+            rtb.SelectionFont = m_BlockFont
             rtb.SelectionColor = SystemColors.GrayText
             If My.Application.UICulture.Name.ToLower = "de-de" Then
                 rtb.SelectedText = " "
