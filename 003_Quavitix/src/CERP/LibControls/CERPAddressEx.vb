@@ -363,6 +363,7 @@ Public Class CERPAddressEx
             Me.txtCo.Text = dlg.txtCo.Text
             Me.txtcoStreet.Text = dlg.txtCoStreet.Text
         End If
+        dlg.Dispose()
 
         Me.m_locked = False
 
