@@ -10,6 +10,8 @@ Public Class CERPAddressWinSpende
 
     Private m_threadF1 As System.Threading.Thread
     Private m_IsReadOnly As Boolean
+    Private Shared ReadOnly s_FontRegular As New Drawing.Font("Tahoma", 8.0!, Drawing.FontStyle.Regular)
+    Private Shared ReadOnly s_FontBold As New Drawing.Font("Tahoma", 8.0!, Drawing.FontStyle.Bold)
 
     Public Sub New()
 
@@ -121,19 +123,19 @@ Public Class CERPAddressWinSpende
             .Clear()
             If txtStreet.Text.TrimStart.Length > 0 Then
                 ' Each SelectedText insertion uses the font and color set just before it.
-                .SelectionFont = New Drawing.Font("Tahoma", 8.0!, Drawing.FontStyle.Regular)
+                .SelectionFont = s_FontRegular
                 .SelectionColor = SystemColors.Highlight
                 .SelectedText = txtStreet.Text.Trim & vbNewLine
             End If
 
             If txtZipcode.Text.TrimStart.Length > 0 Then
-                .SelectionFont = New Drawing.Font("Tahoma", 8.0!, Drawing.FontStyle.Bold)
+                .SelectionFont = s_FontBold
                 .SelectionColor = SystemColors.Highlight
                 .SelectedText = txtZipcode.Text.Trim & " "
             End If
 
             If cmbCity.Text.TrimStart.Length > 0 Then
-                .SelectionFont = New Drawing.Font("Tahoma", 8.0!, Drawing.FontStyle.Bold)
+                .SelectionFont = s_FontBold
                 .SelectionColor = SystemColors.Highlight
                 .SelectedText = cmbCity.Text.Trim & vbNewLine
             Else
@@ -145,28 +147,29 @@ Public Class CERPAddressWinSpende
             End If
 
             If txtState.Text.TrimStart.Length > 0 Then
-                .SelectionFont = New Drawing.Font("Tahoma", 8.0!, Drawing.FontStyle.Regular)
+                .SelectionFont = s_FontRegular
                 .SelectionColor = SystemColors.Highlight
                 .SelectedText = MakeStateCaption(txtState.Text.Trim) & vbNewLine
             End If
 
 
             If txtCountry.Text.TrimStart.Length > 0 Then
-                .SelectionFont = New Drawing.Font("Tahoma", 8.0!, Drawing.FontStyle.Regular)
+                .SelectionFont = s_FontRegular
                 .SelectionColor = SystemColors.Highlight
                 .SelectedText = MakeCountryCaption(txtCountry.Text.Trim) & vbNewLine
             End If
 
             ' The placeholder appears only when every field was blank.
             If .TextLength = 0 Then
-                .SelectionFont = New Drawing.Font("Tahoma", 8.0!, Drawing.FontStyle.Regular)
+                .SelectionFont = s_FontRegular
                 .SelectionColor = SystemColors.GrayText
                 .SelectedText = "keine Adressinformationen vorhanden"
             End If
         End With
-        ' When called from a field's TextChanged, focus is put back on that field; UpdateView and
+        ' When called from a field's TextChanged while focus is inside this control, focus is put
+        ' back on that field; UpdateView and
         ' VisibleChanged pass Nothing, so no focus moves. Any exception from Focus is swallowed.
-        If Not sender Is Nothing Then
+        If Not sender Is Nothing AndAlso Me.ContainsFocus Then
             Try
                 If TypeOf sender Is Janus.Windows.GridEX.EditControls.EditBox Then
                     DirectCast(sender, Janus.Windows.GridEX.EditControls.EditBox).Focus()
