@@ -7,6 +7,7 @@ Public Class CERPBrowserCef
 
     Private m_isinitialized As Boolean = False
     Private m_coverColor As Color = SystemColors.Window
+    Private m_visibilityRequest As Integer = 0
 
     Public Event DownloadCompleted(tf As TempFile)
 
@@ -98,6 +99,7 @@ Public Class CERPBrowserCef
     End Sub
 
     Public Sub ShowControl()
+        m_visibilityRequest += 1
         Me.Show()
         Dim t As Threading.Thread
         t = New Threading.Thread(Sub()
@@ -115,12 +117,16 @@ Public Class CERPBrowserCef
     End Sub
     Public Sub HideControl()
         Cover()
+        m_visibilityRequest += 1
+        Dim request As Integer = m_visibilityRequest
         Dim t As Threading.Thread
         t = New Threading.Thread(Sub()
                                      Threading.Thread.Sleep(200)
                                      Try
                                          Me.Invoke(Sub()
-                                                       Me.Hide()
+                                                       If request = m_visibilityRequest Then
+                                                           Me.Hide()
+                                                       End If
                                                    End Sub)
                                      Catch ex As Exception
 
