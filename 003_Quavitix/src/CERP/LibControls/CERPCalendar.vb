@@ -38,6 +38,7 @@ Partial Public Class CERPCalendar
     Private m_FormatStyles As New List(Of FormatStyle)
     Private m_ScheduleView As ScheduleView
     Private m_ReloadPending As Boolean
+    Private m_ToolTipsOff As Boolean
 
     <CodeAnalysis.SuppressMessage("Microsoft.Usage", "CA2214:DoNotCallOverridableMethodsInConstructors")> _
     Public Property SuppressTooltip() As Boolean = False
@@ -47,6 +48,7 @@ Partial Public Class CERPCalendar
             Return Me.TimerTooltip.Enabled
         End Get
         Set(value As Boolean)
+            m_ToolTipsOff = Not value
             ' In a single-line If the part after the colon belongs to the Else branch, so the
             ' active tooltip is hidden only when disabling.
             If value = True Then Me.TimerTooltip.Start() Else Me.TimerTooltip.Stop() : Me.Tip.HideActiveToolTip()
@@ -77,8 +79,8 @@ Partial Public Class CERPCalendar
 
     Protected Overrides Sub OnLoad(e As EventArgs)
         MyBase.OnLoad(e)
-        ' The hover polling starts only once the control is loaded.
-        Me.TimerTooltip.Start()
+        ' The hover polling starts only once the control is loaded, unless tooltips were disabled.
+        If Not m_ToolTipsOff Then Me.TimerTooltip.Start()
     End Sub
 
     Private Sub CERPCalendar_VisibleChanged(sender As Object, e As EventArgs) Handles Me.VisibleChanged
@@ -141,7 +143,7 @@ Partial Public Class CERPCalendar
                             Dim r As New DateRange
                             r.Start = r_start
                             r.End = r_end
-                            Dim apps As ScheduleAppointment() = a.RecurrencePattern.GetOccurrences(r)
+                            Dim apps As ScheduleAppointment() = If(a.RecurrencePattern Is Nothing, New ScheduleAppointment() {}, a.RecurrencePattern.GetOccurrences(r))
                             For Each app As ScheduleAppointment In apps
                                 Dim d1 As DateTime = app.MasterAppointment.StartTime
                                 Dim d2 As DateTime = app.StartTime
