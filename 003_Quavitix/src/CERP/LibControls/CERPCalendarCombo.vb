@@ -41,7 +41,7 @@ Namespace CERP.LibControls
                     Dim data As String = datavalue
                     Dim dataparse As String = FormatDate(data)
                     If DateTime.TryParse(dataparse, ci, Globalization.DateTimeStyles.None, dt) Then
-                        e.Value = CDate(dataparse)
+                        e.Value = dt
                         e.IsNullDate = False
                         RaiseEvent ValueParsedAndChanged(Me, New System.EventArgs())
                         Return
@@ -54,7 +54,7 @@ Namespace CERP.LibControls
                     Dim data As String = datavalue.Substring(0, 6)
                     Dim dataparse As String = FormatDate(data)
                     If DateTime.TryParse(dataparse & datavalue.Substring(6), ci, Globalization.DateTimeStyles.None, dt) Then
-                        e.Value = CDate(dataparse & datavalue.Substring(6))
+                        e.Value = dt
                         e.IsNullDate = False
                         RaiseEvent ValueParsedAndChanged(Me, New System.EventArgs())
                         Return
@@ -66,7 +66,7 @@ Namespace CERP.LibControls
                         Dim data As String = datavalue.Substring(0, 8)
                         Dim dataparse As String = FormatDate(data)
                         If DateTime.TryParse(dataparse & datavalue.Substring(8), ci, Globalization.DateTimeStyles.None, dt) Then
-                            e.Value = CDate(dataparse & datavalue.Substring(8))
+                            e.Value = dt
                             e.IsNullDate = False
                             RaiseEvent ValueParsedAndChanged(Me, New System.EventArgs())
                             Return
@@ -130,8 +130,11 @@ Namespace CERP.LibControls
                 If year > 50 Then year += 1900 Else year += 2000
             End If
             Dim sDTP As String = My.Application.UICulture.DateTimeFormat.ShortDatePattern
-            ' The day is always written first. Only the separator depends on the culture's short
-            ' date pattern.
+            ' The day is written first unless the culture's short date pattern puts the month
+            ' first. The separator also depends on that pattern.
+            If sDTP.ToLower.StartsWith("m") Then
+                Return Format(month, "00") & "/" & Format(day, "00") & "/" & Format(year, "0000")
+            End If
             If sDTP.ToLower.StartsWith("d") Then
                 Dim s_d As String = Format(day, "00") & "." & Format(month, "00") & "." & Format(year, "0000")
                 Return s_d
