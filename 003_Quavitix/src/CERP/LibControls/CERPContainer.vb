@@ -80,6 +80,7 @@ Partial Public Class CERPContainer
             Dim myrect = New Rectangle(0, 0, ClientSize.Width, ClientSize.Height)
             e.Graphics.DrawRectangle(mypen, myrect)
         End If
+        mypen.Dispose()
 
         If Not m_useownpadding Then
             Dim myp As New Padding
