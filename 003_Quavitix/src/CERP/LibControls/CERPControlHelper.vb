@@ -88,16 +88,15 @@ Public Class CERPControlHelper
     End Sub
 
     Public Shared Sub ControlFlashRegister(ByVal ctl As System.Windows.Forms.Control)
-        ' Registering two edit boxes with the same Name makes SortedList.Add throw in
-        ' FlashControls.
+        ' Each registered edit box keeps its own saved colour in FlashControls.
         m_controls4flash.Add(ctl)
     End Sub
 
     Public Shared Sub FlashControls()
-        Dim clrs As New SortedList(Of String, Color)
+        Dim clrs As New Generic.Dictionary(Of System.Windows.Forms.Control, Color)
         For Each ctl As System.Windows.Forms.Control In m_controls4flash
             If TypeOf ctl Is Janus.Windows.GridEX.EditControls.EditBox Then
-                clrs.Add(ctl.Name, ctl.BackColor)
+                If Not clrs.ContainsKey(ctl) Then clrs.Add(ctl, ctl.BackColor)
                 ctl.BackColor = Color.Orange
                 ' Refresh paints the orange at once, because the sleep below blocks the message
                 ' loop.
@@ -108,9 +107,9 @@ Public Class CERPControlHelper
         Threading.Thread.Sleep(250)
         For Each ctl As System.Windows.Forms.Control In m_controls4flash
             If TypeOf ctl Is Janus.Windows.GridEX.EditControls.EditBox Then
-                ' Falls back to the system window colour when the name was not saved.
+                ' Falls back to the system window colour when the colour was not saved.
                 Dim clr As Color = Drawing.SystemColors.Window
-                If clrs.ContainsKey(ctl.Name) Then clr = clrs(ctl.Name)
+                If clrs.ContainsKey(ctl) Then clr = clrs(ctl)
                 ctl.BackColor = clr
 
             End If
