@@ -56,7 +56,7 @@ Partial Public Class CERPEditBoxCountry
         ' Without a country list the display is left unchanged.
         If Not CountryList Is Nothing Then
             Dim dr As DataRow = Nothing
-            If m_countrycode.Length > 0 Then
+            If Not String.IsNullOrEmpty(m_countrycode) Then
                 dr = CountryList.GetFirstTableRow("countrycode='" & Replace(m_countrycode, "'", "''") & "'")
             End If
             If Not dr Is Nothing Then
@@ -163,6 +163,7 @@ Partial Public Class CERPEditBoxCountry
             UpdateDisplay()
             RaiseEvent CountryCodeChanged()
         End If
+        f.Dispose()
     End Sub
 End Class
 End Namespace
