@@ -39,7 +39,7 @@ Public Class CERpEditBoxPhoneNumber
                     doneIt = True
                 End If
                 If doneIt AndAlso AutoFormatWindow Then
-                    Dim oWinNumberCheck As New WinPhoneNumberCheck
+                    Using oWinNumberCheck As New WinPhoneNumberCheck
                     oWinNumberCheck.TopMost = True
                     oWinNumberCheck.PhoneNumber = oPhoneNumber
                     If oWinNumberCheck.ShowDialog = System.Windows.Forms.DialogResult.OK Then
@@ -50,6 +50,7 @@ Public Class CERpEditBoxPhoneNumber
                         e.Cancel = True
                         Exit Sub
                     End If
+                    End Using
 
                 End If
                 ' Also reached when no dialog was shown, so the parsed form always replaces the
@@ -68,13 +69,14 @@ Public Class CERpEditBoxPhoneNumber
         Dim txt As String = Me.Text
         Dim oPhoneNumber As StringHelper.PhoneNumber = StringHelper.ParsePhoneNumber(txt)
 
-        Dim oWinNumberCheck As New WinPhoneNumberCheck
+        Using oWinNumberCheck As New WinPhoneNumberCheck
         oWinNumberCheck.TopMost = True
         oWinNumberCheck.PhoneNumber = oPhoneNumber
         If oWinNumberCheck.ShowDialog = System.Windows.Forms.DialogResult.OK Then
             'OK pressed
             Me.Text = oWinNumberCheck.PhoneNumber.CompleteNumber
         End If
+        End Using
     End Sub
 
     Private Sub InitializeComponent()
