@@ -440,7 +440,8 @@ Partial Public Class CERPGridEXBase
     End Sub
 
     Public Sub Copy()
-        Clipboard.SetText(Me.GetClipString())
+        Dim clip As String = Me.GetClipString()
+        If clip.Length > 0 Then Clipboard.SetText(clip)
     End Sub
 
     Public Sub ActivateFilter()
@@ -494,7 +495,7 @@ Partial Public Class CERPGridEXBase
         ' OnFilterApplied are not raised in that case.
         If Me.FilterRow Is Nothing Then Return
         For Each cell In Me.FilterRow.Cells
-            value = Me.GetValue(cell.Column)
+            value = cell.Value
             ' Every filter-row cell with a non-empty value adds a condition. The first becomes the
             ' root condition, and the others are attached to it with LogicalOperator value 1.
             ' Values are passed as strings.
@@ -540,7 +541,11 @@ Partial Public Class CERPGridEXBase
                     subfc.Column = cell.Column
                     subfc.Value1 = value
                     If cell.Column.CompareTarget = Janus.Windows.GridEX.ColumnCompareTarget.Text Then
-                        subfc.ConditionOperator = Janus.Windows.GridEX.ConditionOperator.Contains
+                        If m_textcolumnfiltermodes.ContainsKey(cell.Column.Key) AndAlso m_textcolumnfiltermodes(cell.Column.Key) = TextColumnFilterModes.FilterModeStartsWith Then
+                            subfc.ConditionOperator = Janus.Windows.GridEX.ConditionOperator.BeginsWith
+                        Else
+                            subfc.ConditionOperator = Janus.Windows.GridEX.ConditionOperator.Contains
+                        End If
                     Else
                         Select Case value.GetType.ToString.ToLower
                             Case "system.int32"
