@@ -145,7 +145,7 @@ Namespace CERP.LibControls
         ''' </summary>
         ''' <value>The color of the marker.</value>
         ''' <returns>The color of the marker.</returns>
-        <DefaultValue(GetType(Color), "White")> _
+        <DefaultValue(GetType(Color), "Control")> _
         <Description("Markerfarbe")> _
         <Category("Appearance")> _
         Public Property MarkerColor() As Color
@@ -256,7 +256,7 @@ Namespace CERP.LibControls
             Using b As LinearGradientBrush = New LinearGradientBrush(rect, GradientColorOne, GradientColorTwo, lgm)
                 ' Draw the gradient.
                 g.FillRectangle(b, rect)
-                System.Windows.Forms.ControlPaint.DrawBorder3D(g, rect, Border3DStyle.[RaisedOuter])
+                System.Windows.Forms.ControlPaint.DrawBorder3D(g, rect, Me.b3dstyle)
             End Using
         End Sub
 
@@ -279,9 +279,9 @@ Namespace CERP.LibControls
                 Else
                     If (HasMarker = True) Then
                         MyBase.Padding = New Padding(12, MyBase.Padding.Top, MyBase.Padding.Right, MyBase.Padding.Bottom)
-                        ' A 12 px strip shrunk by 2 px on every side. A clip at 0,0 with height 24
+                        ' A 12 px strip shrunk by 2 px on every side. A client height of 24
                         ' gives a marker at (2,2) that is 8 x 20.
-                        Dim markerrect As Rectangle = New Rectangle(e.ClipRectangle.Left, e.ClipRectangle.Top, 12, e.ClipRectangle.Height)
+                        Dim markerrect As Rectangle = New Rectangle(0, 0, 12, Me.ClientSize.Height)
                         markerrect.Inflate(-2, -2)
                         Using markerbr As LinearGradientBrush = New LinearGradientBrush(markerrect, MarkerColor, Quavitix.CERP.LibSystem.RGBHSL.ModifyBrightness(MarkerColor, 0.8), LinearGradientMode.Vertical)
                             e.Graphics.FillRectangle(markerbr, markerrect)
