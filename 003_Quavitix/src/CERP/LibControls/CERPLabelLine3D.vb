@@ -14,6 +14,8 @@ Namespace CERP.LibControls
             e.Graphics.DrawLine(ShadowPen, TextLabel.Width + 3, CInt(Me.ClientSize.Height / 2), Me.ClientSize.Width, CInt(Me.ClientSize.Height / 2))
             Dim HighlightPen As New Pen(SystemColors.ControlLightLight)
             e.Graphics.DrawLine(HighlightPen, TextLabel.Width + 3, CInt(Me.ClientSize.Height / 2) + 1, Me.ClientSize.Width, CInt(Me.ClientSize.Height / 2) + 1)
+            ShadowPen.Dispose()
+            HighlightPen.Dispose()
             TextLabel.Text = m_Text
         End Sub
 
