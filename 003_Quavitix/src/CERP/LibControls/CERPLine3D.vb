@@ -21,11 +21,11 @@ Public Class CERPLine3D
     Private Sub CERPLabel_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
         Using aPen As New Pen(LineColor)
             ' CInt rounds half to even: height 10 gives y 5, height 5 gives 2, height 7 gives 4.
-            e.Graphics.DrawLine(aPen, Padding.Left, CInt(ClientSize.Height / 2), ClientSize.Width - Padding.Left - Padding.Right, CInt(ClientSize.Height / 2))
+            e.Graphics.DrawLine(aPen, Padding.Left, CInt(ClientSize.Height / 2), ClientSize.Width - Padding.Right, CInt(ClientSize.Height / 2))
         End Using
 
         Using aPen As New Pen(Line2Color)
-            e.Graphics.DrawLine(aPen, Padding.Left, CInt(ClientSize.Height / 2) + 1, ClientSize.Width - Padding.Left - Padding.Right, CInt(ClientSize.Height / 2) + 1)
+            e.Graphics.DrawLine(aPen, Padding.Left, CInt(ClientSize.Height / 2) + 1, ClientSize.Width - Padding.Right, CInt(ClientSize.Height / 2) + 1)
         End Using
     End Sub
 
