@@ -100,7 +100,6 @@ Public Class CERPObjectPickerBase
             If grid.IsAccessible Then
                 Dim fgrid = grid.CurrentRow
                 If fgrid IsNot Nothing Then
-                    MsgBox(Conv.ToInteger(fgrid.Cells("objectid").Value, 0))
                     Me.SelectedObjectId = Conv.ToInteger(fgrid.Cells("objectid").Value, 0)
                     Me.SelectedObjectType = Conv.ToString(fgrid.Cells("objecttype").Value, "")
                 End If
@@ -262,7 +261,9 @@ Public Class CERPObjectPickerBase
                 Dim con As GridEXFilterCondition
 
                 For Each con In condition.Conditions
-                    grid.FilterRow.Cells(con.Column.Key).Text = con.Value1.ToString()
+                    If con.Column IsNot Nothing Then
+                        grid.FilterRow.Cells(con.Column.Key).Text = con.Value1.ToString()
+                    End If
                 Next
             End If
             grid.RootTable.FilterCondition = condition
