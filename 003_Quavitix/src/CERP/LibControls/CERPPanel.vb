@@ -10,6 +10,7 @@ Partial Public Class CERPPanel
     Private m_ebstyle As EnhancedBorderStyles = EnhancedBorderStyles.Office
     Private m_ebwidth As Integer = 1
     Private m_ebcolor As Color = Color.Black
+    Private m_pbvisible As Boolean
 
     Public Enum EnhancedBorderStyles
         None = 0
@@ -27,6 +28,7 @@ Partial Public Class CERPPanel
             Me.SetStyle(ControlStyles.UserPaint, True)
         End If
         InitializeComponent()
+        m_pbvisible = PanelButton.Visible
 
         ' This runs after InitializeComponent because it reads PanelButton, and it applies the
         ' padding for the initial Office border.
@@ -88,9 +90,10 @@ Partial Public Class CERPPanel
 
     Property PanelButtonVisible() As Boolean
         Get
-            Return PanelButton.Visible
+            Return m_pbvisible
         End Get
         Set(ByVal Value As Boolean)
+            m_pbvisible = Value
             PanelButton.Visible = Value
             SetBorder()
         End Set
@@ -170,7 +173,6 @@ Partial Public Class CERPPanel
     End Sub
 
     Protected Overrides Sub OnPreviewKeyDown(e As PreviewKeyDownEventArgs)
-        Debugger.Break()
         MyBase.OnPreviewKeyDown(e)
     End Sub
 
