@@ -241,9 +241,9 @@ Namespace CERP.LibControls
             If m_paintbackgradient Then
                 Dim startColor As Color = Me.BackColor
                 Dim endColor As Color = RGBHSL.ModifyBrightness(startColor, 0.7)
-                ' The gradient spans the clip rectangle rather than the whole control, so each
-                ' repainted region runs the full start-to-end colour range.
-                Using brsh As New LinearGradientBrush(New PointF(e.ClipRectangle.Left, e.ClipRectangle.Top), New Point(e.ClipRectangle.Right, e.ClipRectangle.Bottom), startColor, endColor)
+                ' The gradient spans the whole client area and only the clip rectangle is filled,
+                ' so each repainted region matches the rest of the background.
+                Using brsh As New LinearGradientBrush(New PointF(Me.ClientRectangle.Left, Me.ClientRectangle.Top), New Point(Me.ClientRectangle.Right, Me.ClientRectangle.Bottom), startColor, endColor)
                     e.Graphics.FillRectangle(brsh, e.ClipRectangle) 'draw elements after drawing background.
                 End Using
             Else
@@ -412,10 +412,10 @@ Namespace CERP.LibControls
 
             ' Get enumerator for Node collection.
             Public Sub New()
-                ' The enumerator is taken once, here, from this node's child collection. MoveNext,
-                ' Current and Reset walk the children. Key, Value and Entry return the node's own
-                ' entry whatever the enumerator position.
-                enumerator = Nodes.GetEnumerator()
+                ' The enumerator is taken from this node's child collection on the first MoveNext or Current
+                ' after construction or Reset. MoveNext, Current and Reset walk the children.
+                ' Key, Value and Entry return the node's own entry whatever the enumerator position.
+                enumerator = Nothing
             End Sub
 
             ' Simple Node key object.
@@ -450,6 +450,7 @@ Namespace CERP.LibControls
 
             ' Advance to next Node.
             Public Overridable Function MoveNext() As Boolean Implements IEnumerator.MoveNext
+                If enumerator Is Nothing Then enumerator = Nodes.GetEnumerator()
                 Dim returnValue As Boolean = enumerator.MoveNext()
                 Return returnValue
             End Function
@@ -457,6 +458,7 @@ Namespace CERP.LibControls
             ' Get current Node.
             Public Overridable ReadOnly Property Current() As Object Implements IEnumerator.Current
                 Get
+                    If enumerator Is Nothing Then enumerator = Nodes.GetEnumerator()
                     Return enumerator.Current
                 End Get
             End Property
@@ -477,7 +479,7 @@ Namespace CERP.LibControls
 
             ' Reset enumerator.
             Public Overridable Sub Reset() Implements IEnumerator.Reset
-                enumerator.Reset()
+                enumerator = Nothing
             End Sub
         End Class
 
