@@ -573,10 +573,11 @@ Public Class CERPRichTextWithRibbon
 
                 If f IsNot Nothing Then
                     If Not Me.m_rtf.SelectionCharOffset = charoffset Then
+                        Dim charfraction As Single = fraction
                         If Me.m_rtf.SelectionCharOffset <> 0 And charoffset <> 0 Then
-                            fraction = 1
+                            charfraction = 1
                         End If
-                        Dim nf As Font = New Font(f.FontFamily, (f.SizeInPoints * fraction), f.Style, GraphicsUnit.Point)
+                        Dim nf As Font = New Font(f.FontFamily, (f.SizeInPoints * charfraction), f.Style, GraphicsUnit.Point)
                         Me.m_rtf.SelectionFont = nf
                         Me.m_rtf.SelectionCharOffset = charoffset
                         nf.Dispose()
@@ -706,7 +707,7 @@ Public Class CERPRichTextWithRibbon
                 Me.m_footnotes.Add(fnstart, Me.DecodeRTF(hl))
 
                 'Blindtext finden
-                offsetx = txt.IndexOf("\fldrslt")
+                offsetx = txt.IndexOf("\fldrslt", offsetnew)
                 If offsetx > -1 Then
 
                     ' Hier konkretes Zeichen finden beenden, wenn danach Leerzeichen folgt
@@ -941,8 +942,8 @@ Public Class CERPRichTextWithRibbon
 
         Dim newtxt As String = txt
 
-        newtxt = newtxt.Replace("\’7d", "}")
-        newtxt = newtxt.Replace("\’7b", "{")
+        newtxt = newtxt.Replace("\'7d", "}")
+        newtxt = newtxt.Replace("\'7b", "{")
         newtxt = newtxt.Replace("\'df", "ß")
 
         Return newtxt
@@ -956,8 +957,8 @@ Public Class CERPRichTextWithRibbon
 
         Dim newtxt As String = txt
 
-        newtxt = newtxt.Replace("}", "\’7d")
-        newtxt = newtxt.Replace("{", "\’7b")
+        newtxt = newtxt.Replace("}", "\'7d")
+        newtxt = newtxt.Replace("{", "\'7b")
         newtxt = newtxt.Replace("ß", "\'df")
 
         Return newtxt
