@@ -8,6 +8,7 @@ Partial Class CERPSchedule
 
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         If Not Me.TimerTooltip Is Nothing Then Me.TimerTooltip.Stop()
+        If disposing AndAlso components IsNot Nothing Then components.Dispose()
         MyBase.Dispose(disposing)
     End Sub
 
