@@ -89,7 +89,7 @@ Partial Public Class CERPSchedule
                 Resetcount += 1
                 'tooltips work like dialogs, so a modal window can't be active at the time.
                 'take the time to check if the parent window is the active one at the moment
-                If Resetcount > 10 AndAlso GetActiveWindow() = Me.FindForm().Handle AndAlso Not Me.SuppressTooltip Then
+                If Resetcount > 10 AndAlso Me.FindForm() IsNot Nothing AndAlso GetActiveWindow() = Me.FindForm().Handle AndAlso Not Me.SuppressTooltip Then
                     Dim cTip As New SuperTipSettings()
                     cTip.Text = am.Description
                     cTip.HeaderText = am.Text
@@ -118,7 +118,7 @@ Partial Public Class CERPSchedule
             Dim finalSize As New SizeF(0, 0)
             Using fontTitle As New Font("Segoe UI", 8, FontStyle.Bold)
                 Dim boundsTitle As New Rectangle(e.Bounds.Left + 3, e.Bounds.Top + 5, e.Bounds.Width - 9, e.Bounds.Height - 8)
-                Dim fmt As New StringFormat
+                Using fmt As New StringFormat
                 fmt.Trimming = StringTrimming.EllipsisCharacter
                 ' The measured height of the wrapped title positions the description. With a
                 ' bounds height of 60 and a 14 px title, the description starts at Top+25 and is
@@ -128,12 +128,14 @@ Partial Public Class CERPSchedule
                     finalSize.Height = e.Bounds.Height - 3
                 End If
                 e.Graphics.DrawString(e.Appointment.Text, fontTitle, Brushes.Black, boundsTitle, fmt)
+                End Using
             End Using
             Using fontDescription As New Font("Segoe UI", 8, FontStyle.Regular)
                 Dim boundsDesc As New Rectangle(e.Bounds.Left + 3, e.Bounds.Top + 3 + CInt(finalSize.Height) + 8, e.Bounds.Width - 9, CInt(e.Bounds.Height - 8 - finalSize.Height - 8))
-                Dim fmt As New StringFormat
+                Using fmt As New StringFormat
                 fmt.Trimming = StringTrimming.EllipsisCharacter
                 e.Graphics.DrawString(e.Appointment.Description, fontDescription, Brushes.Black, boundsDesc, fmt)
+                End Using
             End Using
             e.Handled = True
         End If
