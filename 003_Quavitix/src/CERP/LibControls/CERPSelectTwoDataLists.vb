@@ -358,7 +358,7 @@ Public Class CERPSelectTwoDataLists
 
     End Sub
 
-    Private Sub gridRight_CurrentCellChanged() Handles gridLeft.CurrentCellChanged
+    Private Sub gridRight_CurrentCellChanged() Handles gridRight.CurrentCellChanged
 
         RaiseEvent RightCellChanged()
 
