@@ -165,7 +165,9 @@ Public Class CERPSelector
         End Get
         Set(value As String)
             mEmptyGridInfo = value
-            Me.gridItems.BuiltInTexts(GridEXBuiltInText.EmptyText) = value
+            If Not Me.RadioNo.Checked Then
+                Me.gridItems.BuiltInTexts(GridEXBuiltInText.EmptyText) = value
+            End If
         End Set
     End Property
 
@@ -176,6 +178,9 @@ Public Class CERPSelector
         End Get
         Set(value As String)
             mEmptyGridNo = value
+            If Me.RadioNo.Checked Then
+                Me.gridItems.BuiltInTexts(GridEXBuiltInText.EmptyText) = value
+            End If
         End Set
     End Property
     Public WriteOnly Property Preselected As Object
