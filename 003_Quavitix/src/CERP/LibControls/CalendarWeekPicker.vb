@@ -143,7 +143,7 @@ Public Class CalendarWeekPicker
         If e.KeyCode = Keys.Enter Then
             Dim s As String = txtWeekNrPrompt.Text
             If IsNumeric(s) Then
-                Dim newweek As Integer = CInt(s)
+                Dim newweek As Integer = CInt(Math.Max(1, Math.Min(53, CDbl(s))))
                 'Nach Möglichkeit in gültigen Bereich halten
                 If newweek < 1 Then newweek = 1
                 If newweek > 53 Then newweek = 53
@@ -164,6 +164,8 @@ Public Class CalendarWeekPicker
         If m_isupdatingstate Then Exit Sub
         If m_currentweek Is Nothing Then Exit Sub
         m_currentweek.Year = txtYear.Value
+        Dim lastweek As Integer = LibSystem.UtilDateTime.GetWeekNumberIso(New Date(m_currentweek.Year, 12, 28)).WeekNumber
+        If m_currentweek.WeekNumber > lastweek Then m_currentweek.WeekNumber = lastweek
         UpdateState()
         RaiseEvent WeekChanged(Me, m_currentweek)
     End Sub
