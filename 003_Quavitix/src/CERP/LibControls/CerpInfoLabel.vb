@@ -103,6 +103,7 @@ Public Class CERPInfoLabel
         End If
       
         e.Graphics.FillRectangle(VerlaufsPinsel, Me.ClientRectangle)
+        VerlaufsPinsel.Dispose()
 
     End Sub
 
