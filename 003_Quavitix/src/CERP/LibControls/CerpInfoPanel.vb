@@ -128,6 +128,7 @@ Public Class CERPInfoPanel
         End Get
         Set(ByVal value As Image)
             m_Image = value
+            picImage.Image = value
         End Set
     End Property
 
@@ -186,7 +187,6 @@ Public Class CERPInfoPanel
         lblCaption.Width = Me.ClientSize.Width - lblCaption.Left
         lblCaption.Height = 20
         lblText.Width = Me.ClientSize.Width - Me.lblText.Left
-        lblText.Height = Me.ClientSize.Height - Me.lblText.Top
         lblCaption.Top = picImage.Top
 
         ' The description goes below the caption, or below the picture if that ends lower.
@@ -195,6 +195,7 @@ Public Class CERPInfoPanel
         If lblText.Top < (picImage.Top + picImage.Height + 1) Then
             lblText.Top = picImage.Top + picImage.Height + 1
         End If
+        lblText.Height = Me.ClientSize.Height - Me.lblText.Top
     End Sub
 
 #End Region
