@@ -71,6 +71,7 @@ Public Class CERPLine
         ' The line starts at x = 2. CInt rounds halves to even, so heights 23 and 25 both give y =
         ' 12.
         e.Graphics.DrawLine(MyPen, 2, CInt(Me.ClientSize.Height / 2), Me.ClientSize.Width, CInt(Me.ClientSize.Height / 2))
+        MyPen.Dispose()
 
 
         'Die farblich abgelegte Linie (Darunter)
@@ -78,6 +79,7 @@ Public Class CERPLine
             Dim S3DPen As Pen
             S3DPen = New Pen(System.Drawing.SystemColors.Window)
             e.Graphics.DrawLine(S3DPen, 2, CInt(Me.ClientSize.Height / 2) + 1, Me.ClientSize.Width, CInt(Me.ClientSize.Height / 2) + 1)
+            S3DPen.Dispose()
         End If
 
     End Sub
