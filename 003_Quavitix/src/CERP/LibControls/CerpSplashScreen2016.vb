@@ -234,6 +234,7 @@ Partial Public Class CerpSplashScreen2016
         Dim showThread As New Threading.Thread(Sub()
                                                    Threading.Thread.Sleep(100)
                                                    If Created Then
+                                                       Try
                                                        Invoke(DirectCast(Sub()
                                                                              BeginInvoke(New Action(Sub()
                                                                                                         Refresh()
@@ -271,6 +272,8 @@ Partial Public Class CerpSplashScreen2016
 
                                                                                                     End Sub))
                                                                          End Sub, MethodInvoker))
+                                                       Catch ex As InvalidOperationException
+                                                       End Try
                                                    End If
                                                End Sub) With {.IsBackground = True, .Name = "DelayedFormShownCaller_" & Name}
         showThread.Start()
@@ -299,7 +302,7 @@ Partial Public Class CerpSplashScreen2016
         End Using
 
         'Begriffsnamen aufbauen
-        Dim sfStatus As New StringFormat
+        Using sfStatus As New StringFormat
         ' Status text longer than the width minus 20 ends with an ellipsis.
         sfStatus.Trimming = StringTrimming.EllipsisCharacter
         e.Graphics.DrawString(m_status, m_fontstatus, Brushes.White,
@@ -310,15 +313,17 @@ Partial Public Class CerpSplashScreen2016
                 20
             ), sfStatus
         )
+        End Using
 
         'Versionsinformation
         If Not m_versiontext.Length = 0 Then
-            Dim sfVersion As New StringFormat
+            Using sfVersion As New StringFormat
             sfVersion.Alignment = StringAlignment.Center
 
             e.Graphics.DrawString(m_versiontext, m_fontversion, Brushes.White,
                 New Rectangle(10, m_versiontop, ClientSize.Width - 20, 20), sfVersion
             )
+            End Using
         End If
 
     End Sub
