@@ -60,7 +60,7 @@ Public Class CerpTreeViewWithFilter
         Dim ReturnValue As Boolean = False
         ' Removals are collected here and applied after the loop, because the collection cannot
         ' change while For Each runs over it.
-        Dim namesToDelete As New List(Of String)()
+        Dim namesToDelete As New List(Of TreeNode)()
         ReturnValue = False
         For Each parentEntry As TreeNode In nodes
             Dim entryFound As Boolean = False
@@ -69,22 +69,22 @@ Public Class CerpTreeViewWithFilter
                 ReturnValue = True
                 entryFound = True
             Else
-                ' RemoveByKey looks entries up by Name, so Name is set to Text first.
+                ' Name is set to Text, and the entry itself is collected for removal.
                 parentEntry.Name = parentEntry.Text
-                namesToDelete.Add(parentEntry.Name)
+                namesToDelete.Add(parentEntry)
             End If
             ' A matching entry keeps all of its children unfiltered. A non-matching parent stays,
             ' expanded, if any descendant matches.
             If (parentEntry.Nodes.Count > 0 And entryFound = False) Then
                 If (SearchTreeViewRecursive(parentEntry.Nodes)) Then
-                    namesToDelete.Remove(parentEntry.Name)
+                    namesToDelete.Remove(parentEntry)
                     parentEntry.Expand()
                     ReturnValue = True
                 End If
             End If
         Next
-        For Each entryName As String In namesToDelete
-            nodes.RemoveByKey(entryName)
+        For Each entryNode As TreeNode In namesToDelete
+            nodes.Remove(entryNode)
         Next
         namesToDelete.Clear()
         Return ReturnValue
