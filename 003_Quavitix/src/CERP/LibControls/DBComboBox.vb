@@ -113,7 +113,7 @@ Public Class DBComboBox
         If Not m_opendropdownonkeydown Then Exit Sub
         ' Escape, Enter, Tab and Shift are left alone so they can still close, confirm or leave
         ' the box. Any other key drops the list open.
-        If e.KeyCode = Keys.Escape Or e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Or e.KeyCode = Keys.Shift Then
+        If e.KeyCode = Keys.Escape Or e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Or e.KeyCode = Keys.ShiftKey Then
             Exit Sub
         Else
             Me.DroppedDown = True
