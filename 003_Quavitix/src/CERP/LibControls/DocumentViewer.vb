@@ -119,6 +119,7 @@ Public Class DocumentViewer
         ' Repainting is held off while the viewers swap; every branch falls through to the
         ' matching unlock.
         CERPWindowOffice2016Base.LockWindowUpdate(Me)
+        Try
 
         Select Case doctype
             Case DocumentTypes.PDF
@@ -140,7 +141,9 @@ Public Class DocumentViewer
                 Me.SetDisplayMode(0, dockey)
         End Select
 
-        CERPWindowOffice2016Base.UnlockWindowUpdate(Me, False, 200)
+        Finally
+            CERPWindowOffice2016Base.UnlockWindowUpdate(Me, False, 200)
+        End Try
     End Sub
 
     ''' <summary>
