@@ -200,6 +200,14 @@ Public Class EditAddressOnly
             DisableCO()
         End If
 
+        If m_firstLabelIsName Then
+            SetFirstLabelToName()
+        End If
+
+        If m_isReadonlyCountry Then
+            txtAddress1Country.Enabled = False
+        End If
+
     End Sub
 
 
