@@ -16,6 +16,7 @@ Namespace CERP.LibControls
             RemoveHandler Me.TextBox.GotFocus, AddressOf Me.TextBoxGotFocus
 
             If Me.CommandManager IsNot Nothing Then Me.CommandManager.Dispose()
+            If disposing AndAlso Me.components IsNot Nothing Then Me.components.Dispose()
         End Sub
 
 #Region "Designer Generated Code"
