@@ -456,7 +456,11 @@ Namespace CERP.LibControls
                     ' always shows the menu. With no visible commands, nothing happens.
                     If enabledCommands = 1 And (Not isrightclick) Then
                         ' single command
-                        RaiseEvent CommandClicked(Me, singleCommand.Key)
+                        If singleCommand.Key = "clear" Then
+                            PerformAction(UserActions.ExecuteClearCommand)
+                        Else
+                            RaiseEvent CommandClicked(Me, singleCommand.Key)
+                        End If
                     ElseIf enabledCommands > 0 Then
                         'many commands
                         Me.CommandManager.ContextMenus(0).Show()
