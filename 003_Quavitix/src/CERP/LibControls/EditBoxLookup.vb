@@ -56,7 +56,7 @@ Public Class EditBoxLookup
         If (datasource = "") Or (value = "") Then
             Me.Text = ""
         Else
-            If ExternalDatabases.Databases.ContainsKey(datasource) Then
+            If (ExternalDatabases IsNot Nothing) AndAlso ExternalDatabases.Databases.ContainsKey(datasource) Then
                 Dim db As CERPSqlDatabase = ExternalDatabases.Databases.Item(datasource)
                 Using objsource As CERPSqlDataObject = db.GetOnlineDataObject(ExternalQuery)
                     Dim rows As DataRow() = objsource.GetFirstTableSelect(ExternalValueMember + "=" + value)
@@ -94,7 +94,7 @@ Public Class EditBoxLookup
         ' Without databases or a query the button does nothing and shows no warning.
         If (ExternalDatabases IsNot Nothing) AndAlso (ExternalQuery <> "") Then
             If ExternalDatabases.Connections.Count > 0 Then
-                Dim dlg As New WinEditBoxLookup
+                Using dlg As New WinEditBoxLookup
                 For Each ckey As String In ExternalDatabases.Connections.Keys
                     Dim connection As CERPSqlExternalDatabaseConnections.Connection = ExternalDatabases.Connections.Item(ckey)
                     dlg.cmbExternalDataSource.Items.Add(connection.ConnectionName, ckey)
@@ -109,6 +109,7 @@ Public Class EditBoxLookup
                     Update()
                     RaiseEvent ExternalValueUpdated(oldvalue, newvalue)
                 End If
+                End Using
             Else
                 MessageBox.ShowWarning("Es sind keine externen Datenquellen konfiguriert.", "Warnung")
             End If
