@@ -10,6 +10,7 @@ Public Class ExcelExporterBase
 	''' Writes the chosen grid rows under a bold header row and opens the saved file.
 	''' </summary>
 	Public Shared Sub PrintGridExToExcel(ByVal repositoryPath As String, ByVal grid As CERPGridEX, Optional ByVal onlyVisibleColumns As Boolean = True, Optional ByVal onlySelectedRows As Boolean = False, Optional ByVal rowGroupsOnDifferentSheets As Boolean = False)
+		Dim excelEngine As Syncfusion.XlsIO.ExcelEngine = Nothing
 		Try
 			Dim countCol As Integer
 
@@ -23,7 +24,6 @@ Public Class ExcelExporterBase
 			Dim idx_col As Integer = 0
 
 			'Create a new ExcelEngine instance(XlsIO) and an application object
-			Dim excelEngine As Syncfusion.XlsIO.ExcelEngine
 			Dim application As Syncfusion.XlsIO.IApplication
 
 			excelEngine = New Syncfusion.XlsIO.ExcelEngine()
@@ -60,9 +60,11 @@ Public Class ExcelExporterBase
 			Dim sheet As Syncfusion.XlsIO.IWorksheet = workbook.Worksheets(0)
 
 
-			' idx_col counts only visible columns, so the exported columns have no gaps.
+			' idx_col counts only exported columns (the visible ones unless onlyVisibleColumns is
+			' False), so the exported columns have no gaps.
 			For Each col As GridEXColumn In grid.RootTable.Columns
-				If col.Visible = True Then
+				If col.Visible = True Or Not onlyVisibleColumns Then
+					sheet = workbook.Worksheets(0)
 					idx_row = 1
 					sheet.Range(GetCharacterFromNumber(idx_col + 1) + CStr(idx_row)).Text = col.Caption
 					sheet.Range(GetCharacterFromNumber(idx_col + 1) + CStr(idx_row)).CellStyle.Font.Bold = True
@@ -113,10 +115,12 @@ Public Class ExcelExporterBase
 			If grid.TotalRow = Janus.Windows.GridEX.InheritableBoolean.True Then
 				Dim total As GridEXRow = grid.GetTotalRow()
 				For Each col As GridEXColumn In grid.RootTable.Columns
-					If Not total.Cells(col.Index).Text Is Nothing Then
-						sheet.Range(GetCharacterFromNumber(idx_col + 1) + CStr(idx_row)).Text = total.Cells(col.Index).Text
+					If col.Visible = True Or Not onlyVisibleColumns Then
+						If Not total.Cells(col.Index).Text Is Nothing Then
+							sheet.Range(GetCharacterFromNumber(idx_col + 1) + CStr(idx_row)).Text = total.Cells(col.Index).Text
+						End If
+						idx_col += 1
 					End If
-					idx_col += 1
 				Next
 			End If
 			sheet.UsedRange.AutofitRows()
@@ -131,11 +135,11 @@ Public Class ExcelExporterBase
 			workbook.SaveAs(Full_Path_ABS)
 			workbook.Close()
 			System.Diagnostics.Process.Start(Full_Path_ABS)
-			excelEngine.Dispose()
 		Catch ex As Exception
 			CERPException.Show(ex, False, Nothing)
 		Finally
 			Cursor.Current = Cursors.Default
+			If excelEngine IsNot Nothing Then excelEngine.Dispose()
 		End Try
 	End Sub
 
@@ -238,11 +242,9 @@ Public Class ExcelExporterBase
 										End If
 									Case PivotDataTypes.Text_Concat
 										If (Conv.ToString(newPivotElement.TargetValue, "").Trim.Length > 0) Then
-											If Not (Conv.ToString(pivotData(newPivotElement.TargetGroupValue).Item(idx).TargetValue, "").Trim.Length > 0) Then
+											If (Conv.ToString(pivotData(newPivotElement.TargetGroupValue).Item(idx).TargetValue, "").Trim.Length > 0) Then
 												If pivotData(newPivotElement.TargetGroupValue).Item(idx).TargetValue Is Nothing = False Then
-													If (Not Conv.ToString(pivotData(newPivotElement.TargetGroupValue).Item(idx).TargetValue, "").Contains(Conv.ToString(pivotData(newPivotElement.TargetGroupValue).Item(idx).TargetValue, ""))) Then
-														pivotData(newPivotElement.TargetGroupValue).Item(idx).TargetValue = Conv.ToString(pivotData(newPivotElement.TargetGroupValue).Item(idx).TargetValue, "") & "; "
-													End If
+													pivotData(newPivotElement.TargetGroupValue).Item(idx).TargetValue = Conv.ToString(pivotData(newPivotElement.TargetGroupValue).Item(idx).TargetValue, "") & "; "
 												End If
 											End If
 											pivotData(newPivotElement.TargetGroupValue).Item(idx).TargetValue = Conv.ToString(pivotData(newPivotElement.TargetGroupValue).Item(idx).TargetValue, "") & Conv.ToString(newPivotElement.TargetValue, "")
@@ -266,6 +268,8 @@ Public Class ExcelExporterBase
 		Next
 
 
+		Dim excelEngine As Syncfusion.XlsIO.ExcelEngine = Nothing
+		Dim inputStream As FileStream = Nothing
 		Try
 			Cursor.Current = Cursors.WaitCursor
 
@@ -286,7 +290,6 @@ Public Class ExcelExporterBase
 			idx_col = idx_col_start
 
 			'Create a new ExcelEngine instance(XlsIO) and an application object
-			Dim excelEngine As Syncfusion.XlsIO.ExcelEngine
 			Dim application As Syncfusion.XlsIO.IApplication
 
 			excelEngine = New Syncfusion.XlsIO.ExcelEngine()
@@ -296,7 +299,7 @@ Public Class ExcelExporterBase
 
 			Dim workbook As Syncfusion.XlsIO.IWorkbook
 			If Not pivotTableSetting.SourceExcelPath = "" Then
-				Dim inputStream As FileStream = New FileStream(pivotTableSetting.SourceExcelPath, FileMode.Open, FileAccess.ReadWrite, FileShare.ReadWrite)
+				inputStream = New FileStream(pivotTableSetting.SourceExcelPath, FileMode.Open, FileAccess.ReadWrite, FileShare.ReadWrite)
 				inputStream.Seek(0, SeekOrigin.Begin)
 				workbook = application.Workbooks.Open(inputStream)
 
@@ -359,7 +362,7 @@ Public Class ExcelExporterBase
 						Case PivotDataTypes.Formula
 							' Carries the formula from the row above down to this row; this is
 							' skipped on StartRow.
-							If Not idx_row = pivotTableSetting.StartRow Then
+							If Not idx_row = Math.Max(pivotTableSetting.StartRow, 1) Then
 								sheet(Conv.ToString(GetCharacterFromNumber(idx_col + 1) + CStr(idx_row - 1), "") + ":" + Conv.ToString(GetCharacterFromNumber(idx_col + 1) + CStr(idx_row), "")).Formula = sheet.Range(GetCharacterFromNumber(idx_col + 1) + CStr(idx_row - 1)).Formula
 							End If
 
@@ -398,7 +401,7 @@ Public Class ExcelExporterBase
 				If Not mappedSumColumn Then
 					For Each pivotElement As PivotElement In pivotGroup.Value
 						If pivotElement.IsSumColumn Then
-							sheet.Range(GetCharacterFromNumber(idx_col + 1) + CStr(idx_row)).Formula = "SUM(" + GetCharacterFromNumber(idx_col + 1) + CStr(pivotTableSetting.StartRow) + ":" + GetCharacterFromNumber(idx_col + 1) + CStr(idx_row - 1) + ")"
+							sheet.Range(GetCharacterFromNumber(idx_col + 1) + CStr(idx_row)).Formula = "SUM(" + GetCharacterFromNumber(idx_col + 1) + CStr(Math.Max(pivotTableSetting.StartRow, 1)) + ":" + GetCharacterFromNumber(idx_col + 1) + CStr(idx_row - 1) + ")"
 							mappedSumColumn = True
 						End If
 						idx_col += 1
@@ -432,11 +435,12 @@ Public Class ExcelExporterBase
 			workbook.SaveAs(Full_Path_ABS)
 			workbook.Close()
 			System.Diagnostics.Process.Start(Full_Path_ABS)
-			excelEngine.Dispose()
 		Catch ex As Exception
 			CERPException.Show(ex, False, Nothing)
 		Finally
 			Cursor.Current = Cursors.Default
+			If excelEngine IsNot Nothing Then excelEngine.Dispose()
+			If inputStream IsNot Nothing Then inputStream.Dispose()
 		End Try
 	End Sub
 
