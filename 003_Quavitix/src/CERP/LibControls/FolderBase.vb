@@ -148,7 +148,7 @@ Namespace CERP.LibControls
             If Me.GetType = Type.GetType(Me.GetType.Namespace + ".Folder") Then m_IsContainer = True
             Dim kvp As DictionaryEntry : Dim mysettings As String = ""
             For Each kvp In Parameters
-                mysettings = mysettings + CStr(kvp.Key) + "=" + CStr(kvp.Value) + ", "
+                mysettings = mysettings + CStr(kvp.Key) + "=" + System.Convert.ToString(kvp.Value) + ", "
             Next
 
             If mysettings.Length > 0 Then
@@ -452,10 +452,14 @@ Namespace CERP.LibControls
             ' folder with filter "sales".
             If FilterFolder = "" Or (FilterFolder.ToLower.Contains(Me.FolderFilter.ToLower) And Me.FolderFilter.Length > 0) Then
                 If (parent Is Nothing) Then
-                    ' Root nodes treat "icon" as an integer image index, defaulting to 0, so a
-                    ' non-numeric icon throws. Child nodes use it as an image key, defaulting to
+                    ' Root nodes treat a numeric "icon" as an integer image index, defaulting to 0,
+                    ' and any other icon as an image key. Child nodes use it as an image key, defaulting to
                     ' "Folder".
-                    cnode = tree.Nodes.Add(Me.FolderID, Me.FolderTitle, CInt(If(m_Parameters.Item("icon") Is Nothing, 0, CType(m_Parameters.Item("icon"), Object)).ToString), CInt(If(m_Parameters.Item("icon") Is Nothing, 0, CType(m_Parameters.Item("icon"), Object)).ToString))
+                    If m_Parameters.Item("icon") Is Nothing OrElse IsNumeric(m_Parameters.Item("icon")) Then
+                        cnode = tree.Nodes.Add(Me.FolderID, Me.FolderTitle, CInt(If(m_Parameters.Item("icon") Is Nothing, 0, CType(m_Parameters.Item("icon"), Object)).ToString), CInt(If(m_Parameters.Item("icon") Is Nothing, 0, CType(m_Parameters.Item("icon"), Object)).ToString))
+                    Else
+                        cnode = tree.Nodes.Add(Me.FolderID, Me.FolderTitle, m_Parameters.Item("icon").ToString, m_Parameters.Item("icon").ToString)
+                    End If
                 Else
                     cnode = parent.Nodes.Add(Me.FolderID, Me.FolderTitle, If(m_Parameters.Item("icon") Is Nothing, "Folder", CType(m_Parameters.Item("icon"), Object)).ToString, If(m_Parameters.Item("icon") Is Nothing, "Folder", CType(m_Parameters.Item("icon"), Object)).ToString)
                     If m_Parameters.Contains("description") Then cnode.ToolTipText = m_Parameters.Item("description").ToString
@@ -670,6 +674,7 @@ Namespace CERP.LibControls
             CERPTracing.GetInstance.Trace("Folder: Für den Ordner " + Me.FolderIdentification + " wird eine asynchrone Datenleseoperation durchgeführt.", CERPTracing.TraceLevels.Information, 1, False)
             m_threadRead = New System.Threading.Thread(AddressOf ReadDataInternal)
             m_threadRead.Name = "FolderRead (" + Me.FolderIdentification + ")"
+            m_ReadOperationRunning = True
             m_threadRead.Start()
             ' This runs on the calling thread at the same time as ReadDataInternal, so it cannot
             ' assume the data has been read yet.
@@ -685,13 +690,15 @@ Namespace CERP.LibControls
         ''' </summary>
         Protected Overridable Sub ReadDataInternal()
             Try
-                ' The flag is set on the reading thread itself. ShowData checks it to refuse a
+                ' The flag is set by ShowData before the thread starts and again here. ShowData checks it to refuse a
                 ' second read, and the Finally block clears it.
                 m_ReadOperationRunning = True
                 OnReadProgress(FolderReadStatus.StartReading, 0, Nothing)
                 ReadData()
                 CERPTracing.GetInstance.Trace("Folder: Die asynchrone Datenleseoperation für den Ordner " + Me.FolderIdentification + " wurde abgeschlossen.", CERPTracing.TraceLevels.Debug, 1, False)
             Catch nullex As NullReferenceException
+                CERPTracing.GetInstance.Trace("Folder: Die asynchrone Datenleseoperation für den Ordner " + Me.FolderIdentification + " konnte nicht fehlerfrei abgeschlossen werden. Die Fehlerbeschreibung war: " + nullex.Message, CERPTracing.TraceLevels.Warning, 1, False)
+                OnReadProgress(FolderReadStatus.ReadError, 0, nullex)
             Catch tae As Threading.ThreadAbortException
                 ' OnHide aborts this thread. Resetting the abort lets the Finally block finish the
                 ' end steps normally instead of the abort being rethrown.
@@ -728,6 +735,7 @@ Namespace CERP.LibControls
                 Case FolderReadStatus.StartReading
                     Dim ss As New System.Threading.Thread(AddressOf ReadingProgressStepper)
                     ss.Name = "ReadingProgessStepper (" + Me.FolderIdentification + ")"
+                    m_ThreadReadingProgressStepperCancelled = False
                     ss.Start()
                 Case FolderReadStatus.EndReading
                     ' This stops the stepper loop after at most one more 20 ms step. ReadError
@@ -741,7 +749,7 @@ Namespace CERP.LibControls
         ''' Ruft bei der Datenleseoperation des Ordners in einer Dauerschleife, bis die Datenleseoperation abgeschlossen ist, das ReadProgress-Ereignis auf, das z.B. zur Aktualisierung der Progressbar benötigt wird
         ''' 	</summary>
         Private Sub ReadingProgressStepper()
-            Dim progress As Double = 1.0 : m_ThreadReadingProgressStepperCancelled = False
+            Dim progress As Double = 1.0
             Do
                 ' Each step adds 5 × log10(100 / progress), so progress climbs quickly at first
                 ' and then slows. Starting from 1.0 the steps give 11.0, then about 15.8, then
