@@ -147,7 +147,9 @@ Public Class IntelligentEditBox
 
             ' Loads the objects meta data
             Dim strSql As String = "exec " & m_storedListProcedure & " '" & Replace(m_identifier, "'", "''") & "','editbox'"
+            Dim oldData As CERPSqlDataObject = m_data
             m_data = m_database.GetData(strSql, Nothing, "list")
+            If Not oldData Is Nothing Then oldData.Dispose()
 
             For Each r As DataRow In m_data.Dataset.Tables(0).Rows
                 m_listOfTexts.Add(Conv.ToString(r("value"), ""))
