@@ -7,6 +7,7 @@ Public Class Legend
     Private m_horizontalScrolldirection As Integer = 1
     Private m_isVertical As Boolean = False
     Private m_maxXPos As Integer
+    Private m_addedHeight As Integer
 
     Public Sub New()
 
@@ -54,6 +55,13 @@ Public Class Legend
         ' ItemList.
         Dim x, y As Integer
 
+        For i As Integer = panelLegend.Controls.Count - 1 To 0 Step -1
+            panelLegend.Controls(i).Dispose()
+        Next
+        panelLegend.Height -= m_addedHeight
+        m_addedHeight = 0
+        m_maxXPos = 0
+
         If Not m_itemlist Is Nothing Then
 
             For Each myitem In m_itemlist
@@ -63,6 +71,7 @@ Public Class Legend
                 If m_isVertical Then
                     y += leg.Height
                     panelLegend.Height += leg.Height
+                    m_addedHeight += leg.Height
                 Else
                     x += leg.Width
                     m_maxXPos = x
