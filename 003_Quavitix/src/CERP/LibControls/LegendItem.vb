@@ -23,6 +23,7 @@ Public Class LegendItem
 
         ' Add any initialization after the InitializeComponent() call.
         Dim t1 As New ToolTip
+        AddHandler Me.Disposed, Sub(s, e) t1.Dispose()
         ' Tooltips get the full text; labels over 25 characters show the first 25 plus "...".
         t1.SetToolTip(Me.lblText, Me.lblText.Text)
         t1.SetToolTip(Me.PictureBox1, Me.lblText.Text)
