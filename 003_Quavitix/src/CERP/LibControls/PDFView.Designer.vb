@@ -64,6 +64,9 @@ Partial Class PDFView
                 MsgBox(NoReaderLabel.Text)
             End If
         Catch ex As Exception
+            m_isInitialized = False
+            Me.ResumeLayout(False)
+            MsgBox(ex.Message)
         End Try
 
     End Sub
