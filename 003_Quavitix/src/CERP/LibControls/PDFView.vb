@@ -58,9 +58,9 @@ Public Class PDFView
         Protected Overloads Overrides Sub Dispose(ByVal disposing As Boolean)
             Try
                 If Me.Viewer IsNot Nothing Then Me.Viewer.Dispose()
-                MyBase.Dispose(disposing)
             Catch ex As Exception
             End Try
+            MyBase.Dispose(disposing)
         End Sub
     End Class 'PDFHost.
 
