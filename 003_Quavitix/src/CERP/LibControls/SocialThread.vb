@@ -163,7 +163,9 @@ Public Class SocialThread
 			Dim msCurrentPic As New IO.MemoryStream(bytes)
 			' The picture is scaled to 32x32 into a new bitmap, which lets the stream be disposed
 			' right after.
-			Dim bmpCurrentPic As New Bitmap(Bitmap.FromStream(msCurrentPic), 32, 32)
+			Dim imgFullPic As Image = Bitmap.FromStream(msCurrentPic)
+			Dim bmpCurrentPic As New Bitmap(imgFullPic, 32, 32)
+			imgFullPic.Dispose()
 			msgNew.UserPic = bmpCurrentPic
 			msCurrentPic.Dispose()
 		Else
@@ -387,7 +389,11 @@ Public Class SocialThread
 
 	Protected Overrides Sub OnVisibleChanged(ByVal e As System.EventArgs)
 		MyBase.OnVisibleChanged(e)
-		ClearControls()
+		If Visible Then
+			UpdatePanel()
+		Else
+			ClearControls()
+		End If
 	End Sub
 
 	Protected Sub UpdateStatus()
