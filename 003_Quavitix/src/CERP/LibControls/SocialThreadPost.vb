@@ -316,6 +316,7 @@ Public Class SocialThreadPost
 			picLike.Hide()
 		End If
 		If m_cananswer Then
+			picAnswer.Show()
 			If m_canlike Then
 				picAnswer.Left = picLike.Left + picLike.Width + 5
 			Else
@@ -373,7 +374,7 @@ Public Class SocialThreadPost
 				f.Location = New Point(pt.X, pt.Y)
 				' The editor opens below the message text and is pushed up to stay 10 pixels
 				' inside the primary screen's working area.
-				If f.Top + f.Height - 10 > My.Computer.Screen.WorkingArea.Height Then
+				If f.Top + f.Height + 10 > My.Computer.Screen.WorkingArea.Height Then
 					f.Top = My.Computer.Screen.WorkingArea.Height - f.Height - 10
 				End If
 				f.txtEdit.Text = txtMessageText.Text
@@ -383,6 +384,7 @@ Public Class SocialThreadPost
 					' the edit is kept.
 					RaiseEvent ObjectEdited(Me, m_id, m_objectid, m_objecttype, f.txtEdit.Text)
 				End If
+				f.Dispose()
 		End Select
 	End Sub
 
