@@ -140,6 +140,7 @@ Public Class TokenBox
             If t.Left + t.Width > PanelContent.Width Then
                 If MultiLine = False Then
                     PanelContent.Controls.Remove(t)
+                    t.Dispose()
                     If ShowButtonOnOverflow Then PanelButtonVisible = True
                     SetBorder()
                     OnResize(New EventArgs)
@@ -164,15 +165,17 @@ Public Class TokenBox
         PanelContent.Height = If(controlheight < m_initialheight, m_initialheight, controlheight)
         PanelContent.AutoScrollPosition = Sc
         ' The vertical scroll value is positive, so the saved Y offset is negated.
-        PanelContent.VerticalScroll.Value = -Sc.Y
+        PanelContent.VerticalScroll.Value = Math.Max(PanelContent.VerticalScroll.Minimum, Math.Min(-Sc.Y, PanelContent.VerticalScroll.Maximum))
         Height = PanelContent.Top + PanelContent.Height + 1
         CERPControlHelper.SetLock(Me.Handle, False)
         If Me.Parent IsNot Nothing Then Me.Parent.Invalidate()
     End Sub
 
     Protected Sub ClearTokenControls()
-        ' Handlers are detached because Controls.Clear removes the controls without disposing
-        ' them.
+        ' Handlers are detached and the controls disposed after Controls.Clear, which removes
+        ' them without disposing them.
+        Dim oldControls(PanelContent.Controls.Count - 1) As Control
+        PanelContent.Controls.CopyTo(oldControls, 0)
         For Each ctrl As Control In PanelContent.Controls
             RemoveHandler ctrl.MouseUp, AddressOf OnTokenMouseUpInternal
             RemoveHandler ctrl.MouseDown, AddressOf OnTokenMouseDownInternal
@@ -181,6 +184,9 @@ Public Class TokenBox
         Next
 
         PanelContent.Controls.Clear()
+        For Each ctrl As Control In oldControls
+            ctrl.Dispose()
+        Next
     End Sub
 
     Public Function GetToken(ByVal key As String) As TokenBoxToken
