@@ -15,9 +15,10 @@ Public Class TransparentLabel
     End Sub
 
     Protected Overrides Sub OnPaint(ByVal e As System.Windows.Forms.PaintEventArgs)
-        Dim br As New Drawing.SolidBrush(Me.ForeColor)
-        e.Graphics.DrawString(Me.Text, _
-            Me.Font, br, New PointF(-1, 0))
+        Using br As New Drawing.SolidBrush(Me.ForeColor)
+            e.Graphics.DrawString(Me.Text, _
+                Me.Font, br, New PointF(-1, 0))
+        End Using
     End Sub
 
     ''' <summary>
