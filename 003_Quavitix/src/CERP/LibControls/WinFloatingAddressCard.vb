@@ -76,7 +76,6 @@ Public Class WinFloatingAddressCard
                     lblCo.Text = .Co
                     lblStreet.Text = .Street
                     lblCity.Text = (.ZipCode & " " & .City).Trim
-                    lblCity.Text = .City
                     lblCountry.Text = country
                 End With
             End Using
