@@ -88,10 +88,12 @@ Public Class WinFloatingAddressEdit
                 m_doVlCountrycodes = m_database.GetData("exec global.sel_valuelist_countrycodes", Nothing, "Datenobjekt", CERPSqlDatabase.ConnectionModes.Default, False, "", False, False)
             End If
 
-            rc = m_doVlCountrycodes.GetTableSelect(0, "", "")
-            For Each dr As DataRow In rc
-                txtAddress1Country.Items.Add(Conv.ToString(dr("country"), ""), Conv.ToString(dr("countrycode"), ""))
-            Next
+            If m_doVlCountrycodes IsNot Nothing Then
+                rc = m_doVlCountrycodes.GetTableSelect(0, "", "")
+                For Each dr As DataRow In rc
+                    txtAddress1Country.Items.Add(Conv.ToString(dr("country"), ""), Conv.ToString(dr("countrycode"), ""))
+                Next
+            End If
         End If
     End Sub
 
