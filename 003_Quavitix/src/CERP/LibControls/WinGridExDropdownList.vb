@@ -40,7 +40,7 @@ Public Class WinGridExDropdownList
             Dim newheight = url * (Me.gridValue.RootTable.RowHeight + 1)
             Me.Height = newheight
 
-            .ScrollBars = Janus.Windows.GridEX.ScrollBars.Horizontal
+            .ScrollBars = Janus.Windows.GridEX.ScrollBars.Vertical
 
             ' Starts on the row whose value column equals currentid, so the cell's current value
             ' is preselected.
