@@ -46,7 +46,6 @@ Public Class WinObjectPickerBase
 #Region "LAYOUT AND PROPERTIES"
 
     Protected Overrides Sub OnLoad(ByVal e As System.EventArgs)
-        MyBase.OnLoad(e)
         ' The size is applied on load. The parameterless constructor keeps the 400x600 default.
         Me.Size = m_tsize
         Select Case m_startupposition
@@ -54,10 +53,11 @@ Public Class WinObjectPickerBase
                 Me.StartPosition = FormStartPosition.Manual
                 ' The dialog sits 10 px in from the owner's bottom-right corner. For example, with
                 ' owner Left 100 and Width 1000 and a dialog Width 400, Left = 100 + 1000 - 400 -
-                ' 10 = 690. This mode reads Form.Owner, not m_owner, so the dialog must be shown
-                ' with an owner.
-                Me.Left = Me.Owner.Left + Me.Owner.Width - Me.Width - 10
-                Me.Top = Me.Owner.Top + Me.Owner.Height - Me.Height - 10
+                ' 10 = 690. This mode reads Form.Owner and falls back to the owner passed to the
+                ' constructor.
+                Dim ownerForm As Form = If(Me.Owner, m_owner)
+                Me.Left = ownerForm.Left + ownerForm.Width - Me.Width - 10
+                Me.Top = ownerForm.Top + ownerForm.Height - Me.Height - 10
 
             Case StartupPosition.Owner_Center
                 Me.StartPosition = FormStartPosition.CenterParent
@@ -69,6 +69,7 @@ Public Class WinObjectPickerBase
             Case Else
                 Me.StartPosition = FormStartPosition.WindowsDefaultLocation
         End Select
+        MyBase.OnLoad(e)
 
     End Sub
 
