@@ -301,6 +301,8 @@ Public Class WinObjectSelectorBase
 
 						Case "system.int32"
 							filterConditiontmp.ConditionOperator = Janus.Windows.GridEX.ConditionOperator.Equal
+						Case "system.datetime"
+							filterConditiontmp.ConditionOperator = Janus.Windows.GridEX.ConditionOperator.Equal
 						Case Else
 							filterConditiontmp.ConditionOperator = Janus.Windows.GridEX.ConditionOperator.Contains
 					End Select
