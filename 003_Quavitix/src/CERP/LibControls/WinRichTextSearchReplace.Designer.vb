@@ -188,7 +188,7 @@ Partial Class WinRichTextSearchReplace
         Me.Label2.Name = "Label2"
         Me.Label2.Size = New System.Drawing.Size(68, 13)
         Me.Label2.TabIndex = 2
-        Me.Label2.Text = "Suchen nach"
+        Me.Label2.Text = "Suchrichtung"
         '
         'chkMatchCase
         '
