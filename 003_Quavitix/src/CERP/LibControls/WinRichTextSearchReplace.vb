@@ -99,7 +99,11 @@ Public Class WinRichTextSearchReplace
 
         ' Replaces only when the selection equals the search text, ignoring case whatever
         ' chkMatchCase says; otherwise it just moves to the next match.
-        If Me.RtfBox.SelectedText.ToLower() = Me.txtSearch.Text.ToLower() Then Me.RtfBox.SelectedText = Me.txtReplace.Text
+        Dim replaceStart As Integer = Me.RtfBox.SelectionStart
+        If Me.RtfBox.SelectedText.ToLower() = Me.txtSearch.Text.ToLower() Then
+            Me.RtfBox.SelectedText = Me.txtReplace.Text
+            If LibSystem.Conv.ToString(Me.cmbDirection.SelectedValue, "") = "backward" Then Me.RtfBox.Select(replaceStart, 0)
+        End If
 
         SearchNext()
     End Sub
@@ -130,8 +134,10 @@ Public Class WinRichTextSearchReplace
         Dim replacedCount As Integer = 0
         Dim foundIndex As Integer = 0
         Do
+            Dim replaceStart As Integer = Me.RtfBox.SelectionStart
             If Me.RtfBox.SelectedText.ToLower() = Me.txtSearch.Text.ToLower() Then
                 Me.RtfBox.SelectedText = Me.txtReplace.Text
+                If LibSystem.Conv.ToString(Me.cmbDirection.SelectedValue, "") = "backward" Then Me.RtfBox.Select(replaceStart, 0)
                 replacedCount += 1
             End If
             ' Silent, so the end-of-document message is not shown on every pass; the loop stops
