@@ -368,11 +368,11 @@ Public Class EditBoxSelector
             m_inputbuffer = ""
             e.Handled = True
         ElseIf e.KeyCode = Keys.Delete Then
-            InvokeDeleteItem()
+            If (m_status <> TextTypes.Invalid) Then InvokeDeleteItem()
             m_inputbuffer = ""
             e.Handled = True
         ElseIf e.KeyCode = Keys.Enter Then
-            InvokeOpenItem()
+            If (m_status <> TextTypes.Invalid) Then InvokeOpenItem()
             m_inputbuffer = ""
             e.Handled = True
         ElseIf e.KeyCode = Keys.Back Then
@@ -388,14 +388,22 @@ Public Class EditBoxSelector
             End If
         Else
             ' Handle input keys.
-            If (IsTokenSearch AndAlso m_status = TextTypes.Invalid) Then
-                ' KeyValue is the key code rather than the typed character, so a letter key
+            If (IsTokenSearch AndAlso m_status = TextTypes.Invalid AndAlso Not e.Control AndAlso Not e.Alt) Then
+                ' KeyCode is the key rather than the typed character, so a letter key
                 ' appends its upper-case letter whether or not Shift is held.
-                m_inputbuffer &= Chr(e.KeyValue)
-                ' The caret is placed after the token so the growing text reads naturally. The
-                ' TokenSearch handler receives the whole buffer, not just the last key.
-                SetText(m_inputbuffer, TextTypes.Invalid, True)
-                RaiseEvent TokenSearch(Me, m_inputbuffer)
+                Dim key As String = ""
+                If e.KeyCode >= Keys.NumPad0 AndAlso e.KeyCode <= Keys.NumPad9 Then
+                    key = ChrW(AscW("0"c) + (CInt(e.KeyCode) - CInt(Keys.NumPad0)))
+                ElseIf e.KeyCode = Keys.Space OrElse (e.KeyCode >= Keys.D0 AndAlso e.KeyCode <= Keys.Z) Then
+                    key = Chr(e.KeyCode)
+                End If
+                If key.Length > 0 Then
+                    m_inputbuffer &= key
+                    ' The caret is placed after the token so the growing text reads naturally. The
+                    ' TokenSearch handler receives the whole buffer, not just the last key.
+                    SetText(m_inputbuffer, TextTypes.Invalid, True)
+                    RaiseEvent TokenSearch(Me, m_inputbuffer)
+                End If
             End If
         End If
 
@@ -481,13 +489,17 @@ Public Class EditBoxSelector
         If m_isfontvalidloaded Then CERP.LibSystem.Memory.DisposeObject(FontValid)
 
         RemoveHandler mCommandManager.CommandClick, AddressOf CommandClick
+        If disposing Then
+            mCommandManager.ContextMenus("ctxselect").Dispose()
+            mCommandManager.Dispose()
+        End If
     End Sub
 #End Region
 
 End Class
 
 ''' <summary>
-''' A Label that draws a line across the bottom of each painted area in LineColor and LineStyle.
+''' A Label that draws a line across its bottom edge in LineColor and LineStyle.
 ''' </summary>
 Public Class LabelUnderlined
 
@@ -525,9 +537,9 @@ Public Class LabelUnderlined
         ' Get a pen
         Using p As Pen = New Pen(m_colorLine)
             p.DashStyle = m_linestyle
-            ' The coordinates come from the clip rectangle, so the line runs along the bottom row
-            ' of the area being repainted. Height - 1 keeps it inside that area.
-            e.Graphics.DrawLine(p, e.ClipRectangle.Left, e.ClipRectangle.Top + e.ClipRectangle.Height - 1, e.ClipRectangle.Right, e.ClipRectangle.Top + e.ClipRectangle.Height - 1)
+            ' The coordinates come from the client rectangle, so the line runs along the bottom row
+            ' of the label. Height - 1 keeps it inside that area.
+            e.Graphics.DrawLine(p, ClientRectangle.Left, ClientRectangle.Top + ClientRectangle.Height - 1, ClientRectangle.Right, ClientRectangle.Top + ClientRectangle.Height - 1)
         End Using
 
     End Sub
