@@ -14,6 +14,8 @@ Namespace TORNEVEL.LibControls
 #Region " Constructors "
 
     Sub New()
+      ' This call is required by the designer.
+      InitializeComponent()
       Me.AddressValidationEnabled = True
     End Sub
 
