@@ -23,7 +23,9 @@ Public Class TORNEVELGradientTransparentLabel
         ' uses this control's Font and ForeColor, the other branches use the label's.
         If Me.m_label.TextAlign = Drawing.ContentAlignment.TopLeft Then
 
-            g.DrawString(Me.m_label.Text, Me.Font, New SolidBrush(Me.ForeColor), Me.ClientRectangle)
+            Using brush As New SolidBrush(Me.ForeColor)
+                g.DrawString(Me.m_label.Text, Me.Font, brush, Me.ClientRectangle)
+            End Using
 
         ElseIf Me.m_label.TextAlign = Drawing.ContentAlignment.TopCenter Then
 
@@ -33,16 +35,20 @@ Public Class TORNEVELGradientTransparentLabel
             Dim leftorigin As Integer = (Me.m_label.Width / 2) - ((sz.Width) / 2)
             Dim textrect As New Drawing.Rectangle(ClientRectangle.Left + leftorigin, ClientRectangle.Top, sz.Width, ClientRectangle.Height)
 
-            g.DrawString(Me.m_label.Text, Me.m_label.Font, New SolidBrush(Me.m_label.ForeColor), textrect)
+            Using brush As New SolidBrush(Me.m_label.ForeColor)
+                g.DrawString(Me.m_label.Text, Me.m_label.Font, brush, textrect)
+            End Using
 
         ElseIf Me.m_label.TextAlign = Drawing.ContentAlignment.TopRight Then
 
             Dim sz As Drawing.SizeF = g.MeasureString(m_label.Text, m_label.Font)
 
-            Dim leftorigin As Integer = (Me.m_label.Width - (sz.Width)) + m_label.Left
+            Dim leftorigin As Integer = (Me.m_label.Width - (sz.Width))
             Dim textrect As New Drawing.Rectangle(ClientRectangle.Left + leftorigin, ClientRectangle.Top, sz.Width, ClientRectangle.Height)
 
-            g.DrawString(Me.m_label.Text, Me.m_label.Font, New SolidBrush(Me.m_label.ForeColor), textrect)
+            Using brush As New SolidBrush(Me.m_label.ForeColor)
+                g.DrawString(Me.m_label.Text, Me.m_label.Font, brush, textrect)
+            End Using
 
         End If
     End Sub
