@@ -78,7 +78,8 @@ Public Class WinFloatingCalendar
 
     ' Fenster schließen, falls es den Fokus verliert
     Private Sub WinFloatingCalendar_Deactivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Deactivate
-        DialogResult = System.Windows.Forms.DialogResult.Cancel : Close()
+        If DialogResult = System.Windows.Forms.DialogResult.None Then DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Close()
     End Sub
 
     Public Sub OnSetAppearance(Optional ByRef bDontStyle As Boolean = False) Implements CERP.LibSystem.IAppearanceCustom.OnSetAppearance
