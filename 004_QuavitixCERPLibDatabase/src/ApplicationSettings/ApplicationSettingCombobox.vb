@@ -74,7 +74,7 @@ Public Class ApplicationSettingCombobox
                 CommandManager.Commands("TextboxInfoSource").Text = "Fehler: Einstellung kann nicht gelesen werden."
                 CommandManager.Commands("TextboxInfoRights").Visible = Janus.Windows.UI.InheritableBoolean.False
                 CommandManager.Commands("TextboxInfoDefaultvalue").Visible = Janus.Windows.UI.InheritableBoolean.False
-                BackColor = System.Drawing.Color.FromArgb(0, 255, 212, 212)
+                BackColor = System.Drawing.Color.FromArgb(255, 255, 212, 212)
             Case Else
                 CommandManager.Commands("TextboxInfoSource").Text = "Unbekannte Einstellung."
         End Select
