@@ -412,7 +412,7 @@ Namespace ApplicationSettings
                         ' change flag clears.
                         m_currentvalue = m_newvalue
                         m_ischanged = False
-                        Return False
+                        Return True
                 End Select
             End If
             Return False
@@ -500,6 +500,7 @@ Namespace ApplicationSettings
                                 End Try
                                 If data_canread > 0 Then m_rights = m_rights Or SettingRights.CanRead
                                 If data_canwrite > 0 Then m_rights = m_rights Or SettingRights.CanWrite
+                                If data_useregistry > 0 Then m_rights = m_rights Or SettingRights.UseRegistry
                             Else
                                 m_request_answers.Add(return_code & " " & return_msg)
                                 m_error = True
