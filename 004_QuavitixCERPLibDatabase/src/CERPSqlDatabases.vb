@@ -85,6 +85,7 @@ Public Class CERPSqlDatabases
     Public Sub LoadConnectionsFromDatabase(ByVal db As Sql.CERPSqlDatabase, Optional ByVal cmd As String = "exec cerp_userconf.xsel_list_contentdatabases")
 
         m_connections.Clear()
+        m_databases.Clear()
 
         Using dso = db.GetData(cmd, Nothing, "Datenobjekt", Sql.CERPSqlDatabase.ConnectionModes.Standard, False, "", False, False)
 
