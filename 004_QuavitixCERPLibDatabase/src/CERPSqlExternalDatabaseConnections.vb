@@ -63,6 +63,7 @@ Public Class CERPSqlExternalDatabaseConnections
     Public Sub LoadConnectionsFromDatabase(db As Sql.CERPSqlDatabase, Optional cmd As String = "exec cerp_userconf.xsel_externaldatabaseconnections")
 
         Me.m_connections.Clear()
+        Me.m_databases.Clear()
 
         Using dataobj As Sql.CERPSqlDataObject = db.GetData(cmd, Nothing, "Datenobjekt", Sql.CERPSqlDatabase.ConnectionModes.Standard, False, "", False, False)
             If dataobj.GetFirstTableSelect("", "").Count > 0 Then
