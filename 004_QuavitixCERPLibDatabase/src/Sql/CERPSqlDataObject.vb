@@ -277,6 +277,7 @@ Namespace Sql
         ''' </summary>
         Public Function IsUpdatable(ByVal tablename As String) As Boolean
             For Each da As SqlDataAdapterConfig In m_sqldataadapters
+                If da.TableMappings Is Nothing Then Continue For
                 For Each s As String In da.TableMappings
                     If s.ToLower.Trim = tablename.ToLower.Trim Then
                         Return da.IsUpdateable
@@ -354,7 +355,7 @@ Namespace Sql
             End If
             m_sqldataadapters.Add(da)
             CERPTracing.GetInstance.Trace("Datenbank " & m_database.DatabaseFullname.ToString & ": Ein Datenadapter wurde für das Datenobjekt '" & m_name & "' registriert. Der SQL-Befehl für diesen Datenadapter ist '" & selectcommand & "'" & idxinfo & ".", CERPTracing.TraceLevels.Detail, 1, _
-                                          m_connectionmode And CERPSqlDatabase.ConnectionModes.NoLogging = CERPSqlDatabase.ConnectionModes.NoLogging)
+                                          (m_connectionmode And CERPSqlDatabase.ConnectionModes.NoLogging) = CERPSqlDatabase.ConnectionModes.NoLogging)
         End Sub
 
         ''' <summary>
@@ -1839,7 +1840,12 @@ Namespace Sql
 
                 Dim ci As ConnectionInfo = ConnectionInfo.GetConnectionInfo(Me, True, AddressOf InternalConnection_InfoMessage)
 
-                RaiseEvent OnUpdate(ci.Connection, ci.Transaction)
+                Try
+                    RaiseEvent OnUpdate(ci.Connection, ci.Transaction)
+                Catch ex As Exception
+                    ci.Close(ConnectionInfo.TransactionModes.RollbackIfTempTransaction)
+                    Throw
+                End Try
 
                 ' Interner Zwischenspeicher zur Modifikation der Daten, die über
                 ' die Funktionen zur Datenaktualisierung in die Datenbank geschrieben
@@ -1879,6 +1885,7 @@ Namespace Sql
                                         Loop
                                     Catch ex As Exception
                                         Dim cerpex As New CERPException(1035, "Bei der Zuordnung von Tabellennamen zu einem DataAdapter ist ein Fehler aufgetreten. Möglicherweise wurden Tabellennamen doppelt verwendet.", Nothing, False)
+                                        ci.Close(ConnectionInfo.TransactionModes.RollbackIfTempTransaction)
                                         Throw cerpex
                                     End Try
                                 End If
@@ -1933,7 +1940,7 @@ Namespace Sql
                                                         If sacn.Length > 2 Then
                                                             Dim ta As String = "[" & sacn(1) & "]."
                                                             Dim tn As String = "[" & sacn(2) & "]."
-                                                            Dim cp As New SqlClient.SqlCommand(SqlDataAdapter.UpdateCommand.CommandText.Replace(ta, tn))
+                                                            Dim cp As New SqlClient.SqlCommand(SqlDataAdapter.UpdateCommand.CommandText.Replace(ta, tn), ci.Connection, ci.Transaction)
                                                             For Each q As SqlClient.SqlParameter In SqlDataAdapter.UpdateCommand.Parameters
                                                                 Dim nq As SqlClient.SqlParameter = CType(q, ICloneable).Clone
                                                                 cp.Parameters.Add(nq)
@@ -1992,7 +1999,7 @@ Namespace Sql
                                                         If sacn.Length > 2 Then
                                                             Dim ta = "[" & sacn(1) & "]."
                                                             Dim tn = "[" & sacn(2) & "]."
-                                                            Dim cp As New SqlClient.SqlCommand(SqlDataAdapter.DeleteCommand.CommandText.Replace(ta, tn))
+                                                            Dim cp As New SqlClient.SqlCommand(SqlDataAdapter.DeleteCommand.CommandText.Replace(ta, tn), ci.Connection, ci.Transaction)
                                                             For Each q As SqlClient.SqlParameter In SqlDataAdapter.DeleteCommand.Parameters
                                                                 Dim nq As SqlClient.SqlParameter = CType(q, ICloneable).Clone
                                                                 cp.Parameters.Add(nq)
@@ -2037,7 +2044,7 @@ Namespace Sql
                                                         If sacn.Length > 2 Then
                                                             Dim ta = "[" & sacn(1) & "]."
                                                             Dim tn = "[" & sacn(2) & "]."
-                                                            Dim cp As New SqlClient.SqlCommand(SqlDataAdapter.InsertCommand.CommandText.Replace(ta, tn))
+                                                            Dim cp As New SqlClient.SqlCommand(SqlDataAdapter.InsertCommand.CommandText.Replace(ta, tn), ci.Connection, ci.Transaction)
                                                             For Each q As SqlClient.SqlParameter In SqlDataAdapter.InsertCommand.Parameters
                                                                 Dim nq As SqlClient.SqlParameter = CType(q, ICloneable).Clone
                                                                 cp.Parameters.Add(nq)
@@ -2055,7 +2062,7 @@ Namespace Sql
                                                     If Not sqlda.CustomInsertCommand Is Nothing Then
                                                         Dim strSQL As String = sqlda.CustomInsertCommand.ToString & " "
                                                         For Each p As SqlClient.SqlParameter In SqlDataAdapter.InsertCommand.Parameters
-                                                            strSQL = strSQL & p.ParameterName & ","
+                                                            strSQL = strSQL & p.ParameterName & If(p.Direction = ParameterDirection.Output OrElse p.Direction = ParameterDirection.InputOutput, " OUTPUT", "") & ","
                                                         Next
                                                         If strSQL.EndsWith(",") Then strSQL = strSQL.Substring(0, strSQL.Length() - 1)
 
@@ -2114,10 +2121,10 @@ Namespace Sql
 
                 ' Alle Updates waren erfolgreich
                 m_dataset.AcceptChanges()
-                m_database.EndDatabaseQuery()
             Finally
                 Memory.DisposeObject(m_savedataset)
                 m_isupdating = False
+                m_database.EndDatabaseQuery()
             End Try
         End Sub
 
@@ -2379,7 +2386,7 @@ Namespace Sql
                         End If
                     End If
                     If unknow = False Then
-                        os &= "'" & CStr(v.replace("'", "''")) & "'"
+                        os &= "'" & Convert.ToString(v, Globalization.CultureInfo.InvariantCulture).Replace("'", "''") & "'"
                     End If
                     If s.Length > 0 Then
                         s &= ","
@@ -2459,7 +2466,7 @@ Namespace Sql
                         End If
                     End If
                     If unknow = False Then
-                        os &= "'" & CStr(v.Replace("'", "''")) & "'"
+                        os &= "'" & Convert.ToString(v, Globalization.CultureInfo.InvariantCulture).Replace("'", "''") & "'"
                     End If
                     If s.Length > 0 Then
                         s &= ","
