@@ -220,6 +220,7 @@ Namespace Sql
             ' Because m_Connection is WithEvents, assigning it moves the InfoMessage and
             ' StateChange handlers to the new connection.
             m_Connection = connection
+            m_DataAdapter.SelectCommand.Connection = connection
             m_IsExternalConnection = True
         End Sub
 
@@ -254,6 +255,7 @@ Namespace Sql
                     ' Trennversuch idR. durch Idlezeit
                     Try
                         If m_Connection.State <> ConnectionState.Open Then m_Connection.Open()
+                        m_DataSet.Clear()
                         m_DataAdapter.Fill(m_DataSet)
                     Catch ex2 As Exception
                         Throw New LibSystem.CERPException(0, "Bei der Kommunikation mit der Datenbank ist ein Fehler aufgetreten. Eine Anfrage kann nicht bearbeitet werden.", ex2, False)
@@ -277,8 +279,6 @@ Namespace Sql
         End Sub
 
         Public Sub Close()
-
-            If m_Connection.State <> ConnectionState.Open Then m_Connection.Open()
 
             If IsReadOnly = False Then
             End If
@@ -304,6 +304,7 @@ Namespace Sql
             If m_IsUpdatable = False Then Exit Sub
             If m_Connection.State <> ConnectionState.Open Then m_Connection.Open()
 
+            Try
             m_CurrentTransaction = m_Connection.BeginTransaction
 
             Dim dt As DataTable
@@ -342,16 +343,20 @@ Namespace Sql
             m_DataAdapter.InsertCommand.Transaction = m_CurrentTransaction
             m_DataAdapter.DeleteCommand = m_CommandBuilder.GetDeleteCommand
             m_DataAdapter.DeleteCommand.Transaction = m_CurrentTransaction
-            Try
                 For Each dt In m_DataSet.Tables
                     m_DataAdapter.Update(m_DataSet, dt.TableName)
                 Next
                 ' Reached only if every table saved without an exception. A DBConcurrencyException
-                ' (a statement that affected no rows) shows the message and skips the commit.
-                ' Other exceptions propagate.
+                ' (a statement that affected no rows) shows the message, rolls back and propagates.
+                ' Other exceptions roll back and propagate.
                 m_CurrentTransaction.Commit()
             Catch ex As DBConcurrencyException
+                If m_CurrentTransaction.Connection IsNot Nothing Then m_CurrentTransaction.Rollback()
                 MsgBox("Ein oder mehrere Updates konnten aufgrund einer konkurierenden Änderungsanforderung nicht durchgeführt werden.", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Datenbank-Update")
+                Throw
+            Catch ex As Exception
+                If m_CurrentTransaction IsNot Nothing AndAlso m_CurrentTransaction.Connection IsNot Nothing Then m_CurrentTransaction.Rollback()
+                Throw
             Finally
                 If m_Connection.State = ConnectionState.Open And Me.m_IsExternalConnection = False Then m_Connection.Close()
             End Try
@@ -426,6 +431,7 @@ Namespace Sql
                     ' yields Substring(8, 1) = "X".
                     m_IsPreviousLockedBy = message.Substring(message.IndexOf("[") + 1, message.Length - message.IndexOf("[") - 2)
                 Case "SQL005"
+                    RemoveHandler m_DataAdapter.RowUpdated, AddressOf OnRowUpdated
                     AddHandler m_DataAdapter.RowUpdated, AddressOf OnRowUpdated
                 Case Else
             End Select
