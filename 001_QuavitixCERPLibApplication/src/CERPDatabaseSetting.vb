@@ -275,7 +275,7 @@ Public Class CERPDatabaseSetting
 
                         Else
                             m_iserror = True
-                            m_errormsg = dreturncode
+                            m_errormsg = If(String.IsNullOrEmpty(dreturnmsg), dreturncode, dreturncode & ": " & dreturnmsg)
 
                         End If
                     Else
@@ -304,6 +304,9 @@ Public Class CERPDatabaseSetting
 
             Else
                 Using result As CERPSqlDataObject = Database.SaveSetting(SettingKey, m_newvalue, DatabaseConnection)
+                    If result Is Nothing OrElse result.Dataset.Tables.Count = 0 OrElse result.Dataset.Tables(0).Rows.Count = 0 Then
+                        Return ApplicationSettingsTypes.SaveResult.Save_Error
+                    End If
                     Dim save_result_code As String = result.Dataset.Tables(0).Rows(0)("return_code")
 
                     ' Only "250" is success. Any other code leaves IsChanged True, so the pending
