@@ -175,7 +175,9 @@ Public Class CERPDatabaseSettingsDropdown
         Select Case e.Command.Key.ToLower
             Case "reset"
                 m_setting.Reset()
+                m_IsChangeDetection = False
                 UpdateControl()
+                m_IsChangeDetection = True
         End Select
     End Sub
 
