@@ -182,7 +182,9 @@ Public Class CERPDatabaseUserSettingsDropdown
             Case "reset"
                 ' Reset drops the pending value; UpdateControl then shows the stored value again.
                 m_setting.Reset()
+                m_IsChangeDetection = False
                 UpdateControl()
+                m_IsChangeDetection = True
         End Select
 
     End Sub
