@@ -31,6 +31,12 @@ Public Class LibApplicationTests
         Assert.Empty(p.Errors)
         Assert.Equal("Summe: 55" & vbNewLine, env.Output.ToString)
         Assert.False(env.IsRunning)
+
+        ' names that begin with keyword text, and a // comment
+        env = New Environment
+        p = RunProgram(env, "PROGRAM K; var ifx, endwert : int; BEGIN endwert := 3; ifx := endwert; WRITE(INTTOSTR(ifx)); // Kommentar" & vbLf & "END.")
+        Assert.Empty(p.Errors)
+        Assert.Equal("3", env.Output.ToString)
     End Sub
 
     <Fact>
@@ -42,6 +48,10 @@ Public Class LibApplicationTests
         Assert.Equal("42", env.Output.ToString)
 
         p = RunProgram(env, "PROGRAM E; BEGIN x := 1; END.")
+        Assert.NotEmpty(p.Errors)
+
+        ' source that ends where a statement is expected: errors, no crash
+        p = RunProgram(env, "PROGRAM T; var b : boolean; BEGIN IF b THEN")
         Assert.NotEmpty(p.Errors)
     End Sub
 

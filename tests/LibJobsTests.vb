@@ -40,6 +40,15 @@ Public Class LibJobsTests
         env.Run(p)
         Assert.Empty(p.Errors)
         Assert.Equal("25", env.Output.ToString)
+
+        ' a function that calls itself
+        env = New Environment
+        p = New Program(env, Program.ProgramTypes.ACPL)
+        p.ProgramCode = "PROGRAM R; var n : int; FUNCTION fact(x int) : int; BEGIN fact := 1; IF x > 1 THEN fact := x * fact(x - 1); END; " &
+                        "BEGIN n := fact(5); WRITE(INTTOSTR(n)); END."
+        env.Run(p)
+        Assert.Empty(p.Errors)
+        Assert.Equal("120", env.Output.ToString)
     End Sub
 
     <Fact>
@@ -54,6 +63,10 @@ Public Class LibJobsTests
         Dim first As String = lug.ExecuteAsString(DatevLuGRow.DatevRowTypes.calendar)
         Assert.Contains("123;5;K;100;6;", first)
         Assert.Equal(first, lug.ExecuteAsString(DatevLuGRow.DatevRowTypes.calendar))
+
+        ' a month row before a calendar row of the same day, wage type and person
+        Dim mixed As New List(Of DatevLuGRow) From {New DatevLuGRow(123, New Date(2024, 3, 5), "", "100", 0, 0, 50, 0, 0, "", "", True, keys.Select(), True), rows(0)}
+        Assert.Contains("123;5;K;100;3;", New DatevLuG(12345, 42, New Date(2024, 3, 1), False, mixed).ExecuteAsString(DatevLuGRow.DatevRowTypes.calendar))
     End Sub
 
     <Fact>
