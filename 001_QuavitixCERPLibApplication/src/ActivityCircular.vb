@@ -126,9 +126,11 @@ Public Class ActivityCircular
                 aBodyColl(0).InnerHtml = value
             End If
 
-            ' Text is rebuilt from the HTML through GetMimeStringFromHTML. The DocumentHTML
-            ' setter, in contrast, edits the parsed message.
-            Me.Text = MailHelper.GetMimeStringFromHTML(aProcessor.Dom.OuterHtml, "")
+            ' Only the HTML body of the parsed message is replaced, as in the DocumentHTML setter.
+            Using mail As MailBee.Mime.MailMessage = MailHelper.GetMailBeeMessageFromMimeString(Conv.ToString(Me.m_text, ""))
+                mail.BodyHtmlText = aProcessor.Dom.OuterHtml
+                Me.Text = MailHelper.GetMimeString(mail)
+            End Using
         End Set
     End Property
 
