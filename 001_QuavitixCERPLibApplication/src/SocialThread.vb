@@ -153,7 +153,9 @@ Public Class SocialThread
         MyBase.OnLoad(e)
 
         PanelThread.SuppressFocusScroll = True
-        m_postsbackcolor = SystemColors.Window
+        If m_postsbackcolor.IsEmpty Then
+            m_postsbackcolor = SystemColors.Window
+        End If
 
         ' Without an application instance, AppUserName keeps its default.
         If CERPApplication.Instance IsNot Nothing Then
@@ -336,10 +338,9 @@ Public Class SocialThread
             ' added without it, ends up above them.
             post.BringToFront()
             _i += 1
-            ' Stops after m_maxcount posts and appends the "more" entry. With m_maxcount 5, posts
-            ' 1 to 5 are shown and then "more". The entry also appears when the list holds exactly
-            ' m_maxcount messages.
-            If _i > m_maxcount - 1 Then
+            ' Stops after m_maxcount posts and appends the "more" entry when further posts follow.
+            ' With m_maxcount 5, posts 1 to 5 are shown and then "more".
+            If _i > m_maxcount - 1 AndAlso _i < m_messages.Count Then
                 Dim more As New SocialThreadMore
                 more.Dock = DockStyle.Top
                 AddHandler more.ShowMoreEntries, AddressOf SocialThreadMore_ShowMoreEntries
