@@ -511,10 +511,16 @@ Public Class SocialThread2
 
         Me.SuspendDrawing()
 
-        Dim sql As String = "exec cerp_userconf.xdel_activity " & id.ToString
-        CERPApplication.Instance.ContentDatabase.ExecuteScalarCommand(sql, LibDatabase.Sql.CERPSqlDatabase.ConnectionModes.Readonly)
+        Try
+            Dim sql As String = "exec cerp_userconf.xdel_activity " & id.ToString
+            CERPApplication.Instance.ContentDatabase.ExecuteScalarCommand(sql, LibDatabase.Sql.CERPSqlDatabase.ConnectionModes.Readonly)
 
-        Me.UpdatePanel()
+            Me.UpdatePanel()
+        Catch
+            Me.ResumeDrawing()
+            Me.Cursor = Cursors.Default
+            Throw
+        End Try
 
         Me.ResumeDrawing()
 
@@ -528,11 +534,17 @@ Public Class SocialThread2
 
         Me.SuspendDrawing()
 
-        ' Single quotes in the text are doubled so the text stays one SQL string literal.
-        Dim sql As String = "exec cerp_userconf.xupd_activity '" & id.ToString & "','" & Replace(text, "'", "''") & "'"
-        CERPApplication.Instance.ContentDatabase.ExecuteScalarCommand(sql, LibDatabase.Sql.CERPSqlDatabase.ConnectionModes.Readonly)
+        Try
+            ' Single quotes in the text are doubled so the text stays one SQL string literal.
+            Dim sql As String = "exec cerp_userconf.xupd_activity '" & id.ToString & "','" & Replace(text, "'", "''") & "'"
+            CERPApplication.Instance.ContentDatabase.ExecuteScalarCommand(sql, LibDatabase.Sql.CERPSqlDatabase.ConnectionModes.Readonly)
 
-        Me.UpdatePanel()
+            Me.UpdatePanel()
+        Catch
+            Me.ResumeDrawing(True)
+            Me.Cursor = Cursors.Default
+            Throw
+        End Try
 
         Me.ResumeDrawing(True)
 
