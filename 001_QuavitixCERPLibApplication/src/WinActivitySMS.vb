@@ -174,6 +174,7 @@ Public Class WinActivitySMS
             UpdateSMSTo()
 
         End If
+        winAddressesManual.Dispose()
 
     End Sub
 
