@@ -452,7 +452,7 @@ Public Class WinActivityEMail
         DeleteMember(key)
         UpdateTemplates()
         ' Templates and categories depend on the regarding record. UpdateCategory may reset
-        ' CategoryID to 0 when the category no longer fits.
+        ' CategoryID to null when the category no longer fits.
         UpdateCategorySelector()
         UpdateCategory()
     End Sub
@@ -974,7 +974,7 @@ Public Class WinActivityEMail
             Else
                 Dim showCategory As Boolean = False
                 ' A category with an objecttype applies only when the first regarding member's
-                ' object type matches, ignoring case. Otherwise CategoryID is reset to 0 and the
+                ' object type matches, ignoring case. Otherwise CategoryID is reset to null and the
                 ' bar shows an unknown category.
                 If IsDBNull(rows(0).Item("objecttype")) Then
                     showCategory = True
@@ -985,7 +985,7 @@ Public Class WinActivityEMail
                 End If
 
                 If showCategory = False Then
-                    m_activity.CategoryID = 0
+                    m_activity.CategoryID = DBNull.Value
                     lblInfobar.GradientColorTwo = System.Drawing.Color.Gray
                     lblInfobar.TextBold = "Unbekannte Kategorie"
                 Else

@@ -255,10 +255,10 @@ Public Class WinActivityPhoneCall
                     End If
                 End If
 
-                ' A category that no longer fits the first Regarding member is reset on the
-                ' activity itself, to 0 rather than null. A later call then looks up id 0.
+                ' A category that no longer fits the first Regarding member is reset to null on
+                ' the activity itself, so a later call hides the bar.
                 If addbtn = False Then
-                    Me.m_activity.CategoryID = 0
+                    Me.m_activity.CategoryID = DBNull.Value
                     lblInfobar.GradientColorTwo = Color.Gray
                     lblInfobar.TextBold = "Unbekannte Kategorie"
                 Else
