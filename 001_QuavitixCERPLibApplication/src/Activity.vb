@@ -560,7 +560,7 @@ Public Class Activity
 
     Public ReadOnly Property CategoryCanUseMultiView As Boolean
         Get
-            Dim rows() As DataRow = CERPApplication.Instance.ValueList("activitiescategories").Dataset.Tables(0).Select("id=" & Me.m_categoryid.ToString)
+            Dim rows() As DataRow = CERPApplication.Instance.ValueList("activitiescategories").Dataset.Tables(0).Select("id=" & Conv.ToInteger(Me.m_categoryid, 0).ToString)
             If rows.Length = 0 Then
                 Return False
             End If
@@ -571,7 +571,7 @@ Public Class Activity
 
     Public ReadOnly Property CategoryIsPoll As Boolean
         Get
-            Dim rows() As DataRow = CERPApplication.Instance.ValueList("activitiescategories").Dataset.Tables(0).Select("id=" & Me.m_categoryid.ToString)
+            Dim rows() As DataRow = CERPApplication.Instance.ValueList("activitiescategories").Dataset.Tables(0).Select("id=" & Conv.ToInteger(Me.m_categoryid, 0).ToString)
             If rows.Length = 0 Then
                 Return False
             End If

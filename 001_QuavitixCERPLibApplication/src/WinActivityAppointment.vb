@@ -257,9 +257,9 @@ Public Class WinActivityAppointment
                 End If
 
                 ' A category bound to an object type that no longer matches the first regarding
-                ' member is reset to 0.
+                ' member is reset to null.
                 If Not doupdateinfobar Then
-                    m_activity.CategoryID = 0
+                    m_activity.CategoryID = DBNull.Value
                     lblInfobar.GradientColorTwo = Color.Gray
                     lblInfobar.TextBold = "Unbekannte Kategorie"
 
