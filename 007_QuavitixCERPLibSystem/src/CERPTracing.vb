@@ -180,7 +180,7 @@ Public Class CERPTracing
                 ' The cutoff counts from midnight today. With purgeDays 10, files created before
                 ' midnight ten days ago are deleted. Per-file failures are ignored.
                 Dim xfiledate As Date = Date.Today.AddDays(-m_purgedays)
-                For Each logfile As String In My.Computer.FileSystem.GetFiles(m_logpath, FileIO.SearchOption.SearchTopLevelOnly, m_appid & "*.log")
+                For Each logfile As String In My.Computer.FileSystem.GetFiles(m_logpath, FileIO.SearchOption.SearchTopLevelOnly, m_appid & "_*.log")
 
                     Try
                         Dim fi As IO.FileInfo = My.Computer.FileSystem.GetFileInfo(logfile)
