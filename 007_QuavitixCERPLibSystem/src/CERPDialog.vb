@@ -343,9 +343,9 @@ Public Class CERPDialog
             ctl.DataMember = displaytable
             ctl.DisplayMember = displaymember
             ctl.ValueMember = valuemember
+            ctl.DataBindings.DefaultDataSourceUpdateMode = DataSourceUpdateMode.OnPropertyChanged
             ' The member path has the form "table.column", e.g. "Orders.CustomerId".
             ctl.DataBindings.Add(propertyname, bindingsource, bindingtable & "." & bindingmember)
-            ctl.DataBindings.DefaultDataSourceUpdateMode = DataSourceUpdateMode.OnPropertyChanged
         Else
             CERPException.ShowException(New CERPException(0, "Die Spalte '" & bindingmember & "' konnte in der Tabelle '" & bindingtable & "' nicht gefunden werden. Die Datenbindung an diese Spalte wird nicht durchgeführt.", Nothing, False), False, Nothing)
         End If

@@ -321,9 +321,9 @@ Public Class CERPWindow
             ctl.DisplayMember = displaymember
             ctl.ValueMember = valuemember
 
-            ctl.DataBindings.Add(propertyname, bindingsource, bindingtable & "." & bindingmember)
-
             ctl.DataBindings.DefaultDataSourceUpdateMode = DataSourceUpdateMode.OnPropertyChanged
+
+            ctl.DataBindings.Add(propertyname, bindingsource, bindingtable & "." & bindingmember)
 
         Else
             ' When the table or column is missing, only this message is shown, and the combo box
