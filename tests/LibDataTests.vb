@@ -167,6 +167,19 @@ Public Class LibDataTests
         Assert.Throws(Of DataException)(Function() Activity.LoadActivity(act.ID))
     End Sub
 
+    ''' <summary>An announcement whose stored message carries an attachment keeps it when its body is set.</summary>
+    <Fact>
+    Public Sub Activity_AnnouncementBodySetKeepsTheAttachment()
+        Dim act As New ActivityAnnouncement
+        act.Text = String.Join(vbCrLf, {"MIME-Version: 1.0", "Content-Type: multipart/mixed; boundary=""b""", "", "--b", "Content-Type: text/html; charset=utf-8", "", "<p>alt</p>",
+                                        "--b", "Content-Type: text/plain; name=""liste.txt""", "Content-Disposition: attachment; filename=""liste.txt""", "", "eins", "--b--", ""})
+        act.BodyHTML = "neu"
+        Using m = MailHelper.GetMailBeeMessageFromMimeString(act.Text.ToString)
+            Assert.Contains("neu", m.BodyHtmlText)
+            Assert.Equal({"liste.txt"}, m.Attachments.Where(Function(a) Not a.IsInline).Select(Function(a) a.Filename))
+        End Using
+    End Sub
+
     ''' <summary>An appointment opened in its window and closed without input keeps its times: nothing is asked.</summary>
     <Fact>
     Public Sub Activity_AppointmentWindowClosedWithoutInputKeepsItsTimes()
@@ -407,6 +420,25 @@ Public Class LibDataTests
         Pump(Function() Notices(since).Length = 2 AndAlso Not svc.IsRunning)
         Assert.False(svc.IsRunning)
         Assert.Equal({"service.startup: Der Dienst '" & svc.ServiceName & "' wurde gestartet.", "service.shutdownerror: Für den Dienst '" & svc.ServiceName & "' ist keine gültige Lizenz verfügbar. Der Dienst kann daher nicht gestartet werden."}, Notices(since))
+    End Sub
+
+    ''' <summary>A service that ends at work, after its start notice.</summary>
+    Private Class ServiceEndingAtWork
+        Inherits ServiceGeneric
+        Protected Overrides Sub ThreadDoWork()
+            Threading.Thread.Sleep(1000)
+        End Sub
+    End Class
+
+    ''' <summary>Waiting for a command that a running service never completes returns when the service ends.</summary>
+    <Fact>
+    Public Sub Service_WaitForCommandReturnsWhenTheServiceEnds()
+        Dim svc As New ServiceEndingAtWork With {.Tracer = CERPTracing.GetInstance}
+        svc.ThreadStart()
+        Pump(Function() svc.IsRunning)
+        Dim wait = Threading.Tasks.Task.Run(Sub() svc.WaitForCommand("manualbackuprequest"))
+        Assert.True(wait.Wait(15000))
+        Assert.False(svc.IsRunning)
     End Sub
 
     ''' <summary>
