@@ -226,7 +226,7 @@ Partial Public Class WinActivity
             If user.Trim.Length > 0 Then
                 setstate = True
                 setsubstate = True
-                Dim username As String = user
+                Dim username As String = user.Trim
 
                 Dim urow As DataRow = CERPApplication.Instance.GetUserData(username)
                 If Not urow Is Nothing Then
