@@ -169,7 +169,7 @@ Public Class WinActivityAppointment
                 UpdateView()
                 Return
             Case "insertattachment"
-                Me.lstAttachments.ExecuteCommand("insert")
+                Me.lstAttachments.ExecuteCommand("insertfilesfromfolder")
                 Return
         End Select
         MyBase.ExecuteCommand(cmd)
