@@ -17,6 +17,9 @@ Namespace Word
         ''' <summary>Word's window; there is none here.</summary>
         Public Property Visible As Boolean
         Friend ActiveDocument As Document
+        ''' <summary>Ends Word; there is no process to end here.</summary>
+        Public Sub Quit(Optional SaveChanges As Object = Nothing, Optional OriginalFormat As Object = Nothing, Optional RouteDocument As Object = Nothing)
+        End Sub
         Public ReadOnly Property Selection As Selection
             Get
                 Return ActiveDocument.Selection
