@@ -190,8 +190,11 @@ Public Class MailClientPanel
     End Sub
     Async Function SyncAsync(SyncMode As MailClient.SyncModes, Optional ByVal MessagesForCurrentFolderOnly As Boolean = False) As Task
         Me.SetCursor(Me, Cursors.AppStarting)
-        Await Me.MailClient.SyncAsync(SyncMode, MessagesForCurrentFolderOnly, False)
-        Me.SetCursor(Me, Cursors.Default)
+        Try
+            Await Me.MailClient.SyncAsync(SyncMode, MessagesForCurrentFolderOnly, False)
+        Finally
+            Me.SetCursor(Me, Cursors.Default)
+        End Try
     End Function
 
     Async Function CancelSyncAsync() As Task
@@ -204,10 +207,18 @@ Public Class MailClientPanel
                 ' The warning appears only after cancellation has completed.
                 MessageBox.ShowWarning("Die Synchronisierung wurde abgebrochen.", "Warnung", Nothing)
             Case "startaccountssyncfolders_all"
-                Await Me.SyncAsync(MailClient.SyncModes.Folders)
+                Try
+                    Await Me.SyncAsync(MailClient.SyncModes.Folders)
+                Catch ex As Exception
+                    MessageBox.ShowWarning(ex.Message, "Warnung", Nothing)
+                End Try
             Case "startaccountssync_all"
                 ' Combined flags sync folders and messages in one run.
-                Await Me.SyncAsync(MailClient.SyncModes.Folders Or MailClient.SyncModes.Messages)
+                Try
+                    Await Me.SyncAsync(MailClient.SyncModes.Folders Or MailClient.SyncModes.Messages)
+                Catch ex As Exception
+                    MessageBox.ShowWarning(ex.Message, "Warnung", Nothing)
+                End Try
             Case "startviewmessages_details"
                 Me.View = MailClientMessagesView.Views.Details
                 Me.UpdateView()
