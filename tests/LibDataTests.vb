@@ -115,6 +115,7 @@ Public Class LibDataTests
             imap.Connect(Env("MAIL_HOST"), CInt(Env("MAIL_IMAP_PORT")), MailKit.Security.SecureSocketOptions.None)
             imap.Authenticate(user, Env("MAIL_PASSWORD"))
             imap.Inbox.Subscribe()
+            imap.GetFolder(imap.PersonalNamespaces(0)).Create("Kunde's", True).Subscribe()
         End Using
         LibFilestorageTests.Sql("update cerp_userconf.mailclient_accounts set is_disabled = 1; insert into cerp_userconf.mailclient_accounts (accountname, servername, serverport, username, password, is_default) values (@p0, @p1, @p2, @p0, @p3, 1)",
                                 user, Env("MAIL_HOST"), CInt(Env("MAIL_IMAP_PORT")), Env("MAIL_PASSWORD"))
@@ -124,6 +125,9 @@ Public Class LibDataTests
                               Dim acc As MailClientAccount = mc.CurrentAccount
                               Assert.Equal(user, acc.AccountName)
                               Await acc.SyncFolders()
+                              ' a folder name with an apostrophe is synced and selected like any other
+                              Assert.Null(acc.LastSyncException)
+                              acc.SelectFolder("Kunde's")
                               Await acc.SyncMessages()
                               Assert.Null(acc.LastSyncException)
                               Assert.Contains("Posteingang", mc.FolderHierarchy.Rows.Cast(Of DataRow).Select(Function(r) r("name").ToString))

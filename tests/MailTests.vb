@@ -78,7 +78,7 @@ Public Class MailTests
     Public Sub MailClientAccount_FetchesMessageOverImap()
         Dim user As String = "f" & Guid.NewGuid.ToString("N")
         Using smtp As New Net.Mail.SmtpClient(Env("MAIL_HOST"), CInt(Env("MAIL_SMTP_PORT")))
-            smtp.Send("sender@localhost", user & "@localhost", "Abruf " & user, "Inhalt " & user)
+            smtp.Send("sender@localhost", user & "@localhost", "Abruf " & user, "Inhalt " & user & vbCrLf & "Preis <5 & Rabatt")
         End Using
         ' the account row as the mail client reads it from the database
         Dim t As New DataTable
@@ -93,6 +93,8 @@ Public Class MailTests
                               Assert.Equal("Abruf " & user, msg.Subject)
                               Assert.Equal("sender@localhost", msg.From.Email)
                               Assert.Contains("Inhalt " & user, msg.BodyPlainText)
+                              ' shown as written: the plain text's characters are not taken as markup
+                              Assert.Contains("Preis &lt;5 &amp; Rabatt", MailHelper.GetReadableDocumentHTML(msg))
                           End Using
                       End Function)
     End Sub
