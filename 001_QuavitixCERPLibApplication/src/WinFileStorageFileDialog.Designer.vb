@@ -14,6 +14,8 @@ Partial Class WinFileStorageFileDialog
             End If
             Quavitix.CERP.LibSystem.Memory.DisposeObject(m_png_16_folder_closed)
             Quavitix.CERP.LibSystem.Memory.DisposeObject(m_png_16_folder_closed_system)
+            Quavitix.CERP.LibSystem.Memory.DisposeObject(m_png_16_folders)
+            Quavitix.CERP.LibSystem.Memory.DisposeObject(m_png_16_file_generic_small)
         Finally
             MyBase.Dispose(disposing)
         End Try
