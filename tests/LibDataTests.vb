@@ -299,6 +299,20 @@ Public Class LibDataTests
 
         Dim cached As Quavitix.TORNEVEL.LibApplication.FileStorageCacheFile = fs.CheckoutItem(f)
         Assert.Equal("sa", fs.GetItemByUniqueId(f.UniqueId.ToString).Flag_CheckedOut)
+        ' its local copy deleted, the file is checked out again and "open local" chosen: a new copy is made once
+        IO.File.Delete(cached.FileCachedPath)
+        Dim asked As Integer = 0
+        Using t As New Timer With {.Interval = 300, .Enabled = True}
+            AddHandler t.Tick, Sub()
+                                   Dim w = Application.OpenForms.OfType(Of WinFilestorageCacheManagerAlreadyCheckedOut).FirstOrDefault
+                                   If w Is Nothing OrElse w.DialogResult <> DialogResult.None Then Return
+                                   asked += 1
+                                   w.DialogResult = If(asked = 1, DialogResult.OK, DialogResult.Cancel)
+                               End Sub
+            cached = fs.CheckoutItem(f)
+        End Using
+        Assert.Equal(1, asked)
+        Assert.Equal("Entwurf", IO.File.ReadAllText(cached.FileCachedPath))
         IO.File.WriteAllText(cached.FileCachedPath, "Endfassung")
         fs.CheckinItem(f)
         Dim back As FileStorageItem = fs.GetItemByUniqueId(f.UniqueId.ToString)
