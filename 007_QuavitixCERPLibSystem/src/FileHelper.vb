@@ -402,6 +402,7 @@ Public Class FileHelper
       Return Nothing
     End If
     Dim FileType As String = Convert.ToString(rk.GetValue(Nothing))
+    rk.Close()
     Dim rk2 As RegistryKey = Registry.ClassesRoot.OpenSubKey(FileType)
     If rk2 Is Nothing Then
       Return Nothing
@@ -409,24 +410,28 @@ Public Class FileHelper
     Dim rkIcon As RegistryKey = rk2.OpenSubKey("DefaultIcon")
     If rkIcon Is Nothing Then
       Dim rkiCLSID = rk2.OpenSubKey("CLSID")
+      rk2.Close()
       If rkiCLSID Is Nothing Then
         Return Nothing
       End If
       Dim rkKeyValue As String = "CLSID\\" + Convert.ToString(rkiCLSID.GetValue(Nothing)) + "\\DefaultIcon"
+      rkiCLSID.Close()
       rkIcon = Registry.ClassesRoot.OpenSubKey(rkKeyValue)
       If rkIcon Is Nothing Then
         Return Nothing
       End If
     End If
+    rk2.Close()
     ' DefaultIcon holds "path,index". Integer.Parse throws if the index part is not an integer.
     Dim parts() As String = Convert.ToString(rkIcon.GetValue(Nothing)).Split(","c)
+    rkIcon.Close()
     Dim iconIndex = 0
     If parts.Length > 1 Then
       iconIndex = Integer.Parse(parts(1))
     End If
     Dim aLargeIcons(0) As IntPtr
     Dim numRead As Integer = 0
-    numRead = ExtractIconEx(parts(0), 0, Nothing, aLargeIcons, 1)
+    numRead = ExtractIconEx(parts(0), iconIndex, Nothing, aLargeIcons, 1)
     If numRead > 0 Then
       Return aLargeIcons(0)
     End If
