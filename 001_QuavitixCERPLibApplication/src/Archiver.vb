@@ -201,7 +201,7 @@ Public Class Archiver
             ' "report.pdf" become "report (1).pdf" and "report (2).pdf".
             Do While My.Computer.FileSystem.FileExists(pathuniq)
                 suffix += 1
-                If pathuniq.Contains(".") Then
+                If src.Name.Contains(".") Then
                     pathuniq = attachmentspath.Substring(0, attachmentspath.LastIndexOf(".")) & " (" & Format(suffix, "0") & ")" & attachmentspath.Substring(attachmentspath.LastIndexOf("."))
                 Else
                     pathuniq = attachmentspath & " (" & Format(suffix, "0") & ")"
@@ -343,7 +343,7 @@ Public Class Archiver
                         Dim suffix As Integer = 0
                         Do While My.Computer.FileSystem.FileExists(pathuniq)
                             suffix += 1
-                            If pathuniq.Contains(".") Then
+                            If src.Name.Contains(".") Then
                                 pathuniq = attachmentspath.Substring(0, attachmentspath.LastIndexOf(".")) & " (" & Format(suffix, "0") & ")" & attachmentspath.Substring(attachmentspath.LastIndexOf("."))
                             Else
                                 pathuniq = attachmentspath & " (" & Format(suffix, "0") & ")"
