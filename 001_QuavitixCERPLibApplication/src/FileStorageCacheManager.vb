@@ -293,11 +293,14 @@ Public Class FileStorageCacheManager
                         filestoragelocal_created = True
                     End If
 
+                    Try
                     'Datei aus Cache löschen
                     Me.RemoveFileFromCache(fscf_check)
                     fs.SetFileCheckoutState(fscf_check.FileGuid, False)
 
-                    If filestoragelocal_created Then fs.Dispose()
+                    Finally
+                        If filestoragelocal_created Then fs.Dispose()
+                    End Try
                     ' Leaving the loop right away is required. RemoveFileFromCache rebuilds
                     ' m_cachedfiles, and going on with the enumeration would fail.
                     Exit For
