@@ -463,8 +463,8 @@ Partial Public Class CERPGridEXBase
     Public Overridable Sub InitFilterRow()
         ' Copies the values of the existing root condition and its sub-conditions into the
         ' filter-row cells. It then rebuilds the condition from those cells through
-        ' OnApplyingFilter. Each sub-condition needs a column, and each condition needs a non-null
-        ' Value1.
+        ' OnApplyingFilter. A sub-condition whose column was removed is skipped, and each
+        ' condition needs a non-null Value1.
         Dim fc As GridEXFilterCondition = CType(Me.RootTable.FilterCondition, GridEXFilterCondition)
         If fc IsNot Nothing Then
             fc = CType(fc.Clone, GridEXFilterCondition)
@@ -472,7 +472,9 @@ Partial Public Class CERPGridEXBase
                 Me.FilterRow.Cells(fc.Column.Key).Text = fc.Value1.ToString()
 
                 For Each sfc As GridEXFilterCondition In fc.Conditions
-                    Me.FilterRow.Cells(sfc.Column.Key).Text = sfc.Value1.ToString()
+                    If sfc.Column IsNot Nothing Then
+                        Me.FilterRow.Cells(sfc.Column.Key).Text = sfc.Value1.ToString()
+                    End If
                 Next
 
             End If
