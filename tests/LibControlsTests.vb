@@ -83,4 +83,19 @@ Public Class LibControlsTests
             Assert.False(box.SelectionItalic)
         End Using
     End Sub
+
+    ''' <summary>After the second address was chosen, a new data object shows the main address again and reports it as current.</summary>
+    <Fact>
+    Public Sub AddressSelect_NewDataObject_ShowsAndReportsTheMainAddress()
+        Using f As New Form, a As New AddressSelect
+            f.Controls.Add(a)
+            f.Show()
+            a.CurrentAddressField = a.EditAddress2
+            a.AddressDataObject = Nothing
+
+            Assert.Same(a.EditAddress1, a.CurrentAddressField)
+            Assert.True(a.EditAddress1.Visible)
+            Assert.False(a.EditAddress2.Visible)
+        End Using
+    End Sub
 End Class

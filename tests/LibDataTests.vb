@@ -209,7 +209,7 @@ Public Class LibDataTests
 
     ''' <summary>A date typed in short into a CERPCalendarCombo is read once on Enter and the focus moves on; after '99' and
     ''' Enter it warns and keeps the focus; a date typed is read as the user leaves the box; the null button empties the box
-    ''' and its ticked check box takes the shown date again.</summary>
+    ''' and its ticked check box takes the shown date again; under a month-first UI culture the date is read day first too.</summary>
     <Fact>
     Public Sub CalendarCombo_TypedDateIsReadOnEnterOrWhenTheBoxIsLeft()
         Using f As New Form, c As New Quavitix.CERP.LibControls.CERPCalendarCombo With {.Value = #6/5/2024 10:00#, .ShowNullButton = True}, other As New TextBox With {.Top = 40}
@@ -244,6 +244,17 @@ Public Class LibDataTests
             Assert.Equal(DBNull.Value, c.BindableValue)
             c.Checked = True
             Assert.Equal(#12/31/2025#, c.BindableValue)
+            ' under a month-first UI culture the short date is still read day first
+            Dim ui = Threading.Thread.CurrentThread.CurrentUICulture
+            Threading.Thread.CurrentThread.CurrentUICulture = New Globalization.CultureInfo("en-US")
+            Try
+                c.Focus()
+                f.ActiveControl.Text = "241224"
+                other.Focus()
+                Assert.Equal(#12/24/2024#, c.Value)
+            Finally
+                Threading.Thread.CurrentThread.CurrentUICulture = ui
+            End Try
         End Using
     End Sub
 
