@@ -98,4 +98,23 @@ Public Class LibControlsTests
             Assert.False(a.EditAddress2.Visible)
         End Using
     End Sub
+
+    ''' <summary>Of two entries with the same text, the filter keeps the one whose child matches.</summary>
+    <Fact>
+    Public Sub CerpTreeViewWithFilter_KeepsTheEntryWhoseChildMatches()
+        Using f As New Form, t As New CerpTreeViewWithFilter
+            f.Controls.Add(t)
+            f.Show()
+            t.GetTreeView.Nodes.Add("Gruppe").Nodes.Add("Treffer")
+            t.GetTreeView.Nodes.Add("Gruppe").Nodes.Add("Eins")
+            t.SaveState()
+            t.GetTextBox.Text = "treff"
+            Dim until = Date.Now.AddSeconds(5)
+            Do While t.GetTreeView.Nodes.Count = 2 AndAlso Date.Now < until
+                Application.DoEvents()
+            Loop
+
+            Assert.Equal("Treffer", t.GetTreeView.Nodes.Cast(Of TreeNode).Single.Nodes(0).Text)
+        End Using
+    End Sub
 End Class
