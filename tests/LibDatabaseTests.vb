@@ -68,6 +68,13 @@ Public Class LibDatabaseTests
         End Using
     End Sub
 
+    ' A stored procedure call of a data object with a Decimal and a Guid parameter.
+    <Fact>
+    Public Sub DataObject_GetExecString_TakesDecimalAndGuidParameters()
+        Dim g As Guid = Guid.NewGuid()
+        Assert.Equal("exec p 1,'1.5','" & g.ToString & "'", CERPSqlDataObject.GetExecString("p", New Object() {1, 1.5D, g}))
+    End Sub
+
     <Fact>
     Public Sub Connect_ServerCheckReachesConnectedAndPreloadsSettings()
         Dim csb As New System.Data.SqlClient.SqlConnectionStringBuilder(m_db.ConnectionString)
