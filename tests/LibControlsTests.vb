@@ -70,6 +70,21 @@ Public Class LibControlsTests
     End Sub
 
     <Fact>
+    Public Sub EditBoxSelector_TokenSearch_TypedWithShiftAndNumPad_SendsOnlyTheTypedCharacters()
+        Using box As New EditBoxSelector
+            Dim tokens As New List(Of String)
+            AddHandler box.TokenSearch, Sub(s, token) tokens.Add(token)
+            box.IsTokenSearch = True
+            box.SetText("", EditBoxSelector.TextTypes.Invalid)
+            For Each k In {Keys.ShiftKey Or Keys.Shift, Keys.M Or Keys.Shift, Keys.A, Keys.NumPad4, Keys.D2}
+                GetType(Quavitix.TORNEVEL.LibControls.EditBoxSelector).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(box, {New KeyEventArgs(k)})
+            Next
+
+            Assert.Equal("MA42", tokens.Last)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub RichTextBoxEx_SelectionBoldAndSize_ChangeOnlyThatPartOfTheSelectionFont()
         Using box As New RichText.RichTextBoxEx
             box.Font = New Font("DejaVu Sans", 9.0F)
