@@ -157,7 +157,9 @@ Public Class WinObjectGenericBase
             If fc.Column IsNot Nothing Then
                 grid.FilterRow.Cells(fc.Column.Key).Text = CType(fc.Value1, Object).ToString()
                 For Each newcon As Janus.Windows.GridEX.GridEXFilterCondition In fc.Conditions
-                    grid.FilterRow.Cells(newcon.Column.Key).Text = CType(newcon.Value1, Object).ToString()
+                    If newcon.Column IsNot Nothing Then
+                        grid.FilterRow.Cells(newcon.Column.Key).Text = CType(newcon.Value1, Object).ToString()
+                    End If
                 Next
             End If
             grid.RootTable.FilterCondition = fc

@@ -177,7 +177,9 @@ Public Class WinObjectGenericBaseEx
             If Not fc.Column Is Nothing Then
                 grid.FilterRow.Cells(fc.Column.Key).Text = fc.Value1.ToString
                 For Each fc1 In fc.Conditions
-                    grid.FilterRow.Cells(fc1.Column.Key).Text = fc1.Value1.ToString
+                    If Not fc1.Column Is Nothing Then
+                        grid.FilterRow.Cells(fc1.Column.Key).Text = fc1.Value1.ToString
+                    End If
                 Next fc1
             End If
             grid.RootTable.FilterCondition = fc
