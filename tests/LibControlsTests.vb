@@ -132,4 +132,28 @@ Public Class LibControlsTests
             Assert.Equal("Treffer", t.GetTreeView.Nodes.Cast(Of TreeNode).Single.Nodes(0).Text)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub EditBoxLookup_SetDataBindingWithoutDatabases_ShowsThatTheSourceIsMissing()
+        Dim t As New DataTable
+        t.Columns.Add("customer", GetType(Integer))
+        t.Columns.Add("customer_source", GetType(String))
+        t.Rows.Add(7, "erp")
+        Using box As New EditBoxLookup
+            box.SetDataBinding(t.Rows(0), "customer")
+
+            Assert.Equal("(externe Datenquelle nicht verfügbar)", box.Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub WinObjectPickerBase_BottomRightOfTheOwnerGivenToTheConstructor_WhenShownWithoutOwner()
+        Using owner As New Form With {.StartPosition = FormStartPosition.Manual, .Bounds = New Rectangle(100, 50, 900, 700)},
+              picker As New WinObjectPickerBase(owner, 400, 300, WinObjectPickerBase.StartupPosition.Owner_BottomRight)
+            owner.Show()
+            picker.Show()
+
+            Assert.Equal(New Point(100 + 900 - 400 - 10, 50 + 700 - 300 - 10), picker.Location)
+        End Using
+    End Sub
 End Class
