@@ -26,6 +26,7 @@ Public Class ExcelExporterBase
     ''' </summary>
     Public Shared Sub PrintGridExToExcel(ByVal repositoryPath As String, ByVal grid As CERPGridEX, Optional ByVal onlyVisibleColumns As Boolean = True,
                                          Optional ByVal onlySelectedRows As Boolean = False, Optional ByVal rowGroupsOnDifferentSheets As Boolean = False)
+        Dim excelEngine As ExcelEngine = Nothing
         Try
 
             Cursor.Current = Cursors.WaitCursor
@@ -33,7 +34,7 @@ Public Class ExcelExporterBase
             Dim numberOfGridRows As Integer = 1
             Dim numberOfGridCol As Integer = 0
 
-            Dim excelEngine As ExcelEngine = New ExcelEngine()
+            excelEngine = New ExcelEngine()
             Dim application As IApplication = excelEngine.Excel
             Dim workbook As IWorkbook
             Dim workSheet As IWorksheet
@@ -73,9 +74,10 @@ Public Class ExcelExporterBase
             ' Every column pass walks all rows again, so the sheet switching and row counting
             ' repeat identically for each column.
             For Each mycolumn In DirectCast(grid, GridEX).RootTable.Columns
-                ' The column letter advances only for visible columns, so hidden columns leave no
-                ' gap.
-                If mycolumn.Visible Then
+                ' The column letter advances only for exported columns (the visible ones unless
+                ' onlyVisibleColumns is False), so hidden columns leave no gap.
+                If mycolumn.Visible Or Not onlyVisibleColumns Then
+                    workSheet = workbook.Worksheets(0)
 
                     ' Each column restarts at the header row.
                     numberOfGridRows = 1
@@ -126,15 +128,17 @@ Public Class ExcelExporterBase
             Next
 
             ' The total row goes directly below the last data row, on whichever sheet is current.
-            ' Its letters count every root column, hidden ones included.
+            ' Its letters count the exported columns only, as the data columns do.
             numberOfGridCol = 0
             If DirectCast(grid, GridEX).TotalRow = InheritableBoolean.True Then
                 Dim summary As GridEXRow = DirectCast(grid, GridEX).GetTotalRow
                 For Each mycolumn1 As Janus.Windows.GridEX.GridEXColumn In DirectCast(grid, GridEX).RootTable.Columns
-                    If Not summary.Cells(mycolumn1.Index).Text Is Nothing Then
-                        workSheet.Range(GetCharacterFromNumber(numberOfGridCol + 1).ToString & numberOfGridRows).Text = (summary.Cells(mycolumn1.Index).Text)
+                    If mycolumn1.Visible Or Not onlyVisibleColumns Then
+                        If Not summary.Cells(mycolumn1.Index).Text Is Nothing Then
+                            workSheet.Range(GetCharacterFromNumber(numberOfGridCol + 1).ToString & numberOfGridRows).Text = (summary.Cells(mycolumn1.Index).Text)
+                        End If
+                        numberOfGridCol = numberOfGridCol + 1
                     End If
-                    numberOfGridCol = numberOfGridCol + 1
                 Next
             End If
 
@@ -157,11 +161,11 @@ Public Class ExcelExporterBase
             workbook.SaveAs(FullPath)
             workbook.Close()
             Process.Start(FullPath)
-            excelEngine.Dispose()
         Catch ex As Exception
             CERPException.Show(ex, False, Nothing)
         Finally
             Cursor.Current = Cursors.Default
+            If excelEngine IsNot Nothing Then excelEngine.Dispose()
         End Try
     End Sub
 
@@ -244,8 +248,8 @@ Public Class ExcelExporterBase
                                     Case PivotUtil.PivotDataTypes.Text : If Conv.ToString(targetElement.TargetValue, "").Trim.Length > 0 Then pivotGroups(targetElement.TargetGroupValue).Item(x).TargetValue = targetElement.TargetValue
                                     Case PivotUtil.PivotDataTypes.Text_Concat :
                                         If Conv.ToString(targetElement.TargetValue, "").Trim.Length > 0 Then
-                                            If Not Conv.ToString(pivotGroups(targetElement.TargetGroupValue).Item(x).TargetValue, "").Trim.Length > 0 Then
-                                                If Not pivotGroups(targetElement.TargetGroupValue).Item(x).TargetValue Is Nothing AndAlso Not Conv.ToString(pivotGroups(targetElement.TargetGroupValue).Item(x).TargetValue, "").Contains(Conv.ToString(pivotGroups(targetElement.TargetGroupValue).Item(x).TargetValue, "")) Then
+                                            If Conv.ToString(pivotGroups(targetElement.TargetGroupValue).Item(x).TargetValue, "").Trim.Length > 0 Then
+                                                If Not pivotGroups(targetElement.TargetGroupValue).Item(x).TargetValue Is Nothing Then
                                                     pivotGroups(targetElement.TargetGroupValue).Item(x).TargetValue = Conv.ToString(pivotGroups(targetElement.TargetGroupValue).Item(x).TargetValue, "") + "; "
                                                 End If
                                             End If
@@ -273,6 +277,8 @@ Public Class ExcelExporterBase
             Next
         Next
 
+        Dim excelEngine As ExcelEngine = Nothing
+        Dim fs As FileStream = Nothing
         Try
             Cursor.Current = Cursors.WaitCursor
             Dim numberOfPivotGroups = pivotGroups.Count
@@ -293,7 +299,7 @@ Public Class ExcelExporterBase
 
             numberOfGridCol = numberOfGridColIfPositionColumn
 
-            Dim excelEngine As ExcelEngine = New ExcelEngine()
+            excelEngine = New ExcelEngine()
             Dim application As IApplication = excelEngine.Excel
             application.EnableIncrementalFormula = True
             Dim workbook As IWorkbook
@@ -304,7 +310,7 @@ Public Class ExcelExporterBase
             ' "nextRow;nextPosition" from an earlier export, so rows and numbering resume there,
             ' overriding StartRow.
             If pivotTableSetting.SourceExcelPath <> "" Then
-                Dim fs As New FileStream(pivotTableSetting.SourceExcelPath, FileMode.Open, FileAccess.ReadWrite, FileShare.ReadWrite)
+                fs = New FileStream(pivotTableSetting.SourceExcelPath, FileMode.Open, FileAccess.ReadWrite, FileShare.ReadWrite)
                 fs.Seek(0, SeekOrigin.Begin)
 
                 workbook = application.Workbooks.Open(fs)
@@ -358,7 +364,7 @@ Public Class ExcelExporterBase
                             ' Nothing is written on StartRow, so a formula column needs its
                             ' formula already present in the template row; later rows take the
                             ' formula from the cell above.
-                            If numberOfGridRows <> pivotTableSetting.StartRow Then 'ersten Datensatz ohne Übernahme der Formatierung eintragen 
+                            If numberOfGridRows <> Math.Max(pivotTableSetting.StartRow, 1) Then 'ersten Datensatz ohne Übernahme der Formatierung eintragen 
                                 workSheet(Conv.ToString(GetCharacterFromNumber(numberOfGridCol + 1).ToString() & (numberOfGridRows - 1), "") + ":" + Conv.ToString(GetCharacterFromNumber(numberOfGridCol + 1).ToString() & (numberOfGridRows), "")).Formula = workSheet.Range(GetCharacterFromNumber(numberOfGridCol + 1).ToString() & (numberOfGridRows - 1)).Formula
                             End If
                     End Select
@@ -403,7 +409,7 @@ Public Class ExcelExporterBase
                 If Not sumProcessed Then
                     For Each element As PivotUtil.PivotElement In pivotGroup.Value
                         If element.IsSumColumn Then
-                            workSheet.Range(GetCharacterFromNumber(numberOfGridCol + 1).ToString() & numberOfGridRows).Formula = "SUM(" & GetCharacterFromNumber(numberOfGridCol + 1).ToString() & pivotTableSetting.StartRow & ":" & GetCharacterFromNumber(numberOfGridCol + 1).ToString() & (numberOfGridRows - 1) & ")"
+                            workSheet.Range(GetCharacterFromNumber(numberOfGridCol + 1).ToString() & numberOfGridRows).Formula = "SUM(" & GetCharacterFromNumber(numberOfGridCol + 1).ToString() & Math.Max(pivotTableSetting.StartRow, 1) & ":" & GetCharacterFromNumber(numberOfGridCol + 1).ToString() & (numberOfGridRows - 1) & ")"
                             sumProcessed = True
                         End If
 
@@ -442,11 +448,12 @@ Public Class ExcelExporterBase
             workbook.SaveAs(FullPath)
             workbook.Close()
             Process.Start(FullPath)
-            excelEngine.Dispose()
         Catch ex As Exception
             CERPException.Show(ex, False, Nothing)
         Finally
             Cursor.Current = Cursors.Default
+            If excelEngine IsNot Nothing Then excelEngine.Dispose()
+            If fs IsNot Nothing Then fs.Dispose()
         End Try
     End Sub
 
