@@ -256,7 +256,9 @@ Public Class WinObjectPickerBase
             If filtercond.Column IsNot Nothing Then
                 grid.FilterRow.Cells(filtercond.Column.Key).Text = filtercond.Value1.ToString
                 For Each cond As GridEXFilterCondition In filtercond.Conditions
-                    grid.FilterRow.Cells(cond.Column.Key).Text = cond.Value1.ToString
+                    If cond.Column IsNot Nothing Then
+                        grid.FilterRow.Cells(cond.Column.Key).Text = cond.Value1.ToString
+                    End If
                 Next
             End If
 

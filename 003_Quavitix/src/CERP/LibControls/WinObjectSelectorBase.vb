@@ -330,14 +330,16 @@ Public Class WinObjectSelectorBase
 		Dim condition As Janus.Windows.GridEX.GridEXFilterCondition = grid.RootTable.FilterCondition
 
 		If Not condition Is Nothing Then
-			' The grid's condition is replaced by a copy rather than changed in place. Every
-			' nested condition needs a Column.
+			' The grid's condition is replaced by a copy rather than changed in place. A nested
+			' condition whose column was removed is skipped.
 			condition = condition.Clone()
 
 			If Not condition.Column Is Nothing Then
 				grid.FilterRow.Cells(condition.Column.Key).Text = condition.Value1.ToString()
 				For Each fc As Janus.Windows.GridEX.GridEXFilterCondition In condition.Conditions
-					grid.FilterRow.Cells(fc.Column.Key).Text = fc.Value1.ToString()
+					If Not fc.Column Is Nothing Then
+						grid.FilterRow.Cells(fc.Column.Key).Text = fc.Value1.ToString()
+					End If
 				Next
 			End If
 			grid.RootTable.FilterCondition = condition
