@@ -223,7 +223,7 @@ Partial Public Class FolderBase
         Dim obj As DictionaryEntry
         Dim key As String = ""
         For Each obj In Parameters
-            key &= CStr(obj.Key) & "=" & CStr(obj.Value) & ", "
+            key &= CStr(obj.Key) & "=" & System.Convert.ToString(obj.Value) & ", "
         Next
         ' Cuts the trailing ", ". With the defaults this logs "id=0, title=Ordner", since
         ' SortedList orders the keys.
@@ -246,7 +246,7 @@ Partial Public Class FolderBase
         Dim obj As DictionaryEntry
         Dim key As String = ""
         For Each obj In Parameters
-            key &= CStr(obj.Key) & "=" & CStr(obj.Value) & ", "
+            key &= CStr(obj.Key) & "=" & System.Convert.ToString(obj.Value) & ", "
         Next
         ' The passed list must hold at least one entry, otherwise Substring gets a negative
         ' length and throws.
@@ -297,7 +297,7 @@ Partial Public Class FolderBase
         Dim obj As DictionaryEntry
         Dim keyname As String = ""
         For Each obj In Parameters
-            keyname &= CStr(obj.Key) & "=" & CStr(obj.Value) & ", "
+            keyname &= CStr(obj.Key) & "=" & System.Convert.ToString(obj.Value) & ", "
         Next
         keyname = keyname.Substring(0, keyname.Length - 2)
         CERPTracing.GetInstance.Trace("Folder: Der Ordner " & FolderIdentification & " wurde erzeugt. Die Ordnerparameter sind '" & keyname & "'", LibSystem.CERPTracing.TraceLevels.Debug, 1, False)
@@ -1149,14 +1149,14 @@ Partial Public Class FolderBase
         ' is added.
         If (((FilterFolder = "" Or FolderFilter.Trim.Length = 0) Or (FolderFilter.ToLower.Contains(FilterFolder.ToLower)) And FolderFilter.Length > 0)) Then
             If parent Is Nothing Then
-                ' Nodes are keyed by FolderID. The icon parameter goes through ToString and
-                ' CInt, so it must be numeric or absent; absent means image index 0.
-                newnode = tree.Nodes.Add(FolderID, FolderTitle, CInt((If(m_Parameters("icon") Is Nothing, 0, m_Parameters("icon"))).ToString), CInt((If(m_Parameters("icon") Is Nothing, 0, m_Parameters("icon"))).ToString))
+                ' Nodes are keyed by FolderID. The icon parameter is an image index; absent or
+                ' null means image index 0.
+                newnode = tree.Nodes.Add(FolderID, FolderTitle, Conv.ToInteger(m_Parameters("icon"), 0), Conv.ToInteger(m_Parameters("icon"), 0))
                 ' The top-level node always shows "Startseite", whatever the title parameter
                 ' says.
                 newnode.Text = "Startseite"
             Else
-                newnode = parent.Nodes.Add(FolderID, FolderTitle, CInt((If(m_Parameters("icon") Is Nothing, 0, m_Parameters("icon"))).ToString), CInt((If(m_Parameters("icon") Is Nothing, 0, m_Parameters("icon"))).ToString))
+                newnode = parent.Nodes.Add(FolderID, FolderTitle, Conv.ToInteger(m_Parameters("icon"), 0), Conv.ToInteger(m_Parameters("icon"), 0))
                 newnode.ToolTipText = Conv.ToString(m_Parameters("description"), "")
                 ' graytext is read as an integer; any value above zero grays the node.
                 If CInt((If(m_Parameters("graytext") Is Nothing, 0, m_Parameters("graytext"))).ToString) > 0 Then
