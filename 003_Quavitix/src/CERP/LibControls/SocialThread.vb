@@ -296,11 +296,17 @@ Public Class SocialThread
 		Cursor = Cursors.WaitCursor
 		If m_database IsNot Nothing Then
 			SuspendDrawing()
-			Dim sqldetails As String = "exec global.del_socialnote '" + id.ToString + "','" + CStr(objectid) + "','" + Replace(objecttype, "'", "''") + "'"
-			m_database.ExecuteCommand(sqldetails, CERPSqlDatabase.ConnectionModes.Default)
-			' UpdatePanel rebuilds from m_messages, which this call leaves unchanged; fresh data
-			' comes only when the host answers UpdateRequest.
-			UpdatePanel()
+			Try
+				Dim sqldetails As String = "exec global.del_socialnote '" + id.ToString + "','" + CStr(objectid) + "','" + Replace(objecttype, "'", "''") + "'"
+				m_database.ExecuteCommand(sqldetails, CERPSqlDatabase.ConnectionModes.Default)
+				' UpdatePanel rebuilds from m_messages, which this call leaves unchanged; fresh data
+				' comes only when the host answers UpdateRequest.
+				UpdatePanel()
+			Catch
+				ResumeDrawing(False)
+				Cursor = Cursors.Default
+				Throw
+			End Try
 			ResumeDrawing(False)
 			RaiseEvent UpdateRequest(Me)
 		End If
@@ -310,9 +316,15 @@ Public Class SocialThread
 		Cursor = Cursors.WaitCursor
 		If m_database IsNot Nothing Then
 			SuspendDrawing()
-			Dim sqldetails As String = "exec global.upd_socialnote '" + id.ToString + "','" + CStr(objectid) + "','" + Replace(objecttype, "'", "''") + "','" + Replace(textString, "'", "''") + "'"
-			m_database.ExecuteCommand(sqldetails, CERPSqlDatabase.ConnectionModes.Default)
-			UpdatePanel()
+			Try
+				Dim sqldetails As String = "exec global.upd_socialnote '" + id.ToString + "','" + CStr(objectid) + "','" + Replace(objecttype, "'", "''") + "','" + Replace(textString, "'", "''") + "'"
+				m_database.ExecuteCommand(sqldetails, CERPSqlDatabase.ConnectionModes.Default)
+				UpdatePanel()
+			Catch
+				ResumeDrawing(True)
+				Cursor = Cursors.Default
+				Throw
+			End Try
             ResumeDrawing(True)
             RaiseEvent UpdateRequest(Me)
         End If
@@ -355,9 +367,8 @@ Public Class SocialThread
 			st.BringToFront()
 			rowcount += 1
 			' Once m_maxcount posts are placed (8 by default), a SocialThreadMore entry is
-			' appended and the loop stops. This happens as soon as the count is reached, whether
-			' or not further messages follow.
-			If rowcount > (m_maxcount - 1) Then
+			' appended when further messages follow, and the loop stops.
+			If rowcount > (m_maxcount - 1) AndAlso rowcount < m_messages.Count Then
 				Dim stm As SocialThreadMore = New SocialThreadMore
 				stm.Dock = DockStyle.Top
 				AddHandler stm.ShowMoreEntries, AddressOf SocialThreadMore_ShowMoreEntries
