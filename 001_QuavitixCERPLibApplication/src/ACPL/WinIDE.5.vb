@@ -161,23 +161,7 @@ Partial Public Class WinIDE
                     ' names.
                     GetCurrentProgramWindow.EditControl1.InsertText(line, column, objecttype & "." & objectname & "")
 
-                    ' Focus goes back to the editor after a 200 ms delay on a worker thread, then
-                    ' the call is marshalled to the UI thread with Invoke. The window is looked up
-                    ' again when the delay ends, not captured now.
-                    Dim t As Threading.Thread = New Threading.Thread(Sub()
-                                                                         Threading.Thread.Sleep(200)
-                                                                         Try
-                                                                             Me.Invoke(New MethodInvoker(Sub()
-                                                                                                             Dim w As WinProgram = GetCurrentProgramWindow()
-                                                                                                             If w IsNot Nothing Then
-                                                                                                                 w.Activate()
-                                                                                                                 w.EditControl1.Focus()
-                                                                                                             End If
-                                                                                                         End Sub))
-                                                                         Catch ex As InvalidOperationException
-                                                                         End Try
-                                                                     End Sub)
-                    t.Start()
+                    FocusProgramWindowLater()
 
 
                 End If
@@ -197,20 +181,7 @@ Partial Public Class WinIDE
                     ' Inserts GetInstance("type.name") with the reference as a quoted string.
                     GetCurrentProgramWindow.EditControl1.InsertText(line, column, "GetInstance(" & """" & objecttype & "." & objectname & """" & ")")
 
-                    Dim t As Threading.Thread = New Threading.Thread(Sub()
-                                                                         Threading.Thread.Sleep(200)
-                                                                         Try
-                                                                             Me.Invoke(New MethodInvoker(Sub()
-                                                                                                             Dim w As WinProgram = GetCurrentProgramWindow()
-                                                                                                             If w IsNot Nothing Then
-                                                                                                                 w.Activate()
-                                                                                                                 w.EditControl1.Focus()
-                                                                                                             End If
-                                                                                                         End Sub))
-                                                                         Catch ex As InvalidOperationException
-                                                                         End Try
-                                                                     End Sub)
-                    t.Start()
+                    FocusProgramWindowLater()
 
 
                 End If
@@ -219,6 +190,28 @@ Partial Public Class WinIDE
 
     End Sub
 
+
+    ''' <summary>
+    ''' Focus goes back to the editor after a 200 ms delay on a worker thread, then the call is
+    ''' marshalled to the UI thread with Invoke. The window is looked up again when the delay ends,
+    ''' not captured now.
+    ''' </summary>
+    Private Sub FocusProgramWindowLater()
+        Dim t As Threading.Thread = New Threading.Thread(Sub()
+                                                             Threading.Thread.Sleep(200)
+                                                             Try
+                                                                 Me.Invoke(New MethodInvoker(Sub()
+                                                                                                 Dim w As WinProgram = GetCurrentProgramWindow()
+                                                                                                 If w IsNot Nothing Then
+                                                                                                     w.Activate()
+                                                                                                     w.EditControl1.Focus()
+                                                                                                 End If
+                                                                                             End Sub))
+                                                             Catch ex As InvalidOperationException
+                                                             End Try
+                                                         End Sub)
+        t.Start()
+    End Sub
 
     Protected Sub AddObject(ByVal objecttype As String, ByVal scopename As String)
         Using dlg As New WinAddObject
