@@ -103,11 +103,10 @@ Public Class ActivityAnnouncement : Inherits Activity
             Else
                 body_elements(0).InnerHtml = value
             End If
-            ' Replaces only the HTML body of the stored MIME message, like DocumentHTML does.
-            Using mailbee_doc As MailBee.Mime.MailMessage = MailHelper.GetMailBeeMessageFromMimeString(Conv.ToString(m_text, ""))
-                mailbee_doc.BodyHtmlText = html_engine.Dom.OuterHtml
-                Text = MailHelper.GetMimeString(mailbee_doc)
-            End Using
+            ' DocumentHTML replaces only the HTML body of the stored MIME message; the activity is
+            ' then marked changed, as the Text setter does.
+            DocumentHTML = html_engine.Dom.OuterHtml
+            m_isdirty = True
         End Set
     End Property
 

@@ -126,11 +126,10 @@ Public Class ActivityCircular
                 aBodyColl(0).InnerHtml = value
             End If
 
-            ' Only the HTML body of the parsed message is replaced, as in the DocumentHTML setter.
-            Using mail As MailBee.Mime.MailMessage = MailHelper.GetMailBeeMessageFromMimeString(Conv.ToString(Me.m_text, ""))
-                mail.BodyHtmlText = aProcessor.Dom.OuterHtml
-                Me.Text = MailHelper.GetMimeString(mail)
-            End Using
+            ' DocumentHTML replaces only the HTML body of the parsed message; the activity is then
+            ' marked changed, as the Text setter does.
+            Me.DocumentHTML = aProcessor.Dom.OuterHtml
+            Me.m_isdirty = True
         End Set
     End Property
 
