@@ -169,7 +169,7 @@ Public Class WinActivityAppointment
                 UpdateView()
                 Return
             Case "insertattachment"
-                Me.lstAttachments.ExecuteCommand("insertfilesfromfolder")
+                Me.lstAttachments.PerformInsertFiles()
                 Return
         End Select
         MyBase.ExecuteCommand(cmd)
