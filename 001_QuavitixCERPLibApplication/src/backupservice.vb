@@ -181,8 +181,9 @@ Inherits ServiceGeneric
               ' With LateStart on, the next run is computed only after a run without exceptions, and an unreachable
               ' target also sets one. Otherwise ScheduleNext stays in the past, and with LateStart
               ' on the next pass, about two minutes later, tries again.
-              If CInt(CERPApplicationSettings.GetInstance.GetSettingValue("services\" & Me.ServiceCode, "latestart", 1)) = 0 OrElse (mBackupFileException Is Nothing And mBackupDatabaseException Is Nothing) Then
-                If CInt(CERPApplicationSettings.GetInstance.GetSettingValue("services\" & Me.ServiceCode, "latestart", 1)) Then
+              Dim latestart As Integer = CInt(CERPApplicationSettings.GetInstance.GetSettingValue("services\" & Me.ServiceCode, "latestart", 1))
+              If latestart = 0 OrElse (mBackupFileException Is Nothing And mBackupDatabaseException Is Nothing) Then
+                If latestart Then
 
                   If mTargetDatabaseInvalid = False And mTargetFileInvalid = False Then
                     CalcNextScheduledRun()
