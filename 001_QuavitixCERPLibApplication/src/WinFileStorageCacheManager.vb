@@ -151,7 +151,7 @@ Public Class WinFileStorageCacheManager
             ' never stored, so the registry lookup runs again for every row with that extension.
             If Not IconList.ContainsKey(strExtension) Then
                 Try
-                    Dim iconHandle As IntPtr = GetIconForExtension(strExtension)
+                    Dim iconHandle As IntPtr = LibSystem.FileHelper.GetIconForExtension(strExtension)
                     ' Handles 0 and 1 are skipped. GetIconForExtension returns IntPtr.Zero
                     ' (Nothing) whenever no icon is found.
                     If (iconHandle <> New IntPtr(0)) And (iconHandle <> New IntPtr(1)) Then
@@ -197,80 +197,10 @@ Public Class WinFileStorageCacheManager
     Private Shared Function DestroyIcon(ByVal handle As IntPtr) As Boolean
     End Function
 
-    Private Function GetIconForExtension(ByVal [extension] As String) As IntPtr
-
-        ' The lookup runs from the extension key's default value (the file type key) to its
-        ' DefaultIcon. If that is missing, it falls back to DefaultIcon under the type's CLSID.
-        Dim reg As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.ClassesRoot.OpenSubKey([extension])
-
-        If reg Is Nothing Then
-            Return Nothing
-        End If
-
-        Dim fileTypeKey As String = Convert.ToString(reg.GetValue(Nothing))
-        reg.Close()
-        Dim fileTypeKeyReg As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.ClassesRoot.OpenSubKey(fileTypeKey)
-
-        If fileTypeKeyReg Is Nothing Then
-            Return Nothing
-        End If
-
-        Dim defaultIconReg As Microsoft.Win32.RegistryKey = fileTypeKeyReg.OpenSubKey("DefaultIcon")
-
-        If defaultIconReg Is Nothing Then
-            Dim classId As Microsoft.Win32.RegistryKey = fileTypeKeyReg.OpenSubKey("CLSID")
-            fileTypeKeyReg.Close()
-            If classId Is Nothing Then
-                Return Nothing
-            End If
-
-            Dim classIdKey As String = Convert.ToString(classId.GetValue(Nothing))
-            classId.Close()
-            Dim classIdPath As String = "CLSID\\" & classIdKey & "\\DefaultIcon"
-
-            defaultIconReg = Microsoft.Win32.Registry.ClassesRoot.OpenSubKey(classIdPath)
-
-            If defaultIconReg Is Nothing Then
-                Return Nothing
-            End If
-        End If
-
-        fileTypeKeyReg.Close()
-        Dim iconPathAndIndex As String = Convert.ToString(defaultIconReg.GetValue(Nothing))
-        defaultIconReg.Close()
-        ' The value has the form "path,index". Integer.Parse throws if the part after the comma is
-        ' not an integer, and the caller's Try swallows that.
-        Dim iconPathAndIndexArray As String() = iconPathAndIndex.Split(CChar(","))
-
-        Dim iconIndex As Integer = 0
-
-        If iconPathAndIndexArray.Length > 1 Then
-            iconIndex = Integer.Parse(iconPathAndIndexArray(1))
-        End If
-
-        ' A one-element array with the large array set to Nothing means only one small icon, the
-        ' one at iconIndex, is extracted.
-        Dim iconArray As IntPtr() = New IntPtr(0) {}
-        Dim iconCount As Integer = 0
-
-        iconCount = ExtractIconEx(iconPathAndIndexArray(0), iconIndex, Nothing, iconArray, 1)
-
-        If iconCount > 0 Then
-            Return iconArray(0)
-        Else
-            Return Nothing
-        End If
-
-    End Function
-
     Private Declare Function ExtractIcon Lib "shell32.dll" _
         Alias "ExtractIconA" (ByVal hInst As IntPtr, ByVal lpszExeFileName As String, _
         ByVal nIconIndex As Integer) As IntPtr
 
-    Private Declare Function ExtractIconEx Lib "shell32.dll" Alias "ExtractIconExA" _
-        (ByVal lpszFile As String, ByVal nIconIndex As Integer, _
-        ByVal phiconLarge() As IntPtr, ByVal phiconSmall() As IntPtr, _
-        ByVal nIcons As Integer) As Integer
 
 
     Private Sub gridFiles_ShowContextMenu(sender As Object, isRow As Boolean) Handles gridFiles.ShowContextMenu
