@@ -143,10 +143,8 @@ Public Class CalendarWeekPicker
         If e.KeyCode = Keys.Enter Then
             Dim s As String = txtWeekNrPrompt.Text
             If IsNumeric(s) Then
-                Dim newweek As Integer = CInt(Math.Max(1, Math.Min(53, CDbl(s))))
                 'Nach Möglichkeit in gültigen Bereich halten
-                If newweek < 1 Then newweek = 1
-                If newweek > 53 Then newweek = 53
+                Dim newweek As Integer = CInt(Math.Max(1, Math.Min(53, CDbl(s))))
                 ' Going through a date lets GetWeekNumberIso settle the final week and year for
                 ' the clamped number.
                 Dim f As Date = LibSystem.UtilDateTime.GetFirstDateOfWeekISO(txtYear.Value, newweek)
