@@ -249,9 +249,7 @@ Public Class ExcelExporterBase
                                     Case PivotUtil.PivotDataTypes.Text_Concat :
                                         If Conv.ToString(targetElement.TargetValue, "").Trim.Length > 0 Then
                                             If Conv.ToString(pivotGroups(targetElement.TargetGroupValue).Item(x).TargetValue, "").Trim.Length > 0 Then
-                                                If Not pivotGroups(targetElement.TargetGroupValue).Item(x).TargetValue Is Nothing Then
-                                                    pivotGroups(targetElement.TargetGroupValue).Item(x).TargetValue = Conv.ToString(pivotGroups(targetElement.TargetGroupValue).Item(x).TargetValue, "") + "; "
-                                                End If
+                                                pivotGroups(targetElement.TargetGroupValue).Item(x).TargetValue = Conv.ToString(pivotGroups(targetElement.TargetGroupValue).Item(x).TargetValue, "") + "; "
                                             End If
 
                                             pivotGroups(targetElement.TargetGroupValue).Item(x).TargetValue = Conv.ToString(pivotGroups(targetElement.TargetGroupValue).Item(x).TargetValue, "") + Conv.ToString(targetElement.TargetValue, "")

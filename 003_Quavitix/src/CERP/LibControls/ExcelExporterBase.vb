@@ -243,9 +243,7 @@ Public Class ExcelExporterBase
 									Case PivotDataTypes.Text_Concat
 										If (Conv.ToString(newPivotElement.TargetValue, "").Trim.Length > 0) Then
 											If (Conv.ToString(pivotData(newPivotElement.TargetGroupValue).Item(idx).TargetValue, "").Trim.Length > 0) Then
-												If pivotData(newPivotElement.TargetGroupValue).Item(idx).TargetValue Is Nothing = False Then
-													pivotData(newPivotElement.TargetGroupValue).Item(idx).TargetValue = Conv.ToString(pivotData(newPivotElement.TargetGroupValue).Item(idx).TargetValue, "") & "; "
-												End If
+												pivotData(newPivotElement.TargetGroupValue).Item(idx).TargetValue = Conv.ToString(pivotData(newPivotElement.TargetGroupValue).Item(idx).TargetValue, "") & "; "
 											End If
 											pivotData(newPivotElement.TargetGroupValue).Item(idx).TargetValue = Conv.ToString(pivotData(newPivotElement.TargetGroupValue).Item(idx).TargetValue, "") & Conv.ToString(newPivotElement.TargetValue, "")
 										End If
