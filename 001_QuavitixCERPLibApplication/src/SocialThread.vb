@@ -576,12 +576,11 @@ Public Class SocialThread
 
             UpdatePanel()
         Catch
-            ResumeDrawing(False)
             Me.Cursor = Cursors.Default
             Throw
+        Finally
+            ResumeDrawing(False)
         End Try
-
-        ResumeDrawing(False)
 
         RaiseEvent UpdateRequest(Me)
         Me.Cursor = Cursors.Default
@@ -599,12 +598,11 @@ Public Class SocialThread
 
             UpdatePanel()
         Catch
-            ResumeDrawing(True)
             Me.Cursor = Cursors.Default
             Throw
+        Finally
+            ResumeDrawing(True)
         End Try
-
-        ResumeDrawing(True)
 
         RaiseEvent UpdateRequest(Me)
         Me.Cursor = Cursors.Default

@@ -517,12 +517,11 @@ Public Class SocialThread2
 
             Me.UpdatePanel()
         Catch
-            Me.ResumeDrawing()
             Me.Cursor = Cursors.Default
             Throw
+        Finally
+            Me.ResumeDrawing()
         End Try
-
-        Me.ResumeDrawing()
 
         RaiseEvent UpdateRequest(Me)
 
@@ -541,12 +540,11 @@ Public Class SocialThread2
 
             Me.UpdatePanel()
         Catch
-            Me.ResumeDrawing(True)
             Me.Cursor = Cursors.Default
             Throw
+        Finally
+            Me.ResumeDrawing(True)
         End Try
-
-        Me.ResumeDrawing(True)
 
         RaiseEvent UpdateRequest(Me)
 

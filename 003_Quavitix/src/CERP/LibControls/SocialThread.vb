@@ -303,11 +303,11 @@ Public Class SocialThread
 				' comes only when the host answers UpdateRequest.
 				UpdatePanel()
 			Catch
-				ResumeDrawing(False)
 				Cursor = Cursors.Default
 				Throw
+			Finally
+				ResumeDrawing(False)
 			End Try
-			ResumeDrawing(False)
 			RaiseEvent UpdateRequest(Me)
 		End If
 		Cursor = Cursors.Default
@@ -321,11 +321,11 @@ Public Class SocialThread
 				m_database.ExecuteCommand(sqldetails, CERPSqlDatabase.ConnectionModes.Default)
 				UpdatePanel()
 			Catch
-				ResumeDrawing(True)
 				Cursor = Cursors.Default
 				Throw
+			Finally
+				ResumeDrawing(True)
 			End Try
-            ResumeDrawing(True)
             RaiseEvent UpdateRequest(Me)
         End If
 		Cursor = Cursors.Default
