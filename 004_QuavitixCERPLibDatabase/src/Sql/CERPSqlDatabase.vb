@@ -453,13 +453,22 @@ Public Class CERPSqlDatabase
             diffstring = "differential, "
         End If
 
-        dobj.AddQuery("backup database [" & SqlName(Me.DatabaseName) & "] to disk = '" & SqlText(target) & "' with " & diffstring & "format, medianame='" & CERPResourceManager.ResourceManager.GetString("ProductShortName") & " backup', stats=2", "", Nothing, "DataAdapter", False, False, False, False, False)
+        Try
+            dobj.AddQuery("backup database [" & SqlName(Me.DatabaseName) & "] to disk = '" & SqlText(target) & "' with " & diffstring & "format, medianame='" & CERPResourceManager.ResourceManager.GetString("ProductShortName") & " backup', stats=2", "", Nothing, "DataAdapter", False, False, False, False, False)
+        Catch
+            dobj.Dispose()
+            Me.ConnectionTimeOut = saved_timeout
+            Throw
+        End Try
         Dim infohandler = Sub(dt As DateTime, msg As String, name As String) callback(dt, msg, name)
-        AddHandler dobj.InfoMessage, infohandler
-        dobj.Open("", False)
-        RemoveHandler dobj.InfoMessage, infohandler
-        dobj.Dispose()
-        Me.ConnectionTimeOut = saved_timeout
+        Try
+            AddHandler dobj.InfoMessage, infohandler
+            dobj.Open("", False)
+        Finally
+            RemoveHandler dobj.InfoMessage, infohandler
+            dobj.Dispose()
+            Me.ConnectionTimeOut = saved_timeout
+        End Try
 
     End Sub
 
@@ -469,13 +478,16 @@ Public Class CERPSqlDatabase
         Dim saved_timeout = Me.ConnectionTimeOut
         Me.ConnectionTimeOut = 60
         Dim dobj As New CERPSqlDataObject(Me, Me.ConnectionString & ";Pooling=false", "backup", ConnectionModes.NoVersionCheck Or ConnectionModes.NoServerCheck, False)
-        dobj.AddQuery("exec cerp_admin.adm_sys_backup '" & SqlText(m_backup_target) & "','" & SqlText(Me.DatabaseName) & "'", "", Nothing, "backup", False, False, False, False, False)
         Dim infohandler = Sub(dt As DateTime, msg As String, name As String) callback(dt, msg, name)
-        AddHandler dobj.InfoMessage, infohandler
-        dobj.Open("", False)
-        RemoveHandler dobj.InfoMessage, infohandler
-        dobj.Dispose()
-        Me.ConnectionTimeOut = saved_timeout
+        Try
+            dobj.AddQuery("exec cerp_admin.adm_sys_backup '" & SqlText(m_backup_target) & "','" & SqlText(Me.DatabaseName) & "'", "", Nothing, "backup", False, False, False, False, False)
+            AddHandler dobj.InfoMessage, infohandler
+            dobj.Open("", False)
+        Finally
+            RemoveHandler dobj.InfoMessage, infohandler
+            dobj.Dispose()
+            Me.ConnectionTimeOut = saved_timeout
+        End Try
 
     End Sub
 
@@ -485,13 +497,16 @@ Public Class CERPSqlDatabase
         Dim saved_timeout = Me.ConnectionTimeOut
         Me.ConnectionTimeOut = 60
         Dim dobj As New CERPSqlDataObject(Me, Me.ConnectionString & ";Pooling=false", "restore", ConnectionModes.NoVersionCheck Or ConnectionModes.NoServerCheck, False)
-        dobj.AddQuery("exec cerp_admin.adm_sys_restore '" & SqlText(m_source_target) & "','" & SqlText(Me.DatabaseName) & "'", "", Nothing, "restore", False, False, False, False, False)
         Dim infohandler = Sub(dt As DateTime, msg As String, name As String) callback(dt, msg, name)
-        AddHandler dobj.InfoMessage, infohandler
-        dobj.Open("", False)
-        RemoveHandler dobj.InfoMessage, infohandler
-        dobj.Dispose()
-        Me.ConnectionTimeOut = saved_timeout
+        Try
+            dobj.AddQuery("exec cerp_admin.adm_sys_restore '" & SqlText(m_source_target) & "','" & SqlText(Me.DatabaseName) & "'", "", Nothing, "restore", False, False, False, False, False)
+            AddHandler dobj.InfoMessage, infohandler
+            dobj.Open("", False)
+        Finally
+            RemoveHandler dobj.InfoMessage, infohandler
+            dobj.Dispose()
+            Me.ConnectionTimeOut = saved_timeout
+        End Try
 
     End Sub
 
@@ -519,13 +534,16 @@ Public Class CERPSqlDatabase
         Me.ConnectionTimeOut = 60
         Dim dobj As New CERPSqlDataObject(Me, Me.ConnectionString & ";Pooling=false", "patch", ConnectionModes.NoVersionCheck Or ConnectionModes.NoServerCheck, False)
 
-        dobj.AddQuery("exec cerp_admin.adm_sys_patch", "", Nothing, "patch", False, False, False, False, False)
         Dim infohandler = Sub(dt As DateTime, msg As String, name As String) callback(dt, msg, name)
-        AddHandler dobj.InfoMessage, infohandler
-        dobj.Open("", False)
-        RemoveHandler dobj.InfoMessage, infohandler
-        dobj.Dispose()
-        Me.ConnectionTimeOut = saved_timeout
+        Try
+            dobj.AddQuery("exec cerp_admin.adm_sys_patch", "", Nothing, "patch", False, False, False, False, False)
+            AddHandler dobj.InfoMessage, infohandler
+            dobj.Open("", False)
+        Finally
+            RemoveHandler dobj.InfoMessage, infohandler
+            dobj.Dispose()
+            Me.ConnectionTimeOut = saved_timeout
+        End Try
 
     End Sub
 
@@ -569,7 +587,7 @@ Public Class CERPSqlDatabase
         If m_IntegratedSecurity Then
             c = "Integrated Security=SSPI;Persist Security Info=False;Initial Catalog="
         Else
-            c = "Integrated Security=False; User Id=" & m_databaseuser & ";Password=" & m_databasepassword & ";Initial Catalog="
+            c = "Integrated Security=False; User Id=" & ConnStrValue(m_databaseuser) & ";Password=" & ConnStrValue(m_databasepassword) & ";Initial Catalog="
         End If
         c = c & m_DatabaseName.ToString() & ";"
         c = c & "Data Source=" & m_Servername.ToString() & ";Connection Timeout="
@@ -582,7 +600,7 @@ Public Class CERPSqlDatabase
         If m_IntegratedSecurity Then
             c = "Integrated Security=SSPI;Persist Security Info=False;Initial Catalog=tempdb;"
         Else
-            c = "Integrated Security=False; Initial Catalog=tempdb;User Id=" & m_databaseuser & ";Password=" & m_databasepassword & ";"
+            c = "Integrated Security=False; Initial Catalog=tempdb;User Id=" & ConnStrValue(m_databaseuser) & ";Password=" & ConnStrValue(m_databasepassword) & ";"
         End If
         c = c & "Data Source=" & m_Servername.ToString() & ";Connection Timeout="
         c = c & m_DatabaseConnectionTimeOut.ToString() & ";"
@@ -602,7 +620,12 @@ Public Class CERPSqlDatabase
 
     Private Function HidePassword(ByVal cs As String) As String
         If cs Is Nothing OrElse m_IntegratedSecurity OrElse String.IsNullOrEmpty(m_databasepassword) Then Return cs
-        Return cs.Replace("Password=" & m_databasepassword & ";", "Password=*****;")
+        Return cs.Replace("Password=" & ConnStrValue(m_databasepassword) & ";", "Password=*****;")
+    End Function
+
+    Private Shared Function ConnStrValue(ByVal value As String) As String
+        If value Is Nothing Then Return """"""
+        Return """" & value.Replace("""", """""") & """"
     End Function
 
 #End Region
@@ -2179,20 +2202,20 @@ Public Class CERPSqlDatabase
 
 
     Sub PreloadSettings()
-        m_PreloadedSettings.Clear()
+        Dim loaded As New SortedList(Of String, Object)
         Try
             Using sldata As CERPSqlDataObject = Me.GetData("exec cerp_public.usr_data_get_preload")
                 Dim s() As DataRow = sldata.GetFirstTableSelect("", "")
                 Dim m As DataRow
                 For Each m In s
-                    If Not m_PreloadedSettings.ContainsKey(m("data_key").ToString.ToLower) Then
+                    If Not loaded.ContainsKey(m("data_key").ToString.ToLower) Then
                         Select Case m("data_type").ToString.ToLower
                             Case "bigint", "int"
-                                m_PreloadedSettings.Add(m("data_key").ToString.ToLower, Conv.ToInteger(m("data_value"), 0))
+                                loaded.Add(m("data_key").ToString.ToLower, Conv.ToInteger(m("data_value"), 0))
                             Case "text"
-                                m_PreloadedSettings.Add(m("data_key").ToString.ToLower, Conv.ToString(m("data_value"), ""))
+                                loaded.Add(m("data_key").ToString.ToLower, Conv.ToString(m("data_value"), ""))
                             Case Else
-                                m_PreloadedSettings.Add(m("data_key").ToString.ToLower, m("data_value"))
+                                loaded.Add(m("data_key").ToString.ToLower, m("data_value"))
                         End Select
                     Else
                         CERPTracing.GetInstance.Trace("Beim Laden der Preloaded Setting '" & m("data_key").ToString.ToLower & "' wurde ein festgestellt, dass der Eintrag mehrfach vorhanden ist.", CERPTracing.TraceLevels.LEVEL_ERRORS, 1, False)
@@ -2203,6 +2226,12 @@ Public Class CERPSqlDatabase
         Catch ex As Exception
             CERPTracing.GetInstance.Trace("Die Preloaded Settings konnten nicht geladen werden. " & ex.Message, CERPTracing.TraceLevels.LEVEL_CRITICAL, 1, False)
         End Try
+        SyncLock m_PreloadedSettings
+            m_PreloadedSettings.Clear()
+            For Each kv As KeyValuePair(Of String, Object) In loaded
+                m_PreloadedSettings(kv.Key) = kv.Value
+            Next
+        End SyncLock
 
 
     End Sub
@@ -2212,10 +2241,14 @@ Public Class CERPSqlDatabase
         If Not bShared Then
             sc = New SharedConnection(Me, ConnectionModes.Standard, False)
         End If
-        Dim erg As CERPSqlDataObject = Me.GetData(sc, "exec cerp_public.usr_data_get '" & SqlText(key) & "'")
-        If Not bShared Then
-            sc.Dispose()
-        End If
+        Dim erg As CERPSqlDataObject = Nothing
+        Try
+            erg = Me.GetData(sc, "exec cerp_public.usr_data_get '" & SqlText(key) & "'")
+        Finally
+            If Not bShared Then
+                sc.Dispose()
+            End If
+        End Try
         Return erg
     End Function
 
@@ -2224,11 +2257,14 @@ Public Class CERPSqlDatabase
         If Not bShared Then
             sc = New SharedConnection(Me, ConnectionModes.Standard, False)
         End If
-        Dim erg As CERPSqlDataObject = Me.GetData(sc, "exec cerp_public.usr_data_set '" & SqlText(key) & "','" & SqlText(value) & "'")
-
-        If Not bShared Then
-            sc.Dispose()
-        End If
+        Dim erg As CERPSqlDataObject = Nothing
+        Try
+            erg = Me.GetData(sc, "exec cerp_public.usr_data_set '" & SqlText(key) & "','" & SqlText(value) & "'")
+        Finally
+            If Not bShared Then
+                sc.Dispose()
+            End If
+        End Try
         Return erg
     End Function
 
@@ -2263,19 +2299,18 @@ Public Class CERPSqlDatabase
     End Function
 
     Function GetSettingValue(key As String, Optional sc As SharedConnection = Nothing, Optional mode As ConnectionModes = ConnectionModes.Standard) As Object
-        Dim erg As Object
-        If m_PreloadedSettings.ContainsKey(key.ToLower) Then
-            erg = m_PreloadedSettings(key.ToLower)
-        Else
+        Dim erg As Object = Nothing
+        Dim bPreloaded As Boolean
+        SyncLock m_PreloadedSettings
+            bPreloaded = m_PreloadedSettings.TryGetValue(key.ToLower, erg)
+        End SyncLock
+        If Not bPreloaded Then
             Dim bShared As Boolean = Not sc Is Nothing
             Try
                 If Not bShared Then
                     sc = New SharedConnection(Me, mode, False)
                 End If
                 Using sldata As CERPSqlDataObject = Me.GetData(sc, "exec cerp_public.usr_data_get '" & SqlText(key) & "'", mode:=mode)
-                    If Not bShared Then
-                        sc.Dispose()
-                    End If
                     If sldata.Dataset.Tables(0).Rows.Count > 0 Then
                         Dim m As DataRow = sldata.Dataset.Tables(0).Rows(0)
                         Select Case Conv.ToInteger(m("return_code"), 0)
@@ -2292,6 +2327,10 @@ Public Class CERPSqlDatabase
                 End Using
             Catch ex As CERPDatabaseException
                 erg = DBNull.Value
+            Finally
+                If Not bShared AndAlso Not sc Is Nothing Then
+                    sc.Dispose()
+                End If
             End Try
         End If
 
@@ -2302,8 +2341,12 @@ Public Class CERPSqlDatabase
     Function GetUserSetting(key As String, defaultValue As Object, Optional sc As SharedConnection = Nothing) As CERPSqlDataObject
         Dim bShared As Boolean = Not sc Is Nothing
         If Not bShared Then sc = New SharedConnection(Me, ConnectionModes.Standard, False)
-        Dim erg As CERPSqlDataObject = Me.GetData(sc, "exec cerp_public.usr_userdata_get '" & SqlText(key) & "','" & SqlText(Conv.ToString(defaultValue, "")) & "'")
-        If Not bShared Then sc.Dispose()
+        Dim erg As CERPSqlDataObject = Nothing
+        Try
+            erg = Me.GetData(sc, "exec cerp_public.usr_userdata_get '" & SqlText(key) & "','" & SqlText(Conv.ToString(defaultValue, "")) & "'")
+        Finally
+            If Not bShared Then sc.Dispose()
+        End Try
         Return erg
     End Function
 
@@ -2312,8 +2355,12 @@ Public Class CERPSqlDatabase
         If Not bShared Then
             sc = New SharedConnection(Me, ConnectionModes.Standard, False)
         End If
-        Dim erg As CERPSqlDataObject = Me.GetData(sc, "exec cerp_public.usr_userdata_set '" & SqlText(key) & "','" & SqlText(value) & "'")
-        If Not bShared Then sc.Dispose()
+        Dim erg As CERPSqlDataObject = Nothing
+        Try
+            erg = Me.GetData(sc, "exec cerp_public.usr_userdata_set '" & SqlText(key) & "','" & SqlText(value) & "'")
+        Finally
+            If Not bShared Then sc.Dispose()
+        End Try
         Return erg
     End Function
 
@@ -2326,9 +2373,6 @@ Public Class CERPSqlDatabase
                 sc = New SharedConnection(Me, mode, False)
             End If
             Using sldata As CERPSqlDataObject = Me.GetData(sc, "exec cerp_public.usr_userdata_get '" & SqlText(key) & "','" & SqlText(Conv.ToString(defaultValue, "")) & "'", mode:=mode)
-                If Not bShared Then
-                    sc.Dispose()
-                End If
                 If sldata.Dataset.Tables(0).Rows.Count > 0 Then
                     Dim m As DataRow = sldata.Dataset.Tables(0).Rows(0)
                     Select Case Conv.ToInteger(m("return_code"), 0)
@@ -2346,6 +2390,10 @@ Public Class CERPSqlDatabase
             End Using
         Catch ex As CERPDatabaseException
             erg = DBNull.Value
+        Finally
+            If Not bShared AndAlso Not sc Is Nothing Then
+                sc.Dispose()
+            End If
         End Try
         Return erg
 
