@@ -31,6 +31,7 @@ Namespace Sql
         Private m_lockmsg As New Object
         Private m_lockcounter As New Object
         Private m_lockobj As New Object
+        Private mLockMessages As Boolean
 
         Private disposedValue As Boolean
 
@@ -42,10 +43,10 @@ Namespace Sql
 
         Public Property LockMessages() As Boolean
             Get
-                Return CBool(m_lockmsg)
+                Return mLockMessages
             End Get
             Set(ByVal value As Boolean)
-                m_lockmsg = value
+                mLockMessages = value
             End Set
         End Property
 
@@ -61,9 +62,11 @@ Namespace Sql
         Public ReadOnly Property CounterDatabaseActivity() As Integer
             Get
                 Dim count As Integer
-                For Each a As DatabaseActivityInfo In mCounterDatabaseActivity
-                    count += a.Operations
-                Next
+                SyncLock m_lockcounter
+                    For Each a As DatabaseActivityInfo In mCounterDatabaseActivity
+                        count += a.Operations
+                    Next
+                End SyncLock
                 Return count
             End Get
         End Property
