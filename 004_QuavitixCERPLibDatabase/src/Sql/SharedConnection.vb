@@ -224,8 +224,8 @@ Namespace Sql
         Protected Overridable Sub Dispose(ByVal disposing As Boolean)
             If Not Me.disposedValue Then
                 If disposing Then
-                    ' Only an owned connection triggers cleanup. A transaction this instance began
-                    ' on an external connection is not disposed here.
+                    ' Only an owned connection is closed and disposed. A transaction this instance
+                    ' began on an external connection is still disposed here.
                     If (Not m_connection Is Nothing) AndAlso (Not m_isexternalconnection) Then
                         ' dispose ausgeführt mit competenz? - die competente SharedConnection räumt hinter sich auf
                         If (Not m_transaction Is Nothing) AndAlso (Not m_isexternaltransaction) Then m_transaction.Dispose()
@@ -234,7 +234,8 @@ Namespace Sql
                         If m_connection.State <> ConnectionState.Closed Then m_connection.Close()
                         m_connection.Dispose()
                     Else
-                        ' Wenn nicht/extern geöffnet/extern übergebene Connection, dann keine Aktion
+                        ' Wenn nicht/extern geöffnet/extern übergebene Connection, dann nur eine eigene Transaktion freigeben
+                        If (Not m_transaction Is Nothing) AndAlso (Not m_isexternaltransaction) Then m_transaction.Dispose()
                     End If
                 End If
             End If
