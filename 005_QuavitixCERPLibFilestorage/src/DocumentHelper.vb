@@ -64,11 +64,14 @@ Public Class DocumentHelper
         Dim pPath = Directory.CreateDirectory(tempPath & "/Quavitix CERP/" & Guid.NewGuid.ToString() & "/")
         Dim sameName = filename.Split("."c)
         Dim result = ""
-        Dim Doc As WordDocument = New WordDocument(sourcePath & filename)
-        Dim pdfConverter As DocToPDFConverter = New DocToPDFConverter()
-        Dim pdfDocument As PdfDocument = pdfConverter.ConvertToPDF(Doc)
-        result = pPath.FullName & "\" & sameName(0).ToString & ".pdf"
-        pdfDocument.Save(result)
+        Using Doc As WordDocument = New WordDocument(sourcePath & filename)
+            Using pdfConverter As DocToPDFConverter = New DocToPDFConverter()
+                Using pdfDocument As PdfDocument = pdfConverter.ConvertToPDF(Doc)
+                    result = pPath.FullName & "\" & sameName(0).ToString & ".pdf"
+                    pdfDocument.Save(result)
+                End Using
+            End Using
+        End Using
         If openFile Then
             Diagnostics.Process.Start(result)
         End If
@@ -95,12 +98,15 @@ Public Class DocumentHelper
             filename = filename.Remove(filename.LastIndexOf("."c))
         End If
 
-        Dim Doc As WordDocument = New WordDocument(completePath)
-        Dim pdfConverter As DocToPDFConverter = New DocToPDFConverter()
+        Using Doc As WordDocument = New WordDocument(completePath)
+            Using pdfConverter As DocToPDFConverter = New DocToPDFConverter()
 
-        Dim pdfDocument As PdfDocument = pdfConverter.ConvertToPDF(Doc)
-        completePath = pPath.FullName & "\" & filename & ".pdf"
-        pdfDocument.Save(completePath)
+                Using pdfDocument As PdfDocument = pdfConverter.ConvertToPDF(Doc)
+                    completePath = pPath.FullName & "\" & filename & ".pdf"
+                    pdfDocument.Save(completePath)
+                End Using
+            End Using
+        End Using
         If openFile Then
             Diagnostics.Process.Start(completePath)
         End If
