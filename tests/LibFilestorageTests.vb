@@ -76,7 +76,7 @@ Public Class LibFilestorageTests
         Assert.Null(shown)
         Dim r As DataTable = Sql("select f.name, f.data from cerp_userconf.filestorage f join cerp_userconf.filestorage p on p.id = f.parentid " &
                                  "where f.objectid = @p0 and f.type = 'file' and p.name = @p1", id, folder)
-        Assert.Equal("a.pdf", r.Rows.Cast(Of DataRow).Single()("name"))
+        Assert.Equal("Brief.docx", r.Rows.Cast(Of DataRow).Single()("name"))
         Using w = WordprocessingDocument.Open(New MemoryStream(CType(r.Rows(0)("data"), Byte())), False)
             Assert.Equal("An Müller GmbH", w.MainDocumentPart.Document.Body.InnerText)
         End Using

@@ -121,6 +121,7 @@ Public Class DocumentManagerBase
         If Not My.Computer.FileSystem.FileExists(fsdp.TemplatePath & tplfile) Then
             Dim fex As New FileNotFoundException("Eine notwendige Vorlagendatei konnte nicht gefunden werden.", fsdp.TemplatePath & tplfile)
             CERPException.ShowSoftException("DokumentenManger", "Das Dokument konnte nicht erstellt werden, da eine notwendige Vorlagendatei nicht gefunden werden konnte.", fex)
+            Exit Sub
         End If
         doc = New DLS.WordDocument(fsdp.TemplatePath & tplfile)
 
@@ -151,9 +152,9 @@ Public Class DocumentManagerBase
         Next
         doc.MailMerge.Execute(fnArr, fcArr)
 
-        ' The template's type is appended to a temp file name, e.g. "tmp1A2B.tmp" becomes
-        ' "tmp1A2B.tmp.docx". The content is always saved as Docx, whatever that type is.
-        Dim localTempFile As String = My.Computer.FileSystem.GetTempFileName & "." & d.Data("document_filetype").ToString
+        ' The template's type is appended to a new GUID in the temp folder, e.g.
+        ' "<guid>.docx". The content is always saved as Docx, whatever that type is.
+        Dim localTempFile As String = Path.Combine(Path.GetTempPath, Guid.NewGuid.ToString & "." & d.Data("document_filetype").ToString)
         doc.Save(localTempFile, Syncfusion.DocIO.FormatType.Docx)
         d.TargetFile = localTempFile
         d.FileStorageTargetPath = targetPath
@@ -323,12 +324,12 @@ Public Class DocumentManagerBase
                 Return d
             Else
                 ' Without a dialog the document goes to the root folder, or to the routed target
-                ' when one was found. It gets a fixed file name, is not opened, and is checked in.
+                ' when one was found. It keeps its default file name, is not opened, and is checked in.
                 Dim targets As String = fsdp.GetPathStringForFolder(fsdp.FolderGuidRoot.ToString, True)
                 If targetElement IsNot Nothing Then
                     targets = fsdp.GetPathStringForFolder(targetElement.GUID, True)
                 End If
-                Dim filename As String = "a.pdf"
+                Dim filename As String = Conv.ToString(d.Data("document_filename"))
                 CreateDocIntern(d, filepath, filename, False, True, targets, fsdp)
                 Return d
 
@@ -369,19 +370,19 @@ Public Class DocumentManagerBase
         If p.Items.Count > 0 Then
             Do
                 entityObj = p.Items(count)
-                If entityObj.EntityType = DLS.EntityType.Field Then
+                If entityObj.EntityType = DLS.EntityType.Field AndAlso CType(entityObj, DLS.WField).FieldCode.Trim.StartsWith("MERGEFIELD ", StringComparison.OrdinalIgnoreCase) Then
                     field = CType(entityObj, DLS.WField)
-                    fieldCode = field.FieldCode
+                    fieldCode = field.FieldCode.Trim
                     ' The name is taken after the "MERGEFIELD " prefix and, when a switch follows,
-                    ' cut one character before the first backslash, then trimmed and lowercased.
-                    ' Example: "MERGEFIELD Kunde \* MERGEFORMAT" becomes "Kunde \* MERGEFORMAT";
-                    ' the backslash is at index 6, so Substring(0, 5) gives "kunde". Names without
-                    ' a switch keep their case, and FieldsSpecial.Contains compares
-                    ' case-sensitively.
+                    ' cut at the first backslash, then trimmed and lowercased. Other fields are
+                    ' skipped. Example: "MERGEFIELD Kunde \* MERGEFORMAT" becomes
+                    ' "Kunde \* MERGEFORMAT"; the backslash is at index 6, so Substring(0, 6)
+                    ' gives "kunde". FieldsSpecial.Contains compares case-sensitively.
                     fieldCode = fieldCode.Substring("MERGEFIELD ".Length)
                     If fieldCode.Contains("\") Then
-                        fieldCode = fieldCode.Substring(0, fieldCode.IndexOf("\") - 1).Trim.ToLower
+                        fieldCode = fieldCode.Substring(0, fieldCode.IndexOf("\"))
                     End If
+                    fieldCode = fieldCode.Trim.ToLower
 
                     'If spezial
                     If d.FieldsSpecial.Contains(fieldCode) Then
