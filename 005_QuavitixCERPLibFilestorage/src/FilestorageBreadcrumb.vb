@@ -12,6 +12,7 @@ Public Class FilestorageBreadcrumb
     
     Protected m_filestoragedataprovider As FilestorageDataProvider
     Protected m_canselect As Boolean = True
+    Private Shared ReadOnly s_partfont As New Font("Tahoma", 8, FontStyle.Bold)
 
 #Region "Properties"
     Property FilestorageDataProvider As FilestorageDataProvider
@@ -83,7 +84,7 @@ Public Class FilestorageBreadcrumb
             ' colour fills the whole strip height.
             lb.Top = -1
             lb.Height = PanelBreadCrumbs.Height + 1
-            lb.Font = New Font("Tahoma", 8, FontStyle.Bold)
+            lb.Font = s_partfont
             lb.Width = TextRenderer.MeasureText(lb.Text, lb.Font).Width
             lb.TextAlign = ContentAlignment.MiddleLeft
             ' The folder GUID in Tag is what BreadCrumbPart_Click passes to the provider.
