@@ -145,10 +145,9 @@ Public Class TemplateOperations
                     For Each ctrl As Control In dlg.PanelCheckBoxes.Controls
                         If TypeOf (ctrl) Is Janus.Windows.EditControls.UICheckBox Then
                             ' Object types are stored as one comma-separated string, such as
-                            ' "a,b". A box is ticked when its Tag appears followed by a comma,
-                            ' preceded by a comma, or as the whole string. These are plain
-                            ' substring checks on the raw text.
-                            If m_template_objecttypes.Contains(Conv.ToString(ctrl.Tag, "") & ",") Or m_template_objecttypes.Contains("," & Conv.ToString(ctrl.Tag, "")) Or m_template_objecttypes = Conv.ToString(ctrl.Tag, "") Then
+                            ' "a,b". A box is ticked when its Tag equals one of the
+                            ' comma-separated entries.
+                            If Array.IndexOf(m_template_objecttypes.Split(","c), Conv.ToString(ctrl.Tag, "")) >= 0 Then
                                 CType(ctrl, Janus.Windows.EditControls.UICheckBox).Checked = True
                             Else
                                 CType(ctrl, Janus.Windows.EditControls.UICheckBox).Checked = False
@@ -284,7 +283,11 @@ Public Class TemplateOperations
             ' "Brief" and type "docx" give g_Brief.docx. TemplatePath is joined without a
             ' separator. The file is written before the database call, so a failed save leaves no
             ' row.
-            doc.Save(m_documentManager.TemplatePath & m_template_guid & "_" & m_template_name & "." & m_template_type)
+            Try
+                doc.Save(m_documentManager.TemplatePath & m_template_guid & "_" & m_template_name & "." & m_template_type)
+            Finally
+                doc.Close()
+            End Try
         Else
             ' Renames the file from the name loaded in EditTemplate. The new name has no folder
             ' and no extension, and the type never changes on edit.
