@@ -196,7 +196,7 @@ Public Class WinDocumentCreateFileAndDataStructureBase
             Case "folder_rename"
 
                 Dim dlg As New SingleValueDialog()
-                dlg.txtInput.Text = currentXmlNode.Attributes("name").Value
+                If Not currentXmlNode Is Nothing Then dlg.txtInput.Text = currentXmlNode.Attributes("name").Value
                 dlg.Caption = "Ordner umbenennen"
 
                 If dlg.ShowDialog() = Windows.Forms.DialogResult.OK Then
@@ -314,7 +314,7 @@ Public Class WinDocumentCreateFileAndDataStructureBase
                 currentXmlNode = GetXmlNodeFromTreeViewNodePath(currentTreeViewNodePath, True)
 
                 Dim dlg As New SingleValueDialog()
-                dlg.txtInput.Text = currentXmlNode.Attributes("filename").Value
+                If Not currentXmlNode Is Nothing Then dlg.txtInput.Text = currentXmlNode.Attributes("filename").Value
                 dlg.Caption = "Datei umbenennen"
 
                 If dlg.ShowDialog() = Windows.Forms.DialogResult.OK Then
@@ -345,24 +345,34 @@ Public Class WinDocumentCreateFileAndDataStructureBase
         Dim pathINXML As String = ""
         Dim filePathINXML As String = ""
 
-        For Each node As String In nodes
-            ' Without isFilePath every segment becomes a folder step. With it, a segment equal to
-            ' the last one becomes the file step, matched by its filename attribute.
-            If node <> nodes.Last Or isFilePath = False Then
-                pathINXML = pathINXML + "/folder[@name='" + node + "']"
+        For i As Integer = 0 To nodes.Length - 1
+            Dim node As String = nodes(i)
+            ' Without isFilePath every segment becomes a folder step. With it, the last segment
+            ' becomes the file step, matched by its filename attribute.
+            If i < nodes.Length - 1 Or isFilePath = False Then
+                pathINXML = pathINXML + "/folder[@name=" + XPathLiteral(node) + "]"
             Else
                 If isFilePath Then
-                    filePathINXML = "/file[@filename='" + node + "']"
+                    filePathINXML = "/file[@filename=" + XPathLiteral(node) + "]"
                 End If
             End If
         Next
         ' The path "Docs\Contracts\a.pdf" with isFilePath gives
-        ' "/fss//folder[@name='Docs']/folder[@name='Contracts']/file[@filename='a.pdf']". Because
-        ' the path starts with "/", the first folder step follows "//" and can match a folder at
-        ' any depth.
-        result = m_currentXML.SelectSingleNode("/fss/" + pathINXML + filePathINXML)
+        ' "/fss/folder[@name='Docs']/folder[@name='Contracts']/file[@filename='a.pdf']". The
+        ' first folder step is a direct child of the root element.
+        result = m_currentXML.SelectSingleNode("/fss" + pathINXML + filePathINXML)
 
         Return result
+    End Function
+
+    Private Function XPathLiteral(ByVal value As String) As String
+        If Not value.Contains("'") Then
+            Return "'" + value + "'"
+        End If
+        If Not value.Contains("""") Then
+            Return """" + value + """"
+        End If
+        Return "concat('" + value.Replace("'", "',""'"",'") + "')"
     End Function
 
     Private Sub TreeView_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TreeView.MouseDown
