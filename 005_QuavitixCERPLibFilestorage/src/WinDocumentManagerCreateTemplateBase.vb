@@ -90,6 +90,9 @@ Public Class WinDocumentManagerCreateTemplateBase
         If cmbTemplateType.Items.Count > 0 Then
             cmbTemplateType.SelectedIndex = 0
         End If
+        If cmbTemplateBaseTypes.Items.Count > 0 Then
+            cmbTemplateBaseTypes.SelectedIndex = 0
+        End If
     End Sub
 
     ''' <summary>
@@ -111,11 +114,12 @@ Public Class WinDocumentManagerCreateTemplateBase
 #End Region
 
     Private Sub cmbStoragePath_TextChanged(sender As Object, e As EventArgs) Handles txtTargetPath.ButtonClick
-        Dim dialog As New WinFilestorageSelectFolder()
-        dialog.FilestorageDataProvider = Me.m_filestorageDataProvider
-        ' On cancel, the previous target path stays unchanged.
-        If dialog.ShowDialog() = DialogResult.OK Then
-            Me.txtTargetPath.Text = dialog.CurrentFolderPath
-        End If
+        Using dialog As New WinFilestorageSelectFolder()
+            dialog.FilestorageDataProvider = Me.m_filestorageDataProvider
+            ' On cancel, the previous target path stays unchanged.
+            If dialog.ShowDialog() = DialogResult.OK Then
+                Me.txtTargetPath.Text = dialog.CurrentFolderPath
+            End If
+        End Using
     End Sub
 End Class
