@@ -124,13 +124,13 @@ Public Class WinDocumentManagerSelectTemplateBase
                 Case "edit_template"
                     ' Edit, configure and delete need a record row, not a group header row, as the
                     ' current row.
-                    If gridTemplates.CurrentRow.RowType = Janus.Windows.GridEX.RowType.Record Then
+                    If gridTemplates.CurrentRow IsNot Nothing AndAlso gridTemplates.CurrentRow.RowType = Janus.Windows.GridEX.RowType.Record Then
                         m_templateOperations.OpenTemplate()
                     Else
                         LibSystem.MessageBox.Show("Es wurde keine Dokumentenvorlage ausgewählt", MsgBoxStyle.Information, "Keine Dokumentenvorlage ausgewählt", Nothing)
                     End If
                 Case "template_config"
-                    If gridTemplates.CurrentRow.RowType = Janus.Windows.GridEX.RowType.Record Then
+                    If gridTemplates.CurrentRow IsNot Nothing AndAlso gridTemplates.CurrentRow.RowType = Janus.Windows.GridEX.RowType.Record Then
                         m_templateOperations.EditTemplate()
                     Else
                         LibSystem.MessageBox.Show("Es wurde keine Dokumentenvorlage ausgewählt", MsgBoxStyle.Information, "Keine Dokumentenvorlage ausgewählt", Nothing)
@@ -139,7 +139,7 @@ Public Class WinDocumentManagerSelectTemplateBase
                     Me.DialogResult = Windows.Forms.DialogResult.OK
                     Me.Close()
                 Case "delete_template"
-                    If gridTemplates.CurrentRow.RowType = Janus.Windows.GridEX.RowType.Record Then
+                    If gridTemplates.CurrentRow IsNot Nothing AndAlso gridTemplates.CurrentRow.RowType = Janus.Windows.GridEX.RowType.Record Then
                         m_templateOperations.DeleteTemplate()
                     Else
                         LibSystem.MessageBox.Show("Es wurde keine Dokumentenvorlage ausgewählt", MsgBoxStyle.Information, "Keine Dokumentenvorlage ausgewählt", Nothing)
@@ -212,6 +212,7 @@ Public Class WinDocumentManagerSelectTemplateBase
         Dim l_select As String
         Dim l_objecttypes As String
         Dim l_basetype As String
+        Dim l_old_templates As Quavitix.CERP.LibDatabase.Sql.CERPSqlDataObject
 
         Try
             ' Without a database nothing is queried, and the grid keeps whatever binding it had.
@@ -249,6 +250,7 @@ Public Class WinDocumentManagerSelectTemplateBase
                            "select * from global.documents_templates where template_objecttypes like '%," _
                            & l_objecttypes & ",%' and (template_basetype='" & l_basetype & "' or ''='" & l_basetype & "')" & l_attribute_filter
 
+                l_old_templates = m_do_templates
                 m_do_templates = m_database.GetData(l_select, Nothing, "Datenobjekt", LibDatabase.Sql.CERPSqlDatabase.ConnectionModes.Normal, False, "", False, False)
 
                 If Not m_do_templates Is Nothing Then
@@ -258,6 +260,9 @@ Public Class WinDocumentManagerSelectTemplateBase
                             ' Gives the form a fresh BindingContext after rebinding, so no binding
                             ' position from the previous data object carries over.
                             Me.BindingContext = New BindingContext
+                            If Not l_old_templates Is Nothing AndAlso Not l_old_templates Is m_do_templates Then
+                                l_old_templates.Dispose()
+                            End If
                         End If
                     End If
                 End If
