@@ -162,7 +162,7 @@ Public Class WinDocumentManagerWizardBase
                     c = c.Substring(0, c.IndexOf("_"))
                 End If
 
-                If m_tabpages.ContainsKey(c) Then
+                If m_tabpages.ContainsKey(c) AndAlso Me.Tab.TabPages.IndexOf(m_tabpages(c)) < 0 Then
                     Me.Tab.TabPages.Add(m_tabpages(c))
                 End If
 
@@ -380,6 +380,7 @@ Public Class WinDocumentManagerWizardBase
                 txtCommonFolder.Enabled = False
 
                 lblRoutingInfo.Description = "Für diese Dokumentenvorlage ist ein Zielordner vorgegeben. Dokumente, die auf dieser Vorlage basieren, werden grundsätzlich im oben angegebenen Ordner erstellt."
+                lblRoutingInfo.Show()
 
             End If
 
@@ -426,12 +427,12 @@ Public Class WinDocumentManagerWizardBase
     Private Sub chkAppendCurrentDate_CheckedChanged(sender As Object, e As EventArgs) Handles chkAppendCurrentDate.CheckedChanged
         Dim strDatePostfix As String
 
-        ' Postfix is "_" plus today's short date in the application culture, with dots turned into
-        ' underscores. A pattern "dd.MM.yyyy" becomes "_dd_MM_yyyy", so the name gets no extra
+        ' Postfix is "_" plus today's short date in the application culture, with every non-digit
+        ' turned into an underscore. A pattern "dd.MM.yyyy" becomes "_dd_MM_yyyy", so the name gets no extra
         ' dots.
         strDatePostfix = "_" & Date.Now.ToString("d", My.Application.Culture)
 
-        strDatePostfix = strDatePostfix.Replace(".", "_")
+        strDatePostfix = "_" & System.Text.RegularExpressions.Regex.Replace(strDatePostfix.Substring(1), "[^0-9]", "_")
 
 
         If chkAppendCurrentDate.Checked Then
