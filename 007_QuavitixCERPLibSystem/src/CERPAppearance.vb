@@ -532,7 +532,7 @@ Partial Public Class CERPAppearance
 
         ' The font is taken only if its family is installed, compared without regard to case;
         ' otherwise the Tahoma 8 default stays.
-        Dim ifc As New Drawing.Text.InstalledFontCollection
+        Using ifc As New Drawing.Text.InstalledFontCollection
         For Each f As FontFamily In ifc.Families
             If f.Name.ToLower = systemFont.FontFamily.Name.ToLower Then
                 m_issystemfont = True
@@ -540,6 +540,7 @@ Partial Public Class CERPAppearance
                 m_defaultfontorig = systemFont
             End If
         Next
+        End Using
     End Sub
     ''' <summary>
     ''' Maps a brightness x in 0..1 to 0.3 * x^(1/1.8) + 0.65, which lies between 0.65 and 0.95: 0
