@@ -139,7 +139,12 @@ Public Class CERPApplicationSettings
                     'immer gewinnen, nicht mehr generell zu. 
                     outputsetting = Me.m_xmlsettings(mastervalue)
                 Else
-                    outputsetting = Me.m_xmlsettings(mastervalue)
+                    Dim xmlsetting As CERPApplicationSetting = Me.m_xmlsettings(mastervalue)
+                    outputsetting.Key = xmlsetting.Key
+                    outputsetting.Valuename = xmlsetting.Valuename
+                    outputsetting.ValueType = xmlsetting.ValueType
+                    outputsetting.IsUserSetting = xmlsetting.IsUserSetting
+                    outputsetting.XMLValue = xmlsetting.XMLValue
                     outputsetting.Value = uservalue
                     outputsetting.SettingsSource = CERPApplicationSetting.SettingsSources.Registry
                 End If
