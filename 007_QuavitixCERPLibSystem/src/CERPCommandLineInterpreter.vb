@@ -100,8 +100,7 @@ Public Class CERPCommandLineInterpreter
         RaiseEvent MessageOutput(vbCrLf & mPrompt.Replace("%IP%", mIP.ToString))
     End Sub
     Public Sub ShowCLIBanner()
-        RaiseEvent MessageOutput(My.Application.Info.ProductName & " - Command Line Interpreter (CLI)" & vbCrLf)
-        RaiseEvent MessageOutput("Version 2.5 Copyright ©2006-2010 Beispiel Software (IT-Solutions)" & vbCrLf)
+        RaiseEvent MessageOutput(Me.m_Banner & vbCrLf)
     End Sub
 
     ''' <summary>
