@@ -18,7 +18,7 @@ Public Class CERPCommandLineInterpreterCommand
   Public Property Keyword() As String
     Get
       ' The keyword is lowercased and trimmed when read, and the stored value is kept as given.
-      ' Lookups compare against this form, so typed tokens only match when they are lowercase.
+      ' Lookups compare against this form, and typed tokens are lowercased before comparing.
       Return m_keyword.ToLower.Trim
     End Get
     Set(ByVal value As String)
@@ -118,7 +118,7 @@ Public Class CERPCommandLineInterpreterCommand
       'If found, parse the next (command/keyword) element
       For Each cmd As CERPCommandLineInterpreterCommand In m_subcommands.Values
 
-        If cmd.Keyword = kw Then
+        If cmd.Keyword = kw.ToLower Then
           ' Matched commands are appended in the order they are descended, root side first. They
           ' are reversed before execution so the deepest command comes first.
           m_cli.m_commandlist.Add(cmd)
@@ -148,7 +148,7 @@ Public Class CERPCommandLineInterpreterCommand
     ' A no-action command only groups subcommands. Ending the line on one prints an error instead
     ' of executing.
     If m_IsNoAction Then
-      m_cli.Output("Die Anweisung ist ungültig oder unvollständig." & vbCrLf & "Geben Sie '" & Trim(" ?'") & " für weitere Informationen ein.", True)
+      m_cli.Output("Die Anweisung ist ungültig oder unvollständig." & vbCrLf & "Geben Sie '" & Trim(m_ParsedLine & " ?'") & " für weitere Informationen ein.", True)
       m_cli.Output("", True)
     Else
       m_cli.m_commandlist.Reverse()
