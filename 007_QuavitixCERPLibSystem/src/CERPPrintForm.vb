@@ -105,8 +105,8 @@ Public Class CERPPrintForm
         Dim Rec As Rectangle
         Try
 
-            Using bmp As New Bitmap(m_Frm.Width, m_Frm.Height)
-                Rec.Size = m_Frm.Size
+            Using bmp As New Bitmap(mFrm.Width, mFrm.Height)
+                Rec.Size = mFrm.Size
                 mFrm.DrawToBitmap(bmp, Rec)
 
                 ' Als JPG speichern
@@ -281,14 +281,19 @@ Public Class CERPReflection
         End Select
     End Function
 
+    Private Shared Function GetAssembly(ByVal type As AssemblyTypes, ByVal caller As System.Reflection.Assembly) As System.Reflection.Assembly
+        If type = AssemblyTypes.CallingAssembly Then Return caller
+        Return GetAssembly(type)
+    End Function
 
-    Public Shared Function GetAssemblyName(ByVal type As AssemblyTypes) As String
-        Dim assembly As System.Reflection.Assembly = GetAssembly(type)
+
+    <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)> Public Shared Function GetAssemblyName(ByVal type As AssemblyTypes) As String
+        Dim assembly As System.Reflection.Assembly = GetAssembly(type, System.Reflection.Assembly.GetCallingAssembly())
         Return assembly.GetName.Name
     End Function
 
-    Public Shared Function GetAssemblyProductName(ByVal type As AssemblyTypes) As String
-        Dim assembly As System.Reflection.Assembly = GetAssembly(type)
+    <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)> Public Shared Function GetAssemblyProductName(ByVal type As AssemblyTypes) As String
+        Dim assembly As System.Reflection.Assembly = GetAssembly(type, System.Reflection.Assembly.GetCallingAssembly())
         ' The attribute instance exists only to supply its type to GetCustomAttributes. Inherited
         ' attributes are not searched.
         Dim ProductAttr As New System.Reflection.AssemblyProductAttribute("")
@@ -302,8 +307,8 @@ Public Class CERPReflection
         End If
     End Function
 
-    Public Shared Function GetAssemblyCompanyName(ByVal type As AssemblyTypes) As String
-        Dim assembly As System.Reflection.Assembly = GetAssembly(type)
+    <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)> Public Shared Function GetAssemblyCompanyName(ByVal type As AssemblyTypes) As String
+        Dim assembly As System.Reflection.Assembly = GetAssembly(type, System.Reflection.Assembly.GetCallingAssembly())
         Dim CompanyAttr As New System.Reflection.AssemblyCompanyAttribute("")
         Dim attributes() As Object = assembly.GetCustomAttributes(CompanyAttr.GetType(), False)
         If (Not attributes Is Nothing) AndAlso (attributes.Length > 0) Then
@@ -314,8 +319,8 @@ Public Class CERPReflection
         End If
     End Function
 
-    Public Shared Function GetAssemblyVersion(ByVal type As AssemblyTypes) As String
-        Dim assembly As System.Reflection.Assembly = GetAssembly(type)
+    <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)> Public Shared Function GetAssemblyVersion(ByVal type As AssemblyTypes) As String
+        Dim assembly As System.Reflection.Assembly = GetAssembly(type, System.Reflection.Assembly.GetCallingAssembly())
         ' GetEntryAssembly returns Nothing when the process was started from unmanaged code. The
         ' process main module's file version info is then used instead.
         If IsNothing(assembly) Then
@@ -325,8 +330,8 @@ Public Class CERPReflection
         End If
     End Function
 
-    Public Shared Function GetAssemblyTitle(ByVal type As AssemblyTypes) As String
-        Dim assembly As System.Reflection.Assembly = GetAssembly(type)
+    <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)> Public Shared Function GetAssemblyTitle(ByVal type As AssemblyTypes) As String
+        Dim assembly As System.Reflection.Assembly = GetAssembly(type, System.Reflection.Assembly.GetCallingAssembly())
         If IsNothing(assembly) Then
             Return System.Diagnostics.Process.GetCurrentProcess.MainModule.FileVersionInfo.ProductName
         Else
@@ -341,8 +346,8 @@ Public Class CERPReflection
         End If
     End Function
 
-    Public Shared Function GetAssemblyCopyright(ByVal type As AssemblyTypes) As String
-        Dim assembly As System.Reflection.Assembly = GetAssembly(type)
+    <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)> Public Shared Function GetAssemblyCopyright(ByVal type As AssemblyTypes) As String
+        Dim assembly As System.Reflection.Assembly = GetAssembly(type, System.Reflection.Assembly.GetCallingAssembly())
         Dim TitleAttr As New System.Reflection.AssemblyCopyrightAttribute("")
         Dim attributes() As Object = assembly.GetCustomAttributes(TitleAttr.GetType(), False)
         If (Not attributes Is Nothing) AndAlso (attributes.Length > 0) Then
