@@ -110,6 +110,15 @@ Public Class CERPSettingTextBox
 
     End Sub
 
+    Private Sub txtTextbox_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles txtTextbox.TextChanged
+
+        If m_ischangedetectiondisabled OrElse m_data Is Nothing Then Exit Sub
+
+        ' KeyDown runs before the text changes; store the text once the change has happened.
+        If m_data.SettingsSource = CERPApplicationSetting.SettingsSources.Registry Then m_data.Value = txtTextbox.Text
+
+    End Sub
+
     Private Sub picReset_Click(ByVal sender As Object, ByVal e As EventArgs) Handles picState.Click
 
         ' Source is reset before ChangeDisplay so the redraw shows the greyed default.
