@@ -390,7 +390,7 @@ Public Class CERPWindowOffice2016Base
                     End If
             End Select
 
-            m_istorelocation = New Point(Left, m_locationTop)
+            m_istorelocation = New Point(Left, Top)
             m_istoresize = New Size(Width, Height)
             m_windowstate = CType(lngWindowState, FormWindowState)
 
@@ -502,6 +502,7 @@ Public Class CERPWindowOffice2016Base
                                          Exit Sub
                                      End If
 
+                                     Try
                                      Invoke(CType(Sub()
                                                       Try
                                                           ' A window restored as maximized is maximized in
@@ -567,7 +568,7 @@ Public Class CERPWindowOffice2016Base
                                                                                             Refresh()
 
                                                                                             ' CSW-15/05034: C-Audit
-                                                                                            m_istorelocation = New Point(Left, m_locationTop)
+                                                                                            m_istorelocation = New Point(Left, Top)
                                                                                             m_istoresize = New Size(Width, Height)
 
                                                                                             If ShowInTaskbar Then
@@ -598,6 +599,9 @@ Public Class CERPWindowOffice2016Base
                                                           Debug.Print(Name & ".OnShown(): " & ex.Message)
                                                       End Try
                                                   End Sub, MethodInvoker))
+                                     Catch ex As InvalidOperationException
+                                         Debug.Print(Name & ".OnShown(): " & ex.Message)
+                                     End Try
                                  End Sub) With {
                                      .IsBackground = True,
                                      .Name = "DelayedFormShownCaller_" & Name
@@ -1523,7 +1527,7 @@ Public Class CERPWindowOffice2016Base
         ' The low and high words of lParam are sign-extended screen coordinates. A point on a
         ' monitor to the left of the primary one has a negative x, for example a low word of
         ' &HFFFE gives -2.
-        Dim mouse As New Point(Get_X_lParam(CInt(lparam)), Get_Y_lParam(CInt(lparam)))
+        Dim mouse As New Point(Get_X_lParam(lparam.ToInt64()), Get_Y_lParam(lparam.ToInt64()))
 
         'order of tests   corners/sides/titlebar/client = it is important
         'corners    (sizing handle is bigger than resize borders.)
