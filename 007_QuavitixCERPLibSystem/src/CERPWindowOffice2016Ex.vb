@@ -30,6 +30,7 @@ Public Class CERPWindowOffice2016Ex
         End Get
         Set(ByVal value As String)
             mCaptionText = value
+            Me.DialogCaption.Text = value
             Me.InitializeDialogAppearance()
         End Set
     End Property
