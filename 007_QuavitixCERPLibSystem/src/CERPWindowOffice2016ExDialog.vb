@@ -65,6 +65,7 @@ Public Class CERPWindowOffice2016ExDialog
             Me.Close()
             e.Handled = True
         End If
+        MyBase.OnKeyDown(e)
     End Sub
 
 
