@@ -38,6 +38,7 @@ Public Class CERPWindowOffice2016ExDialog_OKCancel
                     testOK = False
                     currentItem.BackColor = Color.FromArgb(255, 100, 100)
                     ' The red mark stays until the field is edited, whatever is typed.
+                    RemoveHandler currentItem.TextChanged, AddressOf MandatoryFieldsTextChanged
                     AddHandler currentItem.TextChanged, AddressOf MandatoryFieldsTextChanged
                 End If
             End If
