@@ -97,7 +97,10 @@ Public Class CERPWindowOffice2016Ribbon
         Me.SuspendDrawing(FormContainer.Handle)
         StatusBar.Hide()
         Me.OnBackstageOpening(sender, e)
-        If e.Cancel Then Me.ResumeDrawing(FormContainer.Handle, True)
+        If e.Cancel Then
+            StatusBar.Visible = m_ShowStatusBar
+            Me.ResumeDrawing(FormContainer.Handle, True)
+        End If
         CursorRestore()
     End Sub
     Protected Overridable Sub OnBackstageOpening(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
@@ -119,9 +122,12 @@ Public Class CERPWindowOffice2016Ribbon
         ' Same pairing as for opening: BackstageClosed resumes drawing, or this handler does if
         ' the closing is cancelled.
         Me.SuspendDrawing(FormContainer.Handle)
-        StatusBar.Show()
         Me.OnBackstageClosing(sender, e)
-        If e.Cancel Then Me.ResumeDrawing(FormContainer.Handle, True)
+        If e.Cancel Then
+            Me.ResumeDrawing(FormContainer.Handle, True)
+        Else
+            StatusBar.Visible = m_ShowStatusBar
+        End If
     End Sub
     Protected Overridable Sub OnBackstageClosing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
 
