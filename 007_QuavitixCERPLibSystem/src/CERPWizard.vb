@@ -302,7 +302,9 @@ Public Class CERPWizard
     Protected Sub RefreshPageDisplay()
         ' Shows the zero-based tab index, so the start page reads "Seite 0". m_CurrentPage is
         ' Nothing until Load has chosen a page.
-        Me.lblPageDisplay.Text = "Seite " & m_CurrentPage.Index.ToString
+        If Not m_CurrentPage Is Nothing Then
+            Me.lblPageDisplay.Text = "Seite " & m_CurrentPage.Index.ToString
+        End If
         If m_debug Then
             Me.lblPageDisplay.Show()
         Else
@@ -326,7 +328,7 @@ Public Class CERPWizard
             Case "wizard_help"
                 OnShowHelp(m_CurrentPage)
             Case "wizard_back"
-                If m_CurrentPage.Index > 0 Then
+                If m_CurrentPage.Index > 0 AndAlso (m_showstartpage OrElse m_CurrentPage.Index > 1) Then
                     Dim iscancel As Boolean = False
                     ' With an empty stack, for example right after NavigationMode was set, Back
                     ' falls through to the previous tab index.
@@ -588,7 +590,7 @@ Public Class CERPWizard
 
 
         ' Stop the timer ...
-        If Not Me.Timer Is Nothing Then
+        If Not e.Cancel AndAlso Not Me.Timer Is Nothing Then
             ' Disposing stops further ticks, so Timer_Tick no longer runs on the closing form.
             Me.Timer.Dispose()
         End If
