@@ -31,7 +31,7 @@ Public Class Conv
         Dim res As Boolean = Decimal.TryParse(str, d)
 
         If res Or TypeOf obj Is Integer Then
-            i = Convert.ToInt32(System.Math.Round(Decimal.Parse(obj.ToString().Replace(",", "."), System.Globalization.CultureInfo.InvariantCulture), 0, MidpointRounding.AwayFromZero))
+            i = Convert.ToInt32(System.Math.Round(d, 0, MidpointRounding.AwayFromZero))
             Return i
         End If
 
@@ -76,6 +76,9 @@ Public Class Conv
         Dim d As Decimal = 0
 
         Dim res As Boolean = Decimal.TryParse(obj.ToString.Replace(",", "."), System.Globalization.NumberStyles.Any, System.Globalization.CultureInfo.InvariantCulture, d)
+        If Not res Then
+            Return defaultvalue
+        End If
         Return Math.Round(d, decimals, MidpointRounding.AwayFromZero)
     End Function
 
