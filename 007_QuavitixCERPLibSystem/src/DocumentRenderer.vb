@@ -80,9 +80,9 @@ Public Class DocumentRenderer
             psi.WindowStyle = ProcessWindowStyle.Hidden
             psi.CreateNoWindow = True
             psi.Arguments = cmdparams
-            psi.RedirectStandardOutput = True
+            psi.RedirectStandardOutput = logrendereroutput
             psi.UseShellExecute = False
-            Dim p As Process = Process.Start(psi)
+            Using p As Process = Process.Start(psi)
 
             ' With logging on, output is read to its end before the wait loop, so the loop only
             ' starts once the renderer closes its output.
@@ -108,6 +108,7 @@ Public Class DocumentRenderer
             End While
 
             Return cmdresult
+            End Using
         Catch ex As System.ComponentModel.Win32Exception
             ' Win32Exception here means the executable could not be started.
             Dim cex As CERPException = New CERPException(0, "Beim Versuch, eine XSL-FO-Datei in ein PDF-Dokument zu konvertieren, ist ein Fehler aufgetreten. Die externe Anwendung zur Konvertierung konnte nicht gestartet werden. Möglicherweise ist der Pfad zu dieser Anwendung ungültig oder die Anwendung ist nicht vollständig installiert.", ex, False)
