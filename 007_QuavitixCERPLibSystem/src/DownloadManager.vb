@@ -122,21 +122,29 @@ Public Class CurrentDownload
         req.Proxy.Credentials = CredentialCache.DefaultCredentials
       End If
 
-      Dim resp As WebResponse = req.GetResponse()
+      Using resp As WebResponse = req.GetResponse()
 
-      Dim stream As Stream = resp.GetResponseStream()
-      Dim br As BinaryReader = New BinaryReader(stream)
+      Using stream As Stream = resp.GetResponseStream()
+      Using br As BinaryReader = New BinaryReader(stream)
       ' FileMode.Create overwrites an existing target file.
-      Dim fs As FileStream = New FileStream(TargetFile, FileMode.Create)
+      Using fs As FileStream = New FileStream(TargetFile, FileMode.Create)
       Dim n As Long
       ' Read the bytes
+      If resp.ContentLength < 0 Then
+        stream.CopyTo(fs)
+      Else
       For n = 1 To resp.ContentLength
         fs.WriteByte(br.ReadByte())
       Next
+      End If
 
       ' Flush and close the stream
       fs.Flush()
       fs.Close()
+      End Using
+      End Using
+      End Using
+      End Using
 
         Catch ex As Exception
 
