@@ -14,12 +14,13 @@ Public Class EmbeddedResource
       Dim assembly As Reflection.Assembly = Reflection.Assembly.GetExecutingAssembly()
 
       ' load an embedded resource using the specific name of this assembly
-      Dim stream As StreamReader = New StreamReader(assembly.GetManifestResourceStream(name))
+      Using stream As StreamReader = New StreamReader(assembly.GetManifestResourceStream(name))
 
-      ' the contents of the embedded resource
-      Dim result As String = stream.ReadToEnd
+        ' the contents of the embedded resource
+        Dim result As String = stream.ReadToEnd
 
-      Return result
+        Return result
+      End Using
 
     Catch ex As Exception
 
