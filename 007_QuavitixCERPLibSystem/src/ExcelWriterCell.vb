@@ -35,10 +35,10 @@ Public Class ExcelWriterCell
         exWorksheet.Cells(row, col).NumberFormatLocal = numberFormat
     End Sub
     Public Sub FormatBackgroundColor(ByRef row As Integer, ByRef col As Integer, ByRef color As System.Drawing.Color)
-        exWorksheet.Cells(row, col).Interior.Color = color.ToArgb
+        exWorksheet.Cells(row, col).Interior.Color = CInt(color.R) Or (CInt(color.G) << 8) Or (CInt(color.B) << 16)
     End Sub
     Public Sub FormatFontColor(ByRef row As Integer, ByRef col As Integer, ByRef color As System.Drawing.Color)
-        exWorksheet.Cells(row, col).Font.Color = color.ToArgb
+        exWorksheet.Cells(row, col).Font.Color = CInt(color.R) Or (CInt(color.G) << 8) Or (CInt(color.B) << 16)
     End Sub
     Public Sub FormatVerticalAlignment(ByRef row As Integer, ByRef col As Integer, ByRef align As Object)
         exWorksheet.Cells(row, col).VerticalAlignment = align
