@@ -29,10 +29,10 @@ Public Class ExcelWriterRange
         exWorksheet.Range(from, _to).NumberFormatLocal = numberFormat
     End Sub
     Public Sub FormatBackgroundColor(ByRef from As String, ByRef _to As String, ByRef color As System.Drawing.Color)
-        exWorksheet.Range(from, _to).Interior.Color = color.ToArgb
+        exWorksheet.Range(from, _to).Interior.Color = RGB(color.R, color.G, color.B)
     End Sub
     Public Sub FormatFontColor(ByRef from As String, ByRef _to As String, ByRef color As System.Drawing.Color)
-        exWorksheet.Range(from, _to).Font.Color = color.ToArgb
+        exWorksheet.Range(from, _to).Font.Color = RGB(color.R, color.G, color.B)
     End Sub
     Public Sub FormatVerticalAlignment(ByRef from As String, ByRef _to As String, ByRef align As Object)
         exWorksheet.Range(from, _to).VerticalAlignment = align
