@@ -44,6 +44,7 @@ Public Class IPHelper
     Private Const MAX_ADAPTER_ADDRESS_LENGTH As Integer = 8 ' arb
     Private mFixedInfo As IPFixedInfo
     Private mAdapterInfo As IPAdapterInfo
+    Private mAdapterBufferHandle As GCHandle
     'Don't care about the other stuff
     Private Enum AddrTypes
         DnsServers = 0
@@ -104,8 +105,8 @@ Public Class IPHelper
         Public HaveWins As Boolean
         Public PrimaryWinsServer As IPAddrString
         Public SecondaryWinsServer As IPAddrString
-        Public LeaseObtained As Integer
-        Public LeaseExpires As Integer
+        Public LeaseObtained As Long
+        Public LeaseExpires As Long
     End Structure
     <StructLayout(LayoutKind.Sequential)>
     Public Structure IPAddrString
@@ -118,8 +119,8 @@ Public Class IPHelper
     End Structure
 
     Private Declare Auto Function GetNetworkParams Lib "Iphlpapi.dll" (PFixedInfoBuffer As Byte(), ByRef size As Integer) As Integer
-    Private Declare Auto Sub CopyMemoryFixedInfo Lib "Kernel32.dll" Alias "CopyMemory" (<Out()> ByRef Dest As IPFixedInfo, Source As Byte(), Size As Integer)
-    Private Declare Auto Sub CopyMemoryIPAddrString Lib "Kernel32.dll" Alias "CopyMemory" (ByRef dest As IPAddrString, Source As IntPtr, Size As Integer)
+    Private Declare Auto Sub CopyMemoryFixedInfo Lib "Kernel32.dll" Alias "RtlMoveMemory" (<Out()> ByRef Dest As IPFixedInfo, Source As Byte(), Size As Integer)
+    Private Declare Auto Sub CopyMemoryIPAddrString Lib "Kernel32.dll" Alias "RtlMoveMemory" (ByRef dest As IPAddrString, Source As IntPtr, Size As Integer)
     ''' <summary>
     ''' Win32 error codes returned by the IP Helper calls. BufferOverflow is the expected answer
     ''' when the size is only being queried.
@@ -133,8 +134,8 @@ Public Class IPHelper
     End Enum
 
     Private Declare Auto Function GetAdaptersInfo Lib "Iphlpapi.dll" (PAdapterInfoBuffer As Byte(), ByRef size As Integer) As Integer
-    Private Declare Auto Sub CopyMemoryIPAdapterInfo Lib "Kernel32.dll" Alias "CopyMemory" (ByRef dest As IPAdapterInfo, source As Byte(), size As Integer)
-    Private Declare Auto Sub CopyMemoryIPAdapterInfoP Lib "Kernel32.dll" Alias "CopyMemory" (ByRef dest As IPAdapterInfo, source As IntPtr, size As Integer)
+    Private Declare Auto Sub CopyMemoryIPAdapterInfo Lib "Kernel32.dll" Alias "RtlMoveMemory" (ByRef dest As IPAdapterInfo, source As Byte(), size As Integer)
+    Private Declare Auto Sub CopyMemoryIPAdapterInfoP Lib "Kernel32.dll" Alias "RtlMoveMemory" (ByRef dest As IPAdapterInfo, source As IntPtr, size As Integer)
 
     Public Sub New()
         Try
@@ -143,6 +144,10 @@ Public Class IPHelper
         Catch ex As Exception
             Throw ex
         End Try
+    End Sub
+    Protected Overrides Sub Finalize()
+        If mAdapterBufferHandle.IsAllocated Then mAdapterBufferHandle.Free()
+        MyBase.Finalize()
     End Sub
     Public ReadOnly Property HostName As String
         Get
@@ -329,7 +334,7 @@ Public Class IPHelper
     ''' per-adapter list. The DNS list belongs to the fixed info and stays as it is.
     ''' </summary>
     Public Sub NextAdapter()
-        If mAdapterInfo.NextPointer.ToInt32 Then
+        If mAdapterInfo.NextPointer.ToInt64 Then
             CopyMemoryIPAdapterInfoP(mAdapterInfo, mAdapterInfo.NextPointer, Marshal.SizeOf(mAdapterInfo))
             AddressList(AddrTypes.IpAddr)
             AddressList(AddrTypes.DhcpServers)
@@ -385,6 +390,8 @@ Public Class IPHelper
             Throw New Exception("GetAdaptersinfo(Nothing, BufSize) failed with ErrNumber " & state.ToString)
         End If
         ReDim InfoBuffer(BufSize - 1)
+        If mAdapterBufferHandle.IsAllocated Then mAdapterBufferHandle.Free()
+        mAdapterBufferHandle = GCHandle.Alloc(InfoBuffer, GCHandleType.Pinned)
         mAdapterInfo = New IPAdapterInfo
         state = GetAdaptersInfo(InfoBuffer, BufSize)
         If state <> NWErrors.Success Then
