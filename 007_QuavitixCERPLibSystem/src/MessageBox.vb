@@ -23,6 +23,7 @@ Public Class MessageBox
     Protected m_cancel As String
     Protected m_retry As String
     Protected m_ignore As String
+    Protected m_abort As String
 
     Public Property Buttons() As System.Windows.Forms.MessageBoxButtons
         Get
@@ -78,12 +79,14 @@ Public Class MessageBox
             m_cancel = "Abbrechen"
             m_retry = "Wiederholen"
             m_ignore = "Ignorieren"
+            m_abort = "Abbrechen"
         Else
             m_yes = "Yes"
             m_no = "No"
             m_cancel = "Cancel"
             m_retry = "Retry"
             m_ignore = "Ignore"
+            m_abort = "Abort"
         End If
 
         m_HelpButtonMode = HelpButtonModes.Disabled
@@ -147,16 +150,16 @@ Public Class MessageBox
                 m_buttonresult3 = DialogResult.Cancel
                 m_buttoncount = 2
             Case MessageBoxButtons.AbortRetryIgnore
-                cmdButton1.Text = "&" & m_retry
+                cmdButton1.Text = "&" & m_abort
                 cmdButton1.Show()
-                cmdButton2.Text = "&" & m_ignore
+                cmdButton2.Text = "&" & m_retry
                 cmdButton2.Show()
-                cmdButton3.Text = "&" & m_cancel
+                cmdButton3.Text = "&" & m_ignore
                 cmdButton3.Show()
                 Me.CancelButton = cmdButton1
-                m_buttonresult1 = DialogResult.Retry
-                m_buttonresult2 = DialogResult.Ignore
-                m_buttonresult3 = DialogResult.Cancel
+                m_buttonresult1 = DialogResult.Abort
+                m_buttonresult2 = DialogResult.Retry
+                m_buttonresult3 = DialogResult.Ignore
                 m_buttoncount = 3
         End Select
 
@@ -277,7 +280,7 @@ Public Class MessageBox
     ''' </summary>
     Public Shared Shadows Function Show(prompt As String, Optional style As MsgBoxStyle = Global.Microsoft.VisualBasic.MsgBoxStyle.Information, Optional title As String = "", Optional winParent As Form = Nothing) As DialogResult
 
-        Dim myMessageBox As New MessageBox
+        Using myMessageBox As New MessageBox
         myMessageBox.Buttons = System.Windows.Forms.MessageBoxButtons.OK
 
         If (style And MsgBoxStyle.OkCancel) = MsgBoxStyle.OkCancel Then
@@ -338,8 +341,9 @@ Public Class MessageBox
         If CERPRegistry.GetValue("userinterface", "UseDefaultMessagebox", 0, CERPRegistry.Hives.UsePredefined) Then
             Return MsgBox(prompt, style, title)
         Else
-            Return myMessageBox.ShowDialog()
+            Return myMessageBox.ShowDialog(winParent)
         End If
+        End Using
     End Function
 
     Public Shared Function ShowInfo(msg As String, Optional title As String = "Information", Optional parent As Form = Nothing) As Windows.Forms.DialogResult
