@@ -84,6 +84,10 @@ Public Class ProcessManager
     Private Shared Function SetForegroundWindow(ByVal hwnd As IntPtr) As Integer
     End Function
 
+    <Runtime.InteropServices.DllImportAttribute("user32.dll")> _
+    Private Shared Function IsIconic(ByVal hWnd As IntPtr) As <MarshalAs(UnmanagedType.Bool)> Boolean
+    End Function
+
     ''' <summary>
     ''' Process.Start returns Nothing when no new process is started, for example when the file is
     ''' handed to an already running program.
@@ -120,7 +124,7 @@ Public Class ProcessManager
             Return Process.Start(psi)
         Catch ex As ComponentModel.Win32Exception
             If ex.NativeErrorCode = 2 Then Throw New IO.FileNotFoundException(ex.Message, fpath, ex)
-            If ex.ErrorCode = &H80004005 Then 'Diese Datei enthält keine Anwendung zum Ausführen der gewünschten Aktion. Informationen zum Auswählen eines Programms erhalten Sie in der Systemsteuerung unter "Standardprogramme". Möchten Sie die Informationen jetzt anzeigen?
+            If ex.NativeErrorCode = 1155 Then 'Diese Datei enthält keine Anwendung zum Ausführen der gewünschten Aktion. Informationen zum Auswählen eines Programms erhalten Sie in der Systemsteuerung unter "Standardprogramme". Möchten Sie die Informationen jetzt anzeigen?
                 ' The returned process is rundll32 showing the "open with" dialog, not the program
                 ' the user then picks.
                 Return Process.Start("rundll32.exe", "shell32.dll,OpenAs_RunDLL " & fpath) 'open the explorer "open with" dialog
@@ -137,7 +141,7 @@ Public Class ProcessManager
     Public Shared Sub ActivateRunningProcess(processid As Integer)
         Dim p As Process = Process.GetProcessById(processid)
         If p IsNot Nothing Then
-            If p.MainWindowHandle = IntPtr.Zero Then ShowWindow(p.Handle, ShowWindowEnum.Restore)
+            If p.MainWindowHandle <> IntPtr.Zero AndAlso IsIconic(p.MainWindowHandle) Then ShowWindow(p.MainWindowHandle, ShowWindowEnum.Restore)
 
             SetForegroundWindow(p.MainWindowHandle)
         End If
