@@ -214,7 +214,7 @@ Public Class TORNEVELThread
             If nocrlf = False Then msg += vbCrLf
         End If
         ' Call the display-proc (ThreadSafe)
-        m_status(Me, msg, plevel, prc_current, prc_overall, fontsize, style, nocrlf)
+        If m_status IsNot Nothing Then m_status(Me, msg, plevel, prc_current, prc_overall, fontsize, style, nocrlf)
     End Sub
 
 End Class
