@@ -41,6 +41,7 @@ Public Class TORNEVELTimerCountdown
         ' Each Start runs the countdown on its own new thread. The calling thread is not blocked.
         m_timerthread = New Threading.Thread(AddressOf TimerThread)
         m_timerthread.Name = "TORNEVELTimerCountdown:" & m_name
+        m_threadcancelled = False
         m_timerthread.Start()
         CERPTracing.GetInstance.Trace(Me.GetType.Name & ": Ein Countdown-Vorgang wurde gestartet (Duration=" & m_duration & ",TickInterval=" & m_tickinterval & ",Resolution=" & m_Resolution & ",Name=" & m_name & ")", CERPTracing.TraceLevels.Verbose4, 1, False)
     End Sub
@@ -64,7 +65,6 @@ Public Class TORNEVELTimerCountdown
 
     Protected Overridable Sub TimerThread()
         m_threadrunning = True
-        m_threadcancelled = False
 
         Dim timer As New Stopwatch
         Dim timerTick As New Stopwatch
