@@ -18,12 +18,12 @@ Public Class RegionHelper
             ' ... Exclude neutral cultures (those with no country).
             ' ... Exclude Invariant culture, marked as a neutral culture.
             If Not ci.IsNeutralCulture AndAlso ci.EnglishName <> "Invariant Language (Invariant Country)" Then
-                ' Get RegionInfo from LCID.
-                Dim ri As System.Globalization.RegionInfo = New System.Globalization.RegionInfo(ci.LCID)
+                ' Get RegionInfo from culture name.
+                Dim ri As System.Globalization.RegionInfo = New System.Globalization.RegionInfo(ci.Name)
                 ' Add to list if not already added; not interested in alt-sort currencies  etc.
                 If Not dataList.Contains(ri.DisplayName) Then dataList.Add(ri.DisplayName)
                 ' Handle regional issue.
-                If ri.EnglishName.ToLower.StartsWith("islamic republic of pakis") Then dataList.Add("Pakistan")
+                If ri.EnglishName.ToLower.StartsWith("islamic republic of pakis") AndAlso Not dataList.Contains("Pakistan") Then dataList.Add("Pakistan")
             End If
         Next
         Return dataList
