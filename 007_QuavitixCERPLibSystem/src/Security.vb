@@ -48,7 +48,7 @@ Public Class Security
     Private Function Decrypt(ByVal strText As String, ByVal sDecrKey As String) As String
         Dim byKey() As Byte = {}
         Dim IV() As Byte = {&H12, &H34, &H56, &H78, &H90, &HAB, &HCD, &HEF}
-        Dim inputByteArray(strText.Length) As Byte
+        Dim inputByteArray() As Byte = {}
 
         If strText = "" Then Return ""
 
@@ -67,7 +67,7 @@ Public Class Security
             Return encoding.GetString(ms.ToArray())
 
         Catch ex As Exception
-            Return ex.Message
+            Return Nothing
         End Try
     End Function
 End Class
@@ -92,7 +92,7 @@ Public Class SimpleAES
             aes.Mode = CipherMode.ECB
 
             Dim encryptor As ICryptoTransform = aes.CreateEncryptor()
-            Dim inputBytes() As Byte = Encoding.ASCII.GetBytes(input)
+            Dim inputBytes() As Byte = Encoding.UTF8.GetBytes(input)
             result = Convert.ToBase64String(encryptor.TransformFinalBlock(inputBytes, 0, inputBytes.Length))
             Return result
 
@@ -116,7 +116,7 @@ Public Class SimpleAES
 
             Dim decryptor As ICryptoTransform = aes.CreateDecryptor()
             Dim inputBytes() As Byte = Convert.FromBase64String(input)
-            result = Encoding.ASCII.GetString(decryptor.TransformFinalBlock(inputBytes, 0, inputBytes.Length))
+            result = Encoding.UTF8.GetString(decryptor.TransformFinalBlock(inputBytes, 0, inputBytes.Length))
             Return result
 
         Catch ex As Exception
