@@ -73,6 +73,7 @@ Public Class StringHelper
             html2 = "<!DOCTYPE HTML PUBLIC ""-//W3C//DTD HTML 4.0 Transitional//EN""><html><head><meta content=""text/html; charset=unicode"" http-equiv=""Content-Type"" />"
             html2 &= "<style>" & htmlsyles & "</style>"
             html2 &= "</head><body>" & html & "</body></html>"
+            html = html2
         End If
 
         If html.Trim.Length > 0 Then
@@ -165,8 +166,8 @@ Public Class StringHelper
             ' Only a number starting with + or 00 that contains a space gets a country prefix: the
             ' text before the first space, e.g. "0044" becomes "+44". A lone "+" is dropped.
             pn.CountryPrefix = s.Substring(0, s.IndexOf(" "))
-            pn.CountryPrefix = pn.CountryPrefix.Replace("00", "+")
-            pn.CountryPrefix = pn.CountryPrefix.Replace("01", "+")
+            If pn.CountryPrefix.StartsWith("00") Then pn.CountryPrefix = "+" & pn.CountryPrefix.Substring(2)
+            If pn.CountryPrefix.StartsWith("01") Then pn.CountryPrefix = "+" & pn.CountryPrefix.Substring(2)
             If pn.CountryPrefix.Trim = "+" Then pn.CountryPrefix = ""
             s = s.Substring(s.IndexOf(" ") + 1)
         End If
