@@ -31,9 +31,9 @@ Public Class WinProfiler
     Protected Overrides Sub OnShown(ByVal e As System.EventArgs)
         MyBase.OnShown(e)
 
-        tl.BottomTier.Interval = Janus.Windows.TimeLine.TimeLineInterval.Seconds
-        tl.MiddleTier.Interval = Janus.Windows.TimeLine.TimeLineInterval.Ticks
-        tl.TopTier.Interval = Janus.Windows.TimeLine.TimeLineInterval.Milliseconds
+        tl.BottomTier.Interval = Janus.Windows.TimeLine.TimeLineInterval.Ticks
+        tl.MiddleTier.Interval = Janus.Windows.TimeLine.TimeLineInterval.Milliseconds
+        tl.TopTier.Interval = Janus.Windows.TimeLine.TimeLineInterval.Seconds
 
         ' Keys(0) throws when nothing was added, so at least one entry must exist before the form
         ' is shown.
