@@ -288,7 +288,9 @@ Public Class TitleBarGadget
                     e.Graphics.DrawRectangle(p, New Rectangle(16, 10 + addHeight, 10, 10))
 
                 Case GadgetModes.HelpGadget
-                    e.Graphics.DrawImage(My.Resources.gadget_help, New PointF(Width \ 2 - 4, Height \ 2 - 6))
+                    Using img As Image = My.Resources.gadget_help
+                        e.Graphics.DrawImage(img, New PointF(Width \ 2 - 4, Height \ 2 - 6))
+                    End Using
             End Select
         End Using
 
@@ -299,7 +301,7 @@ Public Class TitleBarGadget
 #Region "Highlighting"
 
     Protected Overrides Sub OnMouseMove(ByVal e As System.Windows.Forms.MouseEventArgs)
-        MyBase.OnMouseHover(e)
+        MyBase.OnMouseMove(e)
         ' Repaints only when the hover state changes, not on every mouse move.
         If Not m_Hover Then
             m_Hover = True
