@@ -101,7 +101,7 @@ Public Class ApplicationDatabase
         If (m_dbversionMajor = m_expDbversionMajor And m_dbversionMinor >= m_expDbversionMinor) Then
             'Datenbankversion in Ordnung
             Return CheckDatabaseVersionResult.VersionIdentical
-        ElseIf m_dbversionMajor < m_expDbversionMajor Then
+        ElseIf m_dbversionMajor < m_expDbversionMajor Or (m_dbversionMajor = m_expDbversionMajor And m_dbversionMinor < m_expDbversionMinor) Then
             'Version zu niedrig
             Return CheckDatabaseVersionResult.VersionLower
         Else
