@@ -229,11 +229,11 @@ Public Class FolderList
         ' Listenlayout laden
         LoadListLayout(ListLayoutLocations.SingleFolder)
         ' Auto-resized columns always fit the width, so only a vertical scroll bar is needed.
-        ' Fixed widths need horizontal scrolling instead.
+        ' Fixed widths need horizontal scrolling as well.
         If Me.ColumnAutoResize Then
             m_List.ScrollBars = Janus.Windows.GridEX.ScrollBars.Vertical
         Else
-            m_List.ScrollBars = Janus.Windows.GridEX.ScrollBars.Horizontal
+            m_List.ScrollBars = Janus.Windows.GridEX.ScrollBars.Both
         End If
 
         m_List.InitFilterRow()
@@ -814,7 +814,9 @@ Public Class FolderList
         If Not IsDBNull(row(colkey)) Then
             b = CType(row(colkey), Byte())
             str = New MemoryStream(b, 0, b.Length)
-            bmp = New Bitmap(str)
+            Using tmp As New Bitmap(str)
+                bmp = New Bitmap(tmp)
+            End Using
             str.Close()
             str.Dispose()
             Return bmp
@@ -880,6 +882,7 @@ Public Class FolderList
             End If
             m_SuppressCellChangeEvents = False
         Catch ex As Exception
+            m_SuppressCellChangeEvents = False
             CERPTracing.GetInstance.Trace("Ein vorher selektierter Datensatz konnte nicht wieder selektiert werden. Vermutlich sind doppelte Primärschlüssel vorhanden. Tabelle='" & ds.Tables(0).TableName & "', Schlüsselspalte='" & key & "'.", CERPTracing.TraceLevels.Warning, 1, False)
         End Try
     End Sub
@@ -899,6 +902,7 @@ Public Class FolderList
             End If
             m_SuppressCellChangeEvents = False
         Catch ex As Exception
+            m_SuppressCellChangeEvents = False
             CERPTracing.GetInstance.Trace("Ein vorher selektierter Datensatz konnte nicht wieder selektiert werden. Vermutlich sind doppelte Primärschlüssel vorhanden. Tabelle='" & table & "', Schlüsselspalte='" & key & "'.", CERPTracing.TraceLevels.Warning, 1, False)
         End Try
     End Sub
@@ -960,8 +964,11 @@ Public Class FolderList
                 m_Exporter.ExportMode = ExportMode.AllRows
                 m_Exporter.GridEX = m_List
                 Dim fs As New FileStream(o_fs.FileName, FileMode.Create)
-                m_Exporter.Export(fs)
-                fs.Close()
+                Try
+                    m_Exporter.Export(fs)
+                Finally
+                    fs.Close()
+                End Try
                 Try
                     If MessageBox.Show(LocalizationHelper.LocalizeParameters("Export vollständig. Soll die exportierte Datei geöffnet werden?", o_fs.FileName.ToString, "", "", ""), _
                         MsgBoxStyle.YesNo Or MsgBoxStyle.Information Or MsgBoxStyle.DefaultButton2, "Exportieren", Nothing) = DialogResult.Yes Then
