@@ -68,9 +68,11 @@ Public Class FolderListDatabaseContentClassesAccountMappings : Inherits FolderLi
 		If e.Row.RowType = Janus.Windows.GridEX.RowType.Record Then
 			Dim resulttype As String = e.Row.Cells("resulttype").Value.ToString()
 
-			' Apostrophes are doubled so the value stays valid inside the quoted filter
+			' A booking type is named per class, so both class and booking type are matched.
+			' Apostrophes are doubled so the values stay valid inside the quoted filter
 			' expression. Without a match, the raw value stays visible.
-			Dim dr() As DataRow = m_ds_master.GetTableSelect("classes_resulttypes", "classid='" & resulttype.Replace("'", "''") & "'", "")
+			Dim classid As String = e.Row.Cells("classid").Value.ToString()
+			Dim dr() As DataRow = m_ds_master.GetTableSelect("classes_resulttypes", "classid='" & classid.Replace("'", "''") & "' and resulttype='" & resulttype.Replace("'", "''") & "'", "")
 			If dr.Length > 0 Then e.Row.Cells("resulttype").Text = dr(0)("name").ToString()
 
 			Dim accountnumber As String = e.Row.Cells("accountnumber").Value.ToString()
