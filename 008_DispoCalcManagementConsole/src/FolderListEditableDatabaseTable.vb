@@ -418,6 +418,7 @@ Public Class FolderListEditableDatabaseTable
                     m_List.GetRow.Cells(e).Value = tmp
                     m_List.GetRow().EndEdit()
             End Select
+            cb.Dispose()
         ElseIf Conv.ToString(e.Tag, "") = "htmleditor" Then
             Dim tmp As String = Conv.ToString(m_List.GetRow.Cells(e).Value, "")
             Dim cb As New WinEditHTML
@@ -427,8 +428,11 @@ Public Class FolderListEditableDatabaseTable
             Select Case cb.ShowDialog(My.Application.WinMain)
                 Case System.Windows.Forms.DialogResult.OK
                     tmp = cb.HtmlEditor.BodyHTML
+                    m_List.GetRow().BeginEdit()
                     m_List.GetRow.Cells(e).Value = tmp
+                    m_List.GetRow().EndEdit()
             End Select
+            cb.Dispose()
         ElseIf Conv.ToString(e.Tag, "").StartsWith("filelist:") Then
             ' Only opens for record rows.
             If m_List.IsRecord Then
@@ -437,15 +441,17 @@ Public Class FolderListEditableDatabaseTable
                 ' The row's "objecttype" is the storage object type. It is empty when the table
                 ' has no such column.
                 If m_List.RootTable.Columns.Contains("objecttype") Then tmp = Conv.ToStringLT(m_List.GetRow.Cells("objecttype").Value, "")
-                ' The partition key is the text after the first colon of the tag. For example,
-                ' "filelist:docs" gives "docs".
+                ' The partition key is the text after the first colon of the tag, up to any flags.
+                ' For example, "filelist:docs" gives "docs".
                 Dim partitionkey As String = Conv.ToString(e.Tag, "").Substring(Conv.ToString(e.Tag, "").IndexOf(":") + 1)
+                If partitionkey.Contains(";") Then partitionkey = partitionkey.Substring(0, partitionkey.IndexOf(";"))
                 Dim fs As FileStorage_SQLInternal = CType(FileStorage.CreateFileStorage(filestoragetype, tmp, 0, "", partitionkey, Nothing, Nothing), FileStorage_SQLInternal)
                 fs.Initialize(True, False)
                 fs.UpdateAllFiles()
                 Dim cb As New WinFileStorageFileBrowser
                 cb.FileStorage = fs
                 cb.ShowDialog()
+                cb.Dispose()
             End If
         ElseIf Conv.ToString(e.Tag, "") = "lookup" Then
             If Not LookupManager Is Nothing Then
@@ -468,6 +474,7 @@ Public Class FolderListEditableDatabaseTable
             For Each column In e.Row.Table.Columns
                 Dim tag As String = Conv.ToString(column.Tag, "")
                 ' Cuts the tag at the colon so that "filelist:docs" matches the "filelist" case.
+                If tag.Contains(";") Then tag = tag.Substring(0, tag.IndexOf(";"))
                 If tag.Contains(":") Then tag = tag.Substring(0, tag.IndexOf(":"))
 
                 Select Case Conv.ToString(tag, "")
