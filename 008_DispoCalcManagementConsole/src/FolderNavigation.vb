@@ -386,6 +386,7 @@ Public Class FolderNavigation
 												 ned.txtFolderDescription.Text})
 					ShowData()
 				End If
+				ned.Dispose()
 
 			Case "folder_copy"
 				If m_navigationcontrol.gridFolders.IsRecord Then
@@ -556,6 +557,7 @@ Public Class FolderNavigation
 														 ned.txtFolderDescription.Text})
 							ShowData()
 						End If
+						ned.Dispose()
 					End If
 				End If
 
