@@ -123,6 +123,7 @@ Public Class LookupManager
                 ' SelectedColumn.
                 row.Cells("resulttype").Value = DirectCast(wndSelect.gridData, Janus.Windows.GridEX.GridEX).GetRow.Cells("resulttype").Value
             End If
+            wndSelect.Dispose()
         ElseIf col.DataMember.ToLower = "accountnumber" Then
             Dim strValue As String = Conv.ToString(row.Cells("accountnumber").Value)
             ' The account list is offered unfiltered.
@@ -136,6 +137,7 @@ Public Class LookupManager
             If wndSelect.ShowDialog() = DialogResult.OK Then
                 row.Cells("accountnumber").Value = DirectCast(wndSelect.gridData, Janus.Windows.GridEX.GridEX).GetRow.Cells("number").Value
             End If
+            wndSelect.Dispose()
         ElseIf col.DataMember.ToLower = "mappedaccountnumber" Then
             Dim strValue As String = Conv.ToString(row.Cells("mappedaccountnumber").Value)
             Dim dvw As New DataView(m_do_vl_accounts.Dataset.Tables(0), "", "", DataViewRowState.CurrentRows)
@@ -148,6 +150,7 @@ Public Class LookupManager
             If wndSelect.ShowDialog() = DialogResult.OK Then
                 row.Cells("mappedaccountnumber").Value = DirectCast(wndSelect.gridData, Janus.Windows.GridEX.GridEX).GetRow.Cells("number").Value
             End If
+            wndSelect.Dispose()
         ElseIf col.DataMember.ToLower = "classid" Then
             Dim strClassType As String = Conv.ToString(row.Cells("classtype").Value)
             Dim strValue As String = Conv.ToString(row.Cells("classid").Value)
@@ -161,6 +164,7 @@ Public Class LookupManager
             If wndSelect.ShowDialog() = DialogResult.OK Then
                 row.Cells("classid").Value = DirectCast(wndSelect.gridData, Janus.Windows.GridEX.GridEX).GetRow.Cells("classid").Value
             End If
+            wndSelect.Dispose()
         End If
     End Sub
 
