@@ -43,7 +43,9 @@ Public Class QuickAccessBar
         button.Tag = key
         button.Top = 5
         button.Left = m_left
-        button.Image = New Icon(ico, 16, 16).ToBitmap()
+        Using resizedIcon As New Icon(ico, 16, 16)
+            button.Image = resizedIcon.ToBitmap()
+        End Using
         m_tooltip.SetToolTip(button, lbl)
         AddHandler button.Click, AddressOf ButtonClickInternal
         m_buttons.Add(button)
@@ -127,7 +129,7 @@ Public Class QuickAccessBarButton
 
     ' Show mouse move
     Protected Overrides Sub OnMouseMove(e As Windows.Forms.MouseEventArgs)
-        MyBase.OnMouseHover(e)
+        MyBase.OnMouseMove(e)
         ' Repaints only on the first move after entering, not on every mouse move.
         If m_Hover = False Then
             m_Hover = True
