@@ -113,6 +113,10 @@ Public Class WinDatabaseConnect
     Private Sub UpdateDatabases()
         Me.Server = cmbServer.Text
         m_waitforserver = False
+        m_timer.Stop()
+        m_valid = False
+        Database = ""
+        cmdOk.Enabled = False
 
         Cursor = Cursors.WaitCursor
 
