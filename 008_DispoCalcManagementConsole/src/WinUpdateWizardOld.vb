@@ -85,11 +85,12 @@ Public Class WinUpdateWizardOld
     End Sub
 
     Private Sub ExtractUpdatePackage()
+        ExtractedUpdateFIlePath = Nothing
         If File.Exists(UpdateFilePath) Then
             Call WriteLog("Entpacke Updatepaket...")
             ' Every ".zip" in the path is removed, so C:\Upd\v2.zip extracts to C:\Upd\v2. If the
-            ' file is missing, this property keeps its earlier value, and the later steps that
-            ' test it depend on that.
+            ' file is missing, this property stays empty, and the later steps that test it
+            ' skip their work.
             ExtractedUpdateFIlePath = UpdateFilePath.Replace(".zip", "")
 
             If Not Directory.Exists(ExtractedUpdateFIlePath) Then
@@ -115,14 +116,18 @@ Public Class WinUpdateWizardOld
             Dim command As String = ""
             Do
                 line = reader.ReadLine
-                ' Lines exactly "go" (any case) and empty lines are dropped. All batches are then
-                ' sent as one command.
-                If line IsNot Nothing AndAlso Not line.ToLower.Equals("go") AndAlso Not line.ToLower.Equals("") Then
+                ' Lines exactly "go" (any case) end a batch, and each batch is sent as its own
+                ' command. Empty lines are dropped.
+                If line Is Nothing OrElse line.ToLower.Equals("go") Then
+                    If command <> "" Then
+                        My.Application.ContentDatabase.ExecuteCommand(command, CERPSqlDatabase.ConnectionModes.Default)
+                    End If
+                    command = ""
+                ElseIf Not line.ToLower.Equals("") Then
                     command &= line & vbCrLf
                 End If
             Loop Until line Is Nothing
             reader.Close()
-            My.Application.ContentDatabase.ExecuteCommand(command, CERPSqlDatabase.ConnectionModes.Default)
             Call WriteLog("PatchData-Skript erfolgreich ausgeführt")
 
             ' patch database version
