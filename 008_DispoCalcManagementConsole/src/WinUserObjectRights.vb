@@ -47,7 +47,7 @@ Public Class WinUserObjectRights
       c.EditType = Janus.Windows.GridEX.EditType.DropDownList
       c.EditValueList = c.ValueList
       c.CompareTarget = Janus.Windows.GridEX.ColumnCompareTarget.ImageIndex
-      .BoundMode = BoundMode.Bound
+      .BoundMode = BoundMode.Unbound
     End With
     ' Values follow the column order: userid, objecttype, deny_delete. Each key must also appear
     ' in the FormattingRow captions.
