@@ -94,6 +94,16 @@ Public Class LibDatabaseTests
         End Using
     End Sub
 
+    ' A login password with a semicolon stays one value of the connection string that the database builds.
+    <Fact>
+    Public Sub ConnectionString_KeepsPasswordWithSemicolon()
+        Using db As New CERPSqlDatabase()
+            db.DatabaseIsIntegratedSecurity = False
+            db.DatabasePassword = "pa;ss"
+            Assert.Equal("pa;ss", New System.Data.SqlClient.SqlConnectionStringBuilder(db.ConnectionString).Password)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub Settings_ReadDatabaseType()
         Dim value As Object = m_db.GetSettingValue("system.databasetype", Nothing, CERPSqlDatabase.ConnectionModes.NoChecks)
