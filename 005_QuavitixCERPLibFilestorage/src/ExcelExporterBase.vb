@@ -22,7 +22,8 @@ Public Class ExcelExporterBase
     ''' <summary>
     ''' Cells are filled column by column: the header goes in row 1 and that column's rows follow
     ''' from row 2. When rowGroupsOnDifferentSheets is set, each group header gets a sheet named
-    ''' after its caption, and writing restarts at row 1 whenever that sheet is reached.
+    ''' after its caption, and writing restarts below a repeated header row whenever that sheet is
+    ''' reached.
     ''' </summary>
     Public Shared Sub PrintGridExToExcel(ByVal repositoryPath As String, ByVal grid As CERPGridEX, Optional ByVal onlyVisibleColumns As Boolean = True,
                                          Optional ByVal onlySelectedRows As Boolean = False, Optional ByVal rowGroupsOnDifferentSheets As Boolean = False)
@@ -79,10 +80,10 @@ Public Class ExcelExporterBase
                 If mycolumn.Visible Or Not onlyVisibleColumns Then
                     workSheet = workbook.Worksheets(0)
 
-                    ' Each column restarts at the header row.
+                    ' Each column restarts at the header row on the first sheet.
                     numberOfGridRows = 1
 
-                    ' GetCharacterFromNumber covers only 1 to 26 (A to Z).
+                    ' GetCharacterFromNumber turns the 1-based column number into its letters.
                     workSheet.Range(GetCharacterFromNumber(numberOfGridCol + 1).ToString() & numberOfGridRows).Text = mycolumn.Caption
                     workSheet.Range(GetCharacterFromNumber(numberOfGridCol + 1).ToString() & numberOfGridRows).CellStyle.Font.Bold = True
                     numberOfGridRows = 2
@@ -96,6 +97,9 @@ Public Class ExcelExporterBase
                                 If workSheet2.Name = myRow.GroupCaption Then
                                     numberOfGridRows = 1
                                     workSheet = workSheet2
+                                    workSheet.Range(GetCharacterFromNumber(numberOfGridCol + 1).ToString() & numberOfGridRows).Text = mycolumn.Caption
+                                    workSheet.Range(GetCharacterFromNumber(numberOfGridCol + 1).ToString() & numberOfGridRows).CellStyle.Font.Bold = True
+                                    numberOfGridRows = 2
                                 End If
                             Next
                             workSheet.Range(GetCharacterFromNumber(1).ToString & numberOfGridRows).Text = myRow.GroupCaption
@@ -172,12 +176,14 @@ Public Class ExcelExporterBase
 
     ''' <summary>
     ''' Maps 1..26 to "A".."Z" by character code num + 64; for example, 1 gives 65 ("A") and 26
-    ''' gives 90 ("Z"). Any other value returns "".
+    ''' gives 90 ("Z"). Larger values continue with "AA", "AB" and so on. Values below 1 return "".
     ''' </summary>
     Private Shared Function GetCharacterFromNumber(num As Integer) As String
         If (num > 0 AndAlso num < 27) Then
             Dim c As Char = Convert.ToChar(num + 64)
             Return c
+        ElseIf num > 26 Then
+            Return GetCharacterFromNumber((num - 1) \ 26) & GetCharacterFromNumber(((num - 1) Mod 26) + 1)
         Else
             Return ""
         End If
