@@ -74,12 +74,15 @@ Public Class ExcelExporterBase
 					For Each Row As GridEXRow In allRows
 						If Row.RowType = RowType.GroupHeader Then
 							' If a sheet has the group's caption as its name, output moves to that
-							' sheet and starts again at row 1; otherwise groups are stacked on the
-							' current sheet.
+							' sheet and starts again below its header row; otherwise groups are stacked
+							' on the current sheet.
 							For Each sheetExcel As Syncfusion.XlsIO.IWorksheet In workbook.Worksheets
 								If sheetExcel.Name = Row.GroupCaption Then
 									idx_row = 1
 									sheet = sheetExcel
+									sheet.Range(GetCharacterFromNumber(idx_col + 1) + CStr(idx_row)).Text = col.Caption
+									sheet.Range(GetCharacterFromNumber(idx_col + 1) + CStr(idx_row)).CellStyle.Font.Bold = True
+									idx_row = 2
 								End If
 							Next
 
