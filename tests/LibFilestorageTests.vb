@@ -38,8 +38,9 @@ Public Class LibFilestorageTests
     End Function
 
     ''' <summary>
-    ''' Without its wizard, the manager fills the template's merge field and checks the document into the template's
-    ''' target folder (made on the way), or without one into the base folder; it is read back from the table.
+    ''' Without its wizard, the manager fills the template's merge field (a page number field beside it is no merge
+    ''' field and stays) and checks the document into the template's target folder (made on the way), or without one
+    ''' into the base folder; it is read back from the table.
     ''' </summary>
     <Theory>
     <InlineData("\Post\Briefe", "Briefe")>
@@ -68,7 +69,8 @@ Public Class LibFilestorageTests
             ' The template as TemplateOperations stores it: file TemplatePath & guid_name.type, and its row.
             Using w = WordprocessingDocument.Create(dm.TemplatePath & tpl & "_Brief.docx", DocumentFormat.OpenXml.WordprocessingDocumentType.Document)
                 w.AddMainDocumentPart().Document = New Ox.Document(New Ox.Body(New Ox.Paragraph(New Ox.Run(New Ox.Text("An ") With {.Space = DocumentFormat.OpenXml.SpaceProcessingModeValues.Preserve}),
-                    New Ox.SimpleField(New Ox.Run(New Ox.Text("«kunde_name»"))) With {.Instruction = " MERGEFIELD kunde_name \* MERGEFORMAT "})))
+                    New Ox.SimpleField(New Ox.Run(New Ox.Text("«kunde_name»"))) With {.Instruction = " MERGEFIELD kunde_name \* MERGEFORMAT "},
+                    New Ox.SimpleField With {.Instruction = " PAGE "})))
             End Using
             Sql("insert into global.documents_templates (template_guid, template_name, template_type, template_target_path) values (@p0, 'Brief', 'docx', @p1)", tpl, targetPath)
             dm.CreateDocFromTemplate(tpl, New FilestorageDataProvider(id, "order", db, repo, repo, FilestorageDataProvider.FileStorageStructureTypes.EncryptedFolders), hasDialog:=False)
