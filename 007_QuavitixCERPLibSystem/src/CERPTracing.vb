@@ -332,7 +332,7 @@ Public Class CERPTracing
                             Case Else
                                 EventType = EventLogEntryType.Information
                         End Select
-                        Me.m_eventlog.WriteEntry(message, EventType)
+                        Me.m_eventlog.WriteEntry(msg, EventType)
                     End If
                 Catch ex As Exception
                     If Not Me.m_IsErrorShown Then
