@@ -670,6 +670,7 @@ Public Class CERPDialog
         End If
         If FrameWork.Options_Dialog.SuppressCaptionAreaIcon Then
             Me.IsCaptionAreaIcon = False
+            lblDialogCaption.Width = Me.ClientSize.Width - lblDialogCaption.Left - PictureLogo.Width - 5
         End If
         ' OnFormUpdate is called every 100 ms while the dialog is open, so overrides must stay
         ' cheap.
@@ -744,8 +745,8 @@ Public Class CERPDialog
     Protected Overrides Sub OnShown(ByVal e As System.EventArgs)
         MyBase.OnShown(e)
         ' Runs after OnLoad, so m_helpbuttonmode is already Enabled or Disabled here. HelpButton
-        ' is set from the mode alone.
-        Me.HelpButton = CBool(m_helpbuttonmode)
+        ' is set from the mode and, as in OnLoad, needs a help context.
+        Me.HelpButton = CBool(m_helpbuttonmode) AndAlso Me.HelpContext.Trim.Length > 0
     End Sub
     Private Sub CERPDialog_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If Not Me.DesignMode Then
@@ -768,9 +769,9 @@ Public Class CERPDialog
         If Not key Is Nothing Then
             If CType(sender, NumericEditBox).FormatMask = Janus.Windows.GridEX.NumericEditFormatMask.Percent Then
                 ' Percent values are scaled by 100 before storing, e.g. 0.155 becomes 15.5. The
-                ' string round trip swaps "." for ",", so Convert.ToDecimal reads it correctly
-                ' only under a culture whose decimal separator is a comma.
-                m_row(key) = Convert.ToDecimal((CType(sender, NumericEditBox).Value * 100).ToString.Replace(".", ","))
+                ' product is converted directly, so the result does not depend on the culture's
+                ' decimal separator.
+                m_row(key) = Convert.ToDecimal(CType(sender, NumericEditBox).Value * 100)
             Else
                 m_row(key) = CType(sender, NumericEditBox).Value
             End If
