@@ -192,10 +192,11 @@ Public Class CERPWindow
                     subfilter.Value1 = value
 
 
-                    ' Unlike the first condition, a DateTime value here falls through to
-                    ' BeginsWith.
+                    ' As with the first condition, Int32 and DateTime values filter exactly.
                     Select Case value.GetType.ToString.ToLower
                         Case "system.int32" ' ist es Integer, dann exakt filtern
+                            subfilter.ConditionOperator = Janus.Windows.GridEX.ConditionOperator.Equal
+                        Case "system.datetime"
                             subfilter.ConditionOperator = Janus.Windows.GridEX.ConditionOperator.Equal
                         Case Else
                             subfilter.ConditionOperator = Janus.Windows.GridEX.ConditionOperator.BeginsWith
@@ -256,11 +257,11 @@ Public Class CERPWindow
                     mOfficeAdorner.EnableGlassEffect = CERPAppearance.EnableGlassEffect
 
                     mOfficeAdorner.Form = Me
+                    ' The form shrinks once, when the adorner is created. For example,
+                    ' 500x400 becomes 490x390.
+                    Me.Width = Me.Width - 10
+                    Me.Height = Me.Height - 10
                 End If
-                ' The form shrinks on every call that takes this path, even when the adorner
-                ' already exists. For example, 500x400 becomes 490x390.
-                Me.Width = Me.Width - 10
-                Me.Height = Me.Height - 10
 
             Else
                 If mOfficeAdorner IsNot Nothing Then
