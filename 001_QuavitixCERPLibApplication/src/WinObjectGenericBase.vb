@@ -120,10 +120,11 @@ Public Class WinObjectGenericBase
                     newcondition = New Janus.Windows.GridEX.GridEXFilterCondition
                     newcondition.Column = cell.Column
                     newcondition.Value1 = CType(celldtype, Object)
-                    ' For the following conditions only Int32 matches exactly; a DateTime value
-                    ' uses Contains here.
+                    ' As for the first condition, Int32 and DateTime values match exactly.
                     Select Case CType(celldtype, Object).GetType().ToString().ToLower()
                         Case "system.int32"
+                            newcondition.ConditionOperator = Janus.Windows.GridEX.ConditionOperator.Equal
+                        Case "system.datetime"
                             newcondition.ConditionOperator = Janus.Windows.GridEX.ConditionOperator.Equal
                         Case Else
                             newcondition.ConditionOperator = Janus.Windows.GridEX.ConditionOperator.Contains

@@ -138,6 +138,8 @@ Public Class WinObjectGenericBaseEx
 
                         Case "system.int32"
                             fc1.ConditionOperator = Janus.Windows.GridEX.ConditionOperator.Equal
+                        Case "system.datetime"
+                            fc1.ConditionOperator = Janus.Windows.GridEX.ConditionOperator.Equal
 
                         Case Else
                             fc1.ConditionOperator = Janus.Windows.GridEX.ConditionOperator.Contains

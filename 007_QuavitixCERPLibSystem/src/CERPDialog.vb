@@ -494,6 +494,8 @@ Public Class CERPDialog
                     Select Case ogg.GetType.ToString.ToLower
                         Case "system.int32"
                             gxFilterCondSub.ConditionOperator = (Janus.Windows.GridEX.ConditionOperator.Equal)
+                        Case "system.datetime"
+                            gxFilterCondSub.ConditionOperator = (Janus.Windows.GridEX.ConditionOperator.Equal)
                         Case Else
                             gxFilterCondSub.ConditionOperator = (Janus.Windows.GridEX.ConditionOperator.BeginsWith)
                     End Select

@@ -227,10 +227,12 @@ Public Class CERPObjectPickerBase
                     filter_condition = New GridEXFilterCondition
                     filter_condition.Column = col.Column
                     filter_condition.Value1 = obj
-                    ' Unlike the first condition, later conditions use Equal only for Int32 and
-                    ' Contains for every other type, DateTime included.
+                    ' As for the first condition, Int32 and DateTime use Equal and every other
+                    ' type Contains.
                     Select Case obj.GetType.ToString.ToLower
                         Case "system.int32"
+                            filter_condition.ConditionOperator = Janus.Windows.GridEX.ConditionOperator.Equal
+                        Case "system.datetime"
                             filter_condition.ConditionOperator = Janus.Windows.GridEX.ConditionOperator.Equal
                         Case Else
                             filter_condition.ConditionOperator = Janus.Windows.GridEX.ConditionOperator.Contains

@@ -219,6 +219,8 @@ Public Class WinObjectPickerBase
                     Select Case celdata.GetType.ToString.ToLower
                         Case "system.int32"
                             tcond.ConditionOperator = ConditionOperator.Equal
+                        Case "system.datetime"
+                            tcond.ConditionOperator = ConditionOperator.Equal
 
                         Case Else
                             tcond.ConditionOperator = ConditionOperator.Contains
