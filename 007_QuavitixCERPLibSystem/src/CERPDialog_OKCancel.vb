@@ -28,6 +28,7 @@ Public Class CERPDialog_OKCancel
                 If CType(control, EditBox).Text = "" Then
                     notNull = False
                     CType(control, EditBox).BackColor = Color.FromArgb(255, 100, 100)
+                    RemoveHandler CType(control, EditBox).TextChanged, AddressOf MandatoryFieldsTextChanged
                     AddHandler CType(control, EditBox).TextChanged, AddressOf MandatoryFieldsTextChanged
                 End If
             End If
