@@ -327,8 +327,8 @@ Public Class CERPWindowOffice2016ExDialogWizard
     Protected Sub RefreshPageDisplay()
 
         ' The label shows the zero-based index, so the first page reads "Seite 0". m_CurrentPage
-        ' must not be Nothing here, which also applies when DebugMode is set.
-        lblPageDisplay.Text = "Seite " & m_CurrentPage.Index.ToString
+        ' is Nothing until Load has chosen a page, for example when DebugMode is set earlier.
+        If m_CurrentPage IsNot Nothing Then lblPageDisplay.Text = "Seite " & m_CurrentPage.Index.ToString
 
         If m_debug Then
             lblPageDisplay.Show()
@@ -550,7 +550,7 @@ Public Class CERPWindowOffice2016ExDialogWizard
     End Sub
     Protected Overrides Sub OnFormClosing(ByVal e As System.Windows.Forms.FormClosingEventArgs)
         MyBase.OnFormClosing(e)
-        If Timer IsNot Nothing Then
+        If Not e.Cancel AndAlso Timer IsNot Nothing Then
             Timer.Dispose()
         End If
 
