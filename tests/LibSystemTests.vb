@@ -45,6 +45,10 @@ Public Class LibSystemTests
         Assert.Equal("pdf", CERPApplicationSettings.GetInstance.GetSettingValue("Rendering", "RenderMode", "x"))
         Assert.Equal(640, CERPApplicationSettings.GetInstance.GetSettingValue("UserInterface", "Width", 0))
         Assert.Equal("none", CERPApplicationSettings.GetInstance.GetSettingValue("UserInterface", "Missing", "none"))
+        ' Reading the registry value must not overwrite the file entry: once it is removed, the file value is back.
+        Assert.Equal("/home/me/repo", CERPApplicationSettings.GetInstance.GetSettingValue("Paths", "repository", "x"))
+        CERPRegistry.DeleteValue("Paths", "repository", CERPRegistry.Hives.UsePredefined)
+        Assert.Equal("/srv/repo", CERPApplicationSettings.GetInstance.GetSettingValue("Paths", "repository", "x"))
     End Sub
 
     <Fact>
@@ -90,6 +94,10 @@ Public Class LibSystemTests
 
         Assert.Equal("db backup", m_executed)
         Assert.Equal({"full", "/tmp/x.bak"}, m_args)
+        ' Keywords are typed in any case, as the help shows them in upper case.
+        m_executed = Nothing
+        cli.Parse("DB Backup full")
+        Assert.Equal("db backup", m_executed)
         Assert.Throws(Of CERPException)(Sub() cli.CreateCommand("nosuch backup"))
     End Sub
 
