@@ -45,8 +45,8 @@ Public Class RegionHelper
             ' ... Exclude neutral cultures (those with no country).
             ' ... Exclude Invariant culture, marked as a neutral culture.
             If Not ci.IsNeutralCulture AndAlso ci.EnglishName <> "Invariant Language (Invariant Country)" Then
-                ' Load RegionInfo from LCID.
-                Dim ri As System.Globalization.RegionInfo = New System.Globalization.RegionInfo(ci.LCID)
+                ' Load RegionInfo from culture name.
+                Dim ri As System.Globalization.RegionInfo = New System.Globalization.RegionInfo(ci.Name)
                 objKey = ri.DisplayName
                 objValue = ri
                 ' Add to list if not already added.
@@ -73,8 +73,8 @@ Public Class RegionHelper
             ' Same filter as the by-name lists: neutral cultures and the invariant culture,
             ' matched by its English name, are left out.
             If Not ci.IsNeutralCulture AndAlso ci.EnglishName <> "Invariant Language (Invariant Country)" Then
-                ' Load RegionInfo from LCID.
-                Dim ri As System.Globalization.RegionInfo = New System.Globalization.RegionInfo(ci.LCID)
+                ' Load RegionInfo from culture name.
+                Dim ri As System.Globalization.RegionInfo = New System.Globalization.RegionInfo(ci.Name)
                 objKey = ri.TwoLetterISORegionName
                 objValue = ri
                 ' Add to list if not already added.
@@ -95,8 +95,8 @@ Public Class RegionHelper
         Dim objKey As String
         For Each ci As System.Globalization.CultureInfo In System.Globalization.CultureInfo.GetCultures(System.Globalization.CultureTypes.AllCultures)
             If Not ci.IsNeutralCulture AndAlso ci.EnglishName <> "Invariant Language (Invariant Country)" Then
-                ' Load RegionInfo from LCID.
-                Dim ri As System.Globalization.RegionInfo = New System.Globalization.RegionInfo(ci.LCID)
+                ' Load RegionInfo from culture name.
+                Dim ri As System.Globalization.RegionInfo = New System.Globalization.RegionInfo(ci.Name)
                 ' Keyed by three-letter code, e.g. "USA". Codes repeat across cultures, so the
                 ' ContainsKey guard is needed to avoid an ArgumentException.
                 objKey = ri.ThreeLetterISORegionName
