@@ -101,4 +101,17 @@ Public Class LibSystemTests
         Assert.Throws(Of CERPException)(Sub() cli.CreateCommand("nosuch backup"))
     End Sub
 
+    <Fact>
+    Public Sub Conv_ReadsGroupedNumbersAndKeepsTheDefault()
+        ' 1500 written with the current culture's thousands separator, e.g. "1.500" in de-DE.
+        Assert.Equal(1500, Conv.ToInteger((1500).ToString("N0")))
+        Assert.Equal(7D, Conv.ToDecimal("abc", 7D))
+    End Sub
+
+    <Fact>
+    Public Sub SimpleAES_KeepsUmlautsThroughEncryptAndDecrypt()
+        Dim aes As New SimpleAES
+        Assert.Equal("Käse-Passwort", aes.Decrypt(aes.Encrypt("Käse-Passwort", "pass"), "pass"))
+    End Sub
+
 End Class
