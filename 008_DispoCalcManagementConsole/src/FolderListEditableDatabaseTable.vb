@@ -545,7 +545,8 @@ Public Class FolderListEditableDatabaseTable
         MyBase.Handler_DrawGridArea(sender, e)
 
         If e.GridArea = Janus.Windows.GridEX.OwnerDrawnArea.Body Then
-            Select Case Conv.ToString(e.Column.Tag, "")
+            ' Flags such as ";noedit" after the kind are left out.
+            Select Case Conv.ToString(e.Column.Tag, "").Split(";"c)(0)
                 Case "color-int"
                     If IsDBNull(e.Row.Cells(e.Column).Value) Then
                         e.Graphics.DrawString("keine Farbe", My.Application.FontDefault8, Brushes.DarkGray, New Point(e.Bounds.X + 2, e.Bounds.Y + 5))
