@@ -479,6 +479,7 @@ Public Class FolderNavigation
 														 ned.txtFolderDescription.Text})
 							ShowData()
 						End If
+						ned.Dispose()
 					End If
 				End If
 
