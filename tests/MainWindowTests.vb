@@ -133,6 +133,21 @@ Public Class MainWindowTests
             End Sub)
     End Sub
 
+    ' The account mappings: a booking type shows the name it has in the row's class ("revenue" is one of two classes).
+    <Fact>
+    Public Sub AccountMappings_BookingType_ShowsItsNameInTheRowsClass()
+        If Not CERPTracing.IsInitialized Then CERPTracing.Initialize("consoletests", TempDirs.CreateLocalTempDir())
+        ConsoleSaveTests.ReadBack("update accounting2.classes_resulttypes_accountmappings set classid = 'storage', resulttype = 'revenue' where id = @id", 2)
+        WithFolder("Kontenzuordnung",
+            Sub(win, folder)
+                Dim dgv = win.Workplace.uiContentClient1.InnerContainer.Controls.OfType(Of GridEX).Single.Controls.OfType(Of DataGridView).Single(Function(g) g.Dock = DockStyle.Fill)
+                Pump(Function() dgv.Rows.Count > 1)
+                Dim shown = dgv.Rows.Cast(Of DataGridViewRow).ToDictionary(Function(r) CInt(CType(r.DataBoundItem, DataRowView)("id")), Function(r) r.Cells("resulttype").FormattedValue)
+                Assert.Equal("Erlöse Transport", shown(1))
+                Assert.Equal("Erlöse Lager", shown(2))
+            End Sub)
+    End Sub
+
     <Fact>
     Public Sub LoginStatistics_ChildRows_ShowOpenSessionOnline_AndClosedItsLogout()
         WithFolder("Anmeldungen",
