@@ -53,8 +53,9 @@ Public Class UpdateWizardTests
         Dim dir As String = TempDirs.CreateLocalTempDir()
         Dim title As String = "Update " & Guid.NewGuid.ToString("N")
         ' The package's patch data brings a patch that adm_sys_patch applies: two statements one a line without ";", as SQL
-        ' Server takes them (a patch, then its script).
-        MakePackage(dir & "/package.zip", {"DB/PatchData.sql", "insert into cerp_admin.patches (patchkey, sql) values ('" & title & "', '')" & vbCrLf &
+        ' Server takes them (a patch, then its script), in a batch after one that alters a view (a batch of its own).
+        MakePackage(dir & "/package.zip", {"DB/PatchData.sql", "alter view [staff_rowfilter].[staff] as select *, '' realsource#staff#staff_rowfilter from staff.staff where (cerp_admin.getrowfilterstate('staff',id) = 1)" & vbCrLf & "go" & vbCrLf &
+                                           "insert into cerp_admin.patches (patchkey, sql) values ('" & title & "', '')" & vbCrLf &
                                            "update cerp_admin.patches set sql = '" & TitleScript(title).Replace("'", "''") & "' where patchkey = '" & title & "'" & vbCrLf & "go" & vbCrLf,
                                            "publish/DispoCalc.application", Manifest("1.0.1")})
         WithMainWindow(
