@@ -28,8 +28,9 @@ fi
 # and counts as passed only when that run passes.
 again=$(python3 -c "
 import xml.etree.ElementTree as ET
-for t in ET.parse('../../../results.xml').getroot().iter('test'):
-    if t.get('result') == 'Fail': print('-method', t.get('name'))" 2>/dev/null || true)
+# a theory's cases are run again through its method name (the runner takes no arguments in it)
+for m in dict.fromkeys(t.get('name').split('(')[0] for t in ET.parse('../../../results.xml').getroot().iter('test') if t.get('result') == 'Fail'):
+    print('-method', m)" 2>/dev/null || true)
 if [ $rc -ne 0 ] && [ -n "$again" ]; then
   echo "== once more: $again"
   rc=0
