@@ -444,62 +444,39 @@ Public Class CERPSqlDatabase
 
     Public Sub Admin_BackupDatabaseCustom(target As String, callback As InfoMessageCallbackDelegate, bIsDiff As Boolean)
 
-        Dim saved_timeout = Me.ConnectionTimeOut
-        Me.ConnectionTimeOut = 60
-        Dim dobj As New CERPSqlDataObject(Me, Me.ConnectionString & ";Pooling=false", "backup", ConnectionModes.NoVersionCheck Or ConnectionModes.NoServerCheck, False)
-
         Dim diffstring As String = ""
         If bIsDiff Then
             diffstring = "differential, "
         End If
 
-        Try
-            dobj.AddQuery("backup database [" & SqlName(Me.DatabaseName) & "] to disk = '" & SqlText(target) & "' with " & diffstring & "format, medianame='" & CERPResourceManager.ResourceManager.GetString("ProductShortName") & " backup', stats=2", "", Nothing, "DataAdapter", False, False, False, False, False)
-        Catch
-            dobj.Dispose()
-            Me.ConnectionTimeOut = saved_timeout
-            Throw
-        End Try
-        Dim infohandler = Sub(dt As DateTime, msg As String, name As String) callback(dt, msg, name)
-        Try
-            AddHandler dobj.InfoMessage, infohandler
-            dobj.Open("", False)
-        Finally
-            RemoveHandler dobj.InfoMessage, infohandler
-            dobj.Dispose()
-            Me.ConnectionTimeOut = saved_timeout
-        End Try
+        RunAdminQuery("backup", "backup database [" & SqlName(Me.DatabaseName) & "] to disk = '" & SqlText(target) & "' with " & diffstring & "format, medianame='" & CERPResourceManager.ResourceManager.GetString("ProductShortName") & " backup', stats=2", "DataAdapter", callback)
 
     End Sub
 
 
     Public Sub Admin_BackupDatabase(m_backup_target As String, callback As InfoMessageCallbackDelegate)
 
-        Dim saved_timeout = Me.ConnectionTimeOut
-        Me.ConnectionTimeOut = 60
-        Dim dobj As New CERPSqlDataObject(Me, Me.ConnectionString & ";Pooling=false", "backup", ConnectionModes.NoVersionCheck Or ConnectionModes.NoServerCheck, False)
-        Dim infohandler = Sub(dt As DateTime, msg As String, name As String) callback(dt, msg, name)
-        Try
-            dobj.AddQuery("exec cerp_admin.adm_sys_backup '" & SqlText(m_backup_target) & "','" & SqlText(Me.DatabaseName) & "'", "", Nothing, "backup", False, False, False, False, False)
-            AddHandler dobj.InfoMessage, infohandler
-            dobj.Open("", False)
-        Finally
-            RemoveHandler dobj.InfoMessage, infohandler
-            dobj.Dispose()
-            Me.ConnectionTimeOut = saved_timeout
-        End Try
+        RunAdminQuery("backup", "exec cerp_admin.adm_sys_backup '" & SqlText(m_backup_target) & "','" & SqlText(Me.DatabaseName) & "'", "backup", callback)
 
     End Sub
 
     Public Sub Admin_RestoreDatabase(m_source_target As String, callback As InfoMessageCallbackDelegate)
 
+        RunAdminQuery("restore", "exec cerp_admin.adm_sys_restore '" & SqlText(m_source_target) & "','" & SqlText(Me.DatabaseName) & "'", "restore", callback)
 
+    End Sub
+
+    ''' <summary>
+    ''' Runs one admin statement on its own unpooled connection with a 60 s timeout and hands the server's info
+    ''' messages to callback. The handler, the data object and the timeout are released even when it fails.
+    ''' </summary>
+    Private Sub RunAdminQuery(name As String, query As String, tablename As String, callback As InfoMessageCallbackDelegate)
         Dim saved_timeout = Me.ConnectionTimeOut
         Me.ConnectionTimeOut = 60
-        Dim dobj As New CERPSqlDataObject(Me, Me.ConnectionString & ";Pooling=false", "restore", ConnectionModes.NoVersionCheck Or ConnectionModes.NoServerCheck, False)
-        Dim infohandler = Sub(dt As DateTime, msg As String, name As String) callback(dt, msg, name)
+        Dim dobj As New CERPSqlDataObject(Me, Me.ConnectionString & ";Pooling=false", name, ConnectionModes.NoVersionCheck Or ConnectionModes.NoServerCheck, False)
+        Dim infohandler = Sub(dt As DateTime, msg As String, msgname As String) callback(dt, msg, msgname)
         Try
-            dobj.AddQuery("exec cerp_admin.adm_sys_restore '" & SqlText(m_source_target) & "','" & SqlText(Me.DatabaseName) & "'", "", Nothing, "restore", False, False, False, False, False)
+            dobj.AddQuery(query, "", Nothing, tablename, False, False, False, False, False)
             AddHandler dobj.InfoMessage, infohandler
             dobj.Open("", False)
         Finally
@@ -507,7 +484,6 @@ Public Class CERPSqlDatabase
             dobj.Dispose()
             Me.ConnectionTimeOut = saved_timeout
         End Try
-
     End Sub
 
     Public Sub Admin_DropDatabaseProcedures(callback As InfoMessageCallbackDelegate)
@@ -530,20 +506,7 @@ Public Class CERPSqlDatabase
 
     Public Sub Admin_PatchDatabaseSchema(callback As InfoMessageCallbackDelegate)
 
-        Dim saved_timeout = Me.ConnectionTimeOut
-        Me.ConnectionTimeOut = 60
-        Dim dobj As New CERPSqlDataObject(Me, Me.ConnectionString & ";Pooling=false", "patch", ConnectionModes.NoVersionCheck Or ConnectionModes.NoServerCheck, False)
-
-        Dim infohandler = Sub(dt As DateTime, msg As String, name As String) callback(dt, msg, name)
-        Try
-            dobj.AddQuery("exec cerp_admin.adm_sys_patch", "", Nothing, "patch", False, False, False, False, False)
-            AddHandler dobj.InfoMessage, infohandler
-            dobj.Open("", False)
-        Finally
-            RemoveHandler dobj.InfoMessage, infohandler
-            dobj.Dispose()
-            Me.ConnectionTimeOut = saved_timeout
-        End Try
+        RunAdminQuery("patch", "exec cerp_admin.adm_sys_patch", "patch", callback)
 
     End Sub
 
