@@ -70,7 +70,7 @@ Public Class TableEditorTests
         Dim folder = ShowRow(2101, 2, grid)
         For Each pick In {({"classid", "classid", "storage"}), ({"resulttype", "resulttype", "revenue"}), ({"accountnumber", "number", "8300"}), ({"mappedaccountnumber", "number", "8400"})}
             ConsoleSaveTests.OnDialog(Of WinSelectDataRow)(Sub(dlg)
-                                                              Dim rows = DirectCast(dlg.gridData, GridEX)
+                                                              Dim rows = dlg.gridData
                                                               Pump(Function() rows.Find(rows.RootTable.Columns(pick(1)), ConditionOperator.Equal, pick(2)))
                                                               Assert.True(rows.Find(rows.RootTable.Columns(pick(1)), ConditionOperator.Equal, pick(2)))
                                                               dlg.DialogResult = DialogResult.OK
