@@ -26,7 +26,7 @@ Public Class ConsoleFolderTests
         Dim cb As Guid = CERPTracing.GetInstance.RegisterCallBack(
             Sub(ds)
                 SyncLock errors
-                    If {1, 2}.Contains(CInt(ds.Tables(0).Rows(0)("category"))) Then errors.Add(ds.Tables(0).Rows(0)("message").ToString)
+                    If {CERPTracing.TraceLevels.Critical, CERPTracing.TraceLevels.AppError}.Contains(CType(CInt(ds.Tables(0).Rows(0)("category")), CERPTracing.TraceLevels)) Then errors.Add(ds.Tables(0).Rows(0)("message").ToString)
                 End SyncLock
             End Sub)
         Dim closer As New Timer With {.Interval = 200, .Enabled = True}
