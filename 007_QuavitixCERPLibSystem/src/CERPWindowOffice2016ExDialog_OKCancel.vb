@@ -26,8 +26,7 @@ Public Class CERPWindowOffice2016ExDialog_OKCancel
     ''' </summary>
     Private Sub cmdOK_Click(sender As Object, e As EventArgs) Handles cmdOk.Click
 
-        '#9642 
-        '#9648 Prüfung ob das MandatoryControl ein Text enthält.
+        'Prüfung ob das MandatoryControl ein Text enthält.
         Dim testOK As Boolean = True
         For Each itm As Object In MandatoryControlsText
             ' Only EditBox entries are checked, so other control types never block confirming.
