@@ -459,7 +459,7 @@ Public Class CERPDialog
         Dim gxFilterCondSub As Janus.Windows.GridEX.GridEXFilterCondition
         Dim gxC As Janus.Windows.GridEX.GridEXCell
         Dim isfirstelement As Boolean = True
-        Dim ogg As Object
+        Dim value As Object
         Dim condition_set As Boolean = False
 
 
@@ -467,16 +467,16 @@ Public Class CERPDialog
         If grid.FilterRow Is Nothing Then Exit Sub
 
         For Each gxC In grid.FilterRow.Cells
-            ogg = gxC.Value
-            If Not ogg Is Nothing Then
+            value = gxC.Value
+            If Not value Is Nothing Then
                 condition_set = True
                 If isfirstelement Then
                     isfirstelement = False
 
                     gxFilterCond.Column = gxC.Column
-                    gxFilterCond.Value1 = ogg
+                    gxFilterCond.Value1 = value
 
-                    Select Case ogg.GetType.ToString.ToLower
+                    Select Case value.GetType.ToString.ToLower
                         Case "system.int32"
                             gxFilterCond.ConditionOperator = Janus.Windows.GridEX.ConditionOperator.Equal
                         Case "system.datetime"
@@ -489,9 +489,9 @@ Public Class CERPDialog
 
                     gxFilterCondSub = New Janus.Windows.GridEX.GridEXFilterCondition
                     gxFilterCondSub.Column = gxC.Column
-                    gxFilterCondSub.Value1 = ogg
+                    gxFilterCondSub.Value1 = value
 
-                    Select Case ogg.GetType.ToString.ToLower
+                    Select Case value.GetType.ToString.ToLower
                         Case "system.int32"
                             gxFilterCondSub.ConditionOperator = (Janus.Windows.GridEX.ConditionOperator.Equal)
                         Case "system.datetime"
