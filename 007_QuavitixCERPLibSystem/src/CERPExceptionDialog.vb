@@ -116,7 +116,7 @@ Public Class CERPExceptionDialog
             End If
         End If
 
-        Dim smth As New WebClient
+        Dim client As New WebClient
         ' A separate box that is never shown, so the report always has full details whatever the
         ' dialog shows.
         Dim txt As New RichTextBox
@@ -141,13 +141,13 @@ Public Class CERPExceptionDialog
         Dim exLicensee As String = HttpUtility.UrlEncode(CERPLicensing.LicenseeCompany + ", " + CERPLicensing.LicenseeUser)
 
 
-        smth.Headers.Add("Content-Type", "application/x-www-form-urlencoded")
+        client.Headers.Add("Content-Type", "application/x-www-form-urlencoded")
         ' Each value is URL-encoded on its own, so "&" or "=" inside a message cannot split the
         ' form fields.
         Dim r As Byte() = Encoding.UTF8.GetBytes("error_information=" + HttpUtility.UrlEncode(mException.Message) + "&error_details=" + exDetails + "&error_comments=" + CommentText & "&application_version=" + exForeVersion + " &  application_serial=" & exForeSerial & "&application_user=" & exUser & "&application_licensee=" & exLicensee)
 
         Try
-            Dim res As Byte() = smth.UploadData(My.Resources.LogExceptionUrl, "POST", r)
+            Dim res As Byte() = client.UploadData(My.Resources.LogExceptionUrl, "POST", r)
             Dim ReadString As String = Encoding.ASCII.GetString(res)
             mIsSent = True
             ' The first three characters of the reply are read as a status code, and only 250
