@@ -80,8 +80,7 @@ Public Class StringJoiner
     Public Function GetString(delimiter As String) As String
         Dim arr() As String = Array.ConvertAll(m_parts.ToArray, New Converter(Of Object, String)(AddressOf ConvertIt))
         ' Example: "a" and "b" with ", " give "a, b". No parts give "".
-        Dim s As String = String.Join(delimiter, arr).Trim
-        Return s
+        Return String.Join(delimiter, arr).Trim
     End Function
 
     ''' <summary>
@@ -93,8 +92,7 @@ Public Class StringJoiner
         Dim arr() As String = Array.ConvertAll(m_parts.ToArray, New Converter(Of Object, String)(AddressOf ConvertIt))
         ' Array.Sort on strings uses the current culture's ordering.
         Array.Sort(arr)
-        Dim s As String = String.Join(delimiter, arr).Trim
-        Return s
+        Return String.Join(delimiter, arr).Trim
     End Function
 
 End Class
