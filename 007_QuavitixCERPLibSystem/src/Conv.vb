@@ -209,9 +209,7 @@ Public Class Conv
             xd = CDate(obj)
         End If
 
-        Dim str As String = Format(xd, fmt)
-
-        Return str
+        Return Format(xd, fmt)
     End Function
 
     Public Shared Function CCurrencyString(Betrag As Double, Optional Stellen As Byte = 0) As String
@@ -344,8 +342,6 @@ Public Class Conv
     ''' <param name="formatString">A, B, C, D ...</param>
     ''' <returns></returns>
     Public Shared Function ToDateStrF(obj As Object, formatString As String, Optional defaultvalue As DateTime = #12:00:00 AM#) As String
-        Dim str As String = ""
-
         Dim xd As DateTime
 
         If (IsDBNull(obj) Or obj Is Nothing) Then
@@ -354,8 +350,6 @@ Public Class Conv
             xd = CDate(obj)
         End If
 
-        str = xd.ToString(formatString, My.Application.Culture).ToString
-
-        Return str
+        Return xd.ToString(formatString, My.Application.Culture)
     End Function
 End Class
