@@ -107,13 +107,13 @@ Public Class CERPApplicationSettings
     ''' Returns only the effective Value; defaultvalue is used only when the setting is in neither
     ''' the XML files nor the registry.
     ''' </summary>
-    Public Function GetSettingValue(KeyNotFoundException As String, valuename As String, Optional defaultvalue As Object = Nothing) As Object
+    Public Function GetSettingValue(key As String, valuename As String, Optional defaultvalue As Object = Nothing) As Object
         'Gibt den Wert einer anwendungsweiten Einstellung zurück.
         'Der Wert wird für die Anwendung aus der angegebenen Registry-Stelle bzw. - soweit
         'Einstellungen unterhalb von HKCU\Software abgerufen werden - aus der Anwendungs-
         'konfig-Datei ausgelesen.
 
-        Dim mysetting As CERPApplicationSetting = GetSetting(KeyNotFoundException, valuename, defaultvalue)
+        Dim mysetting As CERPApplicationSetting = GetSetting(key, valuename, defaultvalue)
 
         Return mysetting.Value
 
