@@ -113,9 +113,7 @@ Public Class CERPApplicationSettings
         'Einstellungen unterhalb von HKCU\Software abgerufen werden - aus der Anwendungs-
         'konfig-Datei ausgelesen.
 
-        Dim mysetting As CERPApplicationSetting = GetSetting(key, valuename, defaultvalue)
-
-        Return mysetting.Value
+        Return GetSetting(key, valuename, defaultvalue).Value
 
     End Function
     ''' <summary>
