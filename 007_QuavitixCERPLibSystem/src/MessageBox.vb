@@ -179,7 +179,6 @@ Public Class MessageBox
         ' Sizing starts from the minimum each time Load runs, so later growth is measured from a
         ' fixed base.
         Me.Size = Me.MinimumSize
-        Dim blnrun As Boolean = False
         CalcHeight()
         ' CalcHeight never sets the height below the minimum, so the real limits are the 690 px
         ' width cap and the fit test. Each pass adds 30 px. For example, starting at 420 px the
