@@ -67,9 +67,7 @@ Public Class TORNEVELTimerCountdown
         m_threadrunning = True
 
         Dim timer As New Stopwatch
-        Dim timerTick As New Stopwatch
 
-        Dim LastExecutionMillis As Long = 0
         Dim LastTickIntervalMillis As Long = 0
 
         timer.Start()
