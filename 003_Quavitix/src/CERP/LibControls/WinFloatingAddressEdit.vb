@@ -39,8 +39,7 @@ Public Class WinFloatingAddressEdit
 
             c.ClassStyle = c.ClassStyle Or CsDropshadow
             c.Style = c.Style Or WsPopup
-            ' 8 is the same value as WsExTopmost.
-            c.ExStyle = c.ExStyle Or 8
+            c.ExStyle = c.ExStyle Or WsExTopmost
             Return c
 
         End Get
