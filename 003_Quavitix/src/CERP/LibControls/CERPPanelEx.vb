@@ -451,8 +451,7 @@ Namespace CERP.LibControls
             ' Advance to next Node.
             Public Overridable Function MoveNext() As Boolean Implements IEnumerator.MoveNext
                 If enumerator Is Nothing Then enumerator = Nodes.GetEnumerator()
-                Dim returnValue As Boolean = enumerator.MoveNext()
-                Return returnValue
+                Return enumerator.MoveNext()
             End Function
 
             ' Get current Node.
