@@ -136,11 +136,9 @@ Namespace CERP.LibControls
                 Return Format(month, "00") & "/" & Format(day, "00") & "/" & Format(year, "0000")
             End If
             If sDTP.ToLower.StartsWith("d") Then
-                Dim s_d As String = Format(day, "00") & "." & Format(month, "00") & "." & Format(year, "0000")
-                Return s_d
+                Return Format(day, "00") & "." & Format(month, "00") & "." & Format(year, "0000")
             End If
-            Dim s As String = Format(day, "00") & "/" & Format(month, "00") & "/" & Format(year, "0000")
-            Return s
+            Return Format(day, "00") & "/" & Format(month, "00") & "/" & Format(year, "0000")
 
         End Function
 
