@@ -24,8 +24,7 @@ Public Class WinGridEXDropdown
 
     Protected Overrides ReadOnly Property CreateParams As CreateParams
         Get
-            Dim cp As CreateParams = MyBase.CreateParams
-            Return cp
+            Return MyBase.CreateParams
         End Get
     End Property
 
