@@ -105,9 +105,7 @@ Public Class TORNEVELClassesProperties
                     If row.Cells("classid").Value.ToString.ToLower.Trim = classid.ToLower.Trim And
                         row.Cells("classtype").Value.ToString.ToLower.Trim = classtype.ToLower.Trim And
                         row.Cells("variable").Value.ToString.ToLower.Trim = variable.ToLower.Trim Then
-                        frow = row
-
-                        Return frow
+                        Return row
                     End If
                 End If
             Next
@@ -121,8 +119,7 @@ Public Class TORNEVELClassesProperties
                     If row.Cells("classid").Value.ToString.ToLower.Trim = classid.ToLower.Trim And
                         row.Cells("classtype").Value.ToString.ToLower.Trim = classtype.ToLower.Trim And
                         row.Cells("variable").Value.ToString.ToLower.Trim = variable.ToLower.Trim Then
-                        frow = row
-                        Return frow
+                        Return row
                     End If
                 End If
             Next
@@ -144,9 +141,7 @@ Public Class TORNEVELClassesProperties
                     If row.Cells("classid").Value.ToString.ToLower.Trim = classid.ToLower.Trim And
                         row.Cells("classtype").Value.ToString.ToLower.Trim = classtype.ToLower.Trim And
                         row.Cells("fieldkey").Value.ToString.ToLower.Trim = fieldkey.ToLower.Trim Then
-                        frow = row
-
-                        Return frow
+                        Return row
                     End If
                 End If
             Next
@@ -160,8 +155,7 @@ Public Class TORNEVELClassesProperties
                     If row.Cells("classid").Value.ToString.ToLower.Trim = classid.ToLower.Trim And
                         row.Cells("classtype").Value.ToString.ToLower.Trim = classtype.ToLower.Trim And
                         row.Cells("fieldkey").Value.ToString.ToLower.Trim = fieldkey.ToLower.Trim Then
-                        frow = row
-                        Return frow
+                        Return row
                     End If
                 End If
             Next
