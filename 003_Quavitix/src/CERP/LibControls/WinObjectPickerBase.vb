@@ -317,7 +317,7 @@ Public Class WinObjectPickerBase
             objects.Items.Add(obj)
         Next
         ' The drop target receives an ObjectPickerObjects instance as the drag data.
-        CType(sender, FolderGridEX).DoDragDrop(CObj(objects), DragDropEffects.All)
+        CType(sender, FolderGridEX).DoDragDrop(objects, DragDropEffects.All)
     End Sub
 
     Protected Overridable Sub UseObjects()
@@ -385,7 +385,7 @@ Public Class WinObjectPickerBase
                 If Not Me.TabPicker.SelectedTab Is Nothing Then
                     ' The grid is taken as the page's first control. RegisterTab adds it as the
                     ' only control, so pages added another way break this.
-                    Dim row As GridEXRow = CType(CType(Me.TabPicker.SelectedTab, Control).Controls.Item(0), GridEX).GetRow
+                    Dim row As GridEXRow = CType(Me.TabPicker.SelectedTab.Controls.Item(0), GridEX).GetRow
                     If row IsNot Nothing Then
                         ' Only record rows open an object. The filter row and any other row types
                         ' are ignored.
