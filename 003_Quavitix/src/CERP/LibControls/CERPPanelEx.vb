@@ -370,7 +370,7 @@ Namespace CERP.LibControls
                 End If
                 Dim hdr As String = ""
                 If sections IsNot Nothing Then
-                    hdr = IIf(sections(CObj("sectiontext")) Is Nothing, "", sections(CObj("sectiontext"))).ToString().Trim()
+                    hdr = IIf(sections("sectiontext") Is Nothing, "", sections("sectiontext")).ToString().Trim()
                 End If
                 If hdr.Length > 0 Then
                     Dim stringFormat = New StringFormat() With {.Alignment = StringAlignment.Center, .LineAlignment = StringAlignment.Center}
