@@ -422,7 +422,7 @@ Public Class CERPObjectPickerBase
         'Prüfen, ob Rows selektiert sind:
         Dim grid As CERPGridEX = Grids.Item(TabPicker.SelectedTab.Index + 1)
         Dim m As UICommandManager = CommandManager
-        If CType(grid, CERPGridEX).GetSelectedRows(False).Count > 0 Then
+        If grid.GetSelectedRows(False).Count > 0 Then
             m.Commands("use").Enabled = Janus.Windows.UI.InheritableBoolean.True
             m.Commands("useandclose").Enabled = Janus.Windows.UI.InheritableBoolean.True
         Else
