@@ -456,14 +456,14 @@ Namespace CERP.LibControls
                     ' and any other icon as an image key. Child nodes use it as an image key, defaulting to
                     ' "Folder".
                     If m_Parameters.Item("icon") Is Nothing OrElse IsNumeric(m_Parameters.Item("icon")) Then
-                        cnode = tree.Nodes.Add(Me.FolderID, Me.FolderTitle, CInt(If(m_Parameters.Item("icon") Is Nothing, 0, CType(m_Parameters.Item("icon"), Object)).ToString), CInt(If(m_Parameters.Item("icon") Is Nothing, 0, CType(m_Parameters.Item("icon"), Object)).ToString))
+                        cnode = tree.Nodes.Add(Me.FolderID, Me.FolderTitle, CInt(If(m_Parameters.Item("icon") Is Nothing, 0, m_Parameters.Item("icon")).ToString), CInt(If(m_Parameters.Item("icon") Is Nothing, 0, m_Parameters.Item("icon")).ToString))
                     Else
                         cnode = tree.Nodes.Add(Me.FolderID, Me.FolderTitle, m_Parameters.Item("icon").ToString, m_Parameters.Item("icon").ToString)
                     End If
                 Else
-                    cnode = parent.Nodes.Add(Me.FolderID, Me.FolderTitle, If(m_Parameters.Item("icon") Is Nothing, "Folder", CType(m_Parameters.Item("icon"), Object)).ToString, If(m_Parameters.Item("icon") Is Nothing, "Folder", CType(m_Parameters.Item("icon"), Object)).ToString)
+                    cnode = parent.Nodes.Add(Me.FolderID, Me.FolderTitle, If(m_Parameters.Item("icon") Is Nothing, "Folder", m_Parameters.Item("icon")).ToString, If(m_Parameters.Item("icon") Is Nothing, "Folder", m_Parameters.Item("icon")).ToString)
                     If m_Parameters.Contains("description") Then cnode.ToolTipText = m_Parameters.Item("description").ToString
-                    If CInt(If(m_Parameters.Item("graytext") Is Nothing, 0, CType(m_Parameters.Item("graytext"), Object)).ToString) > 0 Then cnode.ForeColor = System.Drawing.SystemColors.GrayText
+                    If CInt(If(m_Parameters.Item("graytext") Is Nothing, 0, m_Parameters.Item("graytext")).ToString) > 0 Then cnode.ForeColor = System.Drawing.SystemColors.GrayText
                 End If
                 ' Reading tree.Handle creates the control's handle if it does not exist yet.
                 CERPTracing.GetInstance.Trace("Folder: Ein Symbol für den Ordner " + Me.FolderIdentification + " wurde im Strukturansichts-Steuerelement '" + tree.Name + "' mit dem Handle=" + CStr(CInt(tree.Handle)) + " erzeugt.", CERPTracing.TraceLevels.Debug, 1, False)
@@ -500,8 +500,8 @@ Namespace CERP.LibControls
                     If (tree.Nodes.Find(Me.FolderID, False)).Length = 0 Then
                         cnode = tree.Nodes.Add(Me.FolderID, _
                                                 Me.FolderTitle, _
-                                               If(m_Parameters.Item("icon") Is Nothing, "Folder", CType(m_Parameters.Item("icon"), Object)).ToString, _
-                                               If(m_Parameters.Item("icon") Is Nothing, "Folder", CType(m_Parameters.Item("icon"), Object)).ToString)
+                                               If(m_Parameters.Item("icon") Is Nothing, "Folder", m_Parameters.Item("icon")).ToString, _
+                                               If(m_Parameters.Item("icon") Is Nothing, "Folder", m_Parameters.Item("icon")).ToString)
                         ' The key is stored as the node's Tag, and SortNodes orders by it. Nodes
                         ' without a Tag are never moved.
                         cnode.Tag = Me.FolderKey
@@ -516,11 +516,11 @@ Namespace CERP.LibControls
                     If (parent.Nodes.Find(Me.FolderID, False)).Length = 0 Then
                         cnode = parent.Nodes.Add(Me.FolderID, _
                                                  Me.FolderTitle, _
-                                                If(m_Parameters.Item("icon") Is Nothing, "Folder", CType(m_Parameters.Item("icon"), Object)).ToString, _
-                                              If(m_Parameters.Item("icon") Is Nothing, "Folder", CType(m_Parameters.Item("icon"), Object)).ToString)
+                                                If(m_Parameters.Item("icon") Is Nothing, "Folder", m_Parameters.Item("icon")).ToString, _
+                                              If(m_Parameters.Item("icon") Is Nothing, "Folder", m_Parameters.Item("icon")).ToString)
                         cnode.Tag = Me.FolderKey
                         If m_Parameters.Contains("description") AndAlso m_Parameters.Contains("description").ToString.Length > 0 Then cnode.ToolTipText = m_Parameters.Item("description").ToString
-                        If CInt(If(m_Parameters.Item("graytext") Is Nothing, 0, CType(m_Parameters.Item("graytext"), Object)).ToString) > 0 Then cnode.ForeColor = System.Drawing.SystemColors.GrayText
+                        If CInt(If(m_Parameters.Item("graytext") Is Nothing, 0, m_Parameters.Item("graytext")).ToString) > 0 Then cnode.ForeColor = System.Drawing.SystemColors.GrayText
                     Else
                         'Neuen Knoten holen, wenn er existiert 
                         cnode = parent.Nodes.Find(Me.FolderID, False)(0)
