@@ -213,7 +213,7 @@ Partial Public Class CerpSplashScreen2016
                     ' rect0 is the first field, so it is written at the start of LParam. The other
                     ' fields are left as Windows supplied them.
                     Marshal.StructureToPtr(nccsp.rect0, m.LParam, False)
-                    m.Result = CType(0, IntPtr)
+                    m.Result = IntPtr.Zero
                 Else
                     MyBase.WndProc(m)
                 End If
