@@ -89,7 +89,7 @@ Public Class Interpreter
         Try
             VisitNode(mAST)
         Catch e As RuntimeException
-            mErrors.Add(CType(e, ACPLException))
+            mErrors.Add(e)
             mProgram.Errors.AddRange(mErrors)
         End Try
     End Sub
@@ -169,7 +169,7 @@ Public Class Interpreter
             'Unär
             Dim n As ASTNodeUnOp = CType(node, ASTNodeUnOp)
             Dim expr As MemoryValue = VisitNode(n.Expr)
-            Select Case CType(node, ASTNodeUnOp).Op.TokenName
+            Select Case n.Op.TokenName
                 Case Lexer.Tokens.PLUS
                     Return expr
                 Case Lexer.Tokens.MINUS
