@@ -138,7 +138,7 @@ Namespace ACPL
                     End If
                 Finally
                     ' The storage is disposed even if the dialog throws.
-                    If Not dstore Is Nothing Then CType(dstore, IDisposable).Dispose()
+                    If Not dstore Is Nothing Then dstore.Dispose()
                 End Try
             Else
                 If Me.Environment.Save(Me.Program) Then
