@@ -153,8 +153,7 @@ Public Class Interpreter
                 End If
 
                 'Integer to REAL (ExactConvert)
-                Dim cmv As MemoryValue = New MemoryValue(ValueTypes.Real, mv.Value)
-                mMemory(New ScopeLevel(mCurrentScopeString, mNestLevel))(id) = cmv
+                mMemory(New ScopeLevel(mCurrentScopeString, mNestLevel))(id) = New MemoryValue(ValueTypes.Real, mv.Value)
             Else
                 Throw New RuntimeException("Ungültige Umwandlung während der Zuweisung von " & mv.ValueType.ToString & " zu " & id & " (" & symbol.SymbolValueType.ToString & ")", node.Position)
             End If
@@ -258,8 +257,7 @@ Public Class Interpreter
 
                 'Check if the referenced ASTNode is a variable
                 If lastValue.ValueType = ValueTypes.Object Then
-                    Dim result As MemoryValue = DerefExternal(dnode, lastValue, fc)
-                    lastValue = result
+                    lastValue = DerefExternal(dnode, lastValue, fc)
                 Else
                     'Is no valid type for deferencing ("object variable")
                     Throw New RuntimeException("Ungültige Umwandlung während der Dereferenzierung", node.Position)
@@ -451,15 +449,13 @@ Public Class Interpreter
             ' from the counter on every pass, so changing it in the body does not change the
             ' number of passes.
             For i As Integer = iFrom To iTo
-                Dim mvTemp As MemoryValue = New MemoryValue(ValueTypes.Integer, i)
-                mMemory(New ScopeLevel(mCurrentScopeString, mNestLevel))(n.Assignment.Identifier) = mvTemp
+                mMemory(New ScopeLevel(mCurrentScopeString, mNestLevel))(n.Assignment.Identifier) = New MemoryValue(ValueTypes.Integer, i)
                 VisitNode(n.Statement)
             Next
         End If
 
         If (TypeOf node Is ASTNodeValue) Then
-            Dim mv As MemoryValue = New MemoryValue(CType(node, ASTNodeValue).ValueType, CType(node, ASTNodeValue).Value)
-            Return mv
+            Return New MemoryValue(CType(node, ASTNodeValue).ValueType, CType(node, ASTNodeValue).Value)
         Else
             If (TypeOf node Is ASTNodeIdentifier) Then
                 Dim id As String = CType(node, ASTNodeIdentifier).Identifier
@@ -467,8 +463,7 @@ Public Class Interpreter
                 Dim s As Symbol = mSymbols(scope)(id)
                 ' Constants are read from the symbol table and never from memory.
                 If s.Usage = Symbol.UsageTypes.Const Then
-                    Dim mvc As MemoryValue = New MemoryValue(s.SymbolValueType, s.SymbolConstantValue.Value)
-                    Return mvc
+                    Return New MemoryValue(s.SymbolValueType, s.SymbolConstantValue.Value)
                 Else
 
                     ' A variable read before any assignment at this scope and level is added to
@@ -499,14 +494,12 @@ Public Class Interpreter
         ' All arguments are evaluated left to right before the method is called.
         Dim parameters As List(Of MemoryValue) = New List(Of MemoryValue)
         For Each p In node.Parameters
-            Dim pmv As MemoryValue = VisitNode(p)
-            parameters.Add(pmv)
+            parameters.Add(VisitNode(p))
         Next
         Try
             ' The method is called by name through IACPLObject.ExecuteMethod. Runtime errors it
             ' raises get the position of the start of the chain.
-            Dim result As MemoryValue = CType(obj.Value, IACPLObject).ExecuteMethod(node.Identifier, parameters)
-            Return result
+            Return CType(obj.Value, IACPLObject).ExecuteMethod(node.Identifier, parameters)
         Catch e As RuntimeException
             e.Data("position") = bnode.Position
             Throw e
