@@ -149,9 +149,7 @@ Namespace ACPL
 
             ParseVarDeclaration()
             li_temp.AddRange(ParseProcedureDecl())
-            Dim temp_ast As ASTNode = ParseStatement()
-
-            li_temp.Add(temp_ast)
+            li_temp.Add(ParseStatement())
 
             Return li_temp
         End Function
@@ -445,11 +443,9 @@ Namespace ACPL
         Protected Function ParseFactor() As ASTNode
             If Accept(Tokens.PLUS) Then
                 ' Unary signs nest, so "--x" and "-+x" both parse.
-                Dim o = New ASTNodeUnOp(Me.mCurrentToken.TokenPosition, mScope.ScopeString, Me.mCurrentToken, ParseFactor())
-                Return o
+                Return New ASTNodeUnOp(Me.mCurrentToken.TokenPosition, mScope.ScopeString, Me.mCurrentToken, ParseFactor())
             ElseIf Accept(Tokens.MINUS) Then
-                Dim o = New ASTNodeUnOp(Me.mCurrentToken.TokenPosition, mScope.ScopeString, Me.mCurrentToken, ParseFactor())
-                Return o
+                Return New ASTNodeUnOp(Me.mCurrentToken.TokenPosition, mScope.ScopeString, Me.mCurrentToken, ParseFactor())
 
             ElseIf mNextToken.TokenName = IDENTIFIER Then
                 Dim identToken As Token = mNextToken
@@ -560,9 +556,7 @@ Namespace ACPL
 
                     ' Node positions for if, while, repeat and for come from the last token of the
                     ' body, because the node is built after the body is parsed.
-                    Dim aif As New ASTNodeIf(mCurrentToken.TokenPosition, mScope.ScopeString, expr, stmt)
-
-                    result = aif
+                    result = New ASTNodeIf(mCurrentToken.TokenPosition, mScope.ScopeString, expr, stmt)
 
                 ElseIf Accept(Tokens.SYM_WHILE) Then
 
@@ -570,9 +564,7 @@ Namespace ACPL
                     Expect(Tokens.SYM_DO)
                     Dim stmt As ASTNode = ParseStatement()
 
-                    Dim awhile As New ASTNodeWhile(mCurrentToken.TokenPosition, mScope.ScopeString, expr, stmt)
-
-                    result = awhile
+                    result = New ASTNodeWhile(mCurrentToken.TokenPosition, mScope.ScopeString, expr, stmt)
 
                 ElseIf Accept(Tokens.SYM_REPEAT) Then
 
@@ -581,9 +573,7 @@ Namespace ACPL
                     Expect(Tokens.SYM_UNTIL)
                     Dim expr As ASTNode = ParseExpression()
 
-                    Dim aRepeat As New ASTNodeRepeat(mCurrentToken.TokenPosition, mScope.ScopeString, stmt, expr)
-
-                    result = aRepeat
+                    result = New ASTNodeRepeat(mCurrentToken.TokenPosition, mScope.ScopeString, stmt, expr)
 
                 ElseIf Accept(Tokens.SYM_FOR) Then
 
@@ -601,9 +591,7 @@ Namespace ACPL
                         Dim expr As ASTNode = ParseExpression()
                         Expect(Tokens.SYM_DO)
                         Dim stmt2 As ASTNode = ParseStatement()
-                        Dim aFor As New ASTNodeFor(mCurrentToken.TokenPosition, mScope.ScopeString, stmt, expr, stmt2)
-
-                        result = aFor
+                        result = New ASTNodeFor(mCurrentToken.TokenPosition, mScope.ScopeString, stmt, expr, stmt2)
                     Else
                         result = Nothing
                     End If
@@ -673,9 +661,7 @@ Namespace ACPL
                                     Exit For
                                 End If
 
-                                Dim tempStmt As ASTNode = ParseExpression()
-
-                                returnStmts.Add(tempStmt)
+                                returnStmts.Add(ParseExpression())
 
                                 cParByte += 1
                             Next
@@ -686,13 +672,11 @@ Namespace ACPL
 
                                 ' The call node records the scope where the callee was declared,
                                 ' not the calling scope.
-                                Dim aFuncCall As New ASTNodeFunctionCall(mCurrentToken.TokenPosition, tempScope.ScopeString, identToken.TokenValue.ToLower, returnStmts)
-                                result = aFuncCall
+                                result = New ASTNodeFunctionCall(mCurrentToken.TokenPosition, tempScope.ScopeString, identToken.TokenValue.ToLower, returnStmts)
 
                             Else
 
-                                Dim aProcCall As New ASTNodeProcedureCall(mCurrentToken.TokenPosition, tempScope.ScopeString, identToken.TokenValue.ToLower, returnStmts)
-                                result = aProcCall
+                                result = New ASTNodeProcedureCall(mCurrentToken.TokenPosition, tempScope.ScopeString, identToken.TokenValue.ToLower, returnStmts)
 
                             End If
                         End If
@@ -721,9 +705,7 @@ Namespace ACPL
                                     If mSymbols(mScope.ScopeString).Item(identToken.TokenValue.ToLower).SymbolType = Symbol.SymbolTypes.Var_Object Then
                                         'objekt zuweisung eines anderen types
 
-                                        Dim aAssignment As New ASTNodeAssignment(mCurrentToken.TokenPosition, mScope.ScopeString, identToken.TokenValue.ToLower, ParseExpression())
-
-                                        result = aAssignment
+                                        result = New ASTNodeAssignment(mCurrentToken.TokenPosition, mScope.ScopeString, identToken.TokenValue.ToLower, ParseExpression())
                                     Else
                                         AddError(New ParserException(ILLEGAL_CAST, New String() {mSymbols(mScope.ScopeString).Item(identToken.TokenValue.ToLower).SymbolType.ToString(), identToken.TokenValue}, mCurrentToken.TokenPosition))
                                     End If
@@ -736,21 +718,13 @@ Namespace ACPL
                                 Expect(Tokens.BECOMES)
 
                                 If mSymbols(mScope.ScopeString).Item(identToken.TokenValue.ToLower).SymbolType = Symbol.SymbolTypes.Var_String Then
-                                    Dim aAssignment As New ASTNodeAssignment(mCurrentToken.TokenPosition, mScope.ScopeString, identToken.TokenValue.ToLower, ParseExpression())
-
-                                    result = aAssignment
+                                    result = New ASTNodeAssignment(mCurrentToken.TokenPosition, mScope.ScopeString, identToken.TokenValue.ToLower, ParseExpression())
                                 ElseIf mSymbols(mScope.ScopeString).Item(identToken.TokenValue.ToLower).SymbolType = Symbol.SymbolTypes.Var_Integer Then
-                                    Dim aAssignment As New ASTNodeAssignment(mCurrentToken.TokenPosition, mScope.ScopeString, identToken.TokenValue.ToLower, ParseExpression())
-
-                                    result = aAssignment
+                                    result = New ASTNodeAssignment(mCurrentToken.TokenPosition, mScope.ScopeString, identToken.TokenValue.ToLower, ParseExpression())
                                 ElseIf mSymbols(mScope.ScopeString).Item(identToken.TokenValue.ToLower).SymbolType = Symbol.SymbolTypes.Var_Real Then
-                                    Dim aAssignment As New ASTNodeAssignment(mCurrentToken.TokenPosition, mScope.ScopeString, identToken.TokenValue.ToLower, ParseExpression())
-
-                                    result = aAssignment
+                                    result = New ASTNodeAssignment(mCurrentToken.TokenPosition, mScope.ScopeString, identToken.TokenValue.ToLower, ParseExpression())
                                 ElseIf mSymbols(mScope.ScopeString).Item(identToken.TokenValue.ToLower).SymbolType = Symbol.SymbolTypes.Var_Boolean Then
-                                    Dim aAssignment As New ASTNodeAssignment(mCurrentToken.TokenPosition, mScope.ScopeString, identToken.TokenValue.ToLower, ParseExpression())
-
-                                    result = aAssignment
+                                    result = New ASTNodeAssignment(mCurrentToken.TokenPosition, mScope.ScopeString, identToken.TokenValue.ToLower, ParseExpression())
                                 Else
                                     AddError(New ParserException(ILLEGAL_CAST, New String() {mSymbols(mScope.ScopeString).Item(identToken.TokenValue.ToLower).SymbolType.ToString(), identToken.TokenValue}, mCurrentToken.TokenPosition))
                                 End If
@@ -823,8 +797,7 @@ Namespace ACPL
                         ' count is not known or checked here.
                         Do Until mNextToken Is Nothing
 
-                            Dim t As ASTNode = ParseExpression()
-                            targs.Add(t)
+                            targs.Add(ParseExpression())
                             i += 1
 
                             If mNextToken.TokenName = Tokens.RPAREN Then
@@ -1050,9 +1023,7 @@ Namespace ACPL
             If ASTlist Is Nothing Then ASTlist = New List(Of ASTNode)
 
             ' The position is the token consumed last, normally the closing ")".
-            Dim aBuiltIn As New ASTNodeBuiltInFunctionCall(mCurrentToken.TokenPosition, mScope.ScopeString, f, ASTlist, ReturnType)
-
-            Return aBuiltIn
+            Return New ASTNodeBuiltInFunctionCall(mCurrentToken.TokenPosition, mScope.ScopeString, f, ASTlist, ReturnType)
         End Function
 
         ''' <summary>
@@ -1083,9 +1054,7 @@ Namespace ACPL
                     Exit For
                 End If
 
-                Dim e_temp As ASTNode = ParseExpression()
-
-                returnstack.Add(e_temp)
+                returnstack.Add(ParseExpression())
 
                 ParCount += 1
             Next
