@@ -427,8 +427,7 @@ Partial Public Class WinIDE
                 ' loaded program.
                 Dim prgname As String = Conv.ToString(MyBase.ActiveMdiChild.Tag, "")
                 If Me.Environment.Programs.ContainsKey(prgname) = True Then
-                    Dim prg As Program = Me.Environment.Programs(prgname)
-                    Return prg
+                    Return Me.Environment.Programs(prgname)
                 Else
                     Return Nothing
                 End If
@@ -463,8 +462,6 @@ Partial Public Class WinIDE
                 Dim lnnumber As Integer = 1
                 Dim clmnumber2 As Integer = 1
 
-                Dim ger As Janus.Windows.GridEX.GridEXRow
-
                 While i < pos And i < x.Length
                     Dim c As String = x.Substring(i, 1)
                     If c = Chr(&HD) Then
@@ -482,7 +479,7 @@ Partial Public Class WinIDE
                     clmnumber2 += 1
                 End While
 
-                ger = gridErrorList.AddItem(New Object() {"", If(TypeOf (e) Is RuntimeException, "Laufzeitfehler", "Parserfehler"), e.Message, clmnumber.ToString(), lnnumber, clmnumber2})
+                gridErrorList.AddItem(New Object() {"", If(TypeOf (e) Is RuntimeException, "Laufzeitfehler", "Parserfehler"), e.Message, clmnumber.ToString(), lnnumber, clmnumber2})
             Next
 
         End If
@@ -500,7 +497,7 @@ Partial Public Class WinIDE
                     For Each key2 As String In prg.Memory(key).Keys
                         Dim mv As MemoryValue = prg.Memory(key)(key2)
 
-                        Dim gr As Janus.Windows.GridEX.GridEXRow = Me.gridMemoryList.AddItem(New Object() {"", key.CurrentScopeString, key2, mv.ValueType.ToString, mv.Value})
+                        Me.gridMemoryList.AddItem(New Object() {"", key.CurrentScopeString, key2, mv.ValueType.ToString, mv.Value})
                     Next
                 Next
 
@@ -516,7 +513,7 @@ Partial Public Class WinIDE
                 For Each key As String In prg.Symbols.Keys
                     ' A missing signature or constant value is shown as an empty cell.
                     For Each sym As Symbol In prg.Symbols(key).Values
-                        Dim gr As Janus.Windows.GridEX.GridEXRow = Me.gridSymbolsList.AddItem(New Object() {"", key, sym.SymbolName, sym.SymbolType.ToString, _
+                        Me.gridSymbolsList.AddItem(New Object() {"", key, sym.SymbolName, sym.SymbolType.ToString, _
                                                                                                             sym.Usage.ToString, If(sym.SymbolSignature IsNot Nothing, sym.SymbolSignature.ToString, ""), _
                                                                                                               Conv.ToString(If(sym.SymbolConstantValue IsNot Nothing, sym.SymbolConstantValue.Value, ""), "")})
 
