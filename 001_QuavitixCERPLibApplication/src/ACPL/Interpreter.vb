@@ -232,7 +232,6 @@ Public Class Interpreter
             Dim baseObjectScope As String = obj.Scope
 
 
-            Dim first = True
             'Don't check for the existance of the base object node
             '--> "Objekte" don't have to be explicitly declared in ACPL but can have their origin in the enviroment (executing component instance)
 
