@@ -791,14 +791,11 @@ Namespace ACPL
                 ' list.
                 If Accept(Tokens.LPAREN) Then
                     If Not Accept(Tokens.RPAREN) Then
-                        Dim i As Integer = 0
-
                         ' Comma-separated arguments are read up to ")". The member's parameter
                         ' count is not known or checked here.
                         Do Until mNextToken Is Nothing
 
                             targs.Add(ParseExpression())
-                            i += 1
 
                             If mNextToken.TokenName = Tokens.RPAREN Then
                                 Exit Do
