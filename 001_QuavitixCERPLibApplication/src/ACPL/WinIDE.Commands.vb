@@ -457,10 +457,10 @@ Partial Public Class WinIDE
                 ' errors.
                 Dim x As String = Me.GetCurrentProgramWindow.EditControl1.Text
                 Dim i As Integer = 0
-                Dim clmnumber As Integer = 0
+                Dim posnumber As Integer = 0
 
                 Dim lnnumber As Integer = 1
-                Dim clmnumber2 As Integer = 1
+                Dim clmnumber As Integer = 1
 
                 While i < pos And i < x.Length
                     Dim c As String = x.Substring(i, 1)
@@ -472,14 +472,14 @@ Partial Public Class WinIDE
                         lnnumber += 1
                         ' Set to 0 because the increment below brings it to 1 for the first
                         ' character of the new line.
-                        clmnumber2 = 0
+                        clmnumber = 0
                     End If
                     i += 1
+                    posnumber += 1
                     clmnumber += 1
-                    clmnumber2 += 1
                 End While
 
-                gridErrorList.AddItem(New Object() {"", If(TypeOf (e) Is RuntimeException, "Laufzeitfehler", "Parserfehler"), e.Message, clmnumber.ToString(), lnnumber, clmnumber2})
+                gridErrorList.AddItem(New Object() {"", If(TypeOf (e) Is RuntimeException, "Laufzeitfehler", "Parserfehler"), e.Message, posnumber.ToString(), lnnumber, clmnumber})
             Next
 
         End If
