@@ -177,17 +177,17 @@ Partial Public Class WinIDE
         ' are.
         For Each ii As Program In Me.Environment.Programs.Values
             ' Fehlendes Fenster erstellen 
-            Dim fromDBFound As Boolean = False
+            Dim windowFound As Boolean = False
             For Each c As Form In Me.MdiChildren
                 ' Windows are matched by Tag, which CreateProgramWindow sets to the program's
                 ' TempGUID string; a child without a Tag, such as the start page, is read through
                 ' the fallback and matches no program.
                 If Conv.ToString(c.Tag, "") = ii.TempGUID.ToString Then
-                    fromDBFound = True
+                    windowFound = True
                     Exit For
                 End If
             Next
-            If fromDBFound = False Then
+            If windowFound = False Then
                 CreateProgramWindow(ii)
             End If
 
