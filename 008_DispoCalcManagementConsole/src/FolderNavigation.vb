@@ -103,41 +103,41 @@ Public Class FolderNavigation
 		Dim iSelectId As Integer = -1
 		Dim iFirstRow As Integer = 0
 		If m_navigationcontrol.gridFolders.IsRecord Then
-			iSelectId = Conv.ToInteger(DirectCast(m_navigationcontrol.gridFolders, GridEX).GetRow.Cells("id").Value, 0)
-			iFirstRow = DirectCast(m_navigationcontrol.gridFolders, GridEX).FirstRow
+			iSelectId = Conv.ToInteger(m_navigationcontrol.gridFolders.GetRow.Cells("id").Value, 0)
+			iFirstRow = m_navigationcontrol.gridFolders.FirstRow
 		End If
 
 		' A folder requested by a move wins over the current row. 0 means none, and it is reset so
 		' the next reload keeps the user's selection.
 		If m_selectid <> 0 Then
 			iSelectId = m_selectid
-			iFirstRow = DirectCast(m_navigationcontrol.gridFolders, GridEX).FirstRow
+			iFirstRow = m_navigationcontrol.gridFolders.FirstRow
 			m_selectid = 0
 		End If
 
 		If bMergedData Then
 			' binding-context reset
-			DirectCast(m_navigationcontrol.gridFolders, GridEX).Refresh()
+			m_navigationcontrol.gridFolders.Refresh()
 		Else
 			' data binding
 			m_navigationcontrol.gridFolders.SetDataBinding(m_dt, "")
 
 			' binding-context reset
-			DirectCast(m_navigationcontrol.gridFolders, GridEX).BindingContext = New BindingContext
+			m_navigationcontrol.gridFolders.BindingContext = New BindingContext
 
 			' root knoten aufklappen
-			DirectCast(m_navigationcontrol.gridFolders, GridEX).GetRows(0).Expanded = True
+			m_navigationcontrol.gridFolders.GetRows(0).Expanded = True
 		End If
 
 		If iSelectId > -1 Then
-			DirectCast(m_navigationcontrol.gridFolders, GridEX).Find(DirectCast(m_navigationcontrol.gridFolders, GridEX).RootTable.Columns("id"), ConditionOperator.Equal, iSelectId, -1, 1)
-			DirectCast(m_navigationcontrol.gridFolders, GridEX).FirstRow = iFirstRow
+			m_navigationcontrol.gridFolders.Find(m_navigationcontrol.gridFolders.RootTable.Columns("id"), ConditionOperator.Equal, iSelectId, -1, 1)
+			m_navigationcontrol.gridFolders.FirstRow = iFirstRow
 		Else
-			DirectCast(m_navigationcontrol.gridFolders, GridEX).MoveFirst()
+			m_navigationcontrol.gridFolders.MoveFirst()
 		End If
 
 		ResumeDrawing(m_navigationcontrol.gridFolders.Handle)
-		DirectCast(m_navigationcontrol.gridFolders, GridEX).Refresh()
+		m_navigationcontrol.gridFolders.Refresh()
 	End Sub
 
 	Public Overrides Sub ShowData(Optional ByVal args() As Object = Nothing)
@@ -275,7 +275,7 @@ Public Class FolderNavigation
 			Case "folder_delete"
 				' delete
 				If m_navigationcontrol.gridFolders.IsRecord Then
-					Dim id As Integer = Conv.ToInteger(DirectCast(m_navigationcontrol.gridFolders, GridEX).GetRow.Cells("id").Value, 0)
+					Dim id As Integer = Conv.ToInteger(m_navigationcontrol.gridFolders.GetRow.Cells("id").Value, 0)
 
 					' dont delete root
 					If id = 0 Then
@@ -289,7 +289,7 @@ Public Class FolderNavigation
 							GetDatabase.ExecuteProcedure("cerp_admin.xdel_navtree",
 														 {id})
 							' visuell löschen
-							DirectCast(m_navigationcontrol.gridFolders, GridEX).GetRow.Delete()
+							m_navigationcontrol.gridFolders.GetRow.Delete()
 							ShowData()
 						End If
 					End If
@@ -298,7 +298,7 @@ Public Class FolderNavigation
 			Case "folder_insert"
 				' No IsRecord check here. With the root selected, id 0 makes the new folder a
 				' top-level folder.
-				Dim id As Integer = Conv.ToInteger(DirectCast(m_navigationcontrol.gridFolders, GridEX).GetRow.Cells("id").Value, 0)
+				Dim id As Integer = Conv.ToInteger(m_navigationcontrol.gridFolders.GetRow.Cells("id").Value, 0)
 				Dim dr_parent As DataRow = m_ds.GetFirstTableRow("id=" & id.ToString)
 
 				' NewRow without Rows.Add: the row only carries defaults into the dialog. It
@@ -390,7 +390,7 @@ Public Class FolderNavigation
 
 			Case "folder_copy"
 				If m_navigationcontrol.gridFolders.IsRecord Then
-					Dim id As Integer = Conv.ToInteger(DirectCast(m_navigationcontrol.gridFolders, GridEX).GetRow.Cells("id").Value, 0)
+					Dim id As Integer = Conv.ToInteger(m_navigationcontrol.gridFolders.GetRow.Cells("id").Value, 0)
 
 					' dont copy root
 					If id = 0 Then
@@ -485,7 +485,7 @@ Public Class FolderNavigation
 
 			Case "folder_edit"
 				If m_navigationcontrol.gridFolders.IsRecord Then
-					Dim id As Integer = Conv.ToInteger(DirectCast(m_navigationcontrol.gridFolders, GridEX).GetRow.Cells("id").Value, 0)
+					Dim id As Integer = Conv.ToInteger(m_navigationcontrol.gridFolders.GetRow.Cells("id").Value, 0)
 
 					' dont edit root
 					If id = 0 Then
@@ -563,7 +563,7 @@ Public Class FolderNavigation
 				End If
 
 			Case "move_up"
-				Dim id As Integer = Conv.ToInteger(DirectCast(m_navigationcontrol.gridFolders, GridEX).GetRow.Cells("id").Value, 0)
+				Dim id As Integer = Conv.ToInteger(m_navigationcontrol.gridFolders.GetRow.Cells("id").Value, 0)
 
 				' dont move root
 				If id = 0 Then
@@ -573,7 +573,7 @@ Public Class FolderNavigation
 				End If
 
 			Case "move_down"
-				Dim id As Integer = Conv.ToInteger(DirectCast(m_navigationcontrol.gridFolders, GridEX).GetRow.Cells("id").Value, 0)
+				Dim id As Integer = Conv.ToInteger(m_navigationcontrol.gridFolders.GetRow.Cells("id").Value, 0)
 
 				' dont move root
 				If id = 0 Then
