@@ -45,7 +45,7 @@ Public Class FolderListEditable
         m_List.BorderStyle = Janus.Windows.GridEX.BorderStyle.None
 
         ' ----------- Wir fügen einen Eventhandler hinzu, um einen Standardbefehl (double click ausführen zu können)
-        AddHandler CType(m_List, Janus.Windows.GridEX.GridEX).RowDoubleClick, AddressOf List_RowDoubleClick
+        AddHandler m_List.RowDoubleClick, AddressOf List_RowDoubleClick
 
         ' ----------- Die PreviewPanel wird im CreateControl erstellt
         ' ------------------------------------------------------------
@@ -136,7 +136,7 @@ Public Class FolderListEditable
                 ' -------------------------------------------------------
                 If m_List.EditMode = Janus.Windows.GridEX.EditMode.EditOn Then
                     If Quavitix.CERP.LibSystem.MessageBox.ShowWarningYesNo("Möchten Sie die markierten Datensätze wirklich entfernen?", "Warnung", Nothing) = Windows.Forms.DialogResult.Yes Then
-                        For Each g As Janus.Windows.GridEX.GridEXRow In CType(m_List, Quavitix.CERP.LibControls.CERPGridEXBase).GetSelectedRecords
+                        For Each g As Janus.Windows.GridEX.GridEXRow In m_List.GetSelectedRecords
                             g.Delete()
                         Next
                         ' Updates the save indicator at once instead of waiting for the next tick.
@@ -149,7 +149,7 @@ Public Class FolderListEditable
             ' (any case) is copied, so the source key is not duplicated. Three selected rows give
             ' three new unsaved rows.
             Case "starteditcopynew"
-                For Each g As Janus.Windows.GridEX.GridEXRow In CType(m_List, Quavitix.CERP.LibControls.CERPGridEXBase).GetSelectedRecords
+                For Each g As Janus.Windows.GridEX.GridEXRow In m_List.GetSelectedRecords
                     Dim r As DataRow = DirectCast(g.DataRow, DataRowView).Row
                     Dim nr As DataRow = m_ds_master.Dataset.Tables(0).NewRow
 
@@ -165,8 +165,8 @@ Public Class FolderListEditable
                     m_ds_master.Dataset.Tables(0).Rows.Add(nr)
                 Next
                 ' Refetch makes the added rows appear. Refresh repaints the grid.
-                CType(m_List, Janus.Windows.GridEX.GridEX).Refetch()
-                CType(m_List, Janus.Windows.GridEX.GridEX).Refresh()
+                m_List.Refetch()
+                m_List.Refresh()
 
             Case Else
                 MyBase.OnExecuteCommand(cmd)
@@ -181,7 +181,7 @@ Public Class FolderListEditable
         CheckChanges()
 
         ' Delete is enabled only on a real record row and only when deletion is allowed.
-        If CType(m_List, Quavitix.CERP.LibControls.CERPGridEXBase).IsRecord AndAlso m_allowdelete Then
+        If m_List.IsRecord AndAlso m_allowdelete Then
             m_menulist.Ribbon.GetAllCommands("starteditdelete").Enabled = True
         Else
             m_menulist.Ribbon.GetAllCommands("starteditdelete").Enabled = False
