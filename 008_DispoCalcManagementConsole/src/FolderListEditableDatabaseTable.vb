@@ -372,7 +372,7 @@ Public Class FolderListEditableDatabaseTable
         ' Moves to the first row only when there are rows. After that, SelectPrevious tries to
         ' reselect the earlier row by its "id".
         If m_List.RecordCount > 0 Then
-            CType(m_List, GridEX).MoveFirst()
+            m_List.MoveFirst()
         End If
 
         SelectPrevious(m_ds_master.Dataset, "list", "id")
