@@ -121,7 +121,7 @@ Public Class LookupManager
             If wndSelect.ShowDialog() = DialogResult.OK Then
                 ' Takes the value from the dialog grid's current row, using the same column as
                 ' SelectedColumn.
-                row.Cells("resulttype").Value = DirectCast(wndSelect.gridData, Janus.Windows.GridEX.GridEX).GetRow.Cells("resulttype").Value
+                row.Cells("resulttype").Value = wndSelect.gridData.GetRow.Cells("resulttype").Value
             End If
             wndSelect.Dispose()
         ElseIf col.DataMember.ToLower = "accountnumber" Then
@@ -135,7 +135,7 @@ Public Class LookupManager
             wndSelect.VisibleColumns.Add("name")
             wndSelect.SelectedValue = strValue
             If wndSelect.ShowDialog() = DialogResult.OK Then
-                row.Cells("accountnumber").Value = DirectCast(wndSelect.gridData, Janus.Windows.GridEX.GridEX).GetRow.Cells("number").Value
+                row.Cells("accountnumber").Value = wndSelect.gridData.GetRow.Cells("number").Value
             End If
             wndSelect.Dispose()
         ElseIf col.DataMember.ToLower = "mappedaccountnumber" Then
@@ -148,7 +148,7 @@ Public Class LookupManager
             wndSelect.VisibleColumns.Add("name")
             wndSelect.SelectedValue = strValue
             If wndSelect.ShowDialog() = DialogResult.OK Then
-                row.Cells("mappedaccountnumber").Value = DirectCast(wndSelect.gridData, Janus.Windows.GridEX.GridEX).GetRow.Cells("number").Value
+                row.Cells("mappedaccountnumber").Value = wndSelect.gridData.GetRow.Cells("number").Value
             End If
             wndSelect.Dispose()
         ElseIf col.DataMember.ToLower = "classid" Then
@@ -162,7 +162,7 @@ Public Class LookupManager
             wndSelect.VisibleColumns.Add("classid")
             wndSelect.SelectedValue = strValue
             If wndSelect.ShowDialog() = DialogResult.OK Then
-                row.Cells("classid").Value = DirectCast(wndSelect.gridData, Janus.Windows.GridEX.GridEX).GetRow.Cells("classid").Value
+                row.Cells("classid").Value = wndSelect.gridData.GetRow.Cells("classid").Value
             End If
             wndSelect.Dispose()
         End If
