@@ -609,7 +609,7 @@ Public Class FolderList
             m_menulist.CommandManager.Commands("viewlistgroupbox").Checked = Janus.Windows.UI.InheritableBoolean.False
             DirectCast(m_menulist.Ribbon.GetAllCommands()("viewlistgroupbox"), Janus.Windows.Ribbon.CheckBoxCommand).Checked = False
         End If
-        If m_List.FilterMode <> 0 Then
+        If m_List.FilterMode <> FilterMode.None Then
             m_menulist.CommandManager.Commands("viewlistfilterrow").Checked = Janus.Windows.UI.InheritableBoolean.True
             DirectCast(m_menulist.Ribbon.GetAllCommands()("viewlistfilterrow"), Janus.Windows.Ribbon.CheckBoxCommand).Checked = True
         Else
