@@ -77,19 +77,16 @@ Public Class WinSelectCostCentersOrCarriers
     Private Sub ExpandTwoTiers(lvl As Integer)
         If lvl > 2 Then Exit Sub
 
-        Dim rr = gridCostCenters.GetRows
-        For Each r In rr
+        For Each r In gridCostCenters.GetRows
             ' A null or 0 parentid marks a top-level row.
             If Conv.ToInteger(r.Cells("parentid").Value, 0) = 0 Then
                 r.Expanded = True
             End If
         Next
 
-        Dim rr2 = gridCostCenters.GetRows
         ' Children of each row returned here are expanded too, opening the second level.
-        For Each r2 In rr2
-            Dim rr3 = r2.GetChildRows
-            For Each r3 In rr3
+        For Each r2 In gridCostCenters.GetRows
+            For Each r3 In r2.GetChildRows
                 r3.Expanded = True
             Next
         Next
