@@ -116,8 +116,7 @@ Public Class WinUserObjectRights
   ''' returns 0, which shows as "Erlauben".
   ''' </summary>
   Protected Function CheckObjectDelete(objecttype As String) As Integer
-    Dim deny_delete = Conv.ToInteger(m_ds.GetFirstTableValue("userid=" & UserID.ToString & " and objecttype='" & objecttype & "'", "deny_delete", 0), 0)
-    Return deny_delete
+    Return Conv.ToInteger(m_ds.GetFirstTableValue("userid=" & UserID.ToString & " and objecttype='" & objecttype & "'", "deny_delete", 0), 0)
   End Function
 
   Protected Overrides Sub OnFormClosing(e As FormClosingEventArgs)
