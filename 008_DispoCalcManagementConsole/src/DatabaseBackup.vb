@@ -47,7 +47,7 @@ Public Class DatabaseBackup
 
     Public Sub DataBaseBackup()
 
-        Dim srvconn As New ServerConnection(CType(My.Application.ContentDatabase.OpenConnection(CERPSqlDatabase.ConnectionModes.Default), SqlConnection))
+        Dim srvconn As New ServerConnection(My.Application.ContentDatabase.OpenConnection(CERPSqlDatabase.ConnectionModes.Default))
         Dim smocon = New Server(srvconn)
         Dim dbbu As Microsoft.SqlServer.Management.Smo.Backup = New Microsoft.SqlServer.Management.Smo.Backup()
         dbName = srvconn.DatabaseName.ToString
