@@ -62,7 +62,7 @@ Public Class DatabaseBackup
                 .Database = dbName
                 ' File name example: database "Dispo" at version 3.2.15 gives
                 ' "Dispo__3.2.15__<short date>.bak" in the backup folder.
-                .Devices.AddDevice(pathDispCalcDBBackup + "\" + dbName.ToString + "__" + dbVersion.ToString + "__" + dbDate.ToString + ".bak", DeviceType.File)
+                .Devices.AddDevice(pathDispCalcDBBackup + "\" + dbName + "__" + dbVersion + "__" + dbDate + ".bak", DeviceType.File)
                 AddHandler .PercentComplete, AddressOf ProgressUpdate
                 AddHandler .Complete, AddressOf ProgressSuccessful
 
