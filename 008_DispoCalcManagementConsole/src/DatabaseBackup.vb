@@ -38,7 +38,7 @@ Public Class DatabaseBackup
         pathDispCalcDBBackup = CERPRegistry.GetValue("paths", "DispCalcDBBackup", Nothing, CERPRegistry.Hives.CurrentUser)
         CurrentProgressMessageList = New List(Of ProgressMessage)
         ' Read here so dbVersion is set before DataBaseBackup builds the file name.
-        GetDatabaseVersion2()
+        GetDatabaseVersion()
         ' Keeps the dialog open so result rows stay visible after the run.
         m_ProcessDialog.AutoClose = False
         m_wizard = wizard
@@ -160,7 +160,7 @@ Public Class DatabaseBackup
         End If
     End Sub
 
-    Public Sub GetDatabaseVersion2()
+    Public Sub GetDatabaseVersion()
         Using dso As CERPSqlDataObject = My.Application.ContentDatabase.GetData("exec cerp_public.usr_getversion", Nothing, "Datenobjekt", CERPSqlDatabase.ConnectionModes.Default, False, "", False, False)
             ' With several rows the last one wins; with none the version stays "0.0.0".
             For Each row As DataRow In dso.GetFirstTableSelect("", "")
