@@ -42,9 +42,9 @@ Public Class WinUpdateWizard
         GetDcVersionAndDCApplication()
         BT.m_ProcessDialog.AutoClose = False
         BT.m_ProcessDialog.Show()
-        ' This is True unless isCancel is False and isCancel1 is True, i.e. the publish folder was
+        ' This is True unless isCancel is False and isPathCancel is True, i.e. the publish folder was
         ' chosen but a path dialog in paths() was cancelled.
-        If isCancel Or Not isCancel1 Then
+        If isCancel Or Not isPathCancel Then
             BT.WriteMessage(New ProgressMessage(ProgressMessage.ProgressMessageTypes.Message, "Update-Wizard gestartet"), -1)
         End If
 
@@ -60,7 +60,7 @@ Public Class WinUpdateWizard
                               Janus.Windows.GridEX.EditType.NoEdit, Janus.Windows.GridEX.FilterEditType.DropDownList, True, Janus.Windows.GridEX.InheritableBoolean.True, True, True, "", Nothing, "", CERPGridEXBase.TextColumnFilterModes.Contains)
         'setLableTexts------------------------------------------------------------------------------------------
         setLableTexts()
-        If isCancel Or Not isCancel1 Then
+        If isCancel Or Not isPathCancel Then
             availableUpdates()
         End If
         ' db is created last. DbDatabaseBackup_Click relies on it.
@@ -132,9 +132,9 @@ Public Class WinUpdateWizard
                 Else
                     BT.WriteMessage(New ProgressMessage(ProgressMessage.ProgressMessageTypes.Message, "Auswahl des Backupfades wurde abgebrochen"), -1)
                     Tab.SelectedIndex = 0
-                    ' isCancel1 is never reset in this class, so it stays True for the life of the
+                    ' isPathCancel is never reset in this class, so it stays True for the life of the
                     ' form.
-                    isCancel1 = True
+                    isPathCancel = True
                 End If
             Else
                 If Directory.Exists(DispoCalcSQLBackup) Then
@@ -162,7 +162,7 @@ Public Class WinUpdateWizard
             Else
                 BT.WriteMessage(New ProgressMessage(ProgressMessage.ProgressMessageTypes.Message, "Auswahl des Pfades für die Update-Files wurde abgebrochen"), -1)
                 Tab.SelectedIndex = 0
-                isCancel1 = True
+                isPathCancel = True
             End If
         Else
             If Directory.Exists(DispoCalcUpdateFiles) Then
@@ -174,7 +174,7 @@ Public Class WinUpdateWizard
                 lblPathUpdateFiles.Text = DispoCalcUpdateFiles
             End If
         End If
-        If Not isCancel1 Then
+        If Not isPathCancel Then
 
             ' The database version is reloaded only when no path dialog was cancelled.
             GetDatabaseVersion2()
@@ -348,7 +348,7 @@ Public Class WinUpdateWizard
             CERPRegistry.SetValue("paths", "DispoCalcUpdateFiles", pathDcUpdateFiles, Microsoft.Win32.RegistryValueKind.String, CERPRegistry.Hives.CurrentUser)
             BT.WriteMessage(New ProgressMessage(ProgressMessage.ProgressMessageTypes.Message, "Der Pfad für die Backup-Files ist: " & pathDcUpdateFiles), -1)
             lblPathUpdateFiles.Text = pathDcUpdateFiles
-            If isCancel Or Not isCancel1 Then
+            If isCancel Or Not isPathCancel Then
                 availableUpdates()
             End If
         End If
@@ -639,7 +639,7 @@ Public Class WinUpdateWizard
     Private isCancel As Boolean = False
     Private applicationFilePath As String = ""
     Private isApplicationFiles As Boolean = True
-    Private isCancel1 As Boolean = False
+    Private isPathCancel As Boolean = False
     Private Property pathDispCalcDBBackup As String
     Private Property pathDcUpdateFiles As String
     Private Property dbsizeS As String
