@@ -469,9 +469,9 @@ Public Class WinUpdateWizard
                 ' cut off, e.g. "1.2.3.zip" shows as "1.2.3". Each name needs a dot. Extracted
                 ' subfolders are not listed. GetFileName cuts at the separator of the system.
                 Dim updateFileFull As String = Path.GetFileName(elements)
-                path1 = updateFileFull.Substring(0, updateFileFull.LastIndexOf("."))
+                updateName = updateFileFull.Substring(0, updateFileFull.LastIndexOf("."))
                 gridUpdater.BoundMode = Janus.Windows.GridEX.BoundMode.Bound
-                gridUpdater.AddItem(New Object() {path1})
+                gridUpdater.AddItem(New Object() {updateName})
 
             Next
         Else
@@ -621,7 +621,7 @@ Public Class WinUpdateWizard
     Private dbVersion As String
     Private dcVersion As String
     Private updateVersion As String
-    Private path1 As String
+    Private updateName As String
     Private Property VersionMajor As Integer
     Private Property VersionMinor As Integer
     Private Property VersionRevision As Integer
