@@ -258,15 +258,15 @@ Public Class WinUpdateWizard
     'Function gets the from "paths.publish" in registry on pc. Cancels Application if no path in there
     Private Sub GetDcVersionAndDCApplication()
         Dim publish As String = ""
-        Dim objFolderdlg As String = ""
+        Dim publishFolder As String = ""
         Dim xmlDoc As New Xml.XmlDocument
         If CERPRegistry.GetValue("paths", "publish", Nothing, CERPRegistry.Hives.CurrentUser) Is Nothing Then
             MsgBox("Bitte geben Sie den Pfad für den Publish-Ordner an")
 
             Dim folderDialog As New FolderBrowserDialog
             If folderDialog.ShowDialog() = DialogResult.OK Then
-                objFolderdlg = folderDialog.SelectedPath
-                CERPRegistry.SetValue("paths", "publish", objFolderdlg, Microsoft.Win32.RegistryValueKind.String, CERPRegistry.Hives.CurrentUser)
+                publishFolder = folderDialog.SelectedPath
+                CERPRegistry.SetValue("paths", "publish", publishFolder, Microsoft.Win32.RegistryValueKind.String, CERPRegistry.Hives.CurrentUser)
 
             Else
                 ' Me.Close() runs inside the constructor. The flag keeps paths() and the later
@@ -717,16 +717,16 @@ Public Class WinUpdateWizard
 
     Private Sub btnApplicationFiles_Click_1(sender As Object, e As EventArgs) Handles btnApplicationFiles.Click
         Dim publish As String = ""
-        Dim objFolderdlg As String = ""
+        Dim publishFolder As String = ""
         Dim folderDialog As New FolderBrowserDialog
         If folderDialog.ShowDialog() = DialogResult.OK Then
-            objFolderdlg = folderDialog.SelectedPath
+            publishFolder = folderDialog.SelectedPath
             ' The folder is saved before it is checked, so a folder without Dispocalc.Application
             ' is stored too. availableUpdates re-reads it from the registry.
-            CERPRegistry.SetValue("paths", "publish", objFolderdlg, Microsoft.Win32.RegistryValueKind.String, CERPRegistry.Hives.CurrentUser)
-            lblApplicationPath.Text = objFolderdlg
+            CERPRegistry.SetValue("paths", "publish", publishFolder, Microsoft.Win32.RegistryValueKind.String, CERPRegistry.Hives.CurrentUser)
+            lblApplicationPath.Text = publishFolder
 
-            If File.Exists(objFolderdlg & "/DispoCalc.application") Then
+            If File.Exists(publishFolder & "/DispoCalc.application") Then
                 isApplicationFiles = True
                 m_navbuttonlist.Item(0).Enabled = True
                 m_navbuttonlist.Item(1).Enabled = True
