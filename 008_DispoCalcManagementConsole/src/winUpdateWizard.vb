@@ -215,7 +215,7 @@ Public Class WinUpdateWizard
     '-------------------------------First-Weizard-Page------------------------------------------
     'Function that calls the Updatefiles and SQL-Scripts
     '-------------------------------------------------------------------------------------------
-    Private Sub cmdButton2_Click(sender As Object, e As EventArgs) Handles Tab.SelectedTabChanged
+    Private Sub Tab_SelectedTabChanged(sender As Object, e As EventArgs) Handles Tab.SelectedTabChanged
 
         Select Case Tab.SelectedTab.Name
 
