@@ -715,7 +715,7 @@ Public Class WinUpdateWizard
         Application.DoEvents()
     End Sub
 
-    Private Sub btnApplicationFiles_Click_1(sender As Object, e As EventArgs) Handles btnApplicationFiles.Click
+    Private Sub btnApplicationFiles_Click(sender As Object, e As EventArgs) Handles btnApplicationFiles.Click
         Dim publish As String = ""
         Dim publishFolder As String = ""
         Dim folderDialog As New FolderBrowserDialog
