@@ -38,7 +38,7 @@ Public Class WinUpdateWizard
         InitializeComponent()
         datbaseSize()
         freeSpace()
-        GetDatabaseVersion2()
+        GetDatabaseVersion()
         GetDcVersionAndDCApplication()
         BT.m_ProcessDialog.AutoClose = False
         BT.m_ProcessDialog.Show()
@@ -177,7 +177,7 @@ Public Class WinUpdateWizard
         If Not isPathCancel Then
 
             ' The database version is reloaded only when no path dialog was cancelled.
-            GetDatabaseVersion2()
+            GetDatabaseVersion()
         End If
     End Sub
 
@@ -318,7 +318,7 @@ Public Class WinUpdateWizard
 
     End Sub
 
-    Public Sub GetDatabaseVersion2()
+    Public Sub GetDatabaseVersion()
         Using obj As CERPSqlDataObject = My.Application.ContentDatabase.GetData("exec cerp_public.usr_getversion", Nothing, "Datenobjekt", CERPSqlDatabase.ConnectionModes.Default, False, "", False, False)
             Dim dr As DataRow() = obj.GetFirstTableSelect("", "")
             For Each r As DataRow In dr
