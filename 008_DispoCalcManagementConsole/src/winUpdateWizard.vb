@@ -509,7 +509,7 @@ Public Class WinUpdateWizard
 
     'Function that executes the SQL-Scripts of the update
     Public Sub SqlScripts()
-        Dim sqlOK As Boolean = "True"
+        Dim sqlOK As Boolean = True
         Try
             m_navbuttonlist.Item(0).Enabled = False
             m_navbuttonlist.Item(1).Enabled = False
