@@ -376,8 +376,7 @@ Public Class WinUpdateWizard
 
     Private Sub DbDatabaseBackup_Click(sender As Object, e As EventArgs) Handles btnDatabaseBackup.Click
 
-        ' 10000 equals backupBufferSpace, which the message shows as 10 GB. Change both together.
-        If CDbl(AvailableFreeSpaceMb) < 10000 Then
+        If CDbl(AvailableFreeSpaceMb) < backupBufferSpace Then
             MsgBox("Achtung! Auf dem Laufwerk stehen weniger als " & backupBufferSpace / 1000 & " GB frei Speicherplatz zur verfügung.")
 
         Else
