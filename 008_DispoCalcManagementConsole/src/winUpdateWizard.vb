@@ -99,8 +99,8 @@ Public Class WinUpdateWizard
         Dim DBsizeSpilt() As String = Split(dbsize, ".")
         Dim DBunallocatedSpaceSpilt() As String = Split(dbunallocatedSpace, ".")
 
-        dbsizeS = CStr(DBsizeSpilt(0))
-        dbunallocatedSpaceS = CStr(DBunallocatedSpaceSpilt(0))
+        dbsizeS = DBsizeSpilt(0)
+        dbunallocatedSpaceS = DBunallocatedSpaceSpilt(0)
 
         Dim dbsizeNr As Integer
         dbsizeNr = Integer.Parse(dbsizeS)
