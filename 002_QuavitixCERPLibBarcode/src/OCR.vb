@@ -23,8 +23,7 @@ Public Class OCR
 
     End Sub
     Public Function Process() As OCRResult
-        Dim res = ProcessOCR()
-        Return res
+        Return ProcessOCR()
     End Function
 
     Private Function ProcessOCR() As OCRResult
