@@ -322,9 +322,9 @@ Public Class Barcode
                     pic.Rotation = barcodeSettings.Rotation
                     Select Case barcodeSettings.BarcodeOccurence
                         Case BarcodeSetting.BarcodeOccurences.FirstPageHeaderOnly
-                            DirectCast(page.HeadersFooters.FirstPageHeader, WTextBody).AddParagraph.ChildEntities.Add(pic)
+                            page.HeadersFooters.FirstPageHeader.AddParagraph.ChildEntities.Add(pic)
                         Case BarcodeSetting.BarcodeOccurences.FirstPageFooterOnly
-                            DirectCast(page.HeadersFooters.FirstPageFooter, WTextBody).AddParagraph.ChildEntities.Add(pic)
+                            page.HeadersFooters.FirstPageFooter.AddParagraph.ChildEntities.Add(pic)
                         Case BarcodeSetting.BarcodeOccurences.FirstPageOnly
                             ' If the section has no paragraphs, the picture is not added, but the
                             ' document is still saved.
@@ -336,9 +336,9 @@ Public Class Barcode
                             ' places the picture there.
                             page.AddParagraph.ChildEntities.Add(pic)
                         Case BarcodeSetting.BarcodeOccurences.EveryPageHeader
-                            DirectCast(page.HeadersFooters.Header, WTextBody).AddParagraph.ChildEntities.Add(pic)
+                            page.HeadersFooters.Header.AddParagraph.ChildEntities.Add(pic)
                         Case BarcodeSetting.BarcodeOccurences.EveryPageFooter
-                            DirectCast(page.HeadersFooters.Footer, WTextBody).AddParagraph.ChildEntities.Add(pic)
+                            page.HeadersFooters.Footer.AddParagraph.ChildEntities.Add(pic)
 
                     End Select
                     If Not sourceFilename.Equals("") Then
