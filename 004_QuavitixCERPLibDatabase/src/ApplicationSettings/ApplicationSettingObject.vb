@@ -179,9 +179,9 @@ Namespace ApplicationSettings
         ''' </summary>
         Public ReadOnly Property CanSave As Boolean
             Get
-                ' The "<> 0" test excludes Unknown, so a setting whose data_source was neither
+                ' The "<> Unknown" test means that a setting whose data_source was neither
                 ' master nor user can never be saved.
-                Return m_source <> SettingSources.Error And m_source <> 0 And (m_rights And SettingRights.CanWrite) <> 0
+                Return m_source <> SettingSources.Error And m_source <> SettingSources.Unknown And (m_rights And SettingRights.CanWrite) <> 0
             End Get
         End Property
 
