@@ -589,8 +589,7 @@ Namespace ApplicationSettings
             ' Each call builds a new object and queries storage again. CurrentValue starts as
             ' DefaultValue and is replaced only when a source supplies a value.
             Dim p As New ApplicationSettingObject(Path, allowSource, DefaultValue, sourceDB, sc)
-            Dim ret = p.CurrentValue
-            Return ret
+            Return p.CurrentValue
         End Function
 
         ''' <summary>
@@ -608,8 +607,7 @@ Namespace ApplicationSettings
         ''' </param>
         Public Shared Function GetValue(ByVal Path As String, ByVal key As String, Optional ByVal allowSource As SettingCheckSources = SettingCheckSources.Database, Optional ByVal DefaultValue As Object = Nothing, Optional ByVal sourceDB As CERPSqlDatabase = Nothing, Optional ByVal sc As SharedConnection = Nothing) As Object
             Dim p As New ApplicationSettingObject(Path, key, allowSource, DefaultValue, sourceDB, sc)
-            Dim ret = p.CurrentValue
-            Return ret
+            Return p.CurrentValue
         End Function
 
     End Class
