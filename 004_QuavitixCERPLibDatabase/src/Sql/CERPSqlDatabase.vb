@@ -78,15 +78,13 @@ Public Class CERPSqlDatabase
     End Property
     ReadOnly Property DatabaseFullname() As String
         Get
-            Dim erg As String = If(Me.ServerName = "", "<Keine Instanz>", Me.ServerName) & "::" & If(Me.DatabaseName = "", "<Keine Datenbank>", Me.DatabaseName)
-            Return erg
+            Return If(Me.ServerName = "", "<Keine Instanz>", Me.ServerName) & "::" & If(Me.DatabaseName = "", "<Keine Datenbank>", Me.DatabaseName)
         End Get
     End Property
 
     ReadOnly Property DatabaseVersion() As String
         Get
-            Dim erg As String = Me.DatabaseVersionMajor & "." & Me.DatabaseVersionMinor & "." & Me.DatabaseVersionRevision
-            Return erg
+            Return Me.DatabaseVersionMajor & "." & Me.DatabaseVersionMinor & "." & Me.DatabaseVersionRevision
         End Get
     End Property
 
