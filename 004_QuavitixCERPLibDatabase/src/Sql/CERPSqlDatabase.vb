@@ -1053,7 +1053,7 @@ Public Class CERPSqlDatabase
         If appversionHigher Then
             If Not Me.m_traceVersionHigher Then
                 CERPTracing.GetInstance.Trace("Datenbank " & Me.DatabaseFullname.ToString & ": Diese Anwendungsversion erfordert eine neuere Datenbankversion " & _
-                                               "(gefundene Datenbankversion=" & CStr(CStr(m_dbversionMajor) & "." & CStr(m_dbversionMinor) & "." & CStr(m_dbversionRevision) & ", erwartete Mindestversion=" & CStr(Me.m_expDbversionMajor) & "." & CStr(Me.m_expDbversionMinor) & "." & CStr(Me.m_expDbversionRevision)) & "). " & _
+                                               "(gefundene Datenbankversion=" & CStr(m_dbversionMajor) & "." & CStr(m_dbversionMinor) & "." & CStr(m_dbversionRevision) & ", erwartete Mindestversion=" & CStr(Me.m_expDbversionMajor) & "." & CStr(Me.m_expDbversionMinor) & "." & CStr(Me.m_expDbversionRevision) & "). " & _
                                                "Diese Meldung wird nur einmal angezeigt.", CERPTracing.TraceLevels.LEVEL_WARNING, 1, False)
                 Me.m_traceVersionHigher = True
             End If
@@ -1061,7 +1061,7 @@ Public Class CERPSqlDatabase
         ElseIf appversionLower Then
             If Not Me.m_traceVersionLower Then
                 CERPTracing.GetInstance.Trace("Datenbank " & Me.DatabaseFullname.ToString & ": Diese Anwendungsversion erfordert eine niedrigere Datenbankversion " & _
-                                               "(gefundene Datenbankversion=" & CStr(CStr(m_dbversionMajor) & "." & CStr(m_dbversionMinor) & "." & CStr(m_dbversionRevision) & ", erwartete maximale Haupt- und Nebenversion=" & CStr(Me.m_expDbversionMajor) & "." & CStr(Me.m_expDbversionMinor)) & "). " & _
+                                               "(gefundene Datenbankversion=" & CStr(m_dbversionMajor) & "." & CStr(m_dbversionMinor) & "." & CStr(m_dbversionRevision) & ", erwartete maximale Haupt- und Nebenversion=" & CStr(Me.m_expDbversionMajor) & "." & CStr(Me.m_expDbversionMinor) & "). " & _
                                                "Diese Meldung wird nur einmal angezeigt.", CERPTracing.TraceLevels.LEVEL_WARNING, 1, False)
                 Me.m_traceVersionLower = True
             End If
@@ -1069,7 +1069,7 @@ Public Class CERPSqlDatabase
         ElseIf appversionRevisionLower Then
             If Not Me.m_traceVersionRevision Then
                 CERPTracing.GetInstance.Trace("Datenbank " & Me.DatabaseFullname.ToString & ": Die Datenbankversion weist eine neuere Revision auf als diese Anwendungsversion als Mindestvoraussetzung vorgibt " & _
-                                               "(gefundene Datenbankversion=" & CStr(CStr(m_dbversionMajor) & "." & CStr(m_dbversionMinor) & "." & CStr(m_dbversionRevision) & ", erwartete Mindestversion=" & CStr(Me.m_expDbversionMajor) & "." & CStr(Me.m_expDbversionMinor) & "." & CStr(Me.m_expDbversionRevision)) & "). " & _
+                                               "(gefundene Datenbankversion=" & CStr(m_dbversionMajor) & "." & CStr(m_dbversionMinor) & "." & CStr(m_dbversionRevision) & ", erwartete Mindestversion=" & CStr(Me.m_expDbversionMajor) & "." & CStr(Me.m_expDbversionMinor) & "." & CStr(Me.m_expDbversionRevision) & "). " & _
                                                "Die Anwendung sollte auf die aktuellste zu dieser Datenbankversion passende Version aktualisiert werden. " & _
                                                "Diese Meldung wird nur einmal angezeigt.", CERPTracing.TraceLevels.LEVEL_ERRORS, 1, False)
                 Me.m_traceVersionRevision = True
