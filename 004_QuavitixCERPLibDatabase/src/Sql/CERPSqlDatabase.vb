@@ -1787,9 +1787,7 @@ Public Class CERPSqlDatabase
                             Optional dataobjectname As String = "Datenobjekt",
                             Optional isignoreaccessdeniederror As Boolean = False) As CERPSqlDataObject
         'Create new dataset
-        Dim erg As CERPSqlDataObject
-        erg = New CERPSqlDataObject(Me, Me.ConnectionString, dataobjectname, mode, False)
-        Return erg
+        Return New CERPSqlDataObject(Me, Me.ConnectionString, dataobjectname, mode, False)
 
     End Function
 
