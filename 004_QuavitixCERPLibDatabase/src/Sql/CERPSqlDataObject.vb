@@ -2343,49 +2343,49 @@ Namespace Sql
             Dim v As Object
             Dim s As String = ""
             Dim os As String = ""
-            Dim unknow As Boolean = False
+            Dim handled As Boolean = False
             If Not params Is Nothing Then
                 For Each v In params
-                    unknow = False
+                    handled = False
                     os = ""
-                    If unknow = False Then
+                    If handled = False Then
                         If IsDBNull(v) Then
                             os &= "NULL"
-                            unknow = True
+                            handled = True
                         End If
                     End If
-                    If unknow = False Then
+                    If handled = False Then
                         If TypeOf v Is String Then
                             os = os & "'" & CStr(v.Replace("'", "''")) & "'"
-                            unknow = True
+                            handled = True
                         End If
                     End If
-                    If unknow = False Then
+                    If handled = False Then
                         If TypeOf v Is DateTime Then
                             os &= "'" & Format(CDate(v), "dd.MM.yyyy HH:mm:ss") & "'"
-                            unknow = True
+                            handled = True
                         End If
                     End If
-                    If unknow = False Then
+                    If handled = False Then
                         If TypeOf v Is Integer Or TypeOf v Is Long Or TypeOf v Is Short Then
                             os &= CStr(v)
-                            unknow = True
+                            handled = True
                         End If
                     End If
-                    If unknow = False Then
+                    If handled = False Then
                         If TypeOf v Is Boolean Then
                             os &= If(CBool(v), "1", "0")
-                            unknow = True
+                            handled = True
                         End If
                     End If
-                    If unknow = False Then
+                    If handled = False Then
                         If TypeOf v Is Double Then
                             os = CStr(v)
                             os = os.Replace(",", ".")
-                            unknow = True
+                            handled = True
                         End If
                     End If
-                    If unknow = False Then
+                    If handled = False Then
                         os &= "'" & Convert.ToString(v, Globalization.CultureInfo.InvariantCulture).Replace("'", "''") & "'"
                     End If
                     If s.Length > 0 Then
@@ -2423,49 +2423,49 @@ Namespace Sql
             Dim v As Object
             Dim s As String = ""
             Dim os As String = ""
-            Dim unknow As Boolean = False
+            Dim handled As Boolean = False
             If Not l Is Nothing Then
                 For Each v In l
-                    unknow = False
+                    handled = False
                     os = ""
-                    If unknow = False Then
+                    If handled = False Then
                         If IsDBNull(v) Then
                             os &= "NULL"
-                            unknow = True
+                            handled = True
                         End If
                     End If
-                    If unknow = False Then
+                    If handled = False Then
                         If TypeOf v Is String Then
                             os = os & "'" & CStr(v.Replace("'", "''")) & "'"
-                            unknow = True
+                            handled = True
                         End If
                     End If
-                    If unknow = False Then
+                    If handled = False Then
                         If TypeOf v Is DateTime Then
                             os &= "'" & Format(CDate(v), "dd.MM.yyyy HH:mm:ss") & "'"
-                            unknow = True
+                            handled = True
                         End If
                     End If
-                    If unknow = False Then
+                    If handled = False Then
                         If TypeOf v Is Integer Or TypeOf v Is Long Or TypeOf v Is Short Then
                             os &= CStr(v)
-                            unknow = True
+                            handled = True
                         End If
                     End If
-                    If unknow = False Then
+                    If handled = False Then
                         If TypeOf v Is Boolean Then
                             os &= If(CBool(v), "1", "0")
-                            unknow = True
+                            handled = True
                         End If
                     End If
-                    If unknow = False Then
+                    If handled = False Then
                         If TypeOf v Is Double Then
                             os = CStr(v)
                             os = os.Replace(",", ".")
-                            unknow = True
+                            handled = True
                         End If
                     End If
-                    If unknow = False Then
+                    If handled = False Then
                         os &= "'" & Convert.ToString(v, Globalization.CultureInfo.InvariantCulture).Replace("'", "''") & "'"
                     End If
                     If s.Length > 0 Then
