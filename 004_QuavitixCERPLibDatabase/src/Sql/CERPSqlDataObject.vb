@@ -240,8 +240,7 @@ Namespace Sql
         ''' Interne Methode zum Auffangen von Info-Messages der Datenbank
         ''' </summary>
         Private Sub InternalConnection_InfoMessage(ByVal sender As Object, ByVal e As SqlClient.SqlInfoMessageEventArgs)
-            Dim msg As String = e.Message
-            RaiseEvent InfoMessage(DateTime.Now, msg, m_name)
+            RaiseEvent InfoMessage(DateTime.Now, e.Message, m_name)
         End Sub
 
         ''' <summary>
