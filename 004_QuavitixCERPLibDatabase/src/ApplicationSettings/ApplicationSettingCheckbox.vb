@@ -108,8 +108,7 @@ Public Class ApplicationSettingCheckbox
 
 	Private Sub CommandManager_CommandClick(sender As Object, e As Janus.Windows.UI.CommandBars.CommandEventArgs) Handles CommandManager.CommandClick
 		' Lowercased so the key match ignores case.
-		Dim commandkeytolower As String = e.Command.Key.ToLower
-		Select Case commandkeytolower
+		Select Case e.Command.Key.ToLower
 			Case "checkboxresetdefault"
 				m_aso.Reset()
 				' Setting Checked here raises OnCheckedChanged again, which rewrites NewValue as 1
