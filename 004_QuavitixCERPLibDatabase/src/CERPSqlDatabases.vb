@@ -111,7 +111,6 @@ Public Class CERPSqlDatabases
 
     Protected Function Connect(ByVal key As String, Optional ByVal WaitForConnect As Boolean = False, Optional ByVal db As Sql.CERPSqlDatabase = Nothing, Optional ByVal expectedVersion As Version = Nothing) As Sql.CERPSqlDatabase
         If m_connections.ContainsKey(key) Then
-            Dim mdac = m_connections(key)
             If db Is Nothing Then db = New Sql.CERPSqlDatabase
             db.ServerName = m_connections(key).ServerName
             db.DatabaseName = m_connections(key).DatabaseName
