@@ -83,7 +83,6 @@ Public Class CERPSqlExternalDatabaseConnections
 
     Protected Function Connect(key As String) As Sql.CERPSqlDatabase
         If Me.m_connections.ContainsKey(key) Then
-            Dim conn As Connection = Me.m_connections.Item(key)
             Dim db As New Sql.CERPSqlDatabase
 
             db.ServerName = Me.m_connections.Item(key).ServerName
