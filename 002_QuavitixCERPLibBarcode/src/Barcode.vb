@@ -470,8 +470,6 @@ Public Class Barcode
             Dim barcodeBitmap As Bitmap = Nothing
 
             Try
-                Dim unitconvertor As New PdfUnitConvertor
-
                 ' x, y, width and height are pixels of the page image that ExportAsImage returns.
                 ' Singles are narrowed to Integer here. Bitmap.Clone throws if the rectangle
                 ' leaves the image; the empty Catch swallows that, so an off-page search point
