@@ -122,7 +122,7 @@ Public Class ApplicationSettingCheckbox
 	End Sub
 	
 
-	Private Sub ApplicationSettingTextbox_MouseDown(sender As Object, e As MouseEventArgs) Handles Me.MouseDown
+	Private Sub ApplicationSettingCheckbox_MouseDown(sender As Object, e As MouseEventArgs) Handles Me.MouseDown
 		If e.Button = MouseButtons.Right Then
 			ctxCheckbox.Show(Me)
 		End If
