@@ -129,7 +129,7 @@ Public Class ApplicationSettingCombobox
         End Select
     End Sub
 
-    Private Sub ApplicationSettingTextbox_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown
+    Private Sub ApplicationSettingCombobox_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown
         If e.Button = System.Windows.Forms.MouseButtons.Right Then
 
             ' Kopieren
