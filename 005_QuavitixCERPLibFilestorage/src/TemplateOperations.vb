@@ -324,13 +324,13 @@ Public Class TemplateOperations
     ''' Opens a WinDocumentManagerCreateTemplate dialog for every opened new template
     ''' </summary>
     Public Sub ImportTemplates()
-        Dim oExcel As New OpenFileDialog
-        oExcel.Filter = "Word-files |*.doc;*.docx;*.dot"
+        Dim oDialog As New OpenFileDialog
+        oDialog.Filter = "Word-files |*.doc;*.docx;*.dot"
 
-        oExcel.Multiselect = True
-        Dim d As DialogResult = oExcel.ShowDialog()
+        oDialog.Multiselect = True
+        Dim d As DialogResult = oDialog.ShowDialog()
         If d = DialogResult.OK Then
-            For Each sPath As String In oExcel.FileNames
+            For Each sPath As String In oDialog.FileNames
                 'templates for every imported document
                 Dim dlg As WinDocumentManagerCreateTemplateBase = m_documentManager.OpenCreateTemplate()
                 dlg.OpenMode = WinDocumentManagerCreateTemplateBase.OpenModes.OPEN_NEW
