@@ -13,13 +13,13 @@ namespace Quavitix.CERP.LibLinq
         {
             // Only the first object sets the columns, so every later object must be of that same
             // type for the property reads to work.
-            dynamic f = v.FirstOrDefault();
+            dynamic firstRecord = v.FirstOrDefault();
             // An empty sequence or a null first element gives null, not an empty table.
-            if (f == null)
+            if (firstRecord == null)
                 return null;
-            PropertyInfo[] g = f.GetType().GetProperties();
+            PropertyInfo[] properties = firstRecord.GetType().GetProperties();
             DataTable dt = new DataTable();
-            foreach (PropertyInfo pi in g)
+            foreach (PropertyInfo pi in properties)
             {
                 Type ColType = pi.PropertyType;
                 if ((ColType.IsGenericType) && (ColType.GetGenericTypeDefinition() == typeof(Nullable<>)))
@@ -38,7 +38,7 @@ namespace Quavitix.CERP.LibLinq
                 DataRow row = dt.NewRow();
                 // Column i matches property i because both come from the same array.
                 for (int i = 0; i < dt.Columns.Count; i++)
-                    row[i] = (g[i].GetValue(value) != null) ? g[i].GetValue(value) : DBNull.Value;
+                    row[i] = (properties[i].GetValue(value) != null) ? properties[i].GetValue(value) : DBNull.Value;
                 dt.Rows.Add(row);
             }
             // Marks every row unchanged, not added.
