@@ -35,8 +35,8 @@ Public Class DocumentHelper
                     .Borders.Top.BorderType = Syncfusion.DocIO.DLS.BorderStyle.Single
                     .Borders.Right.BorderType = Syncfusion.DocIO.DLS.BorderStyle.Single
                     If tcell.Paragraphs.Count > 0 Then
-                        CType(tcell, WTextBody).Paragraphs(0).ParagraphFormat.BeforeSpacing = spacingTop
-                        CType(tcell, WTextBody).LastParagraph.ParagraphFormat.AfterSpacing = spacingBottom
+                        tcell.Paragraphs(0).ParagraphFormat.BeforeSpacing = spacingTop
+                        tcell.LastParagraph.ParagraphFormat.AfterSpacing = spacingBottom
                     End If
                     .VerticalAlignment = Syncfusion.DocIO.DLS.VerticalAlignment.Middle
                     .BackColor = Drawing.Color.Empty
