@@ -121,13 +121,13 @@ Public Class WinDocumentManagerDataFieldOverview
             table.ResetCells(rows + 1, 3, rowFormat, 150.0F)
 
             'Apply cell format
-            Dim col1 As IWTextRange = (CType(table.Rows(0).Cells(0), WTableCell)).AddParagraph.AppendText("Datenfeldname")
+            Dim col1 As IWTextRange = table.Rows(0).Cells(0).AddParagraph.AppendText("Datenfeldname")
             col1.CharacterFormat.Bold = True
 
-            Dim col2 As IWTextRange = (CType(table.Rows(0).Cells(1), WTableCell)).AddParagraph.AppendText("Datafield")
+            Dim col2 As IWTextRange = table.Rows(0).Cells(1).AddParagraph.AppendText("Datafield")
             col2.CharacterFormat.Bold = True
 
-            Dim col3 As IWTextRange = (CType(table.Rows(0).Cells(2), WTableCell)).AddParagraph.AppendText("Bezeichnung")
+            Dim col3 As IWTextRange = table.Rows(0).Cells(2).AddParagraph.AppendText("Bezeichnung")
             col3.CharacterFormat.Bold = True
 
             'Row height
@@ -141,7 +141,7 @@ Public Class WinDocumentManagerDataFieldOverview
 
                 Dim groupCaption As String = parentRow.GroupCaption
                 ' The index is offset by 1 because table row 0 holds the header.
-                Dim c As IWTextRange = (CType(table.Rows(row_num + 1).Cells(0), WTableCell)).AddParagraph.AppendText(groupCaption)
+                Dim c As IWTextRange = table.Rows(row_num + 1).Cells(0).AddParagraph.AppendText(groupCaption)
                 c.CharacterFormat.FontSize = 12.0F
                 c.CharacterFormat.Bold = True
                 row_num += 1
@@ -154,11 +154,11 @@ Public Class WinDocumentManagerDataFieldOverview
                         Dim cell1 As String = row.Cells("key").Text
                         Dim cell2 As String = row.Cells("value").Text
 
-                        CType(table.Rows(row_num + 1).Cells(0), WTableCell).AddParagraph.AppendText(cell1)
+                        table.Rows(row_num + 1).Cells(0).AddParagraph.AppendText(cell1)
                         ' The merge field is named after the data field key, so the printout shows
                         ' the field a template would use.
-                        CType(table.Rows(row_num + 1).Cells(1), WTableCell).AddParagraph.AppendField(cell1, Syncfusion.DocIO.FieldType.FieldMergeField)
-                        CType(table.Rows(row_num + 1).Cells(2), WTableCell).AddParagraph.AppendText(cell2)
+                        table.Rows(row_num + 1).Cells(1).AddParagraph.AppendField(cell1, Syncfusion.DocIO.FieldType.FieldMergeField)
+                        table.Rows(row_num + 1).Cells(2).AddParagraph.AppendText(cell2)
                     End If
 
                     ' This advances for every child row, even one that is not a record, so the row
