@@ -169,7 +169,6 @@ Public Class WinDocumentManagerDataFieldOverview
 
             Next
 
-            Dim ms As New IO.MemoryStream()
             'Save the Document into disk
             Dim filename As String = Me.Caption & ".docx"
             ' The name comes from the caption and is relative to the current working directory.
