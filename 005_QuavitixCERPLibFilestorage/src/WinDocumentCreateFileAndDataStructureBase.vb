@@ -337,8 +337,6 @@ Public Class WinDocumentCreateFileAndDataStructureBase
 
     Private Function GetXmlNodeFromTreeViewNodePath(ByVal treeViewNodePath As String, Optional ByVal isFilePath As Boolean = False) As XmlNode
 
-        Dim result As XmlNode = Nothing
-
         ' FullPath joins node texts with the tree's path separator. Node texts are the folder name
         ' and file filename attributes, so the XML lookup relies on those attributes.
         Dim nodes() As String = treeViewNodePath.Split("\"c)
@@ -360,9 +358,7 @@ Public Class WinDocumentCreateFileAndDataStructureBase
         ' The path "Docs\Contracts\a.pdf" with isFilePath gives
         ' "/fss/folder[@name='Docs']/folder[@name='Contracts']/file[@filename='a.pdf']". The
         ' first folder step is a direct child of the root element.
-        result = m_currentXML.SelectSingleNode("/fss" + pathINXML + filePathINXML)
-
-        Return result
+        Return m_currentXML.SelectSingleNode("/fss" + pathINXML + filePathINXML)
     End Function
 
     Private Function XPathLiteral(ByVal value As String) As String
