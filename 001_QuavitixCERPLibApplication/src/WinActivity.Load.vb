@@ -55,7 +55,7 @@ Partial Public Class WinActivity
         rc.Bottom = rect.Bottom
         rc.Right = rect.Right
         rc.Top = rect.Top
-        SendMessageRefRect(textBox.Handle, 179, 0, rc)
+        SendMessageRefRect(textBox.Handle, EM_SETRECT, 0, rc)
 
     End Sub
 
