@@ -105,10 +105,10 @@ Public Class WinObjectGenericBase
                 If firstcondition Then
                     firstcondition = False
                     fc.Column = cell.Column
-                    fc.Value1 = CType(celldtype, Object)
+                    fc.Value1 = celldtype
                     ' For the first condition, Int32 and DateTime values match exactly and
                     ' anything else matches by substring.
-                    Select Case CType(celldtype, Object).GetType().ToString().ToLower()
+                    Select Case celldtype.GetType().ToString().ToLower()
                         Case "system.int32"
                             fc.ConditionOperator = Janus.Windows.GridEX.ConditionOperator.Equal
                         Case "system.datetime"
@@ -119,9 +119,9 @@ Public Class WinObjectGenericBase
                 Else 'add 2nd and following conditions
                     newcondition = New Janus.Windows.GridEX.GridEXFilterCondition
                     newcondition.Column = cell.Column
-                    newcondition.Value1 = CType(celldtype, Object)
+                    newcondition.Value1 = celldtype
                     ' As for the first condition, Int32 and DateTime values match exactly.
-                    Select Case CType(celldtype, Object).GetType().ToString().ToLower()
+                    Select Case celldtype.GetType().ToString().ToLower()
                         Case "system.int32"
                             newcondition.ConditionOperator = Janus.Windows.GridEX.ConditionOperator.Equal
                         Case "system.datetime"
