@@ -94,10 +94,10 @@ Public Class WinObjectGenericBase
         End If
         If grid.FilterRow Is Nothing Then Return
         For Each cell As Janus.Windows.GridEX.GridEXCell In grid.FilterRow.Cells
-            Dim celldtype As Object = cell.Value
+            Dim cellvalue As Object = cell.Value
 
             ' Only cells whose Value is Nothing are skipped; every other cell adds a condition.
-            If celldtype IsNot Nothing Then
+            If cellvalue IsNot Nothing Then
                 filterset = True
                 ' The first cell with text becomes the root condition and later cells are attached
                 ' to it with AddCondition. For example, text in columns A and B gives a condition
@@ -105,10 +105,10 @@ Public Class WinObjectGenericBase
                 If firstcondition Then
                     firstcondition = False
                     fc.Column = cell.Column
-                    fc.Value1 = celldtype
+                    fc.Value1 = cellvalue
                     ' For the first condition, Int32 and DateTime values match exactly and
                     ' anything else matches by substring.
-                    Select Case celldtype.GetType().ToString().ToLower()
+                    Select Case cellvalue.GetType().ToString().ToLower()
                         Case "system.int32"
                             fc.ConditionOperator = Janus.Windows.GridEX.ConditionOperator.Equal
                         Case "system.datetime"
@@ -119,9 +119,9 @@ Public Class WinObjectGenericBase
                 Else 'add 2nd and following conditions
                     newcondition = New Janus.Windows.GridEX.GridEXFilterCondition
                     newcondition.Column = cell.Column
-                    newcondition.Value1 = celldtype
+                    newcondition.Value1 = cellvalue
                     ' As for the first condition, Int32 and DateTime values match exactly.
-                    Select Case celldtype.GetType().ToString().ToLower()
+                    Select Case cellvalue.GetType().ToString().ToLower()
                         Case "system.int32"
                             newcondition.ConditionOperator = Janus.Windows.GridEX.ConditionOperator.Equal
                         Case "system.datetime"
