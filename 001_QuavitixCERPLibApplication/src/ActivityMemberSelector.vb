@@ -294,10 +294,10 @@ Public Class ActivityMemberSelector
                             ' Tag format is "id|type|name", e.g. 42 and "contact" give
                             ' "42|contact|" followed by the name. ExecuteCommand passes this
                             ' string on unchanged as tagdata.
-                            Dim cwxx As String = CStr(Me.m_parentobjectid) & "|" & Me.m_parentobjecttype & "|" & Me.m_parentobjectname
-                            AddEMailCommand("mail_object", Me.m_parentobjectname, cwxx)
+                            Dim tagdata As String = CStr(Me.m_parentobjectid) & "|" & Me.m_parentobjecttype & "|" & Me.m_parentobjectname
+                            AddEMailCommand("mail_object", Me.m_parentobjectname, tagdata)
                             If Me.m_parentobjecttype = "contact" Then
-                                AddEMailCommand("mail_object_person", "Ansprechpartner von " & m_parentobjectname, cwxx)
+                                AddEMailCommand("mail_object_person", "Ansprechpartner von " & m_parentobjectname, tagdata)
                             End If
                         Case "job"
 
@@ -536,10 +536,10 @@ Public Class ActivityMemberSelector
                     ' Eigener Eintrag für angezeigte Person
                     Select Case Me.m_parentobjecttype
                         Case "contact", "applicant", "staff", "user"
-                            Dim cwxx As String = CStr(Me.m_parentobjectid) & "|" & Me.m_parentobjecttype & "|" & Me.m_parentobjectname
-                            AddEMailCommand("mail_object", Me.m_parentobjectname, cwxx)
+                            Dim tagdata As String = CStr(Me.m_parentobjectid) & "|" & Me.m_parentobjecttype & "|" & Me.m_parentobjectname
+                            AddEMailCommand("mail_object", Me.m_parentobjectname, tagdata)
                             If Me.m_parentobjecttype = "contact" Then
-                                AddEMailCommand("mail_object_person", "Ansprechpartner von " & m_parentobjectname, cwxx)
+                                AddEMailCommand("mail_object_person", "Ansprechpartner von " & m_parentobjectname, tagdata)
                             End If
                         Case "job"
 
