@@ -45,16 +45,16 @@ Public Class WinActivityAttachmentAdd
             ' so rename them in all places together.
             .AddColumnEx("name", "Dateiname", 200)
             .AddHiddenColumn("path", "Pfad", 100)
-            Dim CABCOL4 As Janus.Windows.GridEX.GridEXColumn = .AddColumnEx("type", "Hinzufügen als", 100)
-            CABCOL4.HasValueList = True
-            CABCOL4.ValueList.Add("original", "Original-Dateiformat")
-            CABCOL4.ValueList.Add("pdf", "PDF-Format")
-            CABCOL4.ValueList.Add("pdf_signed", "PDF-Format (signiert)")
-            CABCOL4.ValueList.Add("pdf_password", "PDF-Format (verschlüsselt)")
-            CABCOL4.ValueList.Add("pdf_password_signed", "PDF-Format (verschlüsselt und signiert)")
-            CABCOL4.ValueList.Add("pdfa3", "PDFA/3-Format")
-            CABCOL4.ValueList.Add("pdfa3_signed", "PDFA/3-Format (signiert)")
-            CABCOL4.EditType = Janus.Windows.GridEX.EditType.Combo
+            Dim typecolumn As Janus.Windows.GridEX.GridEXColumn = .AddColumnEx("type", "Hinzufügen als", 100)
+            typecolumn.HasValueList = True
+            typecolumn.ValueList.Add("original", "Original-Dateiformat")
+            typecolumn.ValueList.Add("pdf", "PDF-Format")
+            typecolumn.ValueList.Add("pdf_signed", "PDF-Format (signiert)")
+            typecolumn.ValueList.Add("pdf_password", "PDF-Format (verschlüsselt)")
+            typecolumn.ValueList.Add("pdf_password_signed", "PDF-Format (verschlüsselt und signiert)")
+            typecolumn.ValueList.Add("pdfa3", "PDFA/3-Format")
+            typecolumn.ValueList.Add("pdfa3_signed", "PDFA/3-Format (signiert)")
+            typecolumn.EditType = Janus.Windows.GridEX.EditType.Combo
 
         End With
 
