@@ -315,7 +315,6 @@ Partial Public Class FolderBase
     Public Function Clone(ByVal ns As String) As Object 'Returns FolderBase
 
         Dim vasm As Assembly = Me.GetType.Assembly
-        Dim NAMESPACE1 As String = ns
         Dim folder_id As String = (If(Parameters("id") Is Nothing, "??", Parameters("id"))).ToString
         Dim folder_title As String = (If(Parameters("title") Is Nothing, "??", Parameters("title"))).ToString
         Dim typename As String = ns & "." & FolderClassName
