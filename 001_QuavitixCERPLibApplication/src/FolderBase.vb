@@ -898,7 +898,7 @@ Partial Public Class FolderBase
                     SubFolder = Nothing
                     Dim typename As String = foldername
                     Dim vasm As Assembly = Me.GetType.Assembly
-                    Dim NAMESPACE1 As String = ns
+                    Dim foldernamespace As String = ns
                     Dim folder_id As String = (If(p("id") Is Nothing, "??", p("id"))).ToString
                     Dim folder_title As String = (If(p("title") Is Nothing, "??", p("title"))).ToString
 
@@ -927,14 +927,14 @@ Partial Public Class FolderBase
                                 fc = fc.Substring(fc.IndexOf(":") + 1)
                             End If
                             If com = typename Then
-                                NAMESPACE1 = addin.GetType.Namespace
+                                foldernamespace = addin.GetType.Namespace
                                 typename = fc
                                 vasm = addin.GetType.Assembly
                             End If
                         Next
 
                     Next
-                    typename = NAMESPACE1 & "." & typename
+                    typename = foldernamespace & "." & typename
 
                     If typename.Length > 0 Then
                         ' Without an add-in match, the class is looked up in this folder's own
