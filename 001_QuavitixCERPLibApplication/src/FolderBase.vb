@@ -1064,7 +1064,7 @@ Partial Public Class FolderBase
             FolderClassNameSpace = CERPApplication.Instance.MainWindow.GetType().Namespace
         End If
 
-        Dim CLASSNAME1 As String = FolderClassNameSpace & "." & FolderClassName
+        Dim fullclassname As String = FolderClassNameSpace & "." & FolderClassName
         ' The new ID is the first key already registered, minus one. After LoadSubfolders has
         ' cleared the list, the first dynamic folder gets -2 (-1 minus 1). The ID is
         ' registered before the class lookup, so it stays taken even when creation fails.
@@ -1073,7 +1073,7 @@ Partial Public Class FolderBase
             newid = CERPApplication.Instance.DynamicFolderIDs.Keys(0)
         End If
         newid = newid - 1
-        CERPApplication.Instance.DynamicFolderIDs.Add(newid, CLASSNAME1)
+        CERPApplication.Instance.DynamicFolderIDs.Add(newid, fullclassname)
 
         Dim p As New SortedList
         p.Add("title", title)
@@ -1081,13 +1081,13 @@ Partial Public Class FolderBase
         p.Add("id", newid)
 
         Dim vasm As Assembly = Me.GetType.Assembly
-        If vasm.GetType(CLASSNAME1, False, True) Is Nothing Then
+        If vasm.GetType(fullclassname, False, True) Is Nothing Then
             CERPTracing.GetInstance.Trace("Folder: Die angegebene Ordnerklasse '" & FolderClassName & "' für den zu erstellenden Ordner '" & title & "' (id=" & newid & ") wurde nicht gefunden. Der Ordner kann nicht erstellt werden. Entweder es wurde ein benötigtes Add-In nicht geladen oder die Ordnerstruktur des aktuellen Benutzers weist Fehler auf und muss überprüft werden.", LibSystem.CERPTracing.TraceLevels.Errors, 1, False)
             fres = Nothing
         Else
             Dim args() As Object = {p, folderfilter}
             Try
-                Dim res As Object = Activator.CreateInstance(vasm.GetType(CLASSNAME1, False, True), BindingFlags.CreateInstance, Nothing, args, Nothing)
+                Dim res As Object = Activator.CreateInstance(vasm.GetType(fullclassname, False, True), BindingFlags.CreateInstance, Nothing, args, Nothing)
                 fres = DirectCast(res, FolderBase)
                 ' Only a successfully created folder is marked dynamic and added. On failure
                 ' Nothing is returned and the subfolders stay unchanged.
