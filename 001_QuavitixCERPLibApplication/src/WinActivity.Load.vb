@@ -130,7 +130,7 @@ Partial Public Class WinActivity
         ' Flag_Sent values 4 to 6 show the "received" text, which has only a date and time. Every
         ' other value shows the creator.
         Select Case Me.m_activity.Flag_Sent
-            Case 4 To 6
+            Case Activity.FlagSent.Received To Activity.FlagSent.Receiving
                 Me.StatusCreated.Text = LocalizationHelper.LocalizeParameters(My.Resources.GlobalStrings.received_on_p1_at_p1_o_clock, Format(Me.m_activity.Date_Created, "d"), Format(Me.m_activity.Date_Created, "t"))
             Case Else
                 Me.StatusCreated.Text = LocalizationHelper.LocalizeParameters(My.Resources.GlobalStrings.created_by_on_at_parameter, user, Format(Me.m_activity.Date_Created, "d"), Format(Me.m_activity.Date_Created, "t"))
