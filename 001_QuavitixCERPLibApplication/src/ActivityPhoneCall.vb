@@ -57,10 +57,10 @@ Public Class ActivityPhoneCall
         Select Case Conv.ToInteger(CERPApplication.Instance.ContentDatabase.GetSettingValue("activitysettings.phonecalls.defaultphonecalltype", Nothing, Nothing), 0)
             ' A setting of 1 means incoming and 2 means outgoing. A missing or non-numeric
             ' setting becomes 0 and falls through to NotSpecified.
-            Case 1
+            Case Activity.PhoneCallTypes.Incoming
                 'Incoming
                 m_phonecalltype = Activity.PhoneCallTypes.Incoming
-            Case 2
+            Case Activity.PhoneCallTypes.Outgoing
                 'Outgoing
                 m_phonecalltype = Activity.PhoneCallTypes.Outgoing
             Case Else
