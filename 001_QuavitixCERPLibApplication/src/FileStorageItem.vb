@@ -96,11 +96,11 @@ Public Class FileStorageItem
         Get
             ' DBNull, 0 and any value outside 1 to 3 all map to Unknown.
             Select Case Conv.ToInteger(m_approvalstate, 0)
-                Case 1
+                Case ApprovalStates.ApprovalRequested
                     Return ApprovalStates.ApprovalRequested
-                Case 2
+                Case ApprovalStates.ApprovalRejected
                     Return ApprovalStates.ApprovalRejected
-                Case 3
+                Case ApprovalStates.Approved
                     Return ApprovalStates.Approved
                 Case Else
                     Return ApprovalStates.Unknown
