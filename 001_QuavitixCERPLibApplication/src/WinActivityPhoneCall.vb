@@ -80,7 +80,7 @@ Public Class WinActivityPhoneCall
         Select Case Me.m_activity.WorkState
             ' Work states 20 and 21 (reached and not reached) close the activity, and any other
             ' state reopens it, so Flag_Closed always follows this combo.
-            Case 20, 21
+            Case Activity.WorkStates.Reached, Activity.WorkStates.NotReached
                 m_activity.Flag_Closed = True
             Case Else
                 m_activity.Flag_Closed = False
