@@ -81,7 +81,7 @@ Public Class WinSelectEx_DatabaseRoles
     Protected Overrides Sub LoadData()
         ' Only AllRoles (1) loads data. Any other list type leaves m_ds as it was before the call.
         Select Case m_listtype
-            Case 1 ' AllRoles
+            Case MyListTypes.AllRoles
                 ' The current user's system name is passed first, so the list holds only roles for
                 ' that user.
                 m_ds = CERPApplication.Instance.ContentDatabase.GetData("cerp_public.usr_getroles_all", _
