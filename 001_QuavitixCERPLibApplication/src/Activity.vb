@@ -1953,12 +1953,12 @@ Public Class Activity
             Dim counter_notchanged As Integer = 0
             For Each member In Me.Members.Values
                 If (Me.ConfirmationMembers And member.MemberType) > 0 Then
-                    If member.ConfirmationState <> 0 Then counter_old += 1
+                    If member.ConfirmationState <> ActivityMember.ConfirmationStates.New Then counter_old += 1
                 End If
             Next
             For Each member In Me.Members.Values
                 If (Me.ConfirmationMembers And member.MemberType) > 0 Then
-                    If member.ConfirmationState = 0 Then counter_notchanged += 1
+                    If member.ConfirmationState = ActivityMember.ConfirmationStates.New Then counter_notchanged += 1
                 End If
             Next
             If Not dontSetFlagClosed Then
