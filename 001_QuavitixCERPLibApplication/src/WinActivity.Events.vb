@@ -333,7 +333,7 @@ Partial Public Class WinActivity
 
                 Case "startactionssavecloseconfirm"
                     Dim confirmMember As ActivityMember = OnCheckMemberConfirmation()
-                    If confirmMember IsNot Nothing Then confirmMember.ConfirmationState = 1
+                    If confirmMember IsNot Nothing Then confirmMember.ConfirmationState = ActivityMember.ConfirmationStates.Confirmed
                     m_activity.Save()
                     ' The confirmation procedure runs after Save, so it receives m_activity.ID as
                     ' it stands once saving has finished; the member's in-memory state is set
@@ -344,7 +344,7 @@ Partial Public Class WinActivity
 
                 Case "startactionssavecloseunconfirm"
                     Dim unconfirmMember As ActivityMember = OnCheckMemberConfirmation()
-                    If unconfirmMember IsNot Nothing Then unconfirmMember.ConfirmationState = 0
+                    If unconfirmMember IsNot Nothing Then unconfirmMember.ConfirmationState = ActivityMember.ConfirmationStates.New
                     m_activity.Save()
                     If unconfirmMember IsNot Nothing Then CERPApplication.Instance.ContentDatabase.ExecuteProcedure("cerp_userconf.xupd_activity_member_confirmation", New Object() {m_activity.ID, DBNull.Value, unconfirmMember.MemberGuid, 0}, Quavitix.CERP.LibDatabase.Sql.CERPSqlDatabase.ConnectionModes.Default)
                     OnActivitySaved()
@@ -517,7 +517,7 @@ Partial Public Class WinActivity
         For Each member As ActivityMember In m_activity.Members.Values
             ' ConfirmationMembers is a bit mask of member types; a member counts when its type bit
             ' is set, and any nonzero ConfirmationState counts as confirmed.
-            If (m_activity.ConfirmationMembers And member.MemberType) > 0 AndAlso member.ConfirmationState <> 0 Then
+            If (m_activity.ConfirmationMembers And member.MemberType) > 0 AndAlso member.ConfirmationState <> ActivityMember.ConfirmationStates.New Then
                 Dim lblMember As New Janus.Windows.Ribbon.LabelCommand("lbl" & confirmedCount.ToString(), member.MemberName & " (" & Format(member.ConfirmationDate, "dd.MM.yy HH:mm") & ")")
                 rtgCmdStartConfirmations.Commands.Add(lblMember)
                 confirmedCount += 1
@@ -526,7 +526,7 @@ Partial Public Class WinActivity
         rtgCmdStartConfirmations.Commands.Add(lblSeparator)
         rtgCmdStartConfirmations.Commands.Add(lblUnconfirmed)
         For Each openMember As ActivityMember In m_activity.Members.Values
-            If (m_activity.ConfirmationMembers And openMember.MemberType) > 0 AndAlso openMember.ConfirmationState = 0 Then
+            If (m_activity.ConfirmationMembers And openMember.MemberType) > 0 AndAlso openMember.ConfirmationState = ActivityMember.ConfirmationStates.New Then
                 Dim lblOpenMember As New Janus.Windows.Ribbon.LabelCommand("lbl" & unconfirmedCount.ToString(), openMember.MemberName)
                 rtgCmdStartConfirmations.Commands.Add(lblOpenMember)
                 unconfirmedCount += 1
