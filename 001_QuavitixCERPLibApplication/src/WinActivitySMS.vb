@@ -157,7 +157,7 @@ Public Class WinActivitySMS
         winAddressesManual.txtAddresses.AddressValidationEnabled = False
         winAddressesManual.txtAddresses.Text = SMS
         ' Any nonzero lock mode opens the dialog read-only.
-        If m_activity.LockEditMode <> 0 Then winAddressesManual.IsReadonly = True
+        If m_activity.LockEditMode <> Activity.LockEditModes.NoLock Then winAddressesManual.IsReadonly = True
 
         If winAddressesManual.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
 
