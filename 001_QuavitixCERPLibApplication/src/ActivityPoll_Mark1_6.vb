@@ -53,7 +53,7 @@ Public Class ActivityPoll_Mark1_6
 
             Dim grad As New LinearGradientBrush(rct, Color.White, Color.Blue, LinearGradientMode.Horizontal)
             Dim gbc As New ColorBlend
-            gbc.Colors = New Color() {System.Drawing.Color.FromArgb(CType(CType(240, Byte), Integer), CType(CType(130, Byte), Integer), CType(CType(130, Byte), Integer)), System.Drawing.Color.FromArgb(CType(CType(240, Byte), Integer), CType(CType(240, Byte), Integer), CType(CType(130, Byte), Integer)), System.Drawing.Color.FromArgb(CType(CType(130, Byte), Integer), CType(CType(240, Byte), Integer), CType(CType(130, Byte), Integer))}
+            gbc.Colors = New Color() {System.Drawing.Color.FromArgb(240, 130, 130), System.Drawing.Color.FromArgb(240, 240, 130), System.Drawing.Color.FromArgb(130, 240, 130)}
             gbc.Positions = New Single() {0.0F, 0.5F, 1.0F}
             grad.InterpolationColors = gbc
 
