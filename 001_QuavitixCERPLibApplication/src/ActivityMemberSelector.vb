@@ -303,7 +303,7 @@ Public Class ActivityMemberSelector
 
                             ' Only the first row of the result is read. With no rows, no job
                             ' groups are added, but the "Personal" entry below still is.
-                            Using s As CERPSqlDataObject = CERPApplication.Instance.ContentDatabase.GetData("dbo.v4_xsel_job_contacts " & Me.m_parentobjectid.ToString, Nothing, "Datenobjekt", CType(0, CERPSqlDatabase.ConnectionModes), False, "", False, False)
+                            Using s As CERPSqlDataObject = CERPApplication.Instance.ContentDatabase.GetData("dbo.v4_xsel_job_contacts " & Me.m_parentobjectid.ToString, Nothing, "Datenobjekt", CERPSqlDatabase.ConnectionModes.Standard, False, "", False, False)
                                 If s.Dataset.Tables(0).Rows.Count > 0 Then
                                     With s.Dataset.Tables(0)
                                         Dim clientid = .Rows(0)("clientid")
@@ -543,7 +543,7 @@ Public Class ActivityMemberSelector
                             End If
                         Case "job"
 
-                            Using s As CERPSqlDataObject = CERPApplication.Instance.ContentDatabase.GetData("dbo.v4_xsel_job_contacts " & Me.m_parentobjectid.ToString, Nothing, "Datenobjekt", CType(0, CERPSqlDatabase.ConnectionModes), False, "", False, False)
+                            Using s As CERPSqlDataObject = CERPApplication.Instance.ContentDatabase.GetData("dbo.v4_xsel_job_contacts " & Me.m_parentobjectid.ToString, Nothing, "Datenobjekt", CERPSqlDatabase.ConnectionModes.Standard, False, "", False, False)
                                 If s.Dataset.Tables(0).Rows.Count > 0 Then
                                     With s.Dataset.Tables(0)
                                         Dim clientid = .Rows(0)("clientid")
