@@ -950,8 +950,7 @@ Public Class FileStorage
         If Not LibraryLocation Is Nothing Then absurls.Add(Me.LibraryLocation.FileOperationsUrl)
         ' Converted to backslashes because the result is used as a file-system path, for example
         ' by OnPrintFile.
-        Dim result As String = FileStorageLocation.MakeUrl(absurls, True).Replace("/", "\")
-        Return result
+        Return FileStorageLocation.MakeUrl(absurls, True).Replace("/", "\")
     End Function
 
     Public Overridable Function GetAbsoluteFileOperationsUrl4Attachments() As String
