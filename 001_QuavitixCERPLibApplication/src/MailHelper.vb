@@ -60,8 +60,7 @@ Public Class MailHelper
     Public Shared Function GetMimeString(mmb As MailBee.Mime.MailMessage) As String
         Using t As New TempFile("", "", "")
             mmb.SaveMessage(t.Path)
-            Dim mimestring = My.Computer.FileSystem.ReadAllText(t.Path)
-            Return mimestring
+            Return My.Computer.FileSystem.ReadAllText(t.Path)
         End Using
     End Function
 
