@@ -341,8 +341,7 @@ Partial Public Class FolderBase
                 ' folder's parameter list instance is passed on.
                 Dim args() As Object = {Parameters, FolderFilter}
                 Try
-                    Dim res As Object = Activator.CreateInstance(vasm.GetType(typename, False, True), BindingFlags.CreateInstance, Nothing, args, Nothing)
-                    Return res
+                    Return Activator.CreateInstance(vasm.GetType(typename, False, True), BindingFlags.CreateInstance, Nothing, args, Nothing)
                 Catch ex As Reflection.TargetInvocationException
                     Dim text As String = ""
                     If ex.InnerException IsNot Nothing Then
