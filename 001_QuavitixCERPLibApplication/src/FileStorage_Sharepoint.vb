@@ -532,8 +532,7 @@ Public Class FileStorage_SharePoint
         ' add-in is loaded.
         For Each adi As AddInMaster In CERPApplication.Addins
             If TypeOf adi Is IAddInFileStorageSharePoint Then
-                Dim sia As IAddInFileStorageSharePoint = adi
-                Return sia
+                Return adi
             End If
         Next
 
@@ -552,8 +551,7 @@ Public Class FileStorage_SharePoint
 
         ' An empty or blank readable name falls back to type and id. For example, ObjectType
         ' "Customer" and ObjectID 42 give "Customer 42".
-        Dim root As FileStorageFolder = sds.GetRootFolder(Me, Me.ObjectType, Me.ObjectID, If(Me.ObjectReadableName.Trim().Length = 0, Me.ObjectType & " " & Me.ObjectID, Me.ObjectReadableName))
-        Return root
+        Return sds.GetRootFolder(Me, Me.ObjectType, Me.ObjectID, If(Me.ObjectReadableName.Trim().Length = 0, Me.ObjectType & " " & Me.ObjectID, Me.ObjectReadableName))
     End Function
 
 
