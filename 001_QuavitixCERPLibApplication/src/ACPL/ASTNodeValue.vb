@@ -6,9 +6,9 @@ Public Class ASTNodeValue
 	Inherits ASTNode
 
 	Private mValue As Object
-	Private mValueType As ValueTypes.m
+	Private mValueType As ValueTypes.Kind
 
-	Public ReadOnly Property ValueType As ValueTypes.m
+	Public ReadOnly Property ValueType As ValueTypes.Kind
 		Get
 			Return mValueType
 		End Get
@@ -21,13 +21,13 @@ Public Class ASTNodeValue
 	Public Property Value As Object
 		Get
             Select Case mValueType
-                Case ValueTypes.m.Integer
+                Case ValueTypes.Kind.Integer
 					Return Conv.ToInteger(mValue, 0)
-				Case ValueTypes.m.Real
+				Case ValueTypes.Kind.Real
 					Return Conv.ToDouble(mValue, 0.0)
-				Case ValueTypes.m.String
+				Case ValueTypes.Kind.String
 					Return Conv.ToString(mValue, "")
-				Case ValueTypes.m.Boolean
+				Case ValueTypes.Kind.Boolean
 					Return Conv.ToBool(mValue, False)
 				Case Else
 					Throw New InvalidOperationException("Invalid value type")
@@ -39,7 +39,7 @@ Public Class ASTNodeValue
 		End Set
 	End Property
 
-	Public Sub New(position As Integer, scope As String, valuetype As ValueTypes.m, value As Object)
+	Public Sub New(position As Integer, scope As String, valuetype As ValueTypes.Kind, value As Object)
 		MyBase.New(position, scope)
         mValueType = valuetype
         mValue = value

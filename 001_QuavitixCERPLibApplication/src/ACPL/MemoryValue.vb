@@ -7,10 +7,10 @@ Namespace ACPL
 ''' </summary>
 Public Class MemoryValue
 
-	Public Property ValueType As ValueTypes.m
+	Public Property ValueType As ValueTypes.Kind
 	Public Property Value As Object
 
-	Public Sub New(valuetype As ValueTypes.m, value As Object)
+	Public Sub New(valuetype As ValueTypes.Kind, value As Object)
 		Me.ValueType = valuetype
 		Me.Value = value
 	End Sub

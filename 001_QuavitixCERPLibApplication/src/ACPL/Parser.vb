@@ -360,20 +360,20 @@ Namespace ACPL
                     Expect(EQUAL)
 
                     If Accept(Tokens.STRING) Then
-                        constval = New MemoryValue(ValueTypes.m.String, Conv.ToString(mCurrentToken.TokenValue, ""))
+                        constval = New MemoryValue(ValueTypes.Kind.String, Conv.ToString(mCurrentToken.TokenValue, ""))
                     End If
 
                     If Accept(Tokens.INTEGER) Then
-                        constval = New MemoryValue(ValueTypes.m.Integer, Conv.ToInteger(mCurrentToken.TokenValue.Replace(",", "."), 0))
+                        constval = New MemoryValue(ValueTypes.Kind.Integer, Conv.ToInteger(mCurrentToken.TokenValue.Replace(",", "."), 0))
                     End If
 
                     If Accept(REAL) Then
-                        constval = New MemoryValue(ValueTypes.m.Real, Conv.ToDouble(mCurrentToken.TokenValue.Replace(".", ","), 0.0))
+                        constval = New MemoryValue(ValueTypes.Kind.Real, Conv.ToDouble(mCurrentToken.TokenValue.Replace(".", ","), 0.0))
                     End If
 
                     If Accept(BOOL) Then
                         ' Any text other than "true", in any case, gives False.
-                        constval = New MemoryValue(ValueTypes.m.Boolean, If(mCurrentToken.TokenValue.ToLower = "true", True, False))
+                        constval = New MemoryValue(ValueTypes.Kind.Boolean, If(mCurrentToken.TokenValue.ToLower = "true", True, False))
                     End If
 
                     ' With no literal, the error skips one token and the whole declaration part
@@ -499,17 +499,17 @@ Namespace ACPL
                 End If
 
             ElseIf Accept(Tokens.INTEGER) Then
-                Return New ASTNodeValue(mCurrentToken.TokenPosition, mScope.ScopeString, ValueTypes.m.Integer, Conv.ToInteger(mCurrentToken.TokenValue, 0))
+                Return New ASTNodeValue(mCurrentToken.TokenPosition, mScope.ScopeString, ValueTypes.Kind.Integer, Conv.ToInteger(mCurrentToken.TokenValue, 0))
             ElseIf Accept(Tokens.REAL) Then
-                Return New ASTNodeValue(mCurrentToken.TokenPosition, mScope.ScopeString, ValueTypes.m.Real, Conv.ToDouble(mCurrentToken.TokenValue.Replace(".", ","), 0.0))
+                Return New ASTNodeValue(mCurrentToken.TokenPosition, mScope.ScopeString, ValueTypes.Kind.Real, Conv.ToDouble(mCurrentToken.TokenValue.Replace(".", ","), 0.0))
             ElseIf Accept(Tokens.STRING) Then
-                Return New ASTNodeValue(mCurrentToken.TokenPosition, mScope.ScopeString, ValueTypes.m.String, Conv.ToString(mCurrentToken.TokenValue, ""))
+                Return New ASTNodeValue(mCurrentToken.TokenPosition, mScope.ScopeString, ValueTypes.Kind.String, Conv.ToString(mCurrentToken.TokenValue, ""))
             ElseIf Accept(Tokens.BOOL) Then
-                Return New ASTNodeValue(mCurrentToken.TokenPosition, mScope.ScopeString, ValueTypes.m.Boolean, Conv.ToBool(mCurrentToken.TokenValue, False))
+                Return New ASTNodeValue(mCurrentToken.TokenPosition, mScope.ScopeString, ValueTypes.Kind.Boolean, Conv.ToBool(mCurrentToken.TokenValue, False))
             ElseIf Accept(Tokens.SYM_TRUE) Then
-                Return New ASTNodeValue(mCurrentToken.TokenPosition, mScope.ScopeString, ValueTypes.m.Boolean, True)
+                Return New ASTNodeValue(mCurrentToken.TokenPosition, mScope.ScopeString, ValueTypes.Kind.Boolean, True)
             ElseIf Accept(Tokens.SYM_FALSE) Then
-                Return New ASTNodeValue(mCurrentToken.TokenPosition, mScope.ScopeString, ValueTypes.m.Boolean, False)
+                Return New ASTNodeValue(mCurrentToken.TokenPosition, mScope.ScopeString, ValueTypes.Kind.Boolean, False)
             ElseIf Accept(Tokens.LPAREN) Then
                 Dim t As ASTNode = ParseExpression()
                 Expect(Tokens.RPAREN)

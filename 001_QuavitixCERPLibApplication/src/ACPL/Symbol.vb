@@ -57,7 +57,7 @@ Public Class Symbol
 	Public Property SymbolName As String
 	Public Property SymbolSignature As SymbolSignatureDescriptor				' nur für Funk/Proz
 	Public Property SymbolType As SymbolTypes
-	Public Property SymbolValueType As ValueTypes.m						' Werttyp des Symbols
+	Public Property SymbolValueType As ValueTypes.Kind						' Werttyp des Symbols
 	Public Property SymbolConstantValue As MemoryValue						' Konstantenwert
 	Public Property Usage As UsageTypes
 	Public Property SymbolIsOptional As Boolean = False
@@ -80,19 +80,19 @@ Public Class Symbol
 		   Or Me.Usage = UsageTypes.Parameter _
 		   Or Me.Usage = UsageTypes.RetValue _
 		   Or Me.Usage = UsageTypes.[Const] Then
-			' SymbolTypes and ValueTypes.m use different numbers, so they are mapped here rather
+			' SymbolTypes and ValueTypes.Kind use different numbers, so they are mapped here rather
 			' than cast. Undefined, Procedure and Function stay Undefined.
 			Select Case SymbolType
 				Case SymbolTypes.Var_Integer
-					SymbolValueType = ValueTypes.m.[Integer]
+					SymbolValueType = ValueTypes.Kind.[Integer]
 				Case SymbolTypes.Var_Real
-					SymbolValueType = ValueTypes.m.Real
+					SymbolValueType = ValueTypes.Kind.Real
 				Case SymbolTypes.Var_Boolean
-					SymbolValueType = ValueTypes.m.[Boolean]
+					SymbolValueType = ValueTypes.Kind.[Boolean]
 				Case SymbolTypes.Var_String
-					SymbolValueType = ValueTypes.m.[String]
+					SymbolValueType = ValueTypes.Kind.[String]
 				Case SymbolTypes.Var_Object
-					SymbolValueType = ValueTypes.m.[Object]
+					SymbolValueType = ValueTypes.Kind.[Object]
 			End Select
 		End If
 	End Sub

@@ -1,8 +1,8 @@
 Namespace ACPL
 Public Class ValueTypes
-	Public Enum m
+	Public Enum Kind
 		''' <summary>
-		''' 0 is the value of any unset ValueTypes.m property.
+		''' 0 is the value of any unset ValueTypes.Kind property.
 		''' </summary>
 		Undefined = 0
 		[Integer] = 1
@@ -13,11 +13,11 @@ Public Class ValueTypes
 	End Enum
 
 	' The callers also name the values directly on ValueTypes.
-	Public Const Undefined As m = m.Undefined
-	Public Const [Integer] As m = m.Integer
-	Public Const Real As m = m.Real
-	Public Const [String] As m = m.String
-	Public Const [Boolean] As m = m.Boolean
-	Public Const [Object] As m = m.Object
+	Public Const Undefined As Kind = Kind.Undefined
+	Public Const [Integer] As Kind = Kind.Integer
+	Public Const Real As Kind = Kind.Real
+	Public Const [String] As Kind = Kind.String
+	Public Const [Boolean] As Kind = Kind.Boolean
+	Public Const [Object] As Kind = Kind.Object
 End Class
 End Namespace

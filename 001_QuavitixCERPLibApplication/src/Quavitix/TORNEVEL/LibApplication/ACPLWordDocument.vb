@@ -61,7 +61,7 @@ Public Class ACPLWordDocument
                     Dim selTable As Object = WoDoc.Tables.Add(myRange, RowsCount, ColumnsCount, missingValue, missingValue)
                     ' Removing the space after each paragraph keeps the new table's rows compact.
                     selTable.Range.ParagraphFormat.SpaceAfter = 0
-                    Return New ACPL.MemoryValue(ACPL.ValueTypes.m.Object, New ACPLWordDocumentTable(System.Guid.NewGuid.ToString, "wordtable", selTable, mWoDoc))
+                    Return New ACPL.MemoryValue(ACPL.ValueTypes.Kind.Object, New ACPLWordDocumentTable(System.Guid.NewGuid.ToString, "wordtable", selTable, mWoDoc))
 
                 Case "setfield"
                     Dim pos As Integer = mWo.Selection.Start
@@ -85,7 +85,7 @@ Public Class ACPLWordDocument
                     Dim mt As Object = mWoDoc.Range(0, mWo.Selection.Tables(1).Range.End)
                     Dim c_tables As Integer = mt.Tables.count
                     Dim ttable As Object = WoDoc.Tables(c_tables)
-                    Return New ACPL.MemoryValue(ACPL.ValueTypes.m.Object, New ACPLWordDocumentTable(System.Guid.NewGuid.ToString, "wordtable", ttable, mWoDoc))
+                    Return New ACPL.MemoryValue(ACPL.ValueTypes.Kind.Object, New ACPLWordDocumentTable(System.Guid.NewGuid.ToString, "wordtable", ttable, mWoDoc))
 
                 Case "replacebookmarktext"
                     Dim bmname As String = Conv.ToString(params(0).Value, "")
@@ -94,10 +94,10 @@ Public Class ACPLWordDocument
                     ' A missing bookmark gives False rather than an exception, so scripts can test
                     ' the result.
                     If Not mWoDoc.Bookmarks.Exists(bmname) Then
-                        Return New ACPL.MemoryValue(ACPL.ValueTypes.m.Boolean, False)
+                        Return New ACPL.MemoryValue(ACPL.ValueTypes.Kind.Boolean, False)
                     Else
                         mWoDoc.Bookmarks(bmname).Range.Text = text
-                        Return New ACPL.MemoryValue(ACPL.ValueTypes.m.Boolean, True)
+                        Return New ACPL.MemoryValue(ACPL.ValueTypes.Kind.Boolean, True)
                     End If
 
                 Case "save"
