@@ -242,7 +242,6 @@ Public Class CERPAddress
     End Sub
     Private Sub Ctl_LostFocus(ByVal sender As Object, ByVal e As EventArgs)
         Me.m_HasFocus = False
-        Dim focussedControl = Me.FindFocussedControl(Me)
 
         ' ContainsFocus is False only when focus has left the whole control, not when it moves
         ' from one field to another.
