@@ -38,8 +38,7 @@ Namespace CERP.LibControls
                 Dim datavalue As String = e.Text
                 'einfache Datumsformate akzeptieren
                 If datavalue.Trim.Length = 6 Or datavalue.Trim.Length = 8 Then
-                    Dim data As String = datavalue
-                    Dim dataparse As String = FormatDate(data)
+                    Dim dataparse As String = FormatDate(datavalue)
                     If DateTime.TryParse(dataparse, ci, Globalization.DateTimeStyles.None, dt) Then
                         e.Value = dt
                         e.IsNullDate = False
