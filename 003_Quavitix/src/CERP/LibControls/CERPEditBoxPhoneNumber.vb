@@ -26,12 +26,11 @@ Public Class CERpEditBoxPhoneNumber
             If AutoFormat AndAlso Me.ReadOnly = False Then
                 Dim oPhoneNumber As StringHelper.PhoneNumber = StringHelper.ParsePhoneNumber(txt)
                 Dim sTextCompleteNumber As String = oPhoneNumber.CompleteNumber
-                Dim stexted As String = Me.Text
                 Dim doneIt As Boolean = False
                 ' Only digits, #, *, +, - and whitespace are compared, with spaces dropped, so a
                 ' reformat that only moves spaces or other punctuation opens no dialog.
                 If Regex.Replace(sTextCompleteNumber, "[^0123456789#\*\+\-\s]", String.Empty, RegexOptions.IgnoreCase).Replace(" ", "") <>
-           Regex.Replace(stexted, "[^0123456789#\*\+\-\s]", String.Empty, RegexOptions.IgnoreCase).Replace(" ", "") Then
+           Regex.Replace(txt, "[^0123456789#\*\+\-\s]", String.Empty, RegexOptions.IgnoreCase).Replace(" ", "") Then
                     doneIt = True
                 End If
                 ' A missing country or region prefix also asks for confirmation.
