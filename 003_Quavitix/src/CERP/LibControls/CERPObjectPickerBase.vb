@@ -98,10 +98,10 @@ Public Class CERPObjectPickerBase
         ' type.
         For Each grid As CERPGridEX In mGrids.Values
             If grid.IsAccessible Then
-                Dim fgrid = grid.CurrentRow
-                If fgrid IsNot Nothing Then
-                    Me.SelectedObjectId = Conv.ToInteger(fgrid.Cells("objectid").Value, 0)
-                    Me.SelectedObjectType = Conv.ToString(fgrid.Cells("objecttype").Value, "")
+                Dim currentrow = grid.CurrentRow
+                If currentrow IsNot Nothing Then
+                    Me.SelectedObjectId = Conv.ToInteger(currentrow.Cells("objectid").Value, 0)
+                    Me.SelectedObjectType = Conv.ToString(currentrow.Cells("objecttype").Value, "")
                 End If
             End If
 
