@@ -499,8 +499,6 @@ Public Class CERPRichTextWithRibbon
 
         Me.m_issettingfont = True
 
-        Dim fstyle As FontStyle = FontStyle.Regular
-
         If fontstylemode = FontStyleModes.Bold Then Me.m_rtf.SelectionBold = Me.m_uiresources.rtgStartFontBold.Checked
         If fontstylemode = FontStyleModes.Italic Then Me.m_rtf.SelectionItalic = Me.m_uiresources.rtgStartFontItalic.Checked
         If fontstylemode = FontStyleModes.Underline Then Me.m_rtf.SelectionUnderline = m_uiresources.rtgStartFontUnderline.Checked
