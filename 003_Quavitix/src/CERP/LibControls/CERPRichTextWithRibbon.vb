@@ -850,13 +850,12 @@ Public Class CERPRichTextWithRibbon
                     If hlink = "{" Then opencnt += 1
                     If hlink = "}" Then opencnt -= 1
                 Loop Until opencnt = 0
-                Dim start As Integer = pos
 
                 If fnstart = fnr Then
                     ' Drops the complete field group of the footnote being deleted, from its
                     ' opening brace to its matching closing brace.
                     nw &= src.Substring(0, offsetnew)
-                    src = src.Substring(start + 1)
+                    src = src.Substring(pos + 1)
                 Else
                     ' Copies the first 7 characters, exactly "{\field", so the next IndexOf finds
                     ' the following link and not this one again.
