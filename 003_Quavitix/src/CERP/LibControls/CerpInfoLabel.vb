@@ -96,10 +96,10 @@ Public Class CERPInfoLabel
         ' BackColor and the bottom from BackColorGradient, which is Color.Empty until set.
         If mBackColorOffice Then
             ' With Height 0 the two points coincide and the brush constructor throws.
-            VerlaufsPinsel = New System.Drawing.Drawing2D.LinearGradientBrush(New System.Drawing.Point(0, 0), New System.Drawing.Point(0, Me.Height), Quavitix.CERP.LibSystem.RGBHSL.ModifyBrightness(TempColor, CDbl(1.2)), Quavitix.CERP.LibSystem.RGBHSL.ModifyBrightness(TempColor, 1))
+            VerlaufsPinsel = New System.Drawing.Drawing2D.LinearGradientBrush(New System.Drawing.Point(0, 0), New System.Drawing.Point(0, Me.Height), Quavitix.CERP.LibSystem.RGBHSL.ModifyBrightness(TempColor, 1.2), Quavitix.CERP.LibSystem.RGBHSL.ModifyBrightness(TempColor, 1))
         Else
 
-            VerlaufsPinsel = New System.Drawing.Drawing2D.LinearGradientBrush(New System.Drawing.Point(0, 0), New System.Drawing.Point(0, Me.Height), Quavitix.CERP.LibSystem.RGBHSL.ModifyBrightness(Me.BackColor, CDbl(1.2)), Quavitix.CERP.LibSystem.RGBHSL.ModifyBrightness(Me.mBackColorGradient, 1))
+            VerlaufsPinsel = New System.Drawing.Drawing2D.LinearGradientBrush(New System.Drawing.Point(0, 0), New System.Drawing.Point(0, Me.Height), Quavitix.CERP.LibSystem.RGBHSL.ModifyBrightness(Me.BackColor, 1.2), Quavitix.CERP.LibSystem.RGBHSL.ModifyBrightness(Me.mBackColorGradient, 1))
         End If
       
         e.Graphics.FillRectangle(VerlaufsPinsel, Me.ClientRectangle)
