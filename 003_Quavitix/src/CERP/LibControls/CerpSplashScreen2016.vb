@@ -187,7 +187,7 @@ Partial Public Class CerpSplashScreen2016
 
     Private Sub CheckAeroEnabled()
         Dim enabled As Integer = 0
-        Dim response = Quavitix.CERP.LibSystem.NativeMethods.DwmIsCompositionEnabled(enabled)
+        Quavitix.CERP.LibSystem.NativeMethods.DwmIsCompositionEnabled(enabled)
     End Sub
 
     Protected Overrides Sub WndProc(ByRef m As Message)
