@@ -252,9 +252,8 @@ Partial Public Class CerpSplashScreen2016
                                                                                                         ' ten steps of 10 ms. The window is moved back from
                                                                                                         ' -10000 once opacity passes 0.2, at 0.21.
                                                                                                         For i As Double = 0.01 To 1 Step 0.1
-                                                                                                            Dim iLocal As Double = i
                                                                                                             Threading.Thread.Sleep(10)
-                                                                                                            Opacity = iLocal
+                                                                                                            Opacity = i
                                                                                                             If Opacity > 0.2 AndAlso Not Left = m_cachedx Then
                                                                                                                 Left = m_cachedx
                                                                                                             End If
