@@ -110,8 +110,7 @@ Public Class CerpTreeViewWithFilter
             cloneTreeView.Nodes.Clear()
         End If
         For Each originalTreeNode As TreeNode In originalTree.Nodes
-            Dim clonedTreeNode As New TreeNode()
-            clonedTreeNode.Text = clonedTreeNode.Text
+            Dim clonedTreeNode As TreeNode
             ' Clone copies the whole subtree. Each copied root is expanded.
             clonedTreeNode = CType(originalTreeNode.Clone(), TreeNode)
             clonedTreeNode.Expand()
