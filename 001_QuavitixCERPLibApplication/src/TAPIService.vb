@@ -21,7 +21,7 @@ Public Class TAPIService
     ''' </summary>
     Protected WithEvents cl As TapiLine = Nothing
 
-#Region " CHG-B330399 "
+#Region " Calls and command queue "
     Protected mMonitoredLines As New List(Of TapiLine)
 
     Public Delegate Sub UpdateTAPIStatusDelegate(ByVal t_call As TapiCall, ByVal t_callstate As CallState)
@@ -127,7 +127,7 @@ Public Class TAPIService
             Exit Sub
         End If
 
-#Region " CHG-B330399 "
+#Region " Command and call loop "
         ' Each pass sleeps 150 ms and handles at most one queued command. A stop request is
         ' therefore noticed within about 150 ms plus the work of one pass.
         Do
