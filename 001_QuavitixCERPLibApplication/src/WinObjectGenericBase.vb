@@ -156,10 +156,10 @@ Public Class WinObjectGenericBase
             fc = fc.Clone()
             ' A condition without a column leaves the filter row cells unchanged.
             If fc.Column IsNot Nothing Then
-                grid.FilterRow.Cells(fc.Column.Key).Text = CType(fc.Value1, Object).ToString()
+                grid.FilterRow.Cells(fc.Column.Key).Text = fc.Value1.ToString()
                 For Each newcon As Janus.Windows.GridEX.GridEXFilterCondition In fc.Conditions
                     If newcon.Column IsNot Nothing Then
-                        grid.FilterRow.Cells(newcon.Column.Key).Text = CType(newcon.Value1, Object).ToString()
+                        grid.FilterRow.Cells(newcon.Column.Key).Text = newcon.Value1.ToString()
                     End If
                 Next
             End If
