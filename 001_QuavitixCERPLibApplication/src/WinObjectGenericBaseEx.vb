@@ -607,9 +607,7 @@ Public Class WinObjectGenericBaseEx
     ''' Returns an empty list, never Nothing, so callers can iterate the result directly.
     ''' </summary>
     Public Overridable Function GetObjectMailAddresses() As List(Of String)
-        Dim result As New List(Of String)
-
-        Return result
+        Return New List(Of String)
     End Function
 
 End Class
