@@ -30,7 +30,7 @@ Public Class WinEventViewerExOpen
             .RootTable.ColumnHeaders = Janus.Windows.GridEX.InheritableBoolean.True
             .AddHiddenColumn("sessionid")
             .AddHiddenColumn("datetime")
-            .AddColumn("name", "Sitzung", 100, "", True, True, False, Janus.Windows.GridEX.InheritableBoolean.False, Janus.Windows.GridEX.ColumnType.Text, CType(0, Quavitix.CERP.LibControls.CERPGridEXBase.colformattypes), Janus.Windows.GridEX.EditType.NoEdit, CType(1, Janus.Windows.GridEX.FilterEditType), True, Janus.Windows.GridEX.InheritableBoolean.False, True, True, "", Nothing, "", CType(1, Quavitix.CERP.LibControls.CERPGridEXBase.TextColumnFilterModes))
+            .AddColumn("name", "Sitzung", 100, "", True, True, False, Janus.Windows.GridEX.InheritableBoolean.False, Janus.Windows.GridEX.ColumnType.Text, Quavitix.CERP.LibControls.CERPGridEXBase.colformattypes.isdefault, Janus.Windows.GridEX.EditType.NoEdit, CType(1, Janus.Windows.GridEX.FilterEditType), True, Janus.Windows.GridEX.InheritableBoolean.False, True, True, "", Nothing, "", Quavitix.CERP.LibControls.CERPGridEXBase.TextColumnFilterModes.Contains)
             .RootTable.SortKeys.Add("datetime", Janus.Windows.GridEX.SortOrder.Descending)
             .FilterMode = Janus.Windows.GridEX.FilterMode.None
         End With
