@@ -169,7 +169,7 @@ Public Class WinScanner
         Try
             twain.StartScanning(settings)
             res = True
-        Catch etna As NullReferenceException
+        Catch ex As NullReferenceException
             Me.Enabled = True
             res = False
         Catch exx As TwainDotNet.TwainException
