@@ -399,13 +399,13 @@ Public Class WinSelectEx
         If Not m_ds Is Nothing Then m_ds.Dispose()
     End Sub
 
-    Private Sub UiButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOK.Click
+    Private Sub cmdOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOK.Click
         Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.Close()
     End Sub
 
 
-    Private Sub UiButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
+    Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
         Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.Close()
     End Sub
@@ -417,7 +417,7 @@ Public Class WinSelectEx
     Private Sub grid_RowDoubleClick(ByVal sender As System.Object, ByVal e As Janus.Windows.GridEX.RowActionEventArgs) Handles grid.RowDoubleClick
         ' This goes through the OK handler, so a double-click closes with DialogResult.OK just
         ' like the button.
-        UiButton2_Click(cmdOK, Nothing)
+        cmdOK_Click(cmdOK, Nothing)
     End Sub
 
     Public Overrides Sub ContentUpdate()
