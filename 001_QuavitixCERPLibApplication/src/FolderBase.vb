@@ -873,9 +873,9 @@ Partial Public Class FolderBase
                     ' VB array bounds are inclusive, so each array has two slots. The unset
                     ' second slot holds the null character, which Split also treats as a
                     ' separator.
-                    Dim commaseparators(1) As Char
+                    Dim pairseparators(1) As Char
                     Dim valueseparators(1) As Char
-                    commaseparators(0) = ";"
+                    pairseparators(0) = ";"
                     valueseparators(0) = "="
                     'Spalte mit allgemeinen Parametern durchsuchen und als Parameterliste setzen.
                     If Not IsDBNull(row("folder_params")) Then
@@ -884,7 +884,7 @@ Partial Public Class FolderBase
                         ' key or icon. Example: "expanded=True;graytext=1" sets both entries.
                         ' A pair is split at its first "=", so "a=b=c" sets a to "b=c" (the
                         ' formats of a tableconf hold "key=text"); "flag" is skipped.
-                        For Each param As String In row("folder_params").ToString.Split(commaseparators)
+                        For Each param As String In row("folder_params").ToString.Split(pairseparators)
                             Dim values() As String = param.Split(valueseparators, 2)
                             If values.Length = 2 Then
                                 p(values(0)) = values(1)
