@@ -11,8 +11,7 @@ Public Class NotifyHelper
         If Conv.ToStringLT(CERPApplication.Instance.UserInfo.UserSystemName) = Conv.ToStringLT(username) Then Exit Sub
       End If
       ' Values are passed by position, so this order must match the procedure's parameter order.
-      Dim p4 As Object() = New Object() {Date.Now, username, key, title, message, objecttype, objectid}
-      CERPApplication.Instance.ContentDatabase.ExecuteProcedure("cerp_userconf.xupd_desktopnotification", p4)
+      CERPApplication.Instance.ContentDatabase.ExecuteProcedure("cerp_userconf.xupd_desktopnotification", New Object() {Date.Now, username, key, title, message, objecttype, objectid})
     End If
   End Sub
 
