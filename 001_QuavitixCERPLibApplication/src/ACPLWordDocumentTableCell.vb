@@ -17,9 +17,9 @@ Public Class ACPLWordDocumentTableCell
         End Set
     End Property
 
-    Public Sub New(ByVal identifier As String, ByVal name As String, ByVal row As Object)
+    Public Sub New(ByVal identifier As String, ByVal name As String, ByVal cell As Object)
         MyBase.New(identifier, name, False)
-        Me.mCell = row
+        Me.mCell = cell
     End Sub
 
     Public Overrides Function ExecuteMethodInternal(ByVal methodname As String, ByVal params As List(Of ACPL.MemoryValue)) As ACPL.MemoryValue
