@@ -33,8 +33,7 @@ Public Class ACPLCERPDatabase : Inherits ACPLObject
                     ' A missing first parameter throws here and goes through ThrowObjectException
                     ' below.
                     Dim temp_do = mDatabase.GetData(params(0).Value.ToString, Nothing, temp_name)
-                    Dim temp = New ACPLCERPDataObject(temp_name, "CERPDataObject", temp_do)
-                    Return New ACPL.MemoryValue(ACPL.ValueTypes.Object, temp)
+                    Return New ACPL.MemoryValue(ACPL.ValueTypes.Object, New ACPLCERPDataObject(temp_name, "CERPDataObject", temp_do))
 
                 Case Else
                     Return MyBase.ExecuteMethodInternal(methodname, params)
@@ -80,12 +79,10 @@ Public Class ACPLCERPDataObject : Inherits ACPLObject
                     ' cannot be reached by name.
                     If IsNumeric(tn) Then
                         If (Conv.ToInteger(tn) < mDataObject.Dataset.Tables.Count) = False Then Throw New RuntimeException("Objektfehler: Die Tabelle mit Index " & tn & " existiert nicht im Datenobjekt '" & mIdentifier & "'", -1)
-                        Dim temp = New ACPLCERPTable(tn, tn, mDataObject.Dataset.Tables(Conv.ToInteger(tn)))
-                        Return New ACPL.MemoryValue(ACPL.ValueTypes.Object, temp)
+                        Return New ACPL.MemoryValue(ACPL.ValueTypes.Object, New ACPLCERPTable(tn, tn, mDataObject.Dataset.Tables(Conv.ToInteger(tn))))
                     Else
                         If mDataObject.Dataset.Tables.Contains(tn) = False Then Throw New RuntimeException("Objektfehler: Die Tabelle mit Namen '" & tn & "' existiert nicht im Datenobjekt '" & mIdentifier & "'", -1)
-                        Dim temp = New ACPLCERPTable(tn, tn, mDataObject.Dataset.Tables(Conv.ToString(tn)))
-                        Return New ACPL.MemoryValue(ACPL.ValueTypes.Object, temp)
+                        Return New ACPL.MemoryValue(ACPL.ValueTypes.Object, New ACPLCERPTable(tn, tn, mDataObject.Dataset.Tables(Conv.ToString(tn))))
                     End If
                 Case Is = "select"
                     ' The second parameter is a DataTable.Select filter expression. The returned
@@ -93,12 +90,10 @@ Public Class ACPLCERPDataObject : Inherits ACPLObject
                     Dim tn = params(0).Value.ToString, q = params(1).Value.ToString
                     If IsNumeric(tn) Then
                         If (Conv.ToInteger(tn) < mDataObject.Dataset.Tables.Count) = False Then Throw New RuntimeException("Objektfehler: Die Tabelle mit Index " & tn & " existiert nicht im Datenobjekt '" & mIdentifier & "'", -1)
-                        Dim temp = New ACPLCERPTable(tn, tn, GetTableQuery(tn, q))
-                        Return New ACPL.MemoryValue(ACPL.ValueTypes.Object, temp)
+                        Return New ACPL.MemoryValue(ACPL.ValueTypes.Object, New ACPLCERPTable(tn, tn, GetTableQuery(tn, q)))
                     Else
                         If mDataObject.Dataset.Tables.Contains(tn) = False Then Throw New RuntimeException("Objektfehler: Die Tabelle mit Namen '" & tn & "' existiert nicht im Datenobjekt '" & mIdentifier & "'", -1)
-                        Dim temp = New ACPLCERPTable(tn, tn, GetTableQuery(tn, q))
-                        Return New ACPL.MemoryValue(ACPL.ValueTypes.Object, temp)
+                        Return New ACPL.MemoryValue(ACPL.ValueTypes.Object, New ACPLCERPTable(tn, tn, GetTableQuery(tn, q)))
                     End If
 
                 Case Else
@@ -307,8 +302,7 @@ Public Class ACPLCERPTable : Inherits ACPLObject
 
                     If mRowIndex <= mDataTable.Rows.Count - 1 Then
                         ' The row wrapper refers to this table's DataRow itself, not a copy.
-                        Dim temp = New ACPLCERPRow(Guid.NewGuid.ToString, "datarow", mDataTable.Rows(mRowIndex))
-                        Return New ACPL.MemoryValue(ACPL.ValueTypes.Object, temp)
+                        Return New ACPL.MemoryValue(ACPL.ValueTypes.Object, New ACPLCERPRow(Guid.NewGuid.ToString, "datarow", mDataTable.Rows(mRowIndex)))
                     Else
                         Throw New RuntimeException("An der aktuelle Position ist in der Datentabelle '" & mIdentifier & "' keine Datenzeile vorhanden", -1)
                     End If
@@ -321,8 +315,7 @@ Public Class ACPLCERPTable : Inherits ACPLObject
                     Dim carg1 = params(0).Value.ToString()
                     If params.Count > 1 Then sorter = params(1).Value.ToString()
 
-                    Dim temp = New ACPLCERPTable(Guid.NewGuid.ToString, "table", GetTableQuery(carg1, sorter))
-                    Return New ACPL.MemoryValue(ACPL.ValueTypes.Object, temp)
+                    Return New ACPL.MemoryValue(ACPL.ValueTypes.Object, New ACPLCERPTable(Guid.NewGuid.ToString, "table", GetTableQuery(carg1, sorter)))
 
                 Case Else
                     Return MyBase.ExecuteMethodInternal(methodname, params)
