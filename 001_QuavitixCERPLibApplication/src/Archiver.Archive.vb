@@ -38,7 +38,6 @@ Partial Public Class Archiver
     ''' Each call constructs a new ArchiveFile from the id; no instance is cached.
     ''' </summary>
     Public Shared Function LoadArchive(ByVal id As Integer) As ArchiveFile
-        Dim archive As New ArchiveFile(id)
-        Return archive
+        Return New ArchiveFile(id)
     End Function
 End Class
