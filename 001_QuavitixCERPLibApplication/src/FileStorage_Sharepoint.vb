@@ -401,9 +401,7 @@ Public Class FileStorage_SharePoint
         End If
 
         ' Kopieren der Dateien und evtl Eintrag des Pfads
-        Dim result As Boolean = FileHelper.CopyFiles(fs, FolderUrl)                      ' Kopieren der Dateien 
-
-        Return result                                                                      ' Markieren und aktualisieren der Daten
+        Return FileHelper.CopyFiles(fs, FolderUrl)                                         ' Kopieren der Dateien 
     End Function
 
     Protected Overrides Function OnRenameFile(sourcePath As String, targetPath As String) As Boolean
