@@ -288,7 +288,7 @@ Public Class FileStorage_SharePoint
                 ' it.
                 If TypeOf f Is FileStorageFile AndAlso Me.m_deleteMetadataProcedure <> "" Then
                     Dim param As Object() = {
-                       CType(f, FileStorageFile).UniqueId
+                       f.UniqueId
                     }
 
                     CERPApplication.Instance.ContentDatabase.ExecuteProcedure(Me.m_deleteMetadataProcedure, param, CERPSqlDatabase.ConnectionModes.FromPool)
@@ -612,8 +612,8 @@ Public Class FileStorage_SharePoint
                 ' same order is used in OnRenameItem.
                 If Me.m_updateMetadataProcedure <> "" Then
                     Dim param As Object() = {
-                        CType(fsi, FileStorageFile).UniqueId,
-                        CType(fsi, FileStorageFile).Name,
+                        fsi.UniqueId,
+                        fsi.Name,
                         CType(fsi, FileStorageFile).FollowUpDate,
                         Me.PartitionKey,
                         Me.ObjectType,
@@ -650,7 +650,7 @@ Public Class FileStorage_SharePoint
                 ' values are unchanged.
                 If Me.m_updateMetadataProcedure <> "" Then
                     Dim param As Object() = {
-                        CType(fsi, FileStorageFile).UniqueId,
+                        fsi.UniqueId,
                         newname,
                         CType(fsi, FileStorageFile).FollowUpDate,
                         Me.PartitionKey,
