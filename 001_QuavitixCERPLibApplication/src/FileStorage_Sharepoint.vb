@@ -677,10 +677,8 @@ Public Class FileStorage_SharePoint
 
     Public Overrides Sub OnCopyItems(ByVal sources As List(Of FileStorageItem), ByVal target As FileStorageFolder, ByVal isCopy As Boolean)
         Dim liste As New List(Of String)
-        Dim hasFolder As Boolean = False
         For Each fsi As FileStorageItem In sources
             liste.Add(fsi.GetFullFileOperationsPath)
-            If TypeOf fsi Is FileStorageFolder Then hasFolder = True
         Next
 
 
