@@ -281,9 +281,7 @@ Public Class FileStorage_Legacy
 
         Dim rootdir = Me.GetAbsoluteFileOperationsUrl()
         Dim file = (rootdir & "\" & fsi.Location.Url).Replace("/", "\")
-        Dim targetdir = file.Substring(0, file.LastIndexOf("\"))
 
-        Dim targetfile = targetdir & "\" & newname
         ' RenameFile takes a bare file name, not a path. The disk is renamed before the database,
         ' so if the procedure call fails, the disk name and document_title differ.
         My.Computer.FileSystem.RenameFile(file, newname)
