@@ -149,7 +149,7 @@ Public Class FileStorageItem
         If FileStorage Is Nothing Then
             Throw New InvalidOperationException("Dieses FileStorageItem dient nur zur Speicherung von Metdadaten")
         End If
-        Dim filebasetype As String = "file", name As String = "", path As String = "", parentpath As String = ""
+        Dim name As String = "", path As String = "", parentpath As String = ""
         If row.Table.Columns.Contains("id") Then ID = Conv.ToInteger(row("id"), 0)
         If row.Table.Columns.Contains("uniqueid") Then UniqueId = Conv.ToString(row("uniqueid"), "")
         ' When several alias columns are present, the later check wins. Here "guid" beats
