@@ -435,13 +435,13 @@ Public Class FileStorageQuery
                         ' A Number value is written unquoted only if it parses as an invariant
                         ' decimal. For example, "12.5" gives A=12.5, while "abc" gives A='abc'.
                         If Decimal.TryParse(value, Globalization.NumberStyles.Float, Globalization.CultureInfo.InvariantCulture, num) Then
-                            s &= value.ToString()
+                            s &= value
                         Else
                             ' Single quotes are doubled, so O'Brien becomes 'O''Brien'.
-                            s &= "'" & value.ToString().Replace("'", "''") & "'"
+                            s &= "'" & value.Replace("'", "''") & "'"
                         End If
                     Case Else
-                        s &= "'" & value.ToString().Replace("'", "''") & "'"
+                        s &= "'" & value.Replace("'", "''") & "'"
                 End Select
                 Return s
 
