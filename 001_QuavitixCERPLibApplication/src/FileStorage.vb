@@ -836,10 +836,6 @@ Public Class FileStorage
         If Me.CanShellFileOperations Then
             Dim opurl As String = Me.GetAbsoluteFileOperationsUrl
             For Each fsi In fsis
-                Dim prtitms As New List(Of String)
-                prtitms.Add(opurl)
-                prtitms.Add(fsi.Location.FileOperationsUrl)
-
 
                 ' Builds a local or UNC path. For example, opurl "\\srv\share" with Url "a/b.pdf"
                 ' gives "\\srv\share\a\b.pdf".
@@ -849,7 +845,6 @@ Public Class FileStorage
                     ' A file that does not exist is skipped without any message.
                     If IO.File.Exists(furl) Then
                         'Check for Method Print
-                        Dim pc As Integer = 0
                         Dim psi As ProcessStartInfo = New ProcessStartInfo(furl)
                         ' Verbs is matched case-insensitively. Only files whose registered shell
                         ' verbs include "print" are sent to the printer.
@@ -884,17 +879,12 @@ Public Class FileStorage
         If Me.CanShellFileOperations Then
             Dim opurl As String = Me.GetAbsoluteFileOperationsUrl
             For Each fsi In fsis
-                Dim prtitms As New List(Of String)
-                prtitms.Add(opurl)
-                prtitms.Add(fsi.Location.FileOperationsUrl)
-
 
                 Dim furl As String = (opurl + "/" + fsi.Location.Url).Replace("/", "\")
                 Dim isPrint As Boolean = False
                 Try
                     If IO.File.Exists(furl) Then
                         'Check for Method Print
-                        Dim pc As Integer = 0
                         Dim psi As ProcessStartInfo = New ProcessStartInfo(furl)
                         Dim prtn As String
                         For Each a As String In psi.Verbs
