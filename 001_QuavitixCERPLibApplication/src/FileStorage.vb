@@ -768,7 +768,7 @@ Public Class FileStorage
         Throw New NotImplementedException()
     End Sub
 
-    Protected Overridable Sub OnSetApproveState(GetAbsoluteFileOperationsUrl As String, state As FileStorageItem.ApprovalStates)
+    Protected Overridable Sub OnSetApproveState(fileurl As String, state As FileStorageItem.ApprovalStates)
         Throw New NotImplementedException()
     End Sub
 
