@@ -73,7 +73,6 @@ Public Class MailClient
             For Each account As MailClientAccount In Accounts.Values()
                 Dim accountname As String = account.AccountName
                 Dim accountnamenext As String = accountname
-                Dim accountguid As String = account.AccountGUID
 
                 Dim i As Integer = 1
                 ' Duplicate display names get a counter appended to make the key unique. For
