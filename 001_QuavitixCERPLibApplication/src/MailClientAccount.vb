@@ -87,10 +87,7 @@ Public Class MailClientAccount
 
     Public ReadOnly Property CurrentFolderNameShortReadable As String
         Get
-            Dim foldershortname = CurrentFolderNameShort
-            foldershortname = ReplaceFolderName(foldershortname)
-
-            Return foldershortname
+            Return ReplaceFolderName(CurrentFolderNameShort)
         End Get
     End Property
 
