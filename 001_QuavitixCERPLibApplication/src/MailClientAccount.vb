@@ -178,7 +178,7 @@ Public Class MailClientAccount
 
     Protected Function GetFolderHierarchy() As DataTable
         Dim dt As New DataTable
-        Dim groupname As String = ""
+        Dim folderguid As String = ""
 
         dt.Columns.Add(New DataColumn("accountguid", GetType(String)))
         dt.Columns.Add(New DataColumn("guid", GetType(String)))
@@ -210,7 +210,7 @@ Public Class MailClientAccount
             'Ordner READ
             For Each r As DataRow In m_folders.GetFirstTableSelect()
 
-                groupname = LibSystem.Conv.ToString(r("guid"), "")
+                folderguid = LibSystem.Conv.ToString(r("guid"), "")
 
                 Dim foldername = LibSystem.Conv.ToString(r.Item("foldername"), "")
                 Dim foldershortname = LibSystem.Conv.ToString(r.Item("foldershortname"), "")
@@ -233,7 +233,7 @@ Public Class MailClientAccount
                 row = dt.NewRow
                 row.BeginEdit()
                 row.Item("accountguid") = AccountGUID
-                row.Item("guid") = groupname
+                row.Item("guid") = folderguid
                 row.Item("parentguid") = lastguid
                 row.Item("path") = foldername
                 row.Item("parentpath") = lastfoldername
