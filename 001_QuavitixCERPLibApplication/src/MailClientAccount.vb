@@ -883,9 +883,7 @@ Public Class MailClientAccount
             Await IMAP2_ConnectAsync()
 
             Await m_imap2.ExamineFolderAsync(m_currentfolder_name)
-            Dim msg = Await m_imap2.DownloadEnvelopesAsync(uid.ToString(), True, CType(32, MailBee.ImapMail.EnvelopeParts), -2)
-
-            envs = msg
+            envs = Await m_imap2.DownloadEnvelopesAsync(uid.ToString(), True, CType(32, MailBee.ImapMail.EnvelopeParts), -2)
             Return envs(0).MessagePreview
         Catch ex As System.Exception
             envelopedownload_exception = ex
@@ -895,9 +893,7 @@ Public Class MailClientAccount
         Await IMAP2_ConnectAsync()
 
         Await m_imap2.ExamineFolderAsync(m_currentfolder_name)
-        Dim msg_part2 = Await m_imap2.DownloadEnvelopesAsync(uid.ToString(), True, CType(32, MailBee.ImapMail.EnvelopeParts), -2)
-
-        envs = msg_part2
+        envs = Await m_imap2.DownloadEnvelopesAsync(uid.ToString(), True, CType(32, MailBee.ImapMail.EnvelopeParts), -2)
         Return envs(0).MessagePreview
     End Function
 
