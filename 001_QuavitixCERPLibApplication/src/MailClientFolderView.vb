@@ -108,22 +108,22 @@ Public Class MailClientFolderView
         ' Expandstate von diesem Row speichern
         GetExpandStates = New SortedList(Of String, Boolean)
 
-        Dim foldername As String = Conv.ToString(gr.Cells("guid").Value, "")
-        If (Not GetExpandStates.ContainsKey(foldername)) Then GetExpandStates.Add(foldername, gr.Expanded)
+        Dim folderguid As String = Conv.ToString(gr.Cells("guid").Value, "")
+        If (Not GetExpandStates.ContainsKey(folderguid)) Then GetExpandStates.Add(folderguid, gr.Expanded)
 
         For Each grchild As Janus.Windows.GridEX.GridEXRow In gr.GetChildRecords
-            Dim foldernames As SortedList(Of String, Boolean) = GetExpandStates(grchild)
-            For Each childfoldername As String In foldernames.Keys
-                If (GetExpandStates.ContainsKey(childfoldername)) Then Continue For
-                GetExpandStates.Add(childfoldername, foldernames(childfoldername))
+            Dim childstates As SortedList(Of String, Boolean) = GetExpandStates(grchild)
+            For Each childguid As String In childstates.Keys
+                If (GetExpandStates.ContainsKey(childguid)) Then Continue For
+                GetExpandStates.Add(childguid, childstates(childguid))
             Next
         Next
     End Function
     Private Sub SetExpandStates(ByVal gr As Janus.Windows.GridEX.GridEXRow, ByVal l As SortedList(Of String, Boolean))
         If l Is Nothing Then Exit Sub
-        Dim foldername As String = Conv.ToString(gr.Cells("guid").Value, "")
+        Dim folderguid As String = Conv.ToString(gr.Cells("guid").Value, "")
         ' Expandstate setzen
-        If l.ContainsKey(foldername) Then gr.Expanded = l(foldername)
+        If l.ContainsKey(folderguid) Then gr.Expanded = l(folderguid)
         For Each grchild As Janus.Windows.GridEX.GridEXRow In gr.GetChildRecords
             SetExpandStates(grchild, l)
         Next
