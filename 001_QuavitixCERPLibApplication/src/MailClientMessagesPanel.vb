@@ -304,9 +304,7 @@ Public Class MailClientMessagesPanel
     ''' synchronization context instead of the caller.
     ''' </summary>
     Public Async Sub ExecuteCommandAsync(ByVal cmd As String)
-        Dim cmdkey As String = cmd
-
-        Select Case cmdkey
+        Select Case cmd
             Case "startaccountscancelsync"
                 Await MailClient.CancelSyncAsync()
                 LibSystem.MessageBox.ShowWarning("Die Synchronisierung wurde abgebrochen.", "Warnung", Nothing)
