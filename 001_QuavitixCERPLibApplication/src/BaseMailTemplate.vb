@@ -30,9 +30,7 @@ Public Class EMailTemplate
         Get
             ' The body is merged into the base layout on every read, so a field change after
             ' Initialize never reaches this HTML.
-            Dim html = Me.m_basemailtemplate.HTML
-            html = LibApplication.MailHelper.SetBodyHTML(html, Me.BodyHTML)
-            Return html
+            Return LibApplication.MailHelper.SetBodyHTML(Me.m_basemailtemplate.HTML, Me.BodyHTML)
         End Get
     End Property
 
