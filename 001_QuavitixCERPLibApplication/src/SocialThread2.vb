@@ -269,72 +269,72 @@ Public Class SocialThread2
 
         Me.ClearControls()
         For Each msg As SocialThreadPostData2 In Me.m_messages
-            Dim c2 As New SocialThreadPost
-            c2.ID = msg.ID
-            c2.txtMessageText.BackColor = Me.m_postsbackcolor
-            c2.ObjectID = msg.ObjectID
-            c2.ObjectName = msg.ObjectName
-            c2.picUser.Image = msg.UserPic
+            Dim post As New SocialThreadPost
+            post.ID = msg.ID
+            post.txtMessageText.BackColor = Me.m_postsbackcolor
+            post.ObjectID = msg.ObjectID
+            post.ObjectName = msg.ObjectName
+            post.picUser.Image = msg.UserPic
             If msg.UserPicScale = False Then
-                c2.picUser.SizeMode = PictureBoxSizeMode.Normal
+                post.picUser.SizeMode = PictureBoxSizeMode.Normal
             End If
-            c2.Username = msg.Username
-            c2.UserSysName = msg.UserSysName
-            c2.CanAnswer = msg.CanAnswer
-            c2.CanLike = msg.CanLike
-            c2.ShowSourceObject = msg.ShowSourceObject
-            c2.MessageDate = msg.MessageDate
-            c2.MessageText = msg.MessageText
+            post.Username = msg.Username
+            post.UserSysName = msg.UserSysName
+            post.CanAnswer = msg.CanAnswer
+            post.CanLike = msg.CanLike
+            post.ShowSourceObject = msg.ShowSourceObject
+            post.MessageDate = msg.MessageDate
+            post.MessageText = msg.MessageText
             For Each key As String In msg.Likes.Keys
-                c2.Likes.Add(key, msg.Likes(key))
+                post.Likes.Add(key, msg.Likes(key))
             Next
 
             ' Only posts whose system name equals the current Windows user name can be edited.
-            If c2.UserSysName = My.User.Name Then
-                c2.CanEdit = True
+            If post.UserSysName = My.User.Name Then
+                post.CanEdit = True
             Else
-                c2.CanEdit = False
+                post.CanEdit = False
             End If
 
-            AddHandler c2.LikeClicked, AddressOf Me.SocialThreadPost_LikeClicked
-            AddHandler c2.ObjectClicked, AddressOf Me.SocialThreadPost_ObjectClicked
-            c2.Dock = DockStyle.Top
-            Me.PanelThread.Controls.Add(c2)
-            c2.BringToFront()
+            AddHandler post.LikeClicked, AddressOf Me.SocialThreadPost_LikeClicked
+            AddHandler post.ObjectClicked, AddressOf Me.SocialThreadPost_ObjectClicked
+            post.Dock = DockStyle.Top
+            Me.PanelThread.Controls.Add(post)
+            post.BringToFront()
             c += 1
             ' Stops after m_maxcount posts and adds the "more" control. With m_maxcount 5 and 12
             ' posts, five posts are shown followed by "more".
             If c > (Me.m_maxcount - 1) AndAlso c < Me.m_messages.Count Then
-                Dim c3 As New SocialThreadMore
-                c3.Dock = DockStyle.Top
-                AddHandler c3.ShowMoreEntries, AddressOf Me.SocialThreadMore_ShowMoreEntries
-                Me.PanelThread.Controls.Add(c3)
-                c3.BringToFront()
+                Dim more As New SocialThreadMore
+                more.Dock = DockStyle.Top
+                AddHandler more.ShowMoreEntries, AddressOf Me.SocialThreadMore_ShowMoreEntries
+                Me.PanelThread.Controls.Add(more)
+                more.BringToFront()
                 Exit For
             End If
         Next
 
         ' No post was added, so the empty-list notice is shown.
         If c = 0 Then
-            Dim c4 As New SocialThreadNoEntries
-            c4.Dock = DockStyle.Top
-            Me.PanelThread.Controls.Add(c4)
+            Dim noentries As New SocialThreadNoEntries
+            noentries.Dock = DockStyle.Top
+            Me.PanelThread.Controls.Add(noentries)
         End If
 
         If Me.m_allowpostnew Then
-            Dim c4 As New SocialThreadNewPost
-            c4.PromptCueText = Me.m_promptcuetext
-            c4.Dock = DockStyle.Top
+            Dim newpost As New SocialThreadNewPost
+            newpost.PromptCueText = Me.m_promptcuetext
+            newpost.Dock = DockStyle.Top
             If newposttext.Trim.Length > 0 Then
-                c4.txtPost.Text = newposttext
-                c4.txtPost.SelectionStart = newposttext.Length
+                newpost.txtPost.Text = newposttext
+                newpost.txtPost.SelectionStart = newposttext.Length
             End If
 
-            AddHandler c4.EnterPressed, AddressOf Me.SocialThreadNewPost_EnterPressed
+            AddHandler newpost.EnterPressed, AddressOf Me.SocialThreadNewPost_EnterPressed
 
-            Me.PanelThread.Controls.Add(c4)
+            Me.PanelThread.Controls.Add(newpost)
             ' IsWriting reads from this box. ClearControls resets it.
-            Me.m_snc = c4
+            Me.m_snc = newpost
         End If
 
         CERPAppearance.Set(Me, False)
