@@ -70,14 +70,12 @@ Public Class OCR
             ' iterate through field settings
             For Each FieldSetting In Setting.FieldSettings
                 Try
-                    Dim tmp = cleanResult
                     If cleanResult.Contains(FieldSetting.TargetPreText) Then
                         ' The value is the TargetLength characters that follow the first match of
                         ' the pre-text in the cleaned text. For example, a pre-text of length 10
                         ' found at index 5 with TargetLength 8 gives Substring(15, 8). Substring
                         ' throws if fewer than TargetLength characters follow the match.
-                        tmp = cleanResult.Substring(cleanResult.IndexOf(FieldSetting.TargetPreText) + FieldSetting.TargetPreText.Length, FieldSetting.TargetLength)
-                        FieldSetting.TargetValue = tmp
+                        FieldSetting.TargetValue = cleanResult.Substring(cleanResult.IndexOf(FieldSetting.TargetPreText) + FieldSetting.TargetPreText.Length, FieldSetting.TargetLength)
 
                     End If
 
