@@ -27,13 +27,13 @@ Public Class OCR
     End Function
 
     Private Function ProcessOCR() As OCRResult
-        Dim x86Folder As String = "x86"
+        Dim platformFolder As String = "x86"
         ' If no case matches, the processor is given "TesseractBinaries/" itself.
         Dim tesseractVersionFolder As String = ""
 
         'Check platform (32/64 bit)
         If Environment.Is64BitProcess Then
-            x86Folder = "x64"
+            platformFolder = "x64"
         End If
 
         'Connect the working directory for tesseract in the correct manner
@@ -41,9 +41,9 @@ Public Class OCR
             Case TesseractVersion.Version3_02
                 tesseractVersionFolder = "3.02/"
             Case TesseractVersion.Version3_05
-                tesseractVersionFolder = "3.05/" & x86Folder & "/"
+                tesseractVersionFolder = "3.05/" & platformFolder & "/"
             Case TesseractVersion.Version4_0
-                tesseractVersionFolder = "4.0/" & x86Folder & "/"
+                tesseractVersionFolder = "4.0/" & platformFolder & "/"
         End Select
 
         ' Initialize the OCR processor.
