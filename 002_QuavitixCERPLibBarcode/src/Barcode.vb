@@ -501,14 +501,14 @@ Public Class Barcode
 
                     If barcodeBitmap IsNot Nothing Then
                         Dim oReader As New BarcodeReader
-                        Dim properties As New List(Of BarcodeFormat)
-                        properties.Add(BarcodeFormat.CODE_128)
-                        properties.Add(BarcodeFormat.CODE_39)
-                        properties.Add(BarcodeFormat.QR_CODE)
+                        Dim formats As New List(Of BarcodeFormat)
+                        formats.Add(BarcodeFormat.CODE_128)
+                        formats.Add(BarcodeFormat.CODE_39)
+                        formats.Add(BarcodeFormat.QR_CODE)
                         ' Restricting the formats and enabling TryHarder trades speed for fewer
                         ' misses on the upscaled crop. Only Code 128, Code 39 and QR are
                         ' recognised here.
-                        oReader.Options.PossibleFormats = properties
+                        oReader.Options.PossibleFormats = formats
                         oReader.Options.TryHarder = True
 
                         OResult = oReader.Decode(barcodeBitmap)
