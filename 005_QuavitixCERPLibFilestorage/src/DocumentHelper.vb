@@ -67,7 +67,7 @@ Public Class DocumentHelper
         Using Doc As WordDocument = New WordDocument(sourcePath & filename)
             Using pdfConverter As DocToPDFConverter = New DocToPDFConverter()
                 Using pdfDocument As PdfDocument = pdfConverter.ConvertToPDF(Doc)
-                    result = pPath.FullName & "\" & sameName(0).ToString & ".pdf"
+                    result = pPath.FullName & "\" & sameName(0) & ".pdf"
                     pdfDocument.Save(result)
                 End Using
             End Using
