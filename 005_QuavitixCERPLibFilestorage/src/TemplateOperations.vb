@@ -133,7 +133,7 @@ Public Class TemplateOperations
                     m_template_attr1 = Conv.ToString(n("template_attr1"), "")
                     m_template_target_path = Conv.ToString(n("template_target_path"), "")
 
-                    dlg.TemplateBaseType = Conv.ToString(m_template_basetype, "")
+                    dlg.TemplateBaseType = m_template_basetype
                     dlg.GUID = m_template_guid
                     dlg.txt_templateName.Text = m_template_name
                     dlg.txtTargetPath.Text = m_template_target_path
