@@ -137,8 +137,6 @@ Public Class WinDocumentCreateFileAndDataStructureBase
 
             If Not xmlNode.Attributes("name") Is Nothing And xmlNode.Name = "folder" Then
                 Dim name As String = xmlNode.Attributes("name").InnerText
-                Dim canBeDeleted As Boolean = False
-                Dim text As String = ""
                 If treeNode Is Nothing Then
                     currentTreeNode = TreeView.Nodes.Add(key, name, "png_16_folders.png", "png_16_folders.png")
                 Else
@@ -148,9 +146,6 @@ Public Class WinDocumentCreateFileAndDataStructureBase
             End If
 
             If Not xmlNode.Attributes("path") Is Nothing And xmlNode.Name = "file" Then
-                Dim name As String = xmlNode.Attributes("path").InnerText
-                Dim canBeDeleted As Boolean = False
-                Dim text As String = ""
                 Dim info As String = xmlNode.Attributes("filename").InnerText
                 If treeNode Is Nothing Then
                     currentTreeNode = TreeView.Nodes.Add(key, info, "file1.ico", "file1.ico")
