@@ -95,10 +95,7 @@ Public Class WinDocumentManagerCreateTemplateBase
         End If
     End Sub
 
-    ''' <summary>
-    ''' Despite its name, this runs on the edit box's ellipsis button click, not on text edits.
-    ''' </summary>
-    Private Sub TxtOpenTemplate_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles txtOpenTemplate.ButtonClick
+    Private Sub txtOpenTemplate_ButtonClick(ByVal sender As Object, ByVal e As EventArgs) Handles txtOpenTemplate.ButtonClick
         Dim dialog As OpenFileDialog = New OpenFileDialog()
         dialog.Filter = "Dokumente|*.doc;*.docx;*.dot;*.odt;*.dotx"
         If (dialog.ShowDialog() = DialogResult.OK) Then
@@ -113,7 +110,7 @@ Public Class WinDocumentManagerCreateTemplateBase
 
 #End Region
 
-    Private Sub cmbStoragePath_TextChanged(sender As Object, e As EventArgs) Handles txtTargetPath.ButtonClick
+    Private Sub txtTargetPath_ButtonClick(sender As Object, e As EventArgs) Handles txtTargetPath.ButtonClick
         Using dialog As New WinFilestorageSelectFolder()
             dialog.FilestorageDataProvider = Me.m_filestorageDataProvider
             ' On cancel, the previous target path stays unchanged.
