@@ -116,7 +116,7 @@ Public Class WinDocumentManagerSelectTemplateBase
         Try
 
             'Bedienelemente
-            l_key = e.Command.Key.ToString.ToLower
+            l_key = e.Command.Key.ToLower
             ' Keys are compared in lower case, so the case of a command key does not matter.
             Select Case l_key
                 Case "create_template"
