@@ -133,7 +133,7 @@ Public Class FolderListDatabaseContentUser
 				tag_field = tag_field.Substring(0, tag_field.IndexOf(":"))
 			End If
 
-			Select Case Conv.ToString(tag_field, "")
+			Select Case tag_field
 				Case "color-int"
 					Dim format_style As GridEXFormatStyle = e.Row.Cells(col).FormatStyle
 					' The cell may have no style yet, so one is created before the colour is
