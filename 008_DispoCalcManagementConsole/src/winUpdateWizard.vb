@@ -530,10 +530,10 @@ Public Class WinUpdateWizard
             ' guarantee to be sorted.
             For Each element As String In filePaths
 
-                Dim scriptname() As String
-                scriptname = Split(element, "\")
-                Dim scriptname1 As String = scriptname(scriptname.Length - 1)
-                WriteMessageInternal(New ProgressMessage(ProgressMessage.ProgressMessageTypes.Message, "Es wird Skript " & scriptname1 & " ausgeführt"), 56)
+                Dim pathParts() As String
+                pathParts = Split(element, "\")
+                Dim scriptname As String = pathParts(pathParts.Length - 1)
+                WriteMessageInternal(New ProgressMessage(ProgressMessage.ProgressMessageTypes.Message, "Es wird Skript " & scriptname & " ausgeführt"), 56)
 
                 scriptPath = New FilePath(element)
                 ' A failing script only shows a message. The loop goes on with the next script and
