@@ -134,16 +134,16 @@ Public Class FolderListEditableDatabaseTable
                     ' because of the Exit For below. Every column node needs a "name" child.
                     For Each cconfnode In doc.SelectNodes("tableconf/columns/column")
                         If cconfnode.SelectSingleNode("name").InnerText.ToLower = colinfo.Caption.ToLower Then
-                            Dim tmp, tmp2 As String
+                            Dim colformat, colformats As String
 
                             'Formatänderungen ----------------------------------
                             If Not cconfnode.SelectSingleNode("format") Is Nothing Then
-                                tmp = cconfnode.SelectSingleNode("format").InnerText
-                                tmp2 = ""
+                                colformat = cconfnode.SelectSingleNode("format").InnerText
+                                colformats = ""
                                 If Not cconfnode.SelectSingleNode("formats") Is Nothing Then
-                                    tmp2 = cconfnode.SelectSingleNode("formats").InnerText
+                                    colformats = cconfnode.SelectSingleNode("formats").InnerText
                                 End If
-                                Select Case tmp.ToLower
+                                Select Case colformat.ToLower
                                     Case "###yesno"
                                         gridcol.HasValueList = True
                                         gridcol.ValueList.Add(0, "Nein")
@@ -174,7 +174,7 @@ Public Class FolderListEditableDatabaseTable
                                         ' semicolons, for example "A=Active;I=Inactive". Blank
                                         ' entries, such as one left by a trailing ";", are
                                         ' skipped. Each remaining entry needs an "=".
-                                        Dim items As String() = tmp2.Split(";"c)
+                                        Dim items As String() = colformats.Split(";"c)
                                         For Each str As String In items
                                             If str.Trim.Length > 0 Then
                                                 Dim item As String() = str.Split("="c)
@@ -206,7 +206,7 @@ Public Class FolderListEditableDatabaseTable
                                     Case Else
                                         ' Any other value is used as a .NET format string, for
                                         ' example "N2".
-                                        gridcol.FormatString = tmp
+                                        gridcol.FormatString = colformat
                                 End Select
                             End If
 
