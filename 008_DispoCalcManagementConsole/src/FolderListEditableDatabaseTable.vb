@@ -477,7 +477,7 @@ Public Class FolderListEditableDatabaseTable
                 If tag.Contains(";") Then tag = tag.Substring(0, tag.IndexOf(";"))
                 If tag.Contains(":") Then tag = tag.Substring(0, tag.IndexOf(":"))
 
-                Select Case Conv.ToString(tag, "")
+                Select Case tag
                     'Spaltentyp "color-int"
                     Case "color-int"
 
