@@ -281,8 +281,6 @@ Public Class FolderNavigation
 					If id = 0 Then
 						MessageBox.ShowWarning("Der Stammordner kann nicht entfernt werden.", "Warnung")
 					Else
-						Dim dr As DataRow = m_ds.GetFirstTableRow("id=" & id.ToString)
-
 						' DefaultButton2 puts the default on "No". Subfolders are removed together
 						' with the folder.
 						If MessageBox.Show("Möchten Sie den ausgewählten Ordner wirklich löschen?" & ControlChars.NewLine & ControlChars.NewLine & "WARNUNG! Der Ordner wird mit allen Unterordnern entfernt. Diese Aktion kann nicht rückgängig gemacht werden?", MsgBoxStyle.Exclamation + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, "Ordner löschen") = DialogResult.Yes Then
