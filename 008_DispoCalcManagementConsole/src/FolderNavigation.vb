@@ -637,8 +637,8 @@ Public Class FolderNavigation
 		End If
 
 		' folder-row holen
-		Dim dr_acl As DataRow = m_ds.GetFirstTableRow("id=" & id.ToString)
-		Dim mysorter As Integer = Conv.ToInteger(dr_acl("sorter"), 0)
+		Dim dr_folder As DataRow = m_ds.GetFirstTableRow("id=" & id.ToString)
+		Dim mysorter As Integer = Conv.ToInteger(dr_folder("sorter"), 0)
 
 
 		Select Case direction
