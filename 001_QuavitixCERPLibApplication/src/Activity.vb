@@ -541,7 +541,7 @@ Public Class Activity
 
     Public Property Priority As ActivityPriorities
         Get
-            Return CType(Me.m_priority, ActivityPriorities)
+            Return Me.m_priority
         End Get
         Set(ByVal Value As ActivityPriorities)
             Me.m_priority = Value
@@ -1146,7 +1146,7 @@ Public Class Activity
                 act.ObjectID = Conv.ToInteger(actrow("objectid"), 0)
                 act.ObjectType = actrow("objecttype").ToString
                 act.MemberType = CType(actrow("membertype"), ActivityMemberTypes)
-                act.MemberGuid = New Guid(CType(actrow("memberguid").ToString, String))
+                act.MemberGuid = New Guid(actrow("memberguid").ToString)
                 act.MemberName = actrow("membername").ToString
                 act.ObjectMail = actrow("objectmail").ToString
                 act.ConfirmationState = Conv.ToInteger(actrow("confirmationstate").ToString, 0)
@@ -1562,7 +1562,7 @@ Public Class Activity
                     value = Conv.ToString(pll.PollItemValue, "")
                 Case ActivityPollItem.PollItemTypes.YesNo
                     pidt = "yesno"
-                    value = Conv.ToString(Conv.ToString(pll.PollItemValue, ""), "")
+                    value = Conv.ToString(pll.PollItemValue, "")
             End Select
 
             adoCmd = CERPApplication.Instance.ContentDatabase.CreateExecCommand("exec cerp_userconf.xupd_activity_pollitem",
