@@ -321,19 +321,19 @@ Public Class ActivitiesHelper
                 Dim datevalue = CDate(e.Row.Cells("date_created_display").Value).Date
                 Dim datetext As String = ""
                 Select Case datevalue
-                    Case CDate(Date.Today)
+                    Case Date.Today
                         datetext = My.Resources.GlobalStrings.today
                         datetext &= " - " & Format(CDate(e.Row.Cells("date_created_display").Value), My.Resources.GlobalStrings.date_Format_HH_mm)
                         e.Row.Cells("date_created_display").Text = datetext
-                    Case CDate(Date.Today).AddDays(-1)
+                    Case Date.Today.AddDays(-1)
                         datetext = My.Resources.GlobalStrings.yesterday
                         datetext &= " - " & Format(CDate(e.Row.Cells("date_created_display").Value), My.Resources.GlobalStrings.date_Format_HH_mm)
                         e.Row.Cells("date_created_display").Text = datetext
-                    Case CDate(Date.Today).AddDays(1)
+                    Case Date.Today.AddDays(1)
                         datetext = My.Resources.GlobalStrings.tomorrow
                         datetext &= " - " & Format(CDate(e.Row.Cells("date_created_display").Value), My.Resources.GlobalStrings.date_Format_HH_mm)
                         e.Row.Cells("date_created_display").Text = datetext
-                    Case CDate(Date.Today).AddDays(2)
+                    Case Date.Today.AddDays(2)
                         datetext = My.Resources.GlobalStrings.day_after_tomorrow
                         datetext &= " - " & Format(CDate(e.Row.Cells("date_created_display").Value), My.Resources.GlobalStrings.date_Format_HH_mm)
                         e.Row.Cells("date_created_display").Text = datetext
@@ -347,19 +347,19 @@ Public Class ActivitiesHelper
                 Dim datevalue = CDate(e.Row.Cells("date_start_display").Value).Date
                 Dim datetext As String = ""
                 Select Case datevalue
-                    Case CDate(Date.Today)
+                    Case Date.Today
                         datetext = My.Resources.GlobalStrings.today
                         datetext &= " - " & Format(CDate(e.Row.Cells("date_start_display").Value), My.Resources.GlobalStrings.date_Format_HH_mm)
                         e.Row.Cells("date_start_display").Text = datetext
-                    Case CDate(Date.Today).AddDays(-1)
+                    Case Date.Today.AddDays(-1)
                         datetext = My.Resources.GlobalStrings.yesterday
                         datetext &= " - " & Format(CDate(e.Row.Cells("date_start_display").Value), My.Resources.GlobalStrings.date_Format_HH_mm)
                         e.Row.Cells("date_start_display").Text = datetext
-                    Case CDate(Date.Today).AddDays(1)
+                    Case Date.Today.AddDays(1)
                         datetext = My.Resources.GlobalStrings.tomorrow
                         datetext &= " - " & Format(CDate(e.Row.Cells("date_start_display").Value), My.Resources.GlobalStrings.date_Format_HH_mm)
                         e.Row.Cells("date_start_display").Text = datetext
-                    Case CDate(Date.Today).AddDays(2)
+                    Case Date.Today.AddDays(2)
                         datetext = My.Resources.GlobalStrings.day_after_tomorrow
                         datetext &= " - " & Format(CDate(e.Row.Cells("date_start_display").Value), My.Resources.GlobalStrings.date_Format_HH_mm)
                         e.Row.Cells("date_start_display").Text = datetext
@@ -371,19 +371,19 @@ Public Class ActivitiesHelper
                 Dim datevalue = CDate(e.Row.Cells("date_due_display").Value).Date
                 Dim datetext As String = ""
                 Select Case datevalue
-                    Case CDate(Date.Today)
+                    Case Date.Today
                         datetext = My.Resources.GlobalStrings.today
                         datetext &= " - " & Format(CDate(e.Row.Cells("date_due_display").Value), My.Resources.GlobalStrings.date_Format_HH_mm)
                         e.Row.Cells("date_due_display").Text = datetext
-                    Case CDate(Date.Today).AddDays(-1)
+                    Case Date.Today.AddDays(-1)
                         datetext = My.Resources.GlobalStrings.yesterday
                         datetext &= " - " & Format(CDate(e.Row.Cells("date_due_display").Value), My.Resources.GlobalStrings.date_Format_HH_mm)
                         e.Row.Cells("date_due_display").Text = datetext
-                    Case CDate(Date.Today).AddDays(1)
+                    Case Date.Today.AddDays(1)
                         datetext = My.Resources.GlobalStrings.tomorrow
                         datetext &= " - " & Format(CDate(e.Row.Cells("date_due_display").Value), My.Resources.GlobalStrings.date_Format_HH_mm)
                         e.Row.Cells("date_due_display").Text = datetext
-                    Case CDate(Date.Today).AddDays(2)
+                    Case Date.Today.AddDays(2)
                         datetext = My.Resources.GlobalStrings.day_after_tomorrow
                         datetext &= " - " & Format(CDate(e.Row.Cells("date_due_display").Value), My.Resources.GlobalStrings.date_Format_HH_mm)
                         e.Row.Cells("date_due_display").Text = datetext
@@ -412,7 +412,7 @@ Public Class ActivitiesHelper
                     If catrows.Length > 0 Then
                         ' The color field holds a packed ARGB integer for Color.FromArgb.
                         catind = CInt(catrows(0)("color"))
-                        catcolor = Color.FromArgb(Conv.ToInteger(catind, 0))
+                        catcolor = Color.FromArgb(catind)
                         catcaption = catrows(0)("category").ToString
                     End If
                 End If
