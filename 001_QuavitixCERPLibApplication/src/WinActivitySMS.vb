@@ -120,7 +120,7 @@ Public Class WinActivitySMS
 
         ' The key must hold at least three '#'-separated fields; the third names the list only for
         ' "externalmail" keys.
-        parts = key.Split(CType("#", Char))
+        parts = key.Split("#"c)
         If parts(1) = "externalmail" Then
             Select Case parts(2).ToLower
                 Case "smsto"
