@@ -66,7 +66,7 @@ Public Class WinSelectEx_ActivitiesOfObject
 			End If
 		End Using
 
-		Me.cmbView.Items.Add("Aktivitäten von " & contactname, CInt(1))
+		Me.cmbView.Items.Add("Aktivitäten von " & contactname, 1)
 		Me.m_listtype = 1
 
 		Me.m_cancreatenew = False
