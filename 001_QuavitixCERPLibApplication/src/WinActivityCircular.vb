@@ -146,8 +146,8 @@ Public Class WinActivityCircular
         ' The caret goes to the start of the subject, then Shift+Tab and Tab move the focus out
         ' and back. DoEvents lets each step be processed before the next key is sent.
         Me.txtSubject.Focus()
-        CType(Me.txtSubject, Janus.Windows.GridEX.EditControls.EditBase).SelectionStart = 0
-        CType(Me.txtSubject, Janus.Windows.GridEX.EditControls.EditBase).SelectionLength = 0
+        Me.txtSubject.SelectionStart = 0
+        Me.txtSubject.SelectionLength = 0
         System.Windows.Forms.Application.DoEvents()
         SendKeys.Send("+{TAB}")
 
