@@ -60,7 +60,7 @@ Public Class ActivityAttachmentSelector
         lstAttachments.View = View.List
         ' Hides the horizontal scroll bar (wBar 0 = SB_HORZ, bShow 0 = hide). Reading Handle
         ' creates the window if it does not exist yet.
-        ShowScrollBar(Me.lstAttachments.Handle.ToInt64, 0&, 0&)
+        ShowScrollBar(Me.lstAttachments.Handle.ToInt64, SB_HORZ, 0&)
 
     End Sub
 
