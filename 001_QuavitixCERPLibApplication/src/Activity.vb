@@ -1332,7 +1332,6 @@ Public Class Activity
                 Return InsertAttachment(pdf.Path, relatedObjectType, relatedObjectID, relatedObjectData, isReadOnly)
 
             Case ConvertTargetTypes.PDF_Signed
-                Dim attachmentsecret As String = ""
                 Dim pdf = FileHelper.ConvertToPDF(filepath, False, "", ThrowIfNotSupported, True, pfxpath, pngpath, sigpassword, sigpagetemplate, Nothing, inplaceSigParams)
                 Return InsertAttachment(pdf.Path, relatedObjectType, relatedObjectID, relatedObjectData, isReadOnly)
 
@@ -1611,7 +1610,7 @@ Public Class Activity
                         Using sqlCmd As New Data.SqlClient.SqlCommand(adoCmd, sqlCon)
                             Dim bytes() As Byte = IO.File.ReadAllBytes(ata.AttachmentNewFilePointer)
                             sqlCmd.Parameters.Add("@binaryValue", SqlDbType.VarBinary, -1).Value = bytes
-                            Dim attid As Integer = Conv.ToInteger(sqlCmd.ExecuteScalar, 0)
+                            sqlCmd.ExecuteScalar()
                         End Using
                     End Using
             End Select
@@ -1923,8 +1922,7 @@ Public Class Activity
                     Dim data() As Byte = CType(lde.Dataset.Tables(0).Rows(0).Item("attachmentdata"), Byte())
                     IO.File.WriteAllBytes(file, data)
                 End Using
-                Dim n_ata As ActivityAttachment
-                n_ata = nact.InsertAttachment(file,,,, False, ata.IsEncrypted)
+                nact.InsertAttachment(file,,,, False, ata.IsEncrypted)
             End If
         Next
 
@@ -2240,9 +2238,8 @@ Public Class Activity
 
     Protected Overridable Function ArchiveGetDocument(archive As ArchiveFile, targetfilename As String) As Global.Quavitix.CERP.LibSystem.TempFile Implements IArchivable.ArchiveGetDocument
 
-        Dim doc As TempFile = PdfHelper.CreatePDFFromHTMLTemplate(
+        Return PdfHelper.CreatePDFFromHTMLTemplate(
         "archivefile.activity.default.html", targetfilename & ".pdf", archive.FileMetaData, True)
-        Return doc
     End Function
 
     Protected Overridable Function ArchiveGetAttachments() As List(Of Global.Quavitix.CERP.LibSystem.TempFile) Implements IArchivable.ArchiveGetAttachments
