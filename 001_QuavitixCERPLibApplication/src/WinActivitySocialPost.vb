@@ -21,7 +21,7 @@ Public Class WinActivitySocialPost : Inherits WinActivity
     End Sub
 
     Private Sub lstregarding_ObjectSelected(ByVal id As Integer, ByVal objecttype As String, ByVal objectname As String, ByVal objectaddress As String) Handles lstRegarding.ObjectSelected
-        Dim m As ActivityMember = m_activity.InsertMember(id, objecttype, Activity.ActivityMemberTypes.Regarding, "")
+        m_activity.InsertMember(id, objecttype, Activity.ActivityMemberTypes.Regarding, "")
         UpdateRegarding()
     End Sub
 
