@@ -36,8 +36,7 @@ Public Class WinActivityNote
     End Sub
 
     Private Sub lstregarding_ObjectSelected(ByVal id As Integer, ByVal objecttype As String, ByVal objectname As String, ByVal objectaddress As String) Handles lstRegarding.ObjectSelected
-        Dim m As ActivityMember
-        m = Me.m_activity.InsertMember(id, objecttype, Activity.ActivityMemberTypes.Regarding, "")
+        Me.m_activity.InsertMember(id, objecttype, Activity.ActivityMemberTypes.Regarding, "")
         ' The selector is rebuilt before the category is checked, because both depend on the new
         ' first regarding member.
         Me.UpdateCategorySelector()
