@@ -95,9 +95,7 @@ Public Class WinActivityPhoneCall
     End Sub
 
     Private Sub lstregarding_ObjectSelected(ByVal id As Integer, ByVal objecttype As String, ByVal objectname As String, ByVal objectaddress As String) Handles lstRegarding.ObjectSelected
-        Dim am As ActivityMember
-
-        am = m_activity.InsertMember(id, objecttype, Activity.ActivityMemberTypes.Regarding, "")
+        m_activity.InsertMember(id, objecttype, Activity.ActivityMemberTypes.Regarding, "")
         ' Regarding is refreshed first, because both category steps read the first Regarding
         ' member.
         UpdateRegarding()
