@@ -114,7 +114,7 @@ Public Class WinActivityAnnouncement
     End Sub
 
     Private Sub lstregarding_ObjectSelected(ByVal id As Integer, ByVal objecttype As String, ByVal objectname As String, ByVal objectaddress As String) Handles lstRegarding.ObjectSelected
-        Dim member As ActivityMember = m_activity.InsertMember(id, objecttype, Activity.ActivityMemberTypes.Regarding)
+        m_activity.InsertMember(id, objecttype, Activity.ActivityMemberTypes.Regarding)
         UpdateRegarding()
     End Sub
     Private Sub lstRegarding_ObjectOpen(ByVal key As String) Handles lstRegarding.ObjectOpen
