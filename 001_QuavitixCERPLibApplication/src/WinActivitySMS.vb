@@ -88,9 +88,7 @@ Public Class WinActivitySMS
 
     Private Sub lstregarding_ObjectSelected(ByVal id As Integer, ByVal objecttype As String, ByVal objectname As String, ByVal objectaddress As String) Handles lstRegarding.ObjectSelected
 
-        Dim myactivitymember As ActivityMember
-
-        myactivitymember = m_activity.InsertMember(id, objecttype, ActivityMemberTypes.Regarding, "")
+        m_activity.InsertMember(id, objecttype, ActivityMemberTypes.Regarding, "")
 
         UpdateRegarding()
         UpdateTemplates()
