@@ -55,8 +55,7 @@ Public Class WinActivityAppointment
     End Sub
 
     Private Sub lstregarding_ObjectSelected(ByVal id As Integer, ByVal objecttype As String, ByVal objectname As String, ByVal objectaddress As String) Handles lstRegarding.ObjectSelected
-        Dim member As ActivityMember
-        member = m_activity.InsertMember(id, objecttype, Activity.ActivityMemberTypes.Regarding, "")
+        m_activity.InsertMember(id, objecttype, Activity.ActivityMemberTypes.Regarding, "")
 
         ' The categories on offer depend on the first regarding member's type, so the selector and
         ' the current category are refreshed after every change to this list.
