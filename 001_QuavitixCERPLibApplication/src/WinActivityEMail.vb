@@ -250,7 +250,7 @@ Public Class WinActivityEMail
     ''' choices and the templates, which all depend on it.
     ''' </summary>
     Private Sub lstregarding_ObjectSelected(id As Integer, objecttype As String, objectname As String, objectaddress As String) Handles lstRegarding.ObjectSelected
-        Dim member As ActivityMember = m_activity.InsertMember(id, objecttype, Activity.ActivityMemberTypes.Regarding, "")
+        m_activity.InsertMember(id, objecttype, Activity.ActivityMemberTypes.Regarding, "")
         UpdateCategory()
         UpdateCategorySelector()
         UpdateRegarding()
@@ -263,15 +263,15 @@ Public Class WinActivityEMail
 
 
     Private Sub lstEMailTo_ObjectSelected(id As Integer, objecttype As String, objectname As String, objectaddress As String) Handles lstEMailTo.ObjectSelected
-        Dim member As ActivityMember = m_activity.InsertMember(id, objecttype, Activity.ActivityMemberTypes.EMailTo, objectaddress)
+        m_activity.InsertMember(id, objecttype, Activity.ActivityMemberTypes.EMailTo, objectaddress)
         UpdateEMailTo()
     End Sub
     Private Sub lstEMailCC_ObjectSelected(id As Integer, objecttype As String, objectname As String, objectaddress As String) Handles lstEMailCC.ObjectSelected
-        Dim member As ActivityMember = m_activity.InsertMember(id, objecttype, Activity.ActivityMemberTypes.EMailCC, objectaddress)
+        m_activity.InsertMember(id, objecttype, Activity.ActivityMemberTypes.EMailCC, objectaddress)
         UpdateEMailCC()
     End Sub
     Private Sub lstEMailBCC_ObjectSelected(id As Integer, objecttype As String, objectname As String, objectaddress As String) Handles lstEMailBCC.ObjectSelected
-        Dim member As ActivityMember = m_activity.InsertMember(id, objecttype, Activity.ActivityMemberTypes.EMailBCC, objectaddress)
+        m_activity.InsertMember(id, objecttype, Activity.ActivityMemberTypes.EMailBCC, objectaddress)
         UpdateEMailBCC()
     End Sub
 
