@@ -80,7 +80,7 @@ Partial Public Class WinActivity
     End Sub
 
     Private Sub lstOwner_ObjectSelected(ByVal id As Integer, ByVal objecttype As String, ByVal objectname As String, ByVal objectaddress As String) Handles lstOwner.ObjectSelected
-        Dim member As ActivityMember = m_activity.InsertMember(id, objecttype, Activity.ActivityMemberTypes.Owner, objectaddress)
+        m_activity.InsertMember(id, objecttype, Activity.ActivityMemberTypes.Owner, objectaddress)
         UpdateOwner()
     End Sub
 
