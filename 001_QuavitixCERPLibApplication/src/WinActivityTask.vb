@@ -35,8 +35,7 @@ Public Class WinActivityTask
 
     Private Sub lstregarding_ObjectSelected(ByVal id As Integer, ByVal objecttype As String, ByVal objectname As String, objectaddress As String) Handles lstRegarding.ObjectSelected
 
-        Dim mem As ActivityMember
-        mem = Me.m_activity.InsertMember(id, objecttype, Activity.ActivityMemberTypes.Regarding, "")
+        Me.m_activity.InsertMember(id, objecttype, Activity.ActivityMemberTypes.Regarding, "")
         Me.UpdateRegarding()
     End Sub
 
@@ -62,8 +61,6 @@ Public Class WinActivityTask
 
 
     Protected Overrides Sub ExecuteCommand(ByVal cmd As String)
-
-        Dim cm As String = cmd.ToLower().Trim()
 
         MyBase.ExecuteCommand(cmd)
 
