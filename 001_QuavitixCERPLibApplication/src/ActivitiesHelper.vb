@@ -254,14 +254,14 @@ Public Class ActivitiesHelper
             Dim gexcollection As Janus.Windows.GridEX.GridEXSelectedItemCollection = DirectCast(e.Data.GetData(GetType(Janus.Windows.GridEX.GridEXSelectedItemCollection)), Janus.Windows.GridEX.GridEXSelectedItemCollection)
             Dim targetrow As Janus.Windows.GridEX.GridEXRow = _grid.GetRow(index_to)
             Dim targetparentid As Integer = Conv.ToInteger(targetrow.Cells("id").Value, 0)
-            Dim newparentid As Integer
+            Dim draggedid As Integer
 
             For Each gexi As Janus.Windows.GridEX.GridEXSelectedItem In gexcollection
-                newparentid = Conv.ToInteger(gexi.GetRow.Cells("id").Value, 0)
+                draggedid = Conv.ToInteger(gexi.GetRow.Cells("id").Value, 0)
                 ' Each dragged row's own id is passed first and the target row's id second.
                 ' Each row is saved in its own committed call, so an error midway keeps the
                 ' rows already moved. Nothing here reloads the grid.
-                CERPApplication.Instance.ContentDatabase.ExecuteProcedure("cerp_userconf.xupd_activity_parentid", New Object() {newparentid, targetparentid}, CERPLibDatabase.CERPSqlDatabase.ConnectionModes.TransactionCommit)
+                CERPApplication.Instance.ContentDatabase.ExecuteProcedure("cerp_userconf.xupd_activity_parentid", New Object() {draggedid, targetparentid}, CERPLibDatabase.CERPSqlDatabase.ConnectionModes.TransactionCommit)
             Next
         End If
     End Sub
