@@ -118,10 +118,10 @@ Partial Public Class WinActivity
         ' Invoke method.
         MethodInfo.Invoke(ppc, Nothing)
         ' Get field info. The field is internal so use NonPublic.
-        Dim PropertyInfo = TypeInfo.GetField("pageInfo", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Dim FieldInfo = TypeInfo.GetField("pageInfo", BindingFlags.NonPublic Or BindingFlags.Instance)
         ' Invoke method and get field value.
-        PropertyInfo.GetValue(ppc)
-        Dim PageInfo() As Printing.PreviewPageInfo = CType(PropertyInfo.GetValue(ppc), Printing.PreviewPageInfo())
+        FieldInfo.GetValue(ppc)
+        Dim PageInfo() As Printing.PreviewPageInfo = CType(FieldInfo.GetValue(ppc), Printing.PreviewPageInfo())
         ' One entry per page the preview has laid out.
         Return PageInfo.Length
     End Function
