@@ -1022,25 +1022,25 @@ Public Class WinActivityEMail
 
     Protected Sub UpdateCategorySelector()
         Me.rtgCmdStartCategoriesSelect.Commands.Clear()
-        Dim i As Boolean
+        Dim addok As Boolean
         Dim cnt As Integer = 0
         ' Only categories with activitytype 5 are offered, filtered by the regarding object type
         ' as in UpdateCategory. The "selectcategory:<id>" and "selectcategory_none" keys are not
         ' handled in this class's ExecuteCommand, so they reach the base class through Case Else.
         For Each rowx As DataRow In CERPApplication.Instance.ValueList("activitiescategories").Dataset.Tables(0).Select("activitytype=5")
-            i = False
+            addok = False
             If IsDBNull(rowx.Item("objecttype")) Then
-                i = True
+                addok = True
             Else
                 Dim s As String = ""
                 If m_activity(Activity.ActivityMemberTypes.Regarding).Count > 0 Then s = m_activity(Activity.ActivityMemberTypes.Regarding).Values(0).ObjectType.ToLower
-                If s = rowx.Item("objecttype").ToString.ToLower Then i = True
+                If s = rowx.Item("objecttype").ToString.ToLower Then addok = True
             End If
             If LibSystem.Conv.ToInteger(rowx.Item("objecttype"), 0) = 0 Or LibSystem.Conv.ToInteger(rowx.Item("objecttype"), 0) = m_activity.ActivityType Then
             Else
-                i = False
+                addok = False
             End If
-            If i = True Then
+            If addok = True Then
                 Dim cmd As New Janus.Windows.Ribbon.ButtonCommand("selectcategory:" & rowx.Item("id").ToString, rowx.Item("category").ToString)
 
                 Me.rtgCmdStartCategoriesSelect.Commands.Add(cmd)
