@@ -567,7 +567,6 @@ Public Class CERPWindowOffice2016Base
                                                                                             Opacity = 1.0
                                                                                             Refresh()
 
-                                                                                            ' CSW-15/05034: C-Audit
                                                                                             m_istorelocation = New Point(Left, Top)
                                                                                             m_istoresize = New Size(Width, Height)
 
