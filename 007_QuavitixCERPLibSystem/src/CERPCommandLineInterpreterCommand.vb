@@ -91,7 +91,6 @@ Public Class CERPCommandLineInterpreterCommand
     m_args.Clear()
 
     Dim kw As String
-    Dim loopx As Boolean = False
     Do
 
       If cl.Contains(" ") Then
