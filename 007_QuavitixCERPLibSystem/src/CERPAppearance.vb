@@ -192,7 +192,6 @@ Partial Public Class CERPAppearance
             InitializeTheme(key, name, CType(System.Enum.Parse(GetType(BaseStyles), basestyle, True), BaseStyles), CType(System.Enum.Parse(GetType(ColorSchemes), colorscheme, True), ColorSchemes), GetColorFromString(cc), GetColorFromString(ctbc), GetColorFromString(cc4mcc), GetColorFromString(cc4g), GetColorFromString(cc4b), GetColorFromString(cc4c), GetColorFromString(cc4gb))
         End Sub
         Private Sub InitializeTheme(ByVal key As String, ByVal name As String, ByVal bs As BaseStyles, ByVal cs As ColorSchemes, Optional ByVal cc As Object = Nothing, Optional ByVal ctbc As Object = Nothing, Optional ByVal cc4mcc As Object = Nothing, Optional ByVal cc4g As Object = Nothing, Optional ByVal cc4b As Object = Nothing, Optional ByVal cc4c As Object = Nothing, Optional ByVal cc4gb As Object = Nothing)
-            Dim initialized As Boolean = False
             Me.Key = key
             Me.Name = name
             Me.BaseStyle = bs
