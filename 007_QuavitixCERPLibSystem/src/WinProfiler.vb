@@ -39,7 +39,6 @@ Public Class WinProfiler
         ' is shown.
         Dim fd As DateTime = m_profilerdata.Keys(0)
         tl.FirstDate = fd
-        Dim dLast As DateTime = #1/1/1900#
         Dim dEnd As DateTime = #1/1/1900#
         For i As Integer = 0 To m_profilerdata.Keys.Count - 1
             Dim d As DateTime = m_profilerdata.Keys.Item(i)
