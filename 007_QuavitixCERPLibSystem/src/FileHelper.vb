@@ -661,8 +661,6 @@ Public Class FileHelper
     ' an existing page.
     Dim sourceinfo As FileInfo = My.Computer.FileSystem.GetFileInfo(sourcepath)
     'Hole Signaturparameter mit Defaultwerten (gemäß letzter Seite)
-    Dim signatureCertificate As PdfCertificate = Nothing
-    Dim signatureImage As PdfBitmap = Nothing
     Dim signatureLoadedDocument As PdfLoadedDocument = Nothing
 
     ' Passed-in parameters win. Otherwise the position comes from the signature-page template, and
@@ -818,8 +816,6 @@ Public Class FileHelper
     Dim sourceinfo As FileInfo = My.Computer.FileSystem.GetFileInfo(sourcepath)
 
     'Hole Signaturparameter mit Defaultwerten (gemäß letzter Seite)
-    Dim signatureCertificate As PdfCertificate = Nothing
-    Dim signatureImage As PdfBitmap = Nothing
     Dim signatureLoadedDocument As PdfLoadedDocument = Nothing
 
     Dim sigParams As SignatureParams = GetSignatureParams(inplaceSigParams, signaturepagefile, pfxpath, password, "language-default")
