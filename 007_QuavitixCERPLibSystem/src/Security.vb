@@ -81,7 +81,6 @@ Public Class SimpleAES
     Public Function Encrypt(ByVal input As String, ByVal pass As String) As String
         Dim aes As New RijndaelManaged()
         Dim md5 As New MD5CryptoServiceProvider()
-        Dim result As String = ""
 
         Try
             Dim keyBytes(31) As Byte
@@ -93,8 +92,7 @@ Public Class SimpleAES
 
             Dim encryptor As ICryptoTransform = aes.CreateEncryptor()
             Dim inputBytes() As Byte = Encoding.UTF8.GetBytes(input)
-            result = Convert.ToBase64String(encryptor.TransformFinalBlock(inputBytes, 0, inputBytes.Length))
-            Return result
+            Return Convert.ToBase64String(encryptor.TransformFinalBlock(inputBytes, 0, inputBytes.Length))
 
         Catch ex As Exception
             Return Nothing
@@ -104,7 +102,6 @@ Public Class SimpleAES
     Public Function Decrypt(ByVal input As String, ByVal pass As String) As String
         Dim aes As New RijndaelManaged()
         Dim md5 As New MD5CryptoServiceProvider()
-        Dim result As String = ""
 
         Try
             Dim keyBytes(31) As Byte
@@ -116,8 +113,7 @@ Public Class SimpleAES
 
             Dim decryptor As ICryptoTransform = aes.CreateDecryptor()
             Dim inputBytes() As Byte = Convert.FromBase64String(input)
-            result = Encoding.UTF8.GetString(decryptor.TransformFinalBlock(inputBytes, 0, inputBytes.Length))
-            Return result
+            Return Encoding.UTF8.GetString(decryptor.TransformFinalBlock(inputBytes, 0, inputBytes.Length))
 
         Catch ex As Exception
             Return Nothing
