@@ -95,14 +95,12 @@ Public Class DateTimeHelper
             Throw New ArgumentException("Ein Datumsinterval ist nicht normalisiert", "interval2")
         End If
 
-        Dim vergleich As Boolean = True
-
         ' Disjoint intervals give a zero-length interval at the start of the later one.
-        If vergleich = (interval1(1) < interval2(0)) Then
+        If interval1(1) < interval2(0) Then
             Return {interval2(0), interval2(0)}
         End If
 
-        If vergleich = (interval1(0) > interval2(1)) Then
+        If interval1(0) > interval2(1) Then
             Return {interval1(0), interval1(0)}
         End If
 
