@@ -348,8 +348,8 @@ Public Class CERPReflection
 
     <System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.NoInlining)> Public Shared Function GetAssemblyCopyright(ByVal type As AssemblyTypes) As String
         Dim assembly As System.Reflection.Assembly = GetAssembly(type, System.Reflection.Assembly.GetCallingAssembly())
-        Dim TitleAttr As New System.Reflection.AssemblyCopyrightAttribute("")
-        Dim attributes() As Object = assembly.GetCustomAttributes(TitleAttr.GetType(), False)
+        Dim CopyrightAttr As New System.Reflection.AssemblyCopyrightAttribute("")
+        Dim attributes() As Object = assembly.GetCustomAttributes(CopyrightAttr.GetType(), False)
         If (Not attributes Is Nothing) AndAlso (attributes.Length > 0) Then
             Return CType(attributes(0), System.Reflection.AssemblyCopyrightAttribute).Copyright.ToString()
         Else
