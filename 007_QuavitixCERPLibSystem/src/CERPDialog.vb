@@ -532,7 +532,7 @@ Public Class CERPDialog
         Else
             ' DBNull gives nullvalue. Any other value must convert with CDate or this throws. The
             ' pattern yields a two-digit day, month and year separated by dots.
-            Return Format(CDate(row(col)), "dd.MM.yy").ToString
+            Return Format(CDate(row(col)), "dd.MM.yy")
         End If
     End Function
 
