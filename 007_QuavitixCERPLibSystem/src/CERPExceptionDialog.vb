@@ -137,7 +137,7 @@ Public Class CERPExceptionDialog
         Dim exSerial As String = ""
         Dim exForeVersion As String = HttpUtility.UrlEncode(exVersion)
         Dim exForeSerial As String = HttpUtility.UrlEncode(exSerial)
-        Dim exUser As String = HttpUtility.UrlEncode(My.User.Name().ToString)
+        Dim exUser As String = HttpUtility.UrlEncode(My.User.Name())
         Dim exLicensee As String = HttpUtility.UrlEncode(CERPLicensing.LicenseeCompany + ", " + CERPLicensing.LicenseeUser)
 
 
