@@ -27,12 +27,10 @@ Public Class Conv
         Dim str As String = obj.ToString()
 
         Dim d As Decimal = 1
-        Dim i As Integer = 0
         Dim res As Boolean = Decimal.TryParse(str, d)
 
         If res Or TypeOf obj Is Integer Then
-            i = Convert.ToInt32(System.Math.Round(d, 0, MidpointRounding.AwayFromZero))
-            Return i
+            Return Convert.ToInt32(System.Math.Round(d, 0, MidpointRounding.AwayFromZero))
         End If
 
         ' moege das schicksal dieser Funktion und derer die sie nutzen gnaedig sein
