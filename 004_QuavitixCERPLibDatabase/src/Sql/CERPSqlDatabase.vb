@@ -652,7 +652,6 @@ Public Class CERPSqlDatabase
     End Structure
 
     Public Function EnumerateServers() As List(Of ServerInfo)
-        Dim servercount As Integer = 0
         Dim dataTable As DataTable
         Dim serverlist As New List(Of CERPSqlDatabase.ServerInfo)
 
@@ -782,10 +781,7 @@ Public Class CERPSqlDatabase
         End If
 
         Dim state As ServerState = ServerState.Starting
-        Dim ex As Exception = Nothing
         Dim c As String = ""
-
-        Dim lastStatus As ServerState = ServerState.Unknown
 
         Dim notifys As Boolean = False
 
@@ -859,7 +855,6 @@ Public Class CERPSqlDatabase
                         'Error .. set status to unconnected. Set trace info/or only once after error status change.
                         If checkex.Message.Contains(Me.DatabaseName) Then
                             state = ServerState.Server_DatabaseFail
-                            ex = checkex
                             c = checkex.Message      'Fehler speichern
                             'für Trace optimieren, nur einmal  - bis Status sich wieder ändert - anzeigen
                             If Not notifys Then
@@ -868,7 +863,6 @@ Public Class CERPSqlDatabase
                             End If
                         Else
                             state = ServerState.Server_ServerFail
-                            ex = checkex
                             c = checkex.Message      'Fehler speichern
                             'für Trace optimieren, nur einmal  - bis Status sich wieder ändert - anzeigen
                             If Not notifys Then
