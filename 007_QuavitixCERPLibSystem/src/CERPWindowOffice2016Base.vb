@@ -347,7 +347,7 @@ Public Class CERPWindowOffice2016Base
             End If
 
             If IsOpenMaximized Then
-                lngWindowState = 2
+                lngWindowState = FormWindowState.Maximized
             End If
 
             ' Die Position des Fensters festsetzen
@@ -396,7 +396,7 @@ Public Class CERPWindowOffice2016Base
 
             ' A stored state of 2 (Maximized) also sets IsOpenMaximized, so the delayed step
             ' in OnShown treats it like a form opened maximized.
-            If lngWindowState = 2 Then
+            If lngWindowState = FormWindowState.Maximized Then
                 IsOpenMaximized = True
             End If
 
@@ -413,7 +413,7 @@ Public Class CERPWindowOffice2016Base
             End If
 
             ' A state of 1 (Minimized) is never recorded as the last non-minimized state.
-            If Not lngWindowState = 1 Then
+            If Not lngWindowState = FormWindowState.Minimized Then
                 m_windowstate_lastnotminimized = CType(lngWindowState, FormWindowState)
             End If
 
