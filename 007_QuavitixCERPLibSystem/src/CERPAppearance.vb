@@ -227,8 +227,7 @@ Partial Public Class CERPAppearance
             If Not ss.GetUpperBound(0) = 2 Then
                 Throw New ArgumentException("Der Wert '" & colorstring & "' ist kein gültiger RGB-Farbstring")
             End If
-            Dim rv As Color = Color.FromArgb(Conv.ToInteger(ss(0), 0), Conv.ToInteger(ss(1), 0), Conv.ToInteger(ss(2), 0))
-            Return rv
+            Return Color.FromArgb(Conv.ToInteger(ss(0), 0), Conv.ToInteger(ss(1), 0), Conv.ToInteger(ss(2), 0))
         End Function
         ''' <summary>
         ''' Returns the inner text whenever the node exists, even if it is empty; the default is
