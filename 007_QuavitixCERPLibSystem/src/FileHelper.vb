@@ -305,8 +305,7 @@ Public Class FileHelper
 
   Private Shared Function MakeDestFileName(sourceFullPath As String, destPath As String) As String
     Dim FileStr As String = Path.GetFileName(sourceFullPath)
-    Dim NewFilePath As String = destPath & "\" & FileStr
-    Return NewFilePath
+    Return destPath & "\" & FileStr
   End Function
 
   Private Shared Function MakeDestFileList(files As IList(Of String), destPath As String) As String()
