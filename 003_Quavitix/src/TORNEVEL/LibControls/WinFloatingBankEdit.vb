@@ -74,7 +74,7 @@ Public Class WinFloatingBankEdit
         ' V. 1.2.3.7006 Neues ValueList Konzept mit Suchprofil
         If Not m_database Is Nothing Then ' V. 1.2.3.7006 Neues ValueList Konzept mit Suchprofil
             If m_isvlcext = False Then ' V. 1.2.3.7006 Neues ValueList Konzept mit Suchprofil
-                m_doVlBanks = m_database.GetData("exec global.sel_valuelist_banks", Nothing, "Datenobjekt", CType(0, CERP.LibDatabase.Sql.CERPSqlDatabase.ConnectionModes), False, "", False, False)
+                m_doVlBanks = m_database.GetData("exec global.sel_valuelist_banks", Nothing, "Datenobjekt", CERP.LibDatabase.Sql.CERPSqlDatabase.ConnectionModes.Default, False, "", False, False)
             End If
             DataBinding()
         End If
