@@ -7,8 +7,7 @@ Public Class DocumentViewer
     Implements Quavitix.CERP.LibSystem.IAppearanceCustom
 
     ''' <summary>
-    ''' The values match DisplayModes, because LoadDocument passes 1 and 2 as literal display modes;
-    ''' keep both enums aligned.
+    ''' The values match those of DisplayModes: PDF is ShowPDF and RTF is ShowRTF.
     ''' </summary>
     Public Enum DocumentTypes
         PDF = 1
@@ -104,12 +103,12 @@ Public Class DocumentViewer
 
     Protected Overrides Sub OnLoad(e As EventArgs)
         MyBase.OnLoad(e)
-        Me.SetDisplayMode(0, "")
+        Me.SetDisplayMode(DisplayModes.ShowNone, "")
     End Sub
 
     Public Sub Initialize()
         Me.RTFViewer.EditMode = EditMode.ReadOnly
-        Me.SetDisplayMode(0, "")
+        Me.SetDisplayMode(DisplayModes.ShowNone, "")
         Me.cmbFileSelector.ComboStyle = Janus.Windows.EditControls.ComboStyle.DropDownList
     End Sub
 
@@ -125,20 +124,20 @@ Public Class DocumentViewer
             Case DocumentTypes.PDF
                 Me.PDFViewer.Load(docpath)
                 Me.PDFViewer.Refresh()
-                Me.SetDisplayMode(1, dockey)
+                Me.SetDisplayMode(DisplayModes.ShowPDF, dockey)
 
             Case DocumentTypes.RTF
                 ' The RTF viewer is cleared, shown and docked before the file loads, so the
                 ' page-width zoom applies to the empty control.
                 Me.RTFViewer.ResetContents()
 
-                Me.SetDisplayMode(2, dockey)
+                Me.SetDisplayMode(DisplayModes.ShowRTF, dockey)
                 Me.RTFViewer.Refresh()
 
                 Me.RTFViewer.Load(docpath, StreamType.RichTextFormat)
 
             Case Else
-                Me.SetDisplayMode(0, dockey)
+                Me.SetDisplayMode(DisplayModes.ShowNone, dockey)
         End Select
 
         Finally
@@ -158,7 +157,7 @@ Public Class DocumentViewer
         Me.ClearRegisteredDocuments()
         CERPWindowOffice2016Base.LockWindowUpdate(Me)
 
-        Me.SetDisplayMode(0, "")
+        Me.SetDisplayMode(DisplayModes.ShowNone, "")
         CERPWindowOffice2016Base.UnlockWindowUpdate(Me, False, 200)
 
         ' The empty path makes the open link do nothing.
