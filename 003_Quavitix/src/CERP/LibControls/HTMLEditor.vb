@@ -286,10 +286,10 @@ Namespace CERP.LibControls
         Private Sub Editor_KeyDown(ByVal sender As Object, ByVal e As EditorKeyEventArgs) Handles HTMLEditor1.KeyDown
             ' Clicking the toolbar button runs the same command as the toolbar and keeps the
             ' button's checked state in step.
-            If e.KeyCode = 70 AndAlso e.CtrlKey AndAlso e.ShiftKey Then '70 = F
+            If e.KeyCode = Keys.F AndAlso e.CtrlKey AndAlso e.ShiftKey Then
                 Editor.BtnBold.PerformClick()
             End If
-            If e.KeyCode = 75 AndAlso e.CtrlKey AndAlso e.ShiftKey Then ' 75=K
+            If e.KeyCode = Keys.K AndAlso e.CtrlKey AndAlso e.ShiftKey Then
                 Editor.BtnItalic.PerformClick()
             End If
             ' Plain Tab inserts spaces in the document (InsertSpaceOnTabKey), so Ctrl+Tab and
