@@ -104,19 +104,19 @@ Public Class TokenBox
         Dim controlheight As Integer
         ' The list is sorted by key, so tokens appear in key order, not in the order they were
         ' added.
-        For Each key As TokenBoxToken In m_tokens.Values
+        For Each tok As TokenBoxToken In m_tokens.Values
             ' A wider left padding leaves room for the token image.
             Dim towidth As Integer = 2
-            If key.Image IsNot Nothing Then
+            If tok.Image IsNot Nothing Then
                 towidth = 18
             End If
             Dim t As New TokenBoxTokenControl
             With t
                 .AutoSize = True
                 .Location = New Point(x, y)
-                .Text = key.Caption + TokenDelimiter
+                .Text = tok.Caption + TokenDelimiter
                 ' The key in Tag is how focus and mouse handlers find the token again.
-                .Tag = key.Key
+                .Tag = tok.Key
                 .BackColor = TokenBackColor
                 .ForeColor = TokenForeColor
                 .BackColorFocus = TokenBackColorFocus
