@@ -35,9 +35,9 @@ Public Class WinGridExDropdownList
             .BindingContext = New BindingContext 'workaround, otherwise filtering does not work
             ' The height fits at most 10 rows of RowHeight plus 1 pixel each. For example, 25 rows
             ' give 10 × 21 = 210 pixels, and no rows give a height of 0.
-            Dim url As Integer = Me.gridValue.RowCount
-            If url > 10 Then url = 10
-            Dim newheight = url * (Me.gridValue.RootTable.RowHeight + 1)
+            Dim shownrows As Integer = Me.gridValue.RowCount
+            If shownrows > 10 Then shownrows = 10
+            Dim newheight = shownrows * (Me.gridValue.RootTable.RowHeight + 1)
             Me.Height = newheight
 
             .ScrollBars = Janus.Windows.GridEX.ScrollBars.Vertical
