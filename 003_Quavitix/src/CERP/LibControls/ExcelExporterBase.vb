@@ -12,13 +12,11 @@ Public Class ExcelExporterBase
 	Public Shared Sub PrintGridExToExcel(ByVal repositoryPath As String, ByVal grid As CERPGridEX, Optional ByVal onlyVisibleColumns As Boolean = True, Optional ByVal onlySelectedRows As Boolean = False, Optional ByVal rowGroupsOnDifferentSheets As Boolean = False)
 		Dim excelEngine As Syncfusion.XlsIO.ExcelEngine = Nothing
 		Try
-			Dim countCol As Integer
 
 			
 			Cursor.Current = Cursors.WaitCursor
 
 
-			countCol = grid.RootTable.Columns.Count
 
 			Dim idx_row As Integer = 1
 			Dim idx_col As Integer = 0
@@ -275,7 +273,6 @@ Public Class ExcelExporterBase
 			Cursor.Current = Cursors.WaitCursor
 
 
-			Dim countZeile As Integer = pivotData.Count
 
 			' A StartRow of zero or less is raised to 1, because cell addresses are 1-based.
 			Dim idx_row As Integer = pivotTableSetting.StartRow
