@@ -150,8 +150,7 @@ Public Class ExcelExporterBase
 	''' </summary>
 	Private Shared Function GetCharacterFromNumber(ByVal num As Integer) As String
 		If (num > 0 And num < 27) Then
-			Dim NewC As Char = Convert.ToChar(num + 64)
-			Return CStr(NewC)
+			Return CStr(Convert.ToChar(num + 64))
 		ElseIf num > 26 Then
 			' The (num - 1) shift is needed because there is no zero digit: with 27, 26 \ 26 = 1
 			' gives "A" and 26 Mod 26 + 1 = 1 gives "A".
