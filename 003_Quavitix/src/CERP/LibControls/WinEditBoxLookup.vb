@@ -37,7 +37,6 @@ Public Class WinEditBoxLookup
         MyBase.OnLoad(e)
 
         Dim v_object As String = Me.EditBoxLookup.OwnDataRow(me.EditBoxLookup.OwnDataSourceMember).ToString
-        Dim v_id As String = Me.EditBoxLookup.OwnDataRow(me.EditBoxLookup.OwnValueMember).ToString
         ' No source stored yet: take the first entry and write it to the row, since Update reads
         ' it from there.
         If v_object = "" Then
