@@ -573,7 +573,7 @@ Namespace CERP.LibControls
         Public Sub SortNodes(ByVal NodesCollection As TreeNodeCollection, Optional ByVal Ascending As Boolean = True)
 
 
-            Dim upInt As Integer = 0, downInt As Integer = 0, n1 As Integer, n2 As Integer 'Declaration of varibals
+            Dim n1 As Integer, n2 As Integer 'Declaration of varibals
             Dim NodeX As TreeNode, NodeY As TreeNode
 
             ' When n1 equals Count, the inner loop does not run, so the last iteration does
