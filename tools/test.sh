@@ -17,9 +17,10 @@ export LANG=de_DE.UTF-8
 rm -f ../../../results.xml
 timeout 600 xvfb-run -a mono xunit.console.exe Tests.dll -noshadow -parallel none -xml ../../../results.xml || rc=$?
 # Mono hangs now and then as it unloads the tests' domain after the last test (its timer thread, aborted while it
-# sorts, raises an unhandled exception, and the runner's exit waits on the unload): then no results are written, and
-# the whole run goes once more.
-if [ $rc -eq 124 ] && [ ! -f ../../../results.xml ]; then
+# sorts, raises an unhandled exception, and the runner's exit waits on the unload), or a window's fade-in thread
+# invokes on a window that a test has just closed and the runner dies: then no results are written, and the whole
+# run goes once more.
+if [ $rc -ne 0 ] && [ ! -f ../../../results.xml ]; then
   echo "== the runner did not end: once more"
   rc=0
   timeout 600 xvfb-run -a mono xunit.console.exe Tests.dll -noshadow -parallel none -xml ../../../results.xml || rc=$?
