@@ -1278,7 +1278,7 @@ Public Class CERPWindowOffice2016Base
         ' Ermittelt, ob WDM aktiviert ist.
         If Environment.OSVersion.Version.Major >= 6 Then ' Windows 6 (Vista) minimum
             Dim iscompositionenabled As Integer = 0
-            Dim r As Integer = NativeMethods.DwmIsCompositionEnabled(iscompositionenabled)
+            NativeMethods.DwmIsCompositionEnabled(iscompositionenabled)
             ' Composition counts as on only when the returned flag is exactly 1.
             m_dwmcompositionenabled = iscompositionenabled = 1
         Else
