@@ -49,6 +49,32 @@ Public Class UpdateWizardTests
     End Sub
 
     <Fact>
+    Public Sub WinUpdateWizard_CopiesNoFilesWhenAScriptFails()
+        Dim dir As String = TempDirs.CreateLocalTempDir()
+        Directory.CreateDirectory(dir & "/publish")
+        Directory.CreateDirectory(dir & "/updates")
+        File.WriteAllText(dir & "/publish/DispoCalc.application", Manifest("1.0.0"))
+        MakePackage(dir & "/updates/1.0.1.zip", {"1.0.1/Scripts/01.sql", "update cerp_public.no_such_table set data_value = ''" & vbCrLf, "1.0.1/Applicationfiles/DispoCalc.application", Manifest("1.0.1")})
+        CERPRegistry.SetValue("paths", "publish", dir & "/publish", Microsoft.Win32.RegistryValueKind.String, CERPRegistry.Hives.CurrentUser)
+        CERPRegistry.SetValue("paths", "DispCalcDBBackup", dir & "/backup", Microsoft.Win32.RegistryValueKind.String, CERPRegistry.Hives.CurrentUser)
+        CERPRegistry.SetValue("paths", "DispoCalcUpdateFiles", dir & "/updates", Microsoft.Win32.RegistryValueKind.String, CERPRegistry.Hives.CurrentUser)
+        WithMainWindow(
+            Sub(win)
+                Dim wizard = CType(ClickQuickAccess(win, "updatewizard"), WinUpdateWizard)
+                wizard.cmdButton2.PerformClick()
+                wizard.cmdButton2.PerformClick()
+                wizard.gridUpdater.MoveFirst()
+                wizard.cmdButton2.PerformClick()
+                Assert.NotEqual("Update beendet", wizard.lblInstallUpdate.Text)
+                Assert.Equal(Manifest("1.0.0"), File.ReadAllText(dir & "/publish/DispoCalc.application"))
+                wizard.Close()
+            End Sub, 3)
+        For Each name As String In {"publish", "DispCalcDBBackup", "DispoCalcUpdateFiles"}
+            CERPRegistry.DeleteValue("paths", name, CERPRegistry.Hives.CurrentUser)
+        Next
+    End Sub
+
+    <Fact>
     Public Sub WinUpdateWizardOld_BacksUpPatchesCopiesAndKeepsItsValues()
         Dim dir As String = TempDirs.CreateLocalTempDir()
         Dim title As String = "Update " & Guid.NewGuid.ToString("N")
@@ -117,12 +143,12 @@ Public Class UpdateWizardTests
     End Function
 
     ' The main window on the connected database, as the program opens it.
-    Private Shared Sub WithMainWindow(job As Action(Of WinMain))
+    Private Shared Sub WithMainWindow(job As Action(Of WinMain), Optional messageCount As Integer = 0)
         Dim sync As Threading.SynchronizationContext = Threading.SynchronizationContext.Current
         Dim win As WinMain = OpenMainWindow()
         Dim db As ApplicationDatabase = DispoCalc_Management_Console.My.MyProject.Application.ContentDatabase
         win.Show()
-        ' Message boxes (the wizards show their errors so) are closed at once and fail the test.
+        ' Message boxes (the wizards show their errors so) are closed at once and fail the test, unless it expects them.
         Dim messages As New List(Of String)
         Dim closer As New Timer With {.Interval = 200, .Enabled = True}
         AddHandler closer.Tick,
@@ -134,7 +160,7 @@ Public Class UpdateWizardTests
             End Sub
         Try
             job(win)
-            Assert.Empty(messages)
+            Assert.Equal(messageCount, messages.Count)
         Finally
             closer.Dispose()
             For Each f As Form In Application.OpenForms.Cast(Of Form).ToList

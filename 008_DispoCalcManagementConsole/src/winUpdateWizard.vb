@@ -536,12 +536,13 @@ Public Class WinUpdateWizard
                 WriteMessageInternal(New ProgressMessage(ProgressMessage.ProgressMessageTypes.Message, "Es wird Skript " & scriptname & " ausgeführt"), 56)
 
                 scriptPath = New FilePath(element)
-                ' A failing script only shows a message. The loop goes on with the next script and
-                ' sqlOK stays True, so the application files are still copied.
+                ' A failing script shows a message and stops the scripts: sqlOK turns False, so the
+                ' application files are not copied.
                 Try
                     context.ExecuteSqlFile(My.Application.ContentDatabase.ConnectionString, scriptPath)
                 Catch
                     MsgBox("Verbindung zum Server fehlgeschlagen")
+                    Throw
                 End Try
             Next
 
