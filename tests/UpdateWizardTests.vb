@@ -10,8 +10,8 @@ Imports Xunit
 
 ''' <summary>
 ''' The jobs of the update wizards, opened from the main window's quick access bar on the database of the SQL Server
-''' stand-in (CERP_TEST_SQLSERVER): each backs the database up, unpacks an update package made here (one SQL script that
-''' changes the database's title, one file), runs the script and copies the file.
+''' stand-in (CERP_TEST_SQLSERVER): each backs the database up, unpacks an update package made here (SQL scripts that
+''' change the database's title in turn, one file), runs the scripts and copies the file.
 ''' </summary>
 Public Class UpdateWizardTests
 
@@ -22,7 +22,7 @@ Public Class UpdateWizardTests
         Directory.CreateDirectory(dir & "/publish")
         Directory.CreateDirectory(dir & "/updates")
         File.WriteAllText(dir & "/publish/DispoCalc.application", Manifest("1.0.0"))
-        MakePackage(dir & "/updates/1.0.1.zip", {"1.0.1/Scripts/01.sql", TitleScript(title) & vbCrLf & "GO" & vbCrLf, "1.0.1/Applicationfiles/DispoCalc.application", Manifest("1.0.1")})
+        MakePackage(dir & "/updates/1.0.1.zip", {"1.0.1/Scripts/01.sql", TitleScript("-") & vbCrLf & "GO" & vbCrLf, "1.0.1/Scripts/02.sql", TitleScript(title), "1.0.1/Applicationfiles/DispoCalc.application", Manifest("1.0.1")})
         CERPRegistry.SetValue("paths", "publish", dir & "/publish", Microsoft.Win32.RegistryValueKind.String, CERPRegistry.Hives.CurrentUser)
         CERPRegistry.SetValue("paths", "DispCalcDBBackup", dir & "/backup", Microsoft.Win32.RegistryValueKind.String, CERPRegistry.Hives.CurrentUser)
         CERPRegistry.SetValue("paths", "DispoCalcUpdateFiles", dir & "/updates", Microsoft.Win32.RegistryValueKind.String, CERPRegistry.Hives.CurrentUser)

@@ -520,14 +520,14 @@ Public Class WinUpdateWizard
             Dim filePaths As String()
 
             filePaths = Directory.GetFiles(DispoCalcUpdateFiles & "\" & updateVersion & "\Scripts")
+            Array.Sort(filePaths)
 
             ' The form itself is the ICakeContext that the Cake.SqlServer extension needs. Every
             ' ICakeContext member of this class returns Nothing.
             Dim context As ICakeContext = Me
             Dim scriptPath As FilePath = Nothing
 
-            ' Scripts run in the order Directory.GetFiles returns, which the API does not
-            ' guarantee to be sorted.
+            ' Scripts run in the order of their names: Directory.GetFiles does not sort them.
             For Each element As String In filePaths
 
                 Dim pathParts() As String
