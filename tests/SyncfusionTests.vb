@@ -38,6 +38,20 @@ Public Class SyncfusionTests
     End Sub
 
     <Fact>
+    Public Sub ConvertToPDF_TakesTheSignerDataOfASidecarWithoutPosition()
+        Dim pfx As String = Path.Combine(m_dir, "sign.pfx")
+        ' A self-signed certificate for "CN=Anna Berg" (no private key: only its name is read).
+        Dim cert As New System.Security.Cryptography.X509Certificates.X509Certificate2(Convert.FromBase64String("MIIBJjCB0QIUQqd+VwHjFPwr92L+Xsjgyx8QKb0wDQYJKoZIhvcNAQELBQAwFDESMBAGA1UEAwwJQW5uYSBCZXJnMCAXDTI2MTIxNzExNDM0MVoYDzIxMjYxMTIzMTE0MzQxWjAUMRIwEAYDVQQDDAlBbm5hIEJlcmcwXDANBgkqhkiG9w0BAQEFAANLADBIAkEA23ehiyE8Yh4ZxgwwSkEFcZ0LM+TZNC6rhJ7CHdaFWkjEhoXntWNaLwO1CsFnexJZRYkZwjBH+ZHaCjVTx//GOQIDAQABMA0GCSqGSIb3DQEBCwUAA0EAYMcmqJnqs8H9HuEb2YwTQW6aOMFgcMoSBRZxH6Vv60/RsFwnZgWxX/yrF8Ta8OTt8uJO/1VMo2Wc3LLKwALsNQ=="))
+        File.WriteAllBytes(pfx, cert.Export(System.Security.Cryptography.X509Certificates.X509ContentType.Pfx, "pw"))
+        File.WriteAllText(Path.Combine(m_dir, "sign.xml"), "<signatureinfo><signername>Dr. Anna Berg</signername><signercompany>Berg GmbH</signercompany><signtype>Angebot</signtype></signatureinfo>")
+        Dim sig As New SignatureParams
+        FileHelper.ConvertToPDF(MakeWordFile(), pfxpath:=pfx, password:="pw", inplaceSigParams:=sig)
+        Assert.Equal("Dr. Anna Berg", sig.SignerName)
+        Assert.Equal("Berg GmbH", sig.SignerCompany)
+        Assert.Equal("Angebot", sig.SignType)
+    End Sub
+
+    <Fact>
     Public Sub ConvertHtmlToRtf_KeepsTextAndBold()
         Dim rtf As String = StringHelper.ConvertHtmlToRtf("<p>Hallo <b>Welt</b></p>")
         Assert.StartsWith("{\rtf1", rtf)

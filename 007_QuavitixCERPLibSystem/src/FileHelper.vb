@@ -538,10 +538,10 @@ Public Class FileHelper
         Try
           Dim xDoc As XmlDocument = New XmlDocument
           xDoc.Load(verificationXMLPath)
-          Dim signerName As String = xDoc.SelectSingleNode("signatureinfo/signername")?.InnerText.Trim
-          Dim signerPosition As String = xDoc.SelectSingleNode("signatureinfo/signerposition")?.InnerText.Trim
-          Dim signerCompany As String = xDoc.SelectSingleNode("signatureinfo/signercompany")?.InnerText.Trim
-          Dim signatureTypeName As String = xDoc.SelectSingleNode("signatureinfo/signtype")?.InnerText.Trim
+          Dim signerName As String = If(xDoc.SelectSingleNode("signatureinfo/signername")?.InnerText.Trim, "")
+          Dim signerPosition As String = If(xDoc.SelectSingleNode("signatureinfo/signerposition")?.InnerText.Trim, "")
+          Dim signerCompany As String = If(xDoc.SelectSingleNode("signatureinfo/signercompany")?.InnerText.Trim, "")
+          Dim signatureTypeName As String = If(xDoc.SelectSingleNode("signatureinfo/signtype")?.InnerText.Trim, "")
           If signerName.Length > 0 Then
             r.SignerName = signerName
           End If
