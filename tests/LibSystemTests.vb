@@ -114,4 +114,16 @@ Public Class LibSystemTests
         Assert.Equal("Käse-Passwort", aes.Decrypt(aes.Encrypt("Käse-Passwort", "pass"), "pass"))
     End Sub
 
+    <Fact>
+    Public Sub ShowException_CriticalErrorCallsTheEndApplicationCallback()
+        Dim ended As Integer = 0
+        Dim owner As System.Windows.Forms.Form = Nothing
+        Using t As New System.Windows.Forms.Timer With {.Interval = 200, .Enabled = True}
+            AddHandler t.Tick, Sub() System.Windows.Forms.Application.OpenForms.OfType(Of CERPExceptionDialog).ToList.ForEach(Sub(f) f.Close())
+            CERPException.ShowException(New InvalidOperationException("Datenbank nicht erreichbar"), True, Sub() ended += 1)
+            CERPException.ShowException(New InvalidOperationException("Datenbank nicht erreichbar"), owner, True, Sub() ended += 1)
+        End Using
+        Assert.Equal(2, ended)
+    End Sub
+
 End Class

@@ -55,6 +55,7 @@ Public Class CERPException
            ' the dialog is never dismissed.
            Quavitix.CERP.LibSystem.CERPTracing.GetInstance.Trace(s, Quavitix.CERP.LibSystem.CERPTracing.TraceLevels.AppError, 1, False)
            ceDialog.ShowDialog()
+           If bIsCritical Then EndAppCallback?.Invoke()
        End Sub
 
 	Public Shared Sub ShowException(ByVal ex As Exception, ByRef parent As System.Windows.Forms.Form, Optional ByVal bIsCritical As Boolean = False, Optional ByVal EndAppCallback As EndAppCallbackDelegate = Nothing)
@@ -77,6 +78,7 @@ Public Class CERPException
            Else
                ceDialog.ShowDialog()
            End If
+           If bIsCritical Then EndAppCallback?.Invoke()
        End Sub
 
 	''' <summary>
