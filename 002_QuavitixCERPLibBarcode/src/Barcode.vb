@@ -55,7 +55,7 @@ Public Class Barcode
         Public Property TextDisplayLocation As TextLocation = TextLocation.None
         Public Property Location As PointF = New PointF(110, 20)
         Public Property Rotation As Integer = 0
-        Public Property Dimension As Integer = 0
+        Public Property Dimension As Integer = 2
         Public Property BarcodeOccurence As BarcodeOccurences = BarcodeOccurences.EveryPageHeader
         Public Sub New()
 
@@ -305,8 +305,8 @@ Public Class Barcode
                             barcodeObject = New PdfQRBarcode()
                             CType(barcodeObject, PdfQRBarcode).Text = barcodeText
                             CType(barcodeObject, PdfQRBarcode).Location = barcodeSettings.Location
-                            ' The QR module width comes from Dimension, which defaults to 0 in
-                            ' BarcodeSetting.
+                            ' The QR module width comes from Dimension, which defaults to 2 in
+                            ' BarcodeSetting, as in CreateQrCode.
                             CType(barcodeObject, PdfQRBarcode).XDimension = barcodeSettings.Dimension
                             barcodeImage = CType(barcodeObject, PdfQRBarcode).ToImage
                     End Select
