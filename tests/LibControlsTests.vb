@@ -156,4 +156,17 @@ Public Class LibControlsTests
             Assert.Equal(New Point(100 + 900 - 400 - 10, 50 + 700 - 300 - 10), picker.Location)
         End Using
     End Sub
+
+    ''' <summary>Its link asks the host for older posts.</summary>
+    <Fact>
+    Public Sub SocialThreadMore_LinkClicked_RaisesShowMoreEntries()
+        Using more As New SocialThreadMore
+            Dim asked As New List(Of Control)
+            AddHandler more.ShowMoreEntries, Sub(s) asked.Add(s)
+            Dim link As LinkLabel = more.Controls.OfType(Of LinkLabel).Single
+            GetType(LinkLabel).GetMethod("OnLinkClicked", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(link, {New LinkLabelLinkClickedEventArgs(link.Links(0))})
+
+            Assert.Equal({CType(more, Control)}, asked.ToArray)
+        End Using
+    End Sub
 End Class

@@ -24,15 +24,25 @@ Partial Class SocialThreadMore
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(SocialThreadMore))
+        Me.linkMore = New System.Windows.Forms.LinkLabel()
         Me.SuspendLayout()
+        '
+        'linkMore
+        '
+        resources.ApplyResources(Me.linkMore, "linkMore")
+        Me.linkMore.LinkColor = System.Drawing.SystemColors.HotTrack
+        Me.linkMore.Name = "linkMore"
+        Me.linkMore.TabStop = True
         '
         'SocialThreadMore
         '
         resources.ApplyResources(Me, "$this")
+        Me.Controls.Add(Me.linkMore)
         Me.Name = "SocialThreadMore"
         Me.ResumeLayout(False)
 
     End Sub
+    Friend WithEvents linkMore As System.Windows.Forms.LinkLabel
 
 End Class
 End Namespace

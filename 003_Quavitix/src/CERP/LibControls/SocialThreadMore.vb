@@ -11,7 +11,7 @@ Public Class SocialThreadMore : Implements IAppearanceCustom
     ''' </summary>
     Public Event ShowMoreEntries(sender As Control)
 
-    Private Sub linkMore_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs)
+    Private Sub linkMore_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles linkMore.LinkClicked
         RaiseEvent ShowMoreEntries(Me)
     End Sub
 
