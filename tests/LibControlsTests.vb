@@ -169,4 +169,18 @@ Public Class LibControlsTests
             Assert.Equal({CType(more, Control)}, asked.ToArray)
         End Using
     End Sub
+
+    ''' <summary>With no text on the clipboard, paste leaves the text as it is.</summary>
+    <Fact>
+    Public Sub CERPRichTextWithRibbon_PasteClipboard_WithoutTextOnTheClipboard_KeepsTheText()
+        Using f As New Form, r As New CERPRichTextWithRibbon
+            f.Controls.Add(r)
+            f.Show()
+            r.RichTextBox.Text = "Hallo"
+            Clipboard.Clear()
+            r.PasteClipboard(True)
+
+            Assert.Equal("Hallo", r.RichTextBox.Text)
+        End Using
+    End Sub
 End Class

@@ -920,7 +920,8 @@ Public Class CERPRichTextWithRibbon
         txt = txt.Replace(vbCr, " ")
         txt = txt.Replace(vbLf, " ")
         ' The user's clipboard is overwritten here and emptied after the paste. Clipboard.SetText
-        ' throws for an empty string, so text must be on the clipboard.
+        ' throws for an empty string, so without text on the clipboard nothing is pasted.
+        If txt = "" Then Return
         Clipboard.SetText(txt)
 
         Me.m_rtf.Paste()
