@@ -24,6 +24,7 @@ Public Class LibDataTests
         Public ReadOnly ValueLists As New Dictionary(Of String, CERPSqlDataObject)
         Public CacheManager As FileStorageCacheManager
         Public ReadOnly Customization As New ApplicationCustomization
+        Public ReadOnly Opened As New List(Of String)
         Public Sub New(db As CERPSqlDatabase)
             MyBase.New(GetType(ICERPApplication))
             Me.Db = db
@@ -37,6 +38,7 @@ Public Class LibDataTests
                 Case "get_Customization" : r = Customization
                 Case "get_ApplicationShortName" : r = "DispoCalcTests"
                 Case "GetFileStorageCacheManager" : r = CacheManager
+                Case "OpenObjectWindow" : Opened.Add(c.Args(0) & " " & CStr(c.Args(1)))
                 Case "get_ValueList" : r = ValueLists(CStr(c.Args(0)))
                 Case "GetUserData" : r = LibFilestorageTests.Sql("select * from cerp_admin.cerpuser where " & If(TypeOf c.Args(0) Is Integer, "id", "usersystemname") & " = @p0", c.Args(0)).Rows.Cast(Of DataRow).FirstOrDefault
             End Select
@@ -205,6 +207,24 @@ Public Class LibDataTests
         End Using
         Assert.Null(asked)
         Assert.Equal({#6/5/2024 10:00#, #6/5/2024 11:30#}, {act.Date_Start, act.Date_End})
+    End Sub
+
+    ''' <summary>An entry of an SMS's regarding list that the user opens (double click) is opened once.</summary>
+    <Fact>
+    Public Sub Activity_SMSRegardingEntryOpensOnce()
+        m_app.ValueLists("activitiescategories") = m_db.GetData("select 4 as id, 9 as activitytype, 1 as isdefault, 'SMS' as category, 255 as color, 0 as ismultiview, 0 as ispoll, null as workflow_state_next, null as objecttype")
+        Dim act As Activity = Activity.CreateActivity(Activity.ActivityTypes.SMS)
+        act.InsertMember(2, "user", Activity.ActivityMemberTypes.Regarding)
+        act.Open()
+        Dim win = Application.OpenForms.OfType(Of WinActivitySMS).Single
+        Try
+            Dim lv = CType(ConsoleSaveTests.Member(ConsoleSaveTests.Member(win, "lstRegarding"), "lstMembers"), ListView)
+            lv.Items(0).Selected = True
+            GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(lv, {EventArgs.Empty})
+            Assert.Equal({"user 2"}, m_app.Opened)
+        Finally
+            win.Dispose()
+        End Try
     End Sub
 
     ''' <summary>A date typed in short into a CERPCalendarCombo is read once on Enter and the focus moves on; after '99' and

@@ -112,7 +112,7 @@ Public Class WinActivitySMS
 
     End Sub
 
-    Private Sub lst_ObjectOpen(ByVal key As String) Handles lstRegarding.ObjectOpen, lstSMSTo.ObjectOpen
+    Private Sub lst_ObjectOpen(ByVal key As String) Handles lstSMSTo.ObjectOpen
 
         Dim parts() As String
 
