@@ -209,19 +209,22 @@ Public Class LibDataTests
         Assert.Equal({#6/5/2024 10:00#, #6/5/2024 11:30#}, {act.Date_Start, act.Date_End})
     End Sub
 
-    ''' <summary>An entry of an SMS's regarding list that the user opens (double click) is opened once.</summary>
+    ''' <summary>An entry of an SMS's regarding list, then one of its recipients, that the user opens (double click) is opened once.</summary>
     <Fact>
     Public Sub Activity_SMSRegardingEntryOpensOnce()
         m_app.ValueLists("activitiescategories") = m_db.GetData("select 4 as id, 9 as activitytype, 1 as isdefault, 'SMS' as category, 255 as color, 0 as ismultiview, 0 as ispoll, null as workflow_state_next, null as objecttype")
         Dim act As Activity = Activity.CreateActivity(Activity.ActivityTypes.SMS)
         act.InsertMember(2, "user", Activity.ActivityMemberTypes.Regarding)
+        act.InsertMember(3, "user", Activity.ActivityMemberTypes.SMSTo)
         act.Open()
         Dim win = Application.OpenForms.OfType(Of WinActivitySMS).Single
         Try
-            Dim lv = CType(ConsoleSaveTests.Member(ConsoleSaveTests.Member(win, "lstRegarding"), "lstMembers"), ListView)
-            lv.Items(0).Selected = True
-            GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(lv, {EventArgs.Empty})
-            Assert.Equal({"user 2"}, m_app.Opened)
+            For Each list In {"lstRegarding", "lstSMSTo"}
+                Dim lv = CType(ConsoleSaveTests.Member(ConsoleSaveTests.Member(win, list), "lstMembers"), ListView)
+                lv.Items(0).Selected = True
+                GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(lv, {EventArgs.Empty})
+            Next
+            Assert.Equal({"user 2", "user 3"}, m_app.Opened)
         Finally
             win.Dispose()
         End Try

@@ -116,12 +116,12 @@ Public Class WinActivitySMS
 
         Dim parts() As String
 
-        ' The key must hold at least three '#'-separated fields; the third names the list only for
-        ' "externalmail" keys.
-        parts = key.Split("#"c)
+        ' The key is ActivityMember.Key: member type, object type, object id and address,
+        ' '|'-separated.
+        parts = key.Split("|"c)
         If parts(1) = "externalmail" Then
-            Select Case parts(2).ToLower
-                Case "smsto"
+            Select Case CType(CInt(parts(0)), ActivityMemberTypes)
+                Case ActivityMemberTypes.SMSTo
                     lstSMSTo_ObjectExternalMailSelect()
             End Select
         Else 'not externalmail
