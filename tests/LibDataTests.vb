@@ -230,6 +230,36 @@ Public Class LibDataTests
         End Try
     End Sub
 
+    ''' <summary>A post that its user edits in the social thread is stored with the new text; one that the user removes is gone.</summary>
+    <Fact>
+    Public Sub SocialThread_OwnPostEditedIsStoredAndRemovedIsGone()
+        m_app.ValueLists("activitiescategories") = m_db.GetData("select 4 as id, 8 as activitytype, 1 as isdefault")
+        Dim act As Activity = Activity.CreateActivity(Activity.ActivityTypes.SocialPost)
+        act.Text = "Erster Beitrag"
+        act.Save()
+        Using f As New Form, st As New SocialThread With {.Dock = DockStyle.Fill}
+            f.Controls.Add(st)
+            f.Show()
+            st.AddSocialPost(LibFilestorageTests.Sql("select id, date_start, '' as owner, text, null as like_username, null as like_usersystemname, cast(null as int) as ownerid from cerp_userconf.activities where id = @p0", act.ID).Rows(0))
+            Dim choose = Sub(key As String)
+                             st.Update()
+                             Dim post = CType(ConsoleSaveTests.Member(st, "PanelThread"), Control).Controls.OfType(Of Quavitix.CERP.LibControls.SocialThreadPost).Single
+                             Dim menu = CType(ConsoleSaveTests.Member(post, "ctxEditPost"), Janus.Windows.UI.CommandBars.UIContextMenu)
+                             GetType(ContextMenuStrip).GetMethod("OnOpening", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(menu, {New ComponentModel.CancelEventArgs})
+                             menu.Items(menu.Commands.IndexOf(menu.Commands(key))).PerformClick()
+                         End Sub
+            ConsoleSaveTests.OnDialog(Of Quavitix.CERP.LibControls.WinFloatingTextBox)(Sub(w)
+                                                                                         CType(ConsoleSaveTests.Member(w, "txtEdit"), Control).Text = "Geändert"
+                                                                                         w.DialogResult = DialogResult.OK
+                                                                                     End Sub)
+            choose("editpost")
+            Assert.Equal("Geändert", LibFilestorageTests.Sql("select text from cerp_userconf.activities where id = @p0", act.ID).Rows(0)(0))
+            ConsoleSaveTests.OnDialog(Of Quavitix.CERP.LibSystem.MessageBox)(Sub(box) box.DialogResult = DialogResult.Yes)
+            choose("deletepost")
+            Assert.Empty(LibFilestorageTests.Sql("select id from cerp_userconf.activities where id = @p0", act.ID).Rows)
+        End Using
+    End Sub
+
     ''' <summary>A date typed in short into a CERPCalendarCombo is read once on Enter and the focus moves on; after '99' and
     ''' Enter it warns and keeps the focus; a date typed is read as the user leaves the box; the null button empties the box
     ''' and its ticked check box takes the shown date again; under a month-first UI culture the date is read day first too.</summary>

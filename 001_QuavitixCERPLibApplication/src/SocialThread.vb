@@ -331,6 +331,8 @@ Public Class SocialThread
 
             AddHandler post.LikeClicked, AddressOf SocialThreadPost_LikeClicked
             AddHandler post.ObjectClicked, AddressOf SocialThreadPost_ObjectClicked
+            AddHandler post.ObjectDeleted, AddressOf SocialThreadPost_ObjectDeleted
+            AddHandler post.ObjectEdited, AddressOf SocialThreadPost_ObjectEdited
             post.Dock = DockStyle.Top
             PanelThread.Controls.Add(post)
             ' With DockStyle.Top, controls further back in the z-order dock higher. BringToFront
@@ -468,6 +470,8 @@ Public Class SocialThread
                 If TypeOf (control) Is SocialThreadPost Then
                     RemoveHandler CType(control, SocialThreadPost).LikeClicked, AddressOf SocialThreadPost_LikeClicked
                     RemoveHandler CType(control, SocialThreadPost).ObjectClicked, AddressOf SocialThreadPost_ObjectClicked
+                    RemoveHandler CType(control, SocialThreadPost).ObjectDeleted, AddressOf SocialThreadPost_ObjectDeleted
+                    RemoveHandler CType(control, SocialThreadPost).ObjectEdited, AddressOf SocialThreadPost_ObjectEdited
                     CType(control, SocialThreadPost).picUser.Dispose()
                 End If
                 If TypeOf (control) Is SocialThreadNewPost Then
@@ -565,7 +569,7 @@ Public Class SocialThread
     ''' UpdatePanel rebuilds from m_messages, which still holds the old posts until the owner reacts
     ''' to UpdateRequest.
     ''' </summary>
-    Protected Sub SocialThreadPost_ObjectDeleted(ByVal sender As SocialThreadPost, ByVal id As Integer)
+    Protected Sub SocialThreadPost_ObjectDeleted(ByVal sender As SocialThreadPost, ByVal id As Integer, ByVal objectid As Integer, ByVal objecttype As String)
         Me.Cursor = Cursors.WaitCursor
 
         SuspendDrawing()
@@ -585,16 +589,17 @@ Public Class SocialThread
         RaiseEvent UpdateRequest(Me)
         Me.Cursor = Cursors.Default
     End Sub
-    Protected Sub SocialThreadPost_ObjectEdited(ByVal sender As SocialThreadPost, ByVal id As Integer, ByVal text As String)
+    Protected Sub SocialThreadPost_ObjectEdited(ByVal sender As SocialThreadPost, ByVal id As Integer, ByVal objectid As Integer, ByVal objecttype As String, ByVal text As String)
         Me.Cursor = Cursors.WaitCursor
 
         SuspendDrawing()
 
         Try
-            Dim sql As String
-            ' Single quotes in the text are doubled so the text stays inside the SQL string literal.
-            sql = "exec cerp_userconf.xupd_activity '" & id.ToString() & "','" & Replace(text, "'", "''") & "'"
-            CERPApplication.Instance.ContentDatabase.ExecuteScalarCommand(sql, Quavitix.CERP.LibDatabase.Sql.CERPSqlDatabase.ConnectionModes.Default)
+            ' Saved as its activity: xupd_activity takes all fields of the activity, of which only
+            ' the text changes here.
+            Dim act As Activity = Activity.LoadActivity(id)
+            act.Text = text
+            act.Save()
 
             UpdatePanel()
         Catch

@@ -298,6 +298,8 @@ Public Class SocialThread2
 
             AddHandler post.LikeClicked, AddressOf Me.SocialThreadPost_LikeClicked
             AddHandler post.ObjectClicked, AddressOf Me.SocialThreadPost_ObjectClicked
+            AddHandler post.ObjectDeleted, AddressOf Me.SocialThreadPost_ObjectDeleted
+            AddHandler post.ObjectEdited, AddressOf Me.SocialThreadPost_ObjectEdited
             post.Dock = DockStyle.Top
             Me.PanelThread.Controls.Add(post)
             post.BringToFront()
@@ -410,6 +412,8 @@ Public Class SocialThread2
                 If TypeOf c Is SocialThreadPost Then
                     RemoveHandler CType(c, SocialThreadPost).LikeClicked, AddressOf Me.SocialThreadPost_LikeClicked
                     RemoveHandler CType(c, SocialThreadPost).ObjectClicked, AddressOf Me.SocialThreadPost_ObjectClicked
+                    RemoveHandler CType(c, SocialThreadPost).ObjectDeleted, AddressOf Me.SocialThreadPost_ObjectDeleted
+                    RemoveHandler CType(c, SocialThreadPost).ObjectEdited, AddressOf Me.SocialThreadPost_ObjectEdited
                     CType(c, SocialThreadPost).picUser.Dispose()
                 End If
 
@@ -506,7 +510,7 @@ Public Class SocialThread2
         End Try
     End Sub
 
-    Protected Sub SocialThreadPost_ObjectDeleted(ByVal sender As SocialThreadPost, ByVal id As Integer)
+    Protected Sub SocialThreadPost_ObjectDeleted(ByVal sender As SocialThreadPost, ByVal id As Integer, ByVal objectid As Integer, ByVal objecttype As String)
         Me.Cursor = Cursors.WaitCursor
 
         Me.SuspendDrawing()
@@ -528,15 +532,17 @@ Public Class SocialThread2
         Me.Cursor = Cursors.Default
     End Sub
 
-    Protected Sub SocialThreadPost_ObjectEdited(ByVal sender As SocialThreadPost, ByVal id As Integer, ByVal text As String)
+    Protected Sub SocialThreadPost_ObjectEdited(ByVal sender As SocialThreadPost, ByVal id As Integer, ByVal objectid As Integer, ByVal objecttype As String, ByVal text As String)
         Me.Cursor = Cursors.WaitCursor
 
         Me.SuspendDrawing()
 
         Try
-            ' Single quotes in the text are doubled so the text stays one SQL string literal.
-            Dim sql As String = "exec cerp_userconf.xupd_activity '" & id.ToString & "','" & Replace(text, "'", "''") & "'"
-            CERPApplication.Instance.ContentDatabase.ExecuteScalarCommand(sql, LibDatabase.Sql.CERPSqlDatabase.ConnectionModes.Readonly)
+            ' Saved as its activity: xupd_activity takes all fields of the activity, of which only
+            ' the text changes here.
+            Dim act As Activity = Activity.LoadActivity(id)
+            act.Text = text
+            act.Save()
 
             Me.UpdatePanel()
         Catch
