@@ -220,16 +220,26 @@ Public Class WinActivityAttachmentAdd
 
         If sender Is cmdOk Then
 
+            ' The controls are read here, on the UI thread; the background code below uses these
+            ' values only.
+            Dim containerType As String = Conv.ToString(cmbContainer.SelectedValue)
+            Dim rows As Janus.Windows.GridEX.GridEXRow() = Me.gridDocuments.GetRows
+            Dim signChecked As Boolean = chkSignature.Checked
+            Dim signaturePassword As String = txtSignaturePassword.Text
+            Dim containerFileName As String = txtContainerFileName.Text
+            Dim containerConvertPDF As Boolean = chkContainerConvertPDF.Checked
+            Dim containerPassword As Boolean = chkContainerPassword.Checked
+
             ' Each container branch copies every source file into a TempFile named after the row's
             ' "name", so the container entries carry the display names rather than the source file
             ' names. The temp copies and the container file are disposed after insertion.
             Dim backgroundCode As Action =
                 Sub()
-                    Select Case Conv.ToString(cmbContainer.SelectedValue)
+                    Select Case containerType
                         Case "pdf"
                             'PDF-Container erstellen
                             Dim attachments As List(Of TempFile) = New List(Of TempFile)
-                            For Each row As Janus.Windows.GridEX.GridEXRow In Me.gridDocuments.GetRows
+                            For Each row As Janus.Windows.GridEX.GridEXRow In rows
                                 Dim strPath As String = row.Cells("path").Value.ToString
                                 Dim strName As String = row.Cells("name").Value.ToString
                                 Dim fTempFile As New TempFile("", strName)
@@ -237,23 +247,23 @@ Public Class WinActivityAttachmentAdd
                                 attachments.Add(fTempFile)
                             Next
 
-                            Dim blnSign As Boolean = chkSignature.Checked
+                            Dim blnSign As Boolean = signChecked
                             Dim strSignPFXPath As String = ""
                             Dim strSignPNGPath As String = ""
                             Dim blnSignFilesValid As Boolean = Archiver.GetSignatureFile(strSignPFXPath, strSignPNGPath)
                             ' In container modes, invalid signature files silently turn signing
                             ' off instead of failing.
                             If blnSignFilesValid = False Then blnSign = False
-                            Dim strSignaturePassword As String = txtSignaturePassword.Text
+                            Dim strSignaturePassword As String = signaturePassword
 
-                            Dim fCotainerFile As ArchiveFile = Archiver.CreatePDFContainer(attachments, txtContainerFileName.Text, "containerfile.coverpage.html",
+                            Dim fCotainerFile As ArchiveFile = Archiver.CreatePDFContainer(attachments, containerFileName, "containerfile.coverpage.html",
                                                                                    blnSign, strSignPFXPath,
-                                                                                   strSignPNGPath, strSignaturePassword, chkContainerConvertPDF.Checked,
-                                                                                   chkContainerPassword.Checked, Activity.Attachment_Secret)
+                                                                                   strSignPNGPath, strSignaturePassword, containerConvertPDF,
+                                                                                   containerPassword, Activity.Attachment_Secret)
                             ' Only the PDF container is inserted directly, with the password flag.
                             ' The PDF/A-3 and ZIP containers go through ConvertAndInsertAttachment
                             ' with ConvertTargetTypes.None.
-                            Me.Activity.InsertAttachment(fCotainerFile.File.Path, "", 0, "", False, chkContainerPassword.Checked)
+                            Me.Activity.InsertAttachment(fCotainerFile.File.Path, "", 0, "", False, containerPassword)
                             For Each ft As TempFile In attachments
                                 ft.Dispose()
                             Next
@@ -262,7 +272,7 @@ Public Class WinActivityAttachmentAdd
                         Case "pdfa3"
                             'PDFA/3-Container erstellen
                             Dim attachments As List(Of TempFile) = New List(Of TempFile)
-                            For Each row As Janus.Windows.GridEX.GridEXRow In Me.gridDocuments.GetRows
+                            For Each row As Janus.Windows.GridEX.GridEXRow In rows
                                 Dim strPath As String = row.Cells("path").Value.ToString
                                 Dim strName As String = row.Cells("name").Value.ToString
                                 Dim fTempFile As New TempFile("", strName)
@@ -270,16 +280,16 @@ Public Class WinActivityAttachmentAdd
                                 attachments.Add(fTempFile)
                             Next
 
-                            Dim blnSign As Boolean = chkSignature.Checked
+                            Dim blnSign As Boolean = signChecked
                             Dim strSignPFXPath As String = ""
                             Dim strSignPNGPath As String = ""
                             Dim blnSignFilesValid As Boolean = Archiver.GetSignatureFile(strSignPFXPath, strSignPNGPath)
                             If blnSignFilesValid = False Then blnSign = False
-                            Dim strSignaturePassword As String = txtSignaturePassword.Text
+                            Dim strSignaturePassword As String = signaturePassword
 
-                            Dim fCotainerFile As ArchiveFile = Archiver.CreatePDFA3Container(attachments, txtContainerFileName.Text, "containerfile.coverpage.html",
+                            Dim fCotainerFile As ArchiveFile = Archiver.CreatePDFA3Container(attachments, containerFileName, "containerfile.coverpage.html",
                                                                                    blnSign, strSignPFXPath,
-                                                                                   strSignPNGPath, strSignaturePassword, chkContainerConvertPDF.Checked)
+                                                                                   strSignPNGPath, strSignaturePassword, containerConvertPDF)
                             Me.Activity.ConvertAndInsertAttachment(fCotainerFile.File.Path, Activity.ConvertTargetTypes.None, True)
 
                             For Each ft As TempFile In attachments
@@ -290,7 +300,7 @@ Public Class WinActivityAttachmentAdd
                         Case "zip"
                             'ZIP-Container erstellen
                             Dim attachments As List(Of TempFile) = New List(Of TempFile)
-                            For Each row As Janus.Windows.GridEX.GridEXRow In Me.gridDocuments.GetRows
+                            For Each row As Janus.Windows.GridEX.GridEXRow In rows
                                 Dim strPath As String = row.Cells("path").Value.ToString
                                 Dim strName As String = row.Cells("name").Value.ToString
                                 Dim fTempFile As New TempFile("", strName)
@@ -298,26 +308,26 @@ Public Class WinActivityAttachmentAdd
                                 attachments.Add(fTempFile)
                             Next
 
-                            Dim blnSign As Boolean = chkSignature.Checked
+                            Dim blnSign As Boolean = signChecked
                             Dim strSignPFXPath As String = ""
                             Dim strSignPNGPath As String = ""
                             Dim blnSignFilesValid As Boolean = Archiver.GetSignatureFile(strSignPFXPath, strSignPNGPath)
                             If blnSignFilesValid = False Then blnSign = False
-                            Dim strSignaturePassword As String = txtSignaturePassword.Text
+                            Dim strSignaturePassword As String = signaturePassword
 
-                            Dim fCotainerFile As ArchiveFile = Archiver.CreateZIPContainer(attachments, txtContainerFileName.Text, "containerfile.coverpage.html",
+                            Dim fCotainerFile As ArchiveFile = Archiver.CreateZIPContainer(attachments, containerFileName, "containerfile.coverpage.html",
                                                                                    blnSign, strSignPFXPath,
-                                                                                   strSignPNGPath, strSignaturePassword, chkContainerConvertPDF.Checked)
+                                                                                   strSignPNGPath, strSignaturePassword, containerConvertPDF)
                             Me.Activity.ConvertAndInsertAttachment(fCotainerFile.File.Path, Activity.ConvertTargetTypes.None, True)
                             For Each ft As TempFile In attachments
                                 ft.Dispose()
                             Next
                             fCotainerFile.File.Dispose()
                         Case Else
-                            UseWaitCursor = True
+                            Invoke(Sub() UseWaitCursor = True)
                             'Standard
                             '----
-                            For Each row As Janus.Windows.GridEX.GridEXRow In Me.gridDocuments.GetRows
+                            For Each row As Janus.Windows.GridEX.GridEXRow In rows
                                 Dim strName As String = row.Cells("name").Value.ToString
                                 Dim strPath As String = row.Cells("path").Value.ToString
                                 Dim _type As String = row.Cells("type").Value.ToString
@@ -332,7 +342,7 @@ Public Class WinActivityAttachmentAdd
                                         Dim blnSignFilesValid As Boolean = Archiver.GetSignatureFile(SignPFX, SignPNG)
                                         If blnSignFilesValid = False Then blnSign = False
                                         If blnSign = True Then
-                                            Activity.ConvertAndInsertAttachment(strPath, Activity.ConvertTargetTypes.PDFA3_Signed, True, "", 0, "", False, SignPFX, SignPNG, txtSignaturePassword.Text)
+                                            Activity.ConvertAndInsertAttachment(strPath, Activity.ConvertTargetTypes.PDFA3_Signed, True, "", 0, "", False, SignPFX, SignPNG, signaturePassword)
                                         Else
                                             Throw New InvalidOperationException("Ungültiges oder nicht ausgewähltes Signatur-Zertifikat")
                                         End If
@@ -349,7 +359,7 @@ Public Class WinActivityAttachmentAdd
                                         Dim blnSignFilesValid As Boolean = Archiver.GetSignatureFile(SignPFX, SignPNG)
                                         If blnSignFilesValid = False Then blnSign = False
                                         If blnSign = True Then
-                                            Activity.ConvertAndInsertAttachment(strPath, Activity.ConvertTargetTypes.PDF_Signed, True, "", 0, "", False, SignPFX, SignPNG, txtSignaturePassword.Text)
+                                            Activity.ConvertAndInsertAttachment(strPath, Activity.ConvertTargetTypes.PDF_Signed, True, "", 0, "", False, SignPFX, SignPNG, signaturePassword)
                                         Else
                                             Throw New InvalidOperationException("Ungültiges oder nicht ausgewähltes Signatur-Zertifikat")
                                         End If
@@ -362,7 +372,7 @@ Public Class WinActivityAttachmentAdd
                                         Dim blnSignFilesValid As Boolean = Archiver.GetSignatureFile(SignPFX, SignPNG)
                                         If blnSignFilesValid = False Then blnSign = False
                                         If blnSign = True Then
-                                            Activity.ConvertAndInsertAttachment(strPath, Activity.ConvertTargetTypes.PDF_Password_Signed, True, "", 0, "", False, SignPFX, SignPNG, txtSignaturePassword.Text)
+                                            Activity.ConvertAndInsertAttachment(strPath, Activity.ConvertTargetTypes.PDF_Password_Signed, True, "", 0, "", False, SignPFX, SignPNG, signaturePassword)
                                         Else
                                             Throw New InvalidOperationException("Ungültiges oder nicht ausgewähltes Signatur-Zertifikat")
                                         End If
@@ -373,7 +383,7 @@ Public Class WinActivityAttachmentAdd
                                 End Select
                             Next
                             '----
-                            UseWaitCursor = False
+                            Invoke(Sub() UseWaitCursor = False)
                     End Select
                 End Sub
 
