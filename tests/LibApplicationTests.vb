@@ -56,6 +56,19 @@ Public Class LibApplicationTests
     End Sub
 
     <Fact>
+    Public Sub Acpl_FunctionWithoutParametersAndWithoutAssignment()
+        Dim env As New Environment
+        Dim p As Program = RunProgram(env, "PROGRAM G; FUNCTION gruss() : int; BEGIN WRITE(""Hallo""); END; BEGIN gruss(); END.")
+        Assert.Empty(p.Errors)
+        Assert.Equal("Hallo", env.Output.ToString)
+
+        ' a local read before it is set: an error of the program, the run ends normally
+        p = RunProgram(env, "PROGRAM L; FUNCTION f() : int; var x : int; BEGIN WRITE(INTTOSTR(x)); END; BEGIN f(); END.")
+        Assert.Contains(p.Errors, Function(e) e.Message.Contains("nicht initialisiert"))
+        Assert.False(env.IsRunning)
+    End Sub
+
+    <Fact>
     Public Sub Archive_CoverPagesShippedInTheRepository()
         ' the Archiver's calls end at their licence check here (no licence): the cover page is made as they make it
         CERPApplication.Instance = DispoCalc_Management_Console.My.MyProject.Application

@@ -315,7 +315,7 @@ Public Class Interpreter
 
                 'Return value for function
                 Dim returnValue As MemoryValue
-                If mMemory(New ScopeLevel(mCurrentScopeString, mNestLevel)).ContainsKey(fname) Then
+                If mMemory.ContainsKey(New ScopeLevel(mCurrentScopeString, mNestLevel)) AndAlso mMemory(New ScopeLevel(mCurrentScopeString, mNestLevel)).ContainsKey(fname) Then
                     returnValue = mMemory(New ScopeLevel(mCurrentScopeString, mNestLevel))(fname)
                 Else
                     Dim fvalue As Symbol = mSymbols(fscope)(fname).SymbolSignature.ReturnValue
@@ -468,6 +468,9 @@ Public Class Interpreter
                     ' A variable read before any assignment at this scope and level is added to
                     ' the frame with no value, and the read then fails with a "not initialised"
                     ' error.
+                    If Not mMemory.ContainsKey(New ScopeLevel(mCurrentScopeString, mNestLevel)) Then
+                        mMemory.Add(New ScopeLevel(mCurrentScopeString, mNestLevel), New SortedList(Of String, MemoryValue)())
+                    End If
                     If Not mMemory(New ScopeLevel(mCurrentScopeString, mNestLevel)).ContainsKey(id) Then
                         mMemory(New ScopeLevel(mCurrentScopeString, mNestLevel)).Add(id, New MemoryValue(s.SymbolValueType, Nothing))
                         If mMemory(New ScopeLevel(mCurrentScopeString, mNestLevel))(id).Value Is Nothing Then
