@@ -413,6 +413,19 @@ Public Class LibDataTests
         Assert.Equal({#12/24/2024 14:30#, DBNull.Value, DBNull.Value, #1/31/2025 18:00#}, {r(0)(0), r(0)(1), r(1)(0), r(1)(1)})
     End Sub
 
+    ''' <summary>A link in the storage shows its name without the link marker and stays a link under its stored name.</summary>
+    <Fact>
+    Public Sub FileStorage_LinkShowsItsNameAndStaysALink()
+        Dim fs As FileStorage = FileStorage.CreateFileStorage(FileStorage.FileStorageTypes.SQLInternal, "order", New Random().Next(100000, 999999), "")
+        Dim src As String = IO.Path.Combine(TempDirs.CreateLocalTempDir(), "Handbuch.pdf.{0d42b982-cf1b-470d-86e3-00953ceb00fb}")
+        IO.File.WriteAllText(src, "")
+        fs.AddSingleFile(src, "")
+        Dim link As FileStorageItem = fs.GetItems(New FileStorageQuery("", "type = 'file'")).Single
+        Assert.Equal("Handbuch.pdf", link.GetDisplayName())
+        Assert.True(link.Islink)
+        Assert.Equal(IO.Path.GetFileName(src), link.Name)
+    End Sub
+
     <Fact>
     Public Sub DocumentManager_SelectTemplateWindowListsStoredTemplate()
         Dim tpl As String = Guid.NewGuid.ToString

@@ -295,24 +295,25 @@ Public Class FileStorageItem
     End Function
 
     ''' <summary>
-    ''' This rewrites Name itself: the link marker suffix and the translation prefix are stripped
-    ''' from the stored value, so later calls and IsFilestorageLink or Islink see the shortened
-    ''' name. issystemname is only ever set to True, so the caller must start it at False.
+    ''' The link marker suffix and the translation prefix are stripped from a copy of Name; the
+    ''' stored Name stays as it is. issystemname is only ever set to True, so the caller must start
+    ''' it at False.
     ''' </summary>
     Public Overridable Function GetDisplayName(Optional ByRef issystemname As Boolean = False) As String
-        If Name.ToLower().EndsWith("{0d42b982-cf1b-470d-86e3-00953ceb00fa}") Then
-            Name = Name.Substring(0, Name.LastIndexOf("."))
-        ElseIf Name.ToLower().EndsWith("{0d42b982-cf1b-470d-86e3-00953ceb00fb}") Then
-            Name = Name.Substring(0, Name.LastIndexOf("."))
+        Dim displayname As String = Name
+        If displayname.ToLower().EndsWith("{0d42b982-cf1b-470d-86e3-00953ceb00fa}") Then
+            displayname = displayname.Substring(0, displayname.LastIndexOf("."))
+        ElseIf displayname.ToLower().EndsWith("{0d42b982-cf1b-470d-86e3-00953ceb00fb}") Then
+            displayname = displayname.Substring(0, displayname.LastIndexOf("."))
         End If
 
         ' The prefix check ignores case, and the text after it is looked up as a translation key.
-        If Name.ToUpper().StartsWith("*TRANSLATE:") Then
-            Name = Name.Substring("*TRANSLATE:".Length)
-            Name = CERPApplication.Instance.ContentDatabase.Translate("cerp_admin.filestorage/translatableitem", Name, True, "")
+        If displayname.ToUpper().StartsWith("*TRANSLATE:") Then
+            displayname = displayname.Substring("*TRANSLATE:".Length)
+            displayname = CERPApplication.Instance.ContentDatabase.Translate("cerp_admin.filestorage/translatableitem", displayname, True, "")
             issystemname = True
         End If
-        Return Name
+        Return displayname
     End Function
 
     Public Sub LoadExtendedMetaData()
