@@ -8,7 +8,8 @@ Imports Xunit
 
 ''' <summary>
 ''' Jobs of the libraries through their public calls: the schedule and calendar controls, an ACPL function with a
-''' variable argument, the DATEV LuG export, the Excel export of a grid and the archive files in the database.
+''' variable argument, the DATEV LuG export, the Excel export of a grid, the filter row of an object window and the archive files in the
+''' database.
 ''' </summary>
 Public Class LibJobsTests
 
@@ -91,6 +92,34 @@ Public Class LibJobsTests
             Dim sheet = New NPOI.XSSF.UserModel.XSSFWorkbook(fs).GetSheetAt(0)
             Assert.Equal({"Name", "Menge"}, sheet.GetRow(0).Cells.Select(Function(x) x.ToString))
             Assert.Equal({"Beta", "12"}, sheet.GetRow(2).Cells.Select(Function(x) x.ToString))
+        End Using
+    End Sub
+
+    ''' <summary>An object window that filters its grid by the filter row, as its filter row changes.</summary>
+    Private Class ObjectWindow
+        Inherits WinObjectGenericBase
+        Public Sub FilterRowChanged(grid As Janus.Windows.GridEX.GridEX)
+            ApplyFilter(grid)
+        End Sub
+    End Class
+
+    ''' <summary>A text in the filter row filters the object window's grid; the text cleared, the filter is gone.</summary>
+    <Fact>
+    Public Sub ObjectWindow_FilterRowFiltersAndClearedRemovesTheFilter()
+        Dim t As New DataTable("items")
+        t.Columns.Add("name", GetType(String))
+        t.Rows.Add("Alpha")
+        t.Rows.Add("Beta")
+        Using w As New ObjectWindow, grid As New CERPGridEX With {.FilterMode = Janus.Windows.GridEX.FilterMode.Automatic}
+            grid.AddColumn("name", "Name", 150)
+            grid.SetDataBinding(t, "")
+            grid.FilterRow.Cells("name").Text = "Al"
+            w.FilterRowChanged(grid)
+            Assert.Equal("Al", grid.RootTable.FilterCondition.Value1)
+            grid.FilterRow.Cells("name").Text = ""
+            w.FilterRowChanged(grid)
+            Assert.Null(grid.RootTable.FilterCondition)
+            Assert.Equal(2, grid.RowCount)
         End Using
     End Sub
 

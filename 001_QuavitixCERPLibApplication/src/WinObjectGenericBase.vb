@@ -96,8 +96,8 @@ Public Class WinObjectGenericBase
         For Each cell As Janus.Windows.GridEX.GridEXCell In grid.FilterRow.Cells
             Dim cellvalue As Object = cell.Value
 
-            ' Only cells whose Value is Nothing are skipped; every other cell adds a condition.
-            If cellvalue IsNot Nothing Then
+            ' Empty cells (Nothing, DBNull or empty text) are skipped; every other cell adds a condition.
+            If cellvalue IsNot Nothing AndAlso cellvalue.ToString() <> "" Then
                 filterset = True
                 ' The first cell with text becomes the root condition and later cells are attached
                 ' to it with AddCondition. For example, text in columns A and B gives a condition

@@ -109,7 +109,7 @@ Public Class WinObjectGenericBaseEx
         If grid.FilterRow Is Nothing Then Return
         For Each gridCell In grid.FilterRow.Cells
             w = gridCell.Value
-            If Not w Is Nothing Then
+            If Not w Is Nothing AndAlso w.ToString <> "" Then
                 bFilterRowEnabled = True
                 If first Then
                     first = False
