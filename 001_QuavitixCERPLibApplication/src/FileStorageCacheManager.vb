@@ -268,6 +268,9 @@ Public Class FileStorageCacheManager
 
 
     Public Sub CancelCheckout(fileguid As String, Optional fs As FileStorage = Nothing)
+        ' The list is held for the whole walk: a document closed meanwhile checks in on its own
+        ' thread and would rebuild the list under the enumeration.
+        SyncLock m_cachedfiles
         Me.ReloadCacheFile()
 
         ' Entries are visited in key order. Only the target file being locked stops the loop
@@ -312,6 +315,7 @@ Public Class FileStorageCacheManager
                 Throw New InvalidOperationException("Die Datei '" & fscf_check.FileCachedPath & "' ist aktuell noch in einer Anwendung geöffnet. Der Auscheck-Vorgang kann daher nicht abgebrochen werden.")
             End If
         Next
+        End SyncLock
     End Sub
 
     Public Function GetCachedFile(fileguid As String) As FileStorageCacheFile
@@ -321,6 +325,7 @@ Public Class FileStorageCacheManager
     End Function
 
     Public Function GetCachedFiles(partitionkey As String, ObjectType As String, ObjectID As Integer, modulename As Object, filestoragekey As Object) As List(Of FileStorageCacheFile)
+        SyncLock m_cachedfiles
         Me.ReloadCacheFile()
 
         Dim retList As New List(Of FileStorageCacheFile)
@@ -336,6 +341,7 @@ Public Class FileStorageCacheManager
         Next
 
         Return retList
+        End SyncLock
     End Function
 
     Public Sub ShowCacheManagerWindow(partitionkey As String, Optional objecttype As String = "", Optional objectid As Integer = 0, Optional modulename As Object = Nothing, Optional filestoragekey As Object = Nothing)
@@ -377,6 +383,9 @@ Public Class FileStorageCacheManager
     ''' cache. Entries listed before are then dropped, while their folders stay on disk.
     ''' </summary>
     Protected Sub ReloadCacheFile()
+        ' The checkin of a closed document runs on its own thread: the list and the XML are
+        ' changed only while holding the list.
+        SyncLock m_cachedfiles
         Dim validFile As Boolean = False
         If My.Computer.FileSystem.FileExists(m_path_cachecontents) Then
             Try
@@ -401,6 +410,7 @@ Public Class FileStorageCacheManager
         End If
 
         Me.UpdateCachedFilesList()
+        End SyncLock
     End Sub
     Protected Sub UpdateCachedFilesList()
         Me.m_cachedfiles.Clear()
@@ -422,6 +432,7 @@ Public Class FileStorageCacheManager
     End Sub
 
     Protected Sub AddFileToCache(f As FileStorageCacheFile)
+        SyncLock m_cachedfiles
         Dim xmlnp_files As XmlNode = m_cachecontents.SelectSingleNode("cache/files")
         ' The guid is written both as an attribute and as a child element. RemoveFileFromCache
         ' matches on the attribute.
@@ -443,6 +454,7 @@ Public Class FileStorageCacheManager
         ' Save then reload, so m_cachedfiles always mirrors cache.xml.
         Me.SaveCacheFile()
         Me.ReloadCacheFile()
+        End SyncLock
     End Sub
 
     Protected Sub RemoveFileFromCache(f As FileStorageCacheFile)
@@ -450,6 +462,7 @@ Public Class FileStorageCacheManager
         Dim folderpath As String = My.Computer.FileSystem.GetFileInfo(f.FileCachedPath).DirectoryName
         If My.Computer.FileSystem.DirectoryExists(folderpath) Then My.Computer.FileSystem.DeleteDirectory(folderpath, FileIO.DeleteDirectoryOption.DeleteAllContents)
 
+        SyncLock m_cachedfiles
         Dim xmlnp_files As XmlNode = m_cachecontents.SelectSingleNode("cache/files")
         Dim xmlnp_file_delete As XmlNode = Nothing
         For Each xmlnc As XmlNode In xmlnp_files.SelectNodes("file")
@@ -464,6 +477,7 @@ Public Class FileStorageCacheManager
 
         Me.SaveCacheFile()
         Me.ReloadCacheFile()
+        End SyncLock
     End Sub
 
     Protected Function CreateNode(xmlparent As XmlNode, name As String, content As String) As XmlNode
