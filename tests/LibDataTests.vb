@@ -40,7 +40,7 @@ Public Class LibDataTests
                 Case "GetFileStorageCacheManager" : r = CacheManager
                 Case "OpenObjectWindow" : Opened.Add(c.Args(0) & " " & CStr(c.Args(1)))
                 Case "get_ValueList" : r = ValueLists(CStr(c.Args(0)))
-                Case "GetUserData" : r = LibFilestorageTests.Sql("select * from cerp_admin.cerpuser where " & If(TypeOf c.Args(0) Is Integer, "id", "usersystemname") & " = @p0", c.Args(0)).Rows.Cast(Of DataRow).FirstOrDefault
+                Case "GetUserData" : r = LibFilestorageTests.Sql("select *, '' as usermail_signatur from cerp_admin.cerpuser where " & If(TypeOf c.Args(0) Is Integer, "id", "usersystemname") & " = @p0", c.Args(0)).Rows.Cast(Of DataRow).FirstOrDefault
             End Select
             Return New ReturnMessage(r, Nothing, 0, c.LogicalCallContext, c)
         End Function
@@ -209,25 +209,28 @@ Public Class LibDataTests
         Assert.Equal({#6/5/2024 10:00#, #6/5/2024 11:30#}, {act.Date_Start, act.Date_End})
     End Sub
 
-    ''' <summary>An entry of an SMS's regarding list, then one of its recipients, that the user opens (double click) is opened once.</summary>
+    ''' <summary>An entry of an SMS's or an e-mail's regarding list, then one of its recipients, that the user opens (double click) is opened once.</summary>
     <Fact>
-    Public Sub Activity_SMSRegardingEntryOpensOnce()
-        m_app.ValueLists("activitiescategories") = m_db.GetData("select 4 as id, 9 as activitytype, 1 as isdefault, 'SMS' as category, 255 as color, 0 as ismultiview, 0 as ispoll, null as workflow_state_next, null as objecttype")
-        Dim act As Activity = Activity.CreateActivity(Activity.ActivityTypes.SMS)
-        act.InsertMember(2, "user", Activity.ActivityMemberTypes.Regarding)
-        act.InsertMember(3, "user", Activity.ActivityMemberTypes.SMSTo)
-        act.Open()
-        Dim win = Application.OpenForms.OfType(Of WinActivitySMS).Single
-        Try
-            For Each list In {"lstRegarding", "lstSMSTo"}
-                Dim lv = CType(ConsoleSaveTests.Member(ConsoleSaveTests.Member(win, list), "lstMembers"), ListView)
-                lv.Items(0).Selected = True
-                GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(lv, {EventArgs.Empty})
-            Next
-            Assert.Equal({"user 2", "user 3"}, m_app.Opened)
-        Finally
-            win.Dispose()
-        End Try
+    Public Sub Activity_RegardingEntryAndRecipientOpenOnce()
+        For Each kind In {(Activity.ActivityTypes.SMS, Activity.ActivityMemberTypes.SMSTo, "lstSMSTo"), (Activity.ActivityTypes.EMail, Activity.ActivityMemberTypes.EMailTo, "lstEMailTo")}
+            m_app.Opened.Clear()
+            m_app.ValueLists("activitiescategories") = m_db.GetData("select 4 as id, " & CInt(kind.Item1) & " as activitytype, 1 as isdefault, 'SMS' as category, 255 as color, 0 as ismultiview, 0 as ispoll, null as workflow_state_next, null as objecttype")
+            Dim act As Activity = Activity.CreateActivity(kind.Item1)
+            act.InsertMember(2, "user", Activity.ActivityMemberTypes.Regarding)
+            act.InsertMember(3, "user", kind.Item2)
+            act.Open()
+            Dim win = Application.OpenForms.OfType(Of WinActivity).Single
+            Try
+                For Each list In {"lstRegarding", kind.Item3}
+                    Dim lv = CType(ConsoleSaveTests.Member(ConsoleSaveTests.Member(win, list), "lstMembers"), ListView)
+                    lv.Items(0).Selected = True
+                    GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(lv, {EventArgs.Empty})
+                Next
+                Assert.Equal({"user 2", "user 3"}, m_app.Opened)
+            Finally
+                win.Dispose()
+            End Try
+        Next
     End Sub
 
     ''' <summary>A post that its user edits in the social thread is stored with the new text; one that the user removes is gone.</summary>

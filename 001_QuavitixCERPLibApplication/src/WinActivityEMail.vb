@@ -426,20 +426,20 @@ Public Class WinActivityEMail
     End Sub
 
     Protected Overrides Sub OpenMember(key As String)
-        ' skey(1) is the object type and skey(2) the member type. For example, a key whose second
-        ' and third parts are "externalmail" and "EMailTo" opens the To address dialog. A key
-        ' without '#' throws here. An externalmail key with an unknown member type does nothing.
-        Dim skey As String() = key.Split("#"c)
+        ' The key is ActivityMember.Key: skey(0) is the member type and skey(1) the object type,
+        ' '|'-separated. For example, an "externalmail" key of an EMailTo member opens the To
+        ' address dialog. An externalmail key with another member type does nothing.
+        Dim skey As String() = key.Split("|"c)
 
         If skey(1) = "externalmail" Then
-            Select Case skey(2).ToLower
-                Case "owner"
+            Select Case CType(CInt(skey(0)), Activity.ActivityMemberTypes)
+                Case Activity.ActivityMemberTypes.Owner
                     lstOwner_ObjectExternalMailSelect()
-                Case "emailto"
+                Case Activity.ActivityMemberTypes.EMailTo
                     lstEMailTo_ObjectExternalMailSelect()
-                Case "emailcc"
+                Case Activity.ActivityMemberTypes.EMailCC
                     lstEMailCC_ObjectExternalMailSelect()
-                Case "emailbcc"
+                Case Activity.ActivityMemberTypes.EMailBCC
                     lstEMailBCC_ObjectExternalMailSelect()
             End Select
         Else
