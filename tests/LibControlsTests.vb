@@ -183,4 +183,20 @@ Public Class LibControlsTests
             Assert.Equal("Hallo", r.RichTextBox.Text)
         End Using
     End Sub
+
+    ''' <summary>A bank list that the caller hands in through ValueListBanks is still the caller's after the editor is disposed.</summary>
+    <Fact>
+    Public Sub WinFloatingBankEdit_Dispose_LeavesTheBankListOfTheCaller()
+        If Not Quavitix.CERP.LibSystem.CERPTracing.IsInitialized Then Quavitix.CERP.LibSystem.CERPTracing.Initialize("libcontrolstests", Quavitix.CERP.LibSystem.TempDirs.CreateLocalTempDir())
+        ' the form before the database: under Mono the database monitor's WinForms timer, made before any control, kept the runner waiting
+        Using edit As New Quavitix.TORNEVEL.LibControls.WinFloatingBankEdit, db As New Quavitix.CERP.LibDatabase.Sql.CERPSqlDatabase, banks As New Quavitix.CERP.LibDatabase.Sql.CERPSqlDataObject(db, "", "banks")
+            banks.Dataset.Tables.Add("banks").Columns.Add("bic", GetType(String))
+            Dim disposed As Boolean = False
+            AddHandler banks.Dataset.Disposed, Sub(s, e) disposed = True
+            edit.ValueListBanks = banks
+            edit.Dispose()
+
+            Assert.False(disposed)
+        End Using
+    End Sub
 End Class

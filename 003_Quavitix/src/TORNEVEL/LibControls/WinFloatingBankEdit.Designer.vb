@@ -10,7 +10,7 @@ Partial Class WinFloatingBankEdit
             If disposing AndAlso components IsNot Nothing Then
                 components.Dispose()
             End If
-			If Not m_doVlBanks Is Nothing Then m_doVlBanks.Dispose()
+			If Not m_doVlBanks Is Nothing AndAlso m_isvlcext = False Then m_doVlBanks.Dispose()
 			If Not m_database Is Nothing Then m_database.Dispose()
         Finally
             MyBase.Dispose(disposing)
