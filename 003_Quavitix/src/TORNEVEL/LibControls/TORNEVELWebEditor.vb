@@ -398,15 +398,16 @@ Public Class TORNEVELWebEditor
 
 	Public Sub LoadURI(ByVal uri As String)
 		' The timer stays off until DocumentCompleted so the tick handler does not query the
-		' document while the page loads.
+		' document while the page loads; Navigate returns before the new document exists, so
+		' DocumentCompleted also takes it and puts it into design mode.
 		TimerUpdateUI.Enabled = False
 		Browser.Navigate(uri)
-		m_doc = Browser.Document.DomDocument
-		m_doc.designMode = "On"
 		DocumentUri = uri
 	End Sub
 
 	Private Sub Browser_DocumentCompleted(ByVal sender As Object, ByVal e As System.Windows.Forms.WebBrowserDocumentCompletedEventArgs) Handles Browser.DocumentCompleted
+		m_doc = Browser.Document.DomDocument
+		m_doc.designMode = "On"
 		TimerUpdateUI.Enabled = True
 	End Sub
 
