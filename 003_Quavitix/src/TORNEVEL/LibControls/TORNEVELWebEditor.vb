@@ -224,9 +224,10 @@ Public Class TORNEVELWebEditor
 				m_doc.execCommand("underline", False, Nothing)
 			Case "editpaste"
 				' Clipboard actions use plain text only, so formatting is not carried through cut,
-				' copy or paste.
-				Dim rng As IHTMLTxtRange = m_doc.selection.createRange
-				rng.text = Clipboard.GetText
+				' copy or paste. A selected image or other control gives a control range, not a text
+				' range, so nothing is pasted then.
+				Dim rng As IHTMLTxtRange = TryCast(m_doc.selection.createRange, IHTMLTxtRange)
+				If rng IsNot Nothing Then rng.text = Clipboard.GetText
 			Case "editcut"
 				Dim rng As IHTMLTxtRange = m_doc.selection.createRange
 				' Clipboard.SetText rejects an empty string; the tick handler disables cut and
@@ -280,13 +281,13 @@ Public Class TORNEVELWebEditor
 	End Sub
 
 	Public Sub InsertText(ByVal text As String)
-		Dim rng As IHTMLTxtRange = m_doc.selection.createRange
-		rng.text = text
+		Dim rng As IHTMLTxtRange = TryCast(m_doc.selection.createRange, IHTMLTxtRange)
+		If rng IsNot Nothing Then rng.text = text
 	End Sub
 
 	Public Sub InsertHTML(ByVal html As String)
-		Dim rng As IHTMLTxtRange = m_doc.selection.createRange
-		rng.pasteHTML(html)
+		Dim rng As IHTMLTxtRange = TryCast(m_doc.selection.createRange, IHTMLTxtRange)
+		If rng IsNot Nothing Then rng.pasteHTML(html)
 	End Sub
 
 	Private Sub TimerUpdateUI_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles TimerUpdateUI.Tick
