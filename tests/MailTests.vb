@@ -74,6 +74,42 @@ Public Class MailTests
         Assert.Contains("Content-Disposition: inline; filename=logo.png", mime)
     End Sub
 
+    ' the mail connector's settings, as the program has them from its content database
+    Private Shared Sub SetMailSettings(db As CERPSqlDatabase)
+        For Each k In {"smsserver", "smsserver_port", "useglobalcredentials", "usedefaultcredentials", "global_username", "global_password", "enablessl"}
+            db.PreloadedSettings("system.mailconnector." & k) = ""
+        Next
+        db.PreloadedSettings("system.mailconnector.server") = Env("MAIL_HOST")
+        db.PreloadedSettings("system.mailconnector.server_port") = Env("MAIL_SMTP_PORT")
+    End Sub
+
+    ''' <summary>In Foreground mode the callback hears of each mail and of the end of the list, as in the background modes.</summary>
+    <Fact>
+    Public Sub MailConnector_ForegroundCallsBackForEachMailAndAtTheEnd()
+        Dim rcpt As String = "v" & Guid.NewGuid.ToString("N")
+        Dim calls As New List(Of String)
+        Dim prev As ICERPApplication = CERPApplication.Instance
+        Using db As New CERPSqlDatabase
+            SetMailSettings(db)
+            CERPApplication.Instance = CType(New TestApplication(db).GetTransparentProxy(), ICERPApplication)
+            Try
+                ' sent as the program sends in the foreground: on its UI thread
+                RunOnUIThread(Function()
+                                  Call New ApplicationMailMessage(ApplicationMailMessage.BaseMailTypes.DotNetMailMessage, New Net.Mail.MailMessage("dispocalc@localhost", rcpt & "@localhost", "Vordergrund", "Inhalt")).Send(MailConnector.Modes.Foreground,
+                                      Sub(m, ex) calls.Add(If(m Is Nothing, "Ende", "Mail " & If(ex Is Nothing, "gesendet", ex.Message))))
+                                  ' the user closes the status window, which shows the mail as sent
+                                  For Each f In Application.OpenForms.OfType(Of WinMailConnectorSendStatus).ToList
+                                      f.Close()
+                                  Next
+                                  Return Task.CompletedTask
+                              End Function)
+            Finally
+                CERPApplication.Instance = prev
+            End Try
+        End Using
+        Assert.Equal({"Mail gesendet", "Ende"}, calls)
+    End Sub
+
     <Fact>
     Public Sub MailClientAccount_FetchesMessageOverImap()
         Dim user As String = "f" & Guid.NewGuid.ToString("N")

@@ -74,7 +74,7 @@ Public Class MailConnector
     ''' <param name="ThrowOnError">Wenn True, dann wird im Fehlerfall sofort eine Ausnahme geworfen und damit der Rest der Warteschlange gestoppt.</param>
     Public Overloads Shared Sub SendMails(mails As List(Of ApplicationMailMessage), Optional mode As Modes = Modes.Background, Optional callback As CallbackSendFinished = Nothing, Optional ThrowOnError As Boolean = False)
         If mode = Modes.Foreground Then
-            SendMailsProc(mails, , , ThrowOnError)
+            SendMailsProc(mails, , callback, ThrowOnError)
         Else
             ' In both background modes the whole list is sent on one background thread.
             ' Background_Silent differs only in showing no status window.
