@@ -7,7 +7,8 @@ Imports Xunit
 ''' The mail jobs of part 001 against the local mail server of tools/start-mail.sh (Dovecot for IMAP, aiosmtpd
 ''' for SMTP), through the MailBee stand-in (MimeKit/MailKit): the MailConnector sends a message built by
 ''' MailHelper over SMTP, and a mail account fetches a message over IMAP. The server's settings come from the
-''' environment variables MAIL_HOST, MAIL_SMTP_PORT, MAIL_IMAP_PORT, MAIL_PASSWORD and MAIL_DIR.
+''' environment variables MAIL_HOST, MAIL_SMTP_PORT, MAIL_IMAP_PORT, MAIL_PASSWORD and MAIL_DIR; an e-mail
+''' activity is saved on the SQL Server stand-in (CERP_TEST_SQLSERVER).
 ''' </summary>
 Public Class MailTests
 
@@ -24,13 +25,21 @@ Public Class MailTests
     Private Class TestApplication
         Inherits Runtime.Remoting.Proxies.RealProxy
         Private ReadOnly m_db As CERPSqlDatabase
+        ''' <summary>The application's template row of the notice that tells the password of encrypted attachments.</summary>
+        Public PasswordNotice As DataRow
         Public Sub New(db As CERPSqlDatabase)
             MyBase.New(GetType(ICERPApplication))
             m_db = db
         End Sub
         Public Overrides Function Invoke(msg As Runtime.Remoting.Messaging.IMessage) As Runtime.Remoting.Messaging.IMessage
             Dim c = CType(msg, Runtime.Remoting.Messaging.IMethodCallMessage)
-            Return New Runtime.Remoting.Messaging.ReturnMessage(If(c.MethodName = "get_ContentDatabase", m_db, Nothing), Nothing, 0, c.LogicalCallContext, c)
+            Dim r As Object = Nothing
+            Select Case c.MethodName
+                Case "get_ContentDatabase" : r = m_db
+                Case "get_UserInfo" : r = New UserInfo With {.ID = 1, .UserSystemName = "sa", .UsernameFull = "Administrator"}
+                Case "GetEMailTemplate" : If CStr(c.Args(0)) = "encryptedmail_passwordnotify" Then r = New EMailTemplate(PasswordNotice)
+            End Select
+            Return New Runtime.Remoting.Messaging.ReturnMessage(r, Nothing, 0, c.LogicalCallContext, c)
         End Function
     End Class
 
@@ -108,6 +117,47 @@ Public Class MailTests
             End Try
         End Using
         Assert.Equal({"Mail gesendet", "Ende"}, calls)
+    End Sub
+
+    ''' <summary>
+    ''' A .NET mail whose e-mail activity has an encrypted attachment, sent with the password, goes out once, and the
+    ''' password notice of the application's template goes to the same recipient.
+    ''' </summary>
+    <Fact>
+    Public Sub MailConnector_SendsPasswordNoticeAfterNetMailWithEncryptedAttachment()
+        Dim rcpt As String = "e" & Guid.NewGuid.ToString("N")
+        Dim file As String = IO.Path.Combine(TempDirs.CreateLocalTempDir(), "angebot.pdf")
+        IO.File.WriteAllText(file, "verschlüsselt")
+        Dim prev As ICERPApplication = CERPApplication.Instance
+        Dim done As New Threading.ManualResetEventSlim
+        Dim err As Exception = Nothing
+        Using db As CERPSqlDatabase = Connect()
+            SetMailSettings(db)
+            Dim app As New TestApplication(db)
+            app.PasswordNotice = db.GetData("select 1 as id, 'encryptedmail_passwordnotify' as template_key, 'Kennwort' as template_name, 'Kennwort zur Mail: {PASSWORD}' as template_subject, '<p>Kennwort: {PASSWORD}</p>' as template_body, 0 as is_dontusesubject").Dataset.Tables(0).Rows(0)
+            CERPApplication.Instance = CType(app.GetTransparentProxy(), ICERPApplication)
+            Try
+                Dim act As Activity = Activity.CreateActivity(Activity.ActivityTypes.EMail, False)
+                act.Subject = "Angebot"
+                act.Attachment_Secret = "Geheim42"
+                act.IsSendWithPassword = True
+                act.InsertAttachment(file, , , , , True)
+                act.Save()
+                Call New ApplicationMailMessage(ApplicationMailMessage.BaseMailTypes.DotNetMailMessage, New Net.Mail.MailMessage("dispocalc@localhost", rcpt & "@localhost", "Angebot", "Inhalt"), act).Send(MailConnector.Modes.Background_Silent,
+                    Sub(m, ex)
+                        If ex IsNot Nothing Then err = ex
+                        If m Is Nothing Then done.Set()
+                    End Sub)
+                Assert.True(done.Wait(60000), "the mail connector did not finish")
+            Finally
+                CERPApplication.Instance = prev
+            End Try
+        End Using
+        Assert.Null(err)
+        Dim mimes = IO.Directory.GetFiles(IO.Path.Combine(Env("MAIL_DIR"), "mail", rcpt, "Maildir", "new")).Select(Function(f) IO.File.ReadAllText(f)).ToList
+        Assert.Equal(2, mimes.Count)
+        Assert.Single(mimes, Function(m) m.Contains("Subject: Angebot"))
+        Assert.Single(mimes, Function(m) m.Contains("Subject: Kennwort zur Mail: Geheim42"))
     End Sub
 
     <Fact>

@@ -145,6 +145,8 @@ Public Class MailConnector
                 Else
                     existsDotNet = True
                 End If
+                ' The password notice for encrypted attachments is always sent through MailBee.
+                If m.Activity IsNot Nothing AndAlso m.Activity.HasEncryptedAttachments AndAlso m.Activity.IsSendWithPassword Then existsMailBee = True
             Else
                 existsSMS = True
             End If
