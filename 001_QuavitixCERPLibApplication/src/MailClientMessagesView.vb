@@ -293,6 +293,9 @@ Public Class MailClientMessagesView
                 End If
 
             Catch ex As Exception
+                ' Enable update and resume redrawing, else the grid stays frozen
+                m_disableupdate = False
+                ControlHelper.ResumeDrawing(Me.Handle, True)
                 Debug.Assert(ex Is Nothing, "Fehler bei MailClientMessagesView.Update() - " & ex.Message)
             End Try
         End If
