@@ -157,7 +157,7 @@ Public Class MailTests
         Dim mimes = IO.Directory.GetFiles(IO.Path.Combine(Env("MAIL_DIR"), "mail", rcpt, "Maildir", "new")).Select(Function(f) IO.File.ReadAllText(f)).ToList
         Assert.Equal(2, mimes.Count)
         Assert.Single(mimes, Function(m) m.Contains("Subject: Angebot"))
-        Assert.Single(mimes, Function(m) m.Contains("Subject: Kennwort zur Mail: Geheim42"))
+        Assert.Single(mimes, Function(m) m.Contains("Subject: Kennwort zur Mail: Geheim42") AndAlso m.Contains("Kennwort: Geheim42</p>"))
     End Sub
 
     <Fact>
