@@ -43,6 +43,28 @@ Public Class MailTests
         End Function
     End Class
 
+    ' the mail connector's settings, as the program has them from its content database
+    Private Shared Sub SetMailSettings(db As CERPSqlDatabase)
+        For Each k In {"smsserver", "smsserver_port", "useglobalcredentials", "usedefaultcredentials", "global_username", "global_password", "enablessl"}
+            db.PreloadedSettings("system.mailconnector." & k) = ""
+        Next
+        db.PreloadedSettings("system.mailconnector.server") = Env("MAIL_HOST")
+        db.PreloadedSettings("system.mailconnector.server_port") = Env("MAIL_SMTP_PORT")
+    End Sub
+
+    ' sends the mail as the program does in the background, waits for the end of the list and gives the last error
+    Private Shared Function SendInBackground(mail As ApplicationMailMessage) As Exception
+        Dim done As New Threading.ManualResetEventSlim
+        Dim err As Exception = Nothing
+        mail.Send(MailConnector.Modes.Background_Silent,
+            Sub(m, ex)
+                If ex IsNot Nothing Then err = ex
+                If m Is Nothing Then done.Set()
+            End Sub)
+        Assert.True(done.Wait(60000), "the mail connector did not finish")
+        Return err
+    End Function
+
     <Fact>
     Public Sub MailConnector_SendsHtmlMessageWithInlineImageOverSmtp()
         Dim rcpt As String = "s" & Guid.NewGuid.ToString("N")
@@ -53,23 +75,12 @@ Public Class MailTests
         msg.To.AddFromString(rcpt & "@localhost")
         msg.Subject = "Versand " & rcpt
         Dim prev As ICERPApplication = CERPApplication.Instance
-        Dim done As New Threading.ManualResetEventSlim
         Dim err As Exception = Nothing
-        ' the mail connector's settings, as the program has them from its content database
         Using db As New CERPSqlDatabase
-            For Each k In {"smsserver", "smsserver_port", "useglobalcredentials", "usedefaultcredentials", "global_username", "global_password", "enablessl"}
-                db.PreloadedSettings("system.mailconnector." & k) = ""
-            Next
-            db.PreloadedSettings("system.mailconnector.server") = Env("MAIL_HOST")
-            db.PreloadedSettings("system.mailconnector.server_port") = Env("MAIL_SMTP_PORT")
+            SetMailSettings(db)
             CERPApplication.Instance = CType(New TestApplication(db).GetTransparentProxy(), ICERPApplication)
             Try
-                Call New ApplicationMailMessage(ApplicationMailMessage.BaseMailTypes.MailBeeMailMessage, msg).Send(MailConnector.Modes.Background_Silent,
-                    Sub(m, ex)
-                        If ex IsNot Nothing Then err = ex
-                        If m Is Nothing Then done.Set()
-                    End Sub)
-                Assert.True(done.Wait(60000), "the mail connector did not finish")
+                err = SendInBackground(New ApplicationMailMessage(ApplicationMailMessage.BaseMailTypes.MailBeeMailMessage, msg))
             Finally
                 CERPApplication.Instance = prev
             End Try
@@ -83,14 +94,6 @@ Public Class MailTests
         Assert.Contains("Content-Disposition: inline; filename=logo.png", mime)
     End Sub
 
-    ' the mail connector's settings, as the program has them from its content database
-    Private Shared Sub SetMailSettings(db As CERPSqlDatabase)
-        For Each k In {"smsserver", "smsserver_port", "useglobalcredentials", "usedefaultcredentials", "global_username", "global_password", "enablessl"}
-            db.PreloadedSettings("system.mailconnector." & k) = ""
-        Next
-        db.PreloadedSettings("system.mailconnector.server") = Env("MAIL_HOST")
-        db.PreloadedSettings("system.mailconnector.server_port") = Env("MAIL_SMTP_PORT")
-    End Sub
 
     ''' <summary>In Foreground mode the callback hears of each mail and of the end of the list, as in the background modes.</summary>
     <Fact>
@@ -129,7 +132,6 @@ Public Class MailTests
         Dim file As String = IO.Path.Combine(TempDirs.CreateLocalTempDir(), "angebot.pdf")
         IO.File.WriteAllText(file, "verschlüsselt")
         Dim prev As ICERPApplication = CERPApplication.Instance
-        Dim done As New Threading.ManualResetEventSlim
         Dim err As Exception = Nothing
         Using db As CERPSqlDatabase = Connect()
             SetMailSettings(db)
@@ -143,12 +145,7 @@ Public Class MailTests
                 act.IsSendWithPassword = True
                 act.InsertAttachment(file, , , , , True)
                 act.Save()
-                Call New ApplicationMailMessage(ApplicationMailMessage.BaseMailTypes.DotNetMailMessage, New Net.Mail.MailMessage("dispocalc@localhost", rcpt & "@localhost", "Angebot", "Inhalt"), act).Send(MailConnector.Modes.Background_Silent,
-                    Sub(m, ex)
-                        If ex IsNot Nothing Then err = ex
-                        If m Is Nothing Then done.Set()
-                    End Sub)
-                Assert.True(done.Wait(60000), "the mail connector did not finish")
+                err = SendInBackground(New ApplicationMailMessage(ApplicationMailMessage.BaseMailTypes.DotNetMailMessage, New Net.Mail.MailMessage("dispocalc@localhost", rcpt & "@localhost", "Angebot", "Inhalt"), act))
             Finally
                 CERPApplication.Instance = prev
             End Try

@@ -17,15 +17,8 @@ Public Class UpdateWizardTests
 
     <Fact>
     Public Sub WinUpdateWizard_BacksUpAndInstallsAnUpdatePackage()
-        Dim dir As String = TempDirs.CreateLocalTempDir()
         Dim title As String = "Update " & Guid.NewGuid.ToString("N")
-        Directory.CreateDirectory(dir & "/publish")
-        Directory.CreateDirectory(dir & "/updates")
-        File.WriteAllText(dir & "/publish/DispoCalc.application", Manifest("1.0.0"))
-        MakePackage(dir & "/updates/1.0.1.zip", {"1.0.1/Scripts/01.sql", TitleScript("-") & vbCrLf & "GO" & vbCrLf, "1.0.1/Scripts/02.sql", TitleScript(title), "1.0.1/Applicationfiles/DispoCalc.application", Manifest("1.0.1")})
-        CERPRegistry.SetValue("paths", "publish", dir & "/publish", Microsoft.Win32.RegistryValueKind.String, CERPRegistry.Hives.CurrentUser)
-        CERPRegistry.SetValue("paths", "DispCalcDBBackup", dir & "/backup", Microsoft.Win32.RegistryValueKind.String, CERPRegistry.Hives.CurrentUser)
-        CERPRegistry.SetValue("paths", "DispoCalcUpdateFiles", dir & "/updates", Microsoft.Win32.RegistryValueKind.String, CERPRegistry.Hives.CurrentUser)
+        Dim dir As String = PrepareUpdate({"1.0.1/Scripts/01.sql", TitleScript("-") & vbCrLf & "GO" & vbCrLf, "1.0.1/Scripts/02.sql", TitleScript(title)})
         WithMainWindow(
             Sub(win)
                 Dim wizard = CType(ClickQuickAccess(win, "updatewizard"), WinUpdateWizard)
@@ -43,21 +36,12 @@ Public Class UpdateWizardTests
                 Assert.Equal(title, DatabaseTitle())
                 wizard.Close()
             End Sub)
-        For Each name As String In {"publish", "DispCalcDBBackup", "DispoCalcUpdateFiles"}
-            CERPRegistry.DeleteValue("paths", name, CERPRegistry.Hives.CurrentUser)
-        Next
+        ClearUpdatePaths()
     End Sub
 
     <Fact>
     Public Sub WinUpdateWizard_CopiesNoFilesWhenAScriptFails()
-        Dim dir As String = TempDirs.CreateLocalTempDir()
-        Directory.CreateDirectory(dir & "/publish")
-        Directory.CreateDirectory(dir & "/updates")
-        File.WriteAllText(dir & "/publish/DispoCalc.application", Manifest("1.0.0"))
-        MakePackage(dir & "/updates/1.0.1.zip", {"1.0.1/Scripts/01.sql", "update cerp_public.no_such_table set data_value = ''" & vbCrLf, "1.0.1/Applicationfiles/DispoCalc.application", Manifest("1.0.1")})
-        CERPRegistry.SetValue("paths", "publish", dir & "/publish", Microsoft.Win32.RegistryValueKind.String, CERPRegistry.Hives.CurrentUser)
-        CERPRegistry.SetValue("paths", "DispCalcDBBackup", dir & "/backup", Microsoft.Win32.RegistryValueKind.String, CERPRegistry.Hives.CurrentUser)
-        CERPRegistry.SetValue("paths", "DispoCalcUpdateFiles", dir & "/updates", Microsoft.Win32.RegistryValueKind.String, CERPRegistry.Hives.CurrentUser)
+        Dim dir As String = PrepareUpdate({"1.0.1/Scripts/01.sql", "update cerp_public.no_such_table set data_value = ''" & vbCrLf})
         WithMainWindow(
             Sub(win)
                 Dim wizard = CType(ClickQuickAccess(win, "updatewizard"), WinUpdateWizard)
@@ -69,9 +53,7 @@ Public Class UpdateWizardTests
                 Assert.Equal(Manifest("1.0.0"), File.ReadAllText(dir & "/publish/DispoCalc.application"))
                 wizard.Close()
             End Sub, 3)
-        For Each name As String In {"publish", "DispCalcDBBackup", "DispoCalcUpdateFiles"}
-            CERPRegistry.DeleteValue("paths", name, CERPRegistry.Hives.CurrentUser)
-        Next
+        ClearUpdatePaths()
     End Sub
 
     <Fact>
@@ -97,6 +79,26 @@ Public Class UpdateWizardTests
                 wizard.Close()
                 Assert.Equal(dir & "/package.zip", CType(ClickQuickAccess(win, "updatewizardold"), WinUpdateWizardOld).txtUpdateFilePath.Text)
             End Sub)
+    End Sub
+
+    ' A publish folder with version 1.0.0 and an update folder with the package 1.0.1: its scripts (entry, text ...) and
+    ' its manifest; the wizard finds them, and its backups, through the registry. Gives the folder of both.
+    Private Shared Function PrepareUpdate(scripts As String()) As String
+        Dim dir As String = TempDirs.CreateLocalTempDir()
+        Directory.CreateDirectory(dir & "/publish")
+        Directory.CreateDirectory(dir & "/updates")
+        File.WriteAllText(dir & "/publish/DispoCalc.application", Manifest("1.0.0"))
+        MakePackage(dir & "/updates/1.0.1.zip", scripts.Concat({"1.0.1/Applicationfiles/DispoCalc.application", Manifest("1.0.1")}).ToArray)
+        CERPRegistry.SetValue("paths", "publish", dir & "/publish", Microsoft.Win32.RegistryValueKind.String, CERPRegistry.Hives.CurrentUser)
+        CERPRegistry.SetValue("paths", "DispCalcDBBackup", dir & "/backup", Microsoft.Win32.RegistryValueKind.String, CERPRegistry.Hives.CurrentUser)
+        CERPRegistry.SetValue("paths", "DispoCalcUpdateFiles", dir & "/updates", Microsoft.Win32.RegistryValueKind.String, CERPRegistry.Hives.CurrentUser)
+        Return dir
+    End Function
+
+    Private Shared Sub ClearUpdatePaths()
+        For Each name As String In {"publish", "DispCalcDBBackup", "DispoCalcUpdateFiles"}
+            CERPRegistry.DeleteValue("paths", name, CERPRegistry.Hives.CurrentUser)
+        Next
     End Sub
 
     Private Shared Function Manifest(version As String) As String
