@@ -109,6 +109,12 @@ Public Class LibSystemTests
     End Sub
 
     <Fact>
+    Public Sub FileHelper_IsWordDocument_TakesAnUpperCaseExtension()
+        Assert.True(FileHelper.IsWordDocument("REPORT.DOCX"))
+        Assert.False(FileHelper.IsWordDocument("vorlage.dotx"))
+    End Sub
+
+    <Fact>
     Public Sub SimpleAES_KeepsUmlautsThroughEncryptAndDecrypt()
         Dim aes As New SimpleAES
         Assert.Equal("Käse-Passwort", aes.Decrypt(aes.Encrypt("Käse-Passwort", "pass"), "pass"))

@@ -266,7 +266,7 @@ Public Class FileHelper
 
   Public Shared Function IsWordDocument(filename As String) As Boolean
     If (filename.Contains(".")) Then
-      Dim Extension As String = filename.Substring(filename.LastIndexOf(".") + 1)
+      Dim Extension As String = filename.Substring(filename.LastIndexOf(".") + 1).ToLower
       If Extension = "docx" Or Extension = "doc" Or Extension = "docm" Then
         Return True
       Else
