@@ -25,6 +25,8 @@ Public Class UpdateWizardTests
                 wizard.cmdButton2.PerformClick()
                 Assert.Equal("DispoCalc Version: 1.0.0", wizard.lblVersionDC.Text)
                 wizard.btnDatabaseBackup.PerformClick()
+                ' A second click while the backup runs is ignored.
+                wizard.btnDatabaseBackup.PerformClick()
                 Pump(Function() wizard.cmdButton2.Enabled)
                 Assert.Single(Directory.GetFiles(dir & "/backup", "*.bak"))
                 Assert.Equal(100, Application.OpenForms.OfType(Of Quavitix.CERP.LibControls.WinProgress).Single.ProgressBar.Value)

@@ -132,8 +132,7 @@ Public Class WinUpdateWizard
                 Else
                     BT.WriteMessage(New ProgressMessage(ProgressMessage.ProgressMessageTypes.Message, "Auswahl des Backupfades wurde abgebrochen"), -1)
                     Tab.SelectedIndex = 0
-                    ' isPathCancel is never reset in this class, so it stays True for the life of the
-                    ' form.
+                    ' Only choosing the update folder with its button resets isPathCancel.
                     isPathCancel = True
                 End If
             Else
@@ -348,6 +347,7 @@ Public Class WinUpdateWizard
             CERPRegistry.SetValue("paths", "DispoCalcUpdateFiles", pathDcUpdateFiles, Microsoft.Win32.RegistryValueKind.String, CERPRegistry.Hives.CurrentUser)
             BT.WriteMessage(New ProgressMessage(ProgressMessage.ProgressMessageTypes.Message, "Der Pfad für die Backup-Files ist: " & pathDcUpdateFiles), -1)
             lblPathUpdateFiles.Text = pathDcUpdateFiles
+            isPathCancel = False
             If isCancel Or Not isPathCancel Then
                 availableUpdates()
             End If
@@ -375,6 +375,8 @@ Public Class WinUpdateWizard
     End Sub
 
     Private Sub DbDatabaseBackup_Click(sender As Object, e As EventArgs) Handles btnDatabaseBackup.Click
+        ' A second click while the backup runs does nothing.
+        If db.BGW.IsBusy Then Exit Sub
 
         If CDbl(AvailableFreeSpaceMb) < backupBufferSpace Then
             MsgBox("Achtung! Auf dem Laufwerk stehen weniger als " & backupBufferSpace / 1000 & " GB frei Speicherplatz zur verfügung.")
