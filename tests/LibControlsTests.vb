@@ -157,6 +157,17 @@ Public Class LibControlsTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub CERPObjectPickerBase_BottomRightOfTheOwnerGivenToTheConstructor_WhenShownWithoutOwner()
+        Using owner As New Form With {.StartPosition = FormStartPosition.Manual, .Bounds = New Rectangle(100, 50, 900, 700)},
+              picker As New CERPObjectPickerBase(owner, 400, 300, CERPObjectPickerBase.StartupPosition.Owner_BottomRight)
+            owner.Show()
+            picker.Show()
+
+            Assert.Equal(New Point(100 + 900 - 400 - 10, 50 + 700 - 300 - 10), picker.Location)
+        End Using
+    End Sub
+
     ''' <summary>Its link asks the host for older posts.</summary>
     <Fact>
     Public Sub SocialThreadMore_LinkClicked_RaisesShowMoreEntries()

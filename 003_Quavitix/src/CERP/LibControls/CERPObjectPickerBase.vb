@@ -68,11 +68,12 @@ Public Class CERPObjectPickerBase
             Case StartupPosition.Owner_BottomRight
                 ' Manual is needed for the Left and Top values below to take effect.
                 Me.StartPosition = FormStartPosition.Manual
-                ' Uses Form.Owner, not m_owner, so the dialog must be shown with an owner.
+                ' Uses Form.Owner and falls back to the owner passed to the constructor.
                 ' Example: owner Left 100, Width 800, dialog Width 400 gives Left = 100 + 800 -
                 ' 400 - 10 = 490.
-                Me.Left = Me.Owner.Left + Me.Owner.Width - Me.Width - 10
-                Me.Top = Me.Owner.Top + Me.Owner.Height - Me.Height - 10
+                Dim ownerForm As Form = If(Me.Owner, m_owner)
+                Me.Left = ownerForm.Left + ownerForm.Width - Me.Width - 10
+                Me.Top = ownerForm.Top + ownerForm.Height - Me.Height - 10
             Case StartupPosition.Owner_Center
                 Me.StartPosition = FormStartPosition.CenterParent
             Case StartupPosition.Screen_Center
