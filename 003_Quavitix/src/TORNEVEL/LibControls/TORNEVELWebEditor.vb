@@ -250,7 +250,7 @@ Public Class TORNEVELWebEditor
 				If caret IsNot Nothing Then
 					caret.GetLocation(pt, 1)
 				End If
-				If m_doc.elementFromPoint(pt.x, pt.y).tagName = "P" Then
+				If m_doc.elementFromPoint(pt.x, pt.y) IsNot Nothing AndAlso m_doc.elementFromPoint(pt.x, pt.y).tagName = "P" Then
 					m_doc.elementFromPoint(pt.x, pt.y).setAttribute("align", "justify", 1)
 				End If
 			Case "editpcenter"
@@ -298,9 +298,9 @@ Public Class TORNEVELWebEditor
 		If caret IsNot Nothing Then
 			caret.GetLocation(pt, 1)
 		End If
-		' A non-paragraph element or a paragraph without align counts as left aligned; an
-		' unrecognised align value clears all four buttons.
-		If m_doc.elementFromPoint(pt.x, pt.y).tagName = "P" AndAlso m_doc.elementFromPoint(pt.x, pt.y).getAttribute("align", 0) IsNot Nothing Then
+		' No element at the caret (scrolled out of view), a non-paragraph element or a paragraph
+		' without align counts as left aligned; an unrecognised align value clears all four buttons.
+		If m_doc.elementFromPoint(pt.x, pt.y) IsNot Nothing AndAlso m_doc.elementFromPoint(pt.x, pt.y).tagName = "P" AndAlso m_doc.elementFromPoint(pt.x, pt.y).getAttribute("align", 0) IsNot Nothing Then
 			Dim s As String = m_doc.elementFromPoint(pt.x, pt.y).getAttribute("align", 0).ToString
 			Select Case s
 				Case "left"
