@@ -83,4 +83,38 @@ Public Class LibFilestorageTests
             Assert.Equal("An Müller GmbH", w.MainDocumentPart.Document.Body.InnerText)
         End Using
     End Sub
+
+    ''' <summary>
+    ''' Without a provider (no file storage) the manager reads the template from its own database and template folder
+    ''' and fills it into the document's file; a target path has no storage to route into, so nothing is checked in.
+    ''' </summary>
+    <Fact>
+    Public Sub CreateDocFromTemplate_WithoutProviderFillsTheDocument()
+        If Not CERPTracing.IsInitialized Then CERPTracing.Initialize("libfilestoragetests", TempDirs.CreateLocalTempDir())
+        Dim csb As New SqlConnectionStringBuilder(Environment.GetEnvironmentVariable("CERP_TEST_SQLSERVER"))
+        Dim db As New CERPSqlDatabase With {.IgnoreVersionConflict = True, .DatabaseIsIntegratedSecurity = False, .DatabaseUser = csb.UserID, .DatabasePassword = csb.Password, .ServerName = csb.DataSource, .DatabaseName = csb.InitialCatalog}
+        Dim tpl As String = Guid.NewGuid.ToString, shown As Exception = Nothing, doc As DocumentManagerDocument
+        Using dm As New DocumentManagerBase(TempDirs.CreateLocalTempDir(), "order", Nothing, Sub(d) d.AddField("kunde_name", "Müller GmbH"), db, Nothing, Nothing, Nothing),
+              t As New Timer With {.Interval = 1000, .Enabled = True}
+            AddHandler t.Tick, Sub()
+                                   For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
+                                       shown = CObj(f).CurrentException
+                                       f.Close()
+                                   Next
+                               End Sub
+            Dim until As Date = Date.Now.AddSeconds(15)
+            Do While db.ServerStatus <> CERPSqlDatabase.ServerState.Connected AndAlso Date.Now < until
+                Threading.Thread.Sleep(100)
+            Loop
+            Using w = WordprocessingDocument.Create(dm.TemplatePath & tpl & "_Brief.docx", DocumentFormat.OpenXml.WordprocessingDocumentType.Document)
+                w.AddMainDocumentPart().Document = New Ox.Document(New Ox.Body(New Ox.Paragraph(New Ox.SimpleField(New Ox.Run(New Ox.Text("«kunde_name»"))) With {.Instruction = " MERGEFIELD kunde_name "})))
+            End Using
+            Sql("insert into global.documents_templates (template_guid, template_name, template_type, template_target_path) values (@p0, 'Brief', 'docx', @p1)", tpl, "\Post\Briefe")
+            doc = dm.CreateDocFromTemplate(tpl, hasDialog:=False)
+        End Using
+        Assert.Null(shown)
+        Using w = WordprocessingDocument.Open(doc.TargetFile, False)
+            Assert.Equal("Müller GmbH", w.MainDocumentPart.Document.Body.InnerText)
+        End Using
+    End Sub
 End Class

@@ -118,12 +118,14 @@ Public Class DocumentManagerBase
         d.Data.Add("document_action_open", document_action_open)
         d.Data.Add("document_action_checkin", document_action_checkin)
 
-        If Not My.Computer.FileSystem.FileExists(fsdp.TemplatePath & tplfile) Then
-            Dim fex As New FileNotFoundException("Eine notwendige Vorlagendatei konnte nicht gefunden werden.", fsdp.TemplatePath & tplfile)
+        ' Without a provider the template file comes from this manager's own template folder.
+        Dim tplPath As String = If(fsdp Is Nothing, m_templatePath, fsdp.TemplatePath) & tplfile
+        If Not My.Computer.FileSystem.FileExists(tplPath) Then
+            Dim fex As New FileNotFoundException("Eine notwendige Vorlagendatei konnte nicht gefunden werden.", tplPath)
             CERPException.ShowSoftException("DokumentenManger", "Das Dokument konnte nicht erstellt werden, da eine notwendige Vorlagendatei nicht gefunden werden konnte.", fex)
             Exit Sub
         End If
-        doc = New DLS.WordDocument(fsdp.TemplatePath & tplfile)
+        doc = New DLS.WordDocument(tplPath)
 
         ' Special fields are replaced before the mail merge runs. Only the Header and Footer of
         ' each section are scanned, not first-page or even-page variants.
@@ -224,8 +226,8 @@ Public Class DocumentManagerBase
         Try
             If fsdp1 IsNot Nothing Then
                 ' fsdp is a working copy; its current folder is moved below without touching
-                ' fsdp1. Without fsdp1 there is no provider for the template query, so the call
-                ' ends in the Catch and returns Nothing.
+                ' fsdp1. Without fsdp1 there is no file storage: the template is read through this
+                ' manager's database, and the document is neither routed nor checked in.
                 fsdp = New FilestorageDataProvider(fsdp1.ObjectID, fsdp1.ObjectType, fsdp1.Database, fsdp1.FileStoragePath, fsdp1.RepositoryPath, fsdp1.FilestorageStructureType)
                 fsdp.OwnerObjectId = fsdp1.OwnerObjectId
                 fsdp.OwnerObjectType = fsdp1.OwnerObjectType
@@ -247,7 +249,7 @@ Public Class DocumentManagerBase
             End If
 
             ' Single quotes are doubled so the GUID stays inside the SQL string literal.
-            Using dTpl As CERPSqlDataObject = fsdp.Database.GetData("exec global.sel_document_template '" & Replace(templateGuid, "'", "''") & "'")
+            Using dTpl As CERPSqlDataObject = If(fsdp Is Nothing, m_database, fsdp.Database).GetData("exec global.sel_document_template '" & Replace(templateGuid, "'", "''") & "'")
 
                 d.AddData("document_name", dTpl.GetFirstTableValue("template_name", "(kein Name)").ToString)
                 d.AddData("document_filetype", dTpl.GetFirstTableValue("template_type", "").ToString)
@@ -280,8 +282,8 @@ Public Class DocumentManagerBase
                 ' turns into "Sales/Offers". If the path is not found, each segment is created in
                 ' turn, starting at the root, each under the GUID returned for the one before. The
                 ' data is then reloaded so the new path can be looked up. The document counts as
-                ' routed only if that lookup succeeds.
-                If sTargetpath <> "" Then
+                ' routed only if that lookup succeeds. Without a provider there is no folder to route to.
+                If sTargetpath <> "" AndAlso fsdp IsNot Nothing Then
                     sTargetpath = sTargetpath.Replace("\", "/")
                     If sTargetpath(0) = "/" Then
                         sTargetpath = sTargetpath.Remove(0, 1)
@@ -318,19 +320,20 @@ Public Class DocumentManagerBase
                     ' Runs after the wizard properties are set, so the delegate sees them.
                     m_documentmanager_initwizarddelegate.Invoke(d, m_documentmanagerWizardBase)
                     If m_documentmanagerWizardBase.ShowDialog() = DialogResult.OK Then
-                        CreateDocIntern(d, filepath, m_documentmanagerWizardBase.txtCommonFilename.Text.Trim, m_documentmanagerWizardBase.chkActionOpen.Checked, m_documentmanagerWizardBase.chkActionCheckin.Checked, m_documentmanagerWizardBase.FilestorageDataProvider(True), fsdp)
+                        CreateDocIntern(d, filepath, m_documentmanagerWizardBase.txtCommonFilename.Text.Trim, m_documentmanagerWizardBase.chkActionOpen.Checked, m_documentmanagerWizardBase.chkActionCheckin.Checked AndAlso fsdp IsNot Nothing, If(fsdp Is Nothing, "", m_documentmanagerWizardBase.FilestorageDataProvider(True)), fsdp)
                     End If
                 End If
                 Return d
             Else
                 ' Without a dialog the document goes to the root folder, or to the routed target
-                ' when one was found. It keeps its default file name, is not opened, and is checked in.
-                Dim targets As String = fsdp.GetPathStringForFolder(fsdp.FolderGuidRoot.ToString, True)
+                ' when one was found. It keeps its default file name, is not opened, and is checked in
+                ' when there is a provider.
+                Dim targets As String = If(fsdp Is Nothing, "", fsdp.GetPathStringForFolder(fsdp.FolderGuidRoot.ToString, True))
                 If targetElement IsNot Nothing Then
                     targets = fsdp.GetPathStringForFolder(targetElement.GUID, True)
                 End If
                 Dim filename As String = Conv.ToString(d.Data("document_filename"))
-                CreateDocIntern(d, filepath, filename, False, True, targets, fsdp)
+                CreateDocIntern(d, filepath, filename, False, fsdp IsNot Nothing, targets, fsdp)
                 Return d
 
             End If
