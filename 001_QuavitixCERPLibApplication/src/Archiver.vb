@@ -382,7 +382,7 @@ Public Class Archiver
             End If
         Catch ex As CryptographicException
             ErrorHandler.ShowError(ex, ErrorHandler.ErrorDisplayModes.Soft, "Bei der Erstellung des Archivs ist ein Fehler aufgetreten. Das Archiv wurde nicht erstellt." & vbNewLine & vbNewLine & "Das Kennwort für Ihr persönliches Signatur-Zertifikat war nicht korrekt.", "Fehler", True)
-            If archive IsNot Nothing Then TempDirs.DeleteLocalTempDir(archive.File.Directory)
+            If archive IsNot Nothing AndAlso archive.File IsNot Nothing Then TempDirs.DeleteLocalTempDir(archive.File.Directory)
         Catch ex As Exception
             ErrorHandler.ShowError(ex, ErrorHandler.ErrorDisplayModes.Soft, "Bei der Erstellung des Archivs ist ein Fehler aufgetreten. Das Archiv wurde nicht erstellt." & vbNewLine & vbNewLine & ex.Message, "Fehler", True)
             ' Both archive and archive.File are checked, because the failure may happen before
