@@ -68,6 +68,41 @@ Public Class LibDatabaseTests
         End Using
     End Sub
 
+    ' The older data object over a select of two result sets with the same columns (cost centres, then cost
+    ' carriers): a changed cost carrier is not written into the cost centres by the commands built for them, and
+    ' stays pending. The function in the select sends the info message SQL002, as the server's objects do, so that
+    ' the object saves at all; it lives in this session only, so the object uses this connection.
+    <Fact>
+    Public Sub DataObjectOld_Update_WritesNoOtherTableIntoTheFirst()
+        Using con As New System.Data.SqlClient.SqlConnection(m_db.ConnectionString)
+            con.Open()
+            Using cmd As New System.Data.SqlClient.SqlCommand("create or replace function pg_temp.sql002() returns int language plpgsql as 'begin raise notice ''SQL002''; return 1; end'", con)
+                cmd.ExecuteNonQuery()
+            End Using
+            Using cmd As New System.Data.SqlClient.SqlCommand("select name from cerp_admin.costcenters where id = @id", con)
+                cmd.Parameters.AddWithValue("@id", 1)
+                Dim name As String = CStr(cmd.ExecuteScalar())
+                Try
+                    Using dob As New CERPSqlDataObjectOld(m_db.ConnectionString, "select * from cerp_admin.costcenters where pg_temp.sql002() = 1;select * from cerp_admin.costcarriers", "costs", New String() {"costcenters", "costcarriers"})
+                        dob.SetOpenConnection(con)
+                        dob.Open()
+                        Assert.True(dob.IsUpdatable)
+                        dob.Tables("costcarriers").Select("id=1")(0)("name") = "Transporte neu"
+                        dob.Update()
+                        Assert.Equal(name, CStr(cmd.ExecuteScalar()))
+                        Assert.True(dob.HasChanges)
+                    End Using
+                Finally
+                    Using undo As New System.Data.SqlClient.SqlCommand("update cerp_admin.costcenters set name = @name where id = @id", con)
+                        undo.Parameters.AddWithValue("@name", name)
+                        undo.Parameters.AddWithValue("@id", 1)
+                        undo.ExecuteNonQuery()
+                    End Using
+                End Try
+            End Using
+        End Using
+    End Sub
+
     ' A stored procedure call of a data object with a Decimal and a Guid parameter.
     <Fact>
     Public Sub DataObject_GetExecString_TakesDecimalAndGuidParameters()

@@ -96,8 +96,8 @@ Namespace Sql
         ''' <remarks></remarks>
         Public ReadOnly Property Tables() As DataTableCollection
             Get
-                ' Returns the live collection, so changes made by callers are part of the next
-                ' Update.
+                ' Returns the live collection, so changes made by callers to the first result set's
+                ' table are part of the next Update.
                 Return m_DataSet.Tables
             End Get
         End Property
@@ -343,10 +343,10 @@ Namespace Sql
             m_DataAdapter.InsertCommand.Transaction = m_CurrentTransaction
             m_DataAdapter.DeleteCommand = m_CommandBuilder.GetDeleteCommand
             m_DataAdapter.DeleteCommand.Transaction = m_CurrentTransaction
-                For Each dt In m_DataSet.Tables
-                    m_DataAdapter.Update(m_DataSet, dt.TableName)
-                Next
-                ' Reached only if every table saved without an exception. A DBConcurrencyException
+                ' The commands fit only the select's first result set, so only its table is saved.
+                ' Changes in the other tables are not written and stay pending.
+                m_DataAdapter.Update(m_DataSet)
+                ' Reached only if that table saved without an exception. A DBConcurrencyException
                 ' (a statement that affected no rows) shows the message, rolls back and propagates.
                 ' Other exceptions roll back and propagate.
                 m_CurrentTransaction.Commit()
