@@ -146,26 +146,20 @@ Public Class LibControlsTests
         End Using
     End Sub
 
+    ''' <summary>Both object pickers, each built with an owner at its bottom right and shown without one.</summary>
     <Fact>
-    Public Sub WinObjectPickerBase_BottomRightOfTheOwnerGivenToTheConstructor_WhenShownWithoutOwner()
-        Using owner As New Form With {.StartPosition = FormStartPosition.Manual, .Bounds = New Rectangle(100, 50, 900, 700)},
-              picker As New WinObjectPickerBase(owner, 400, 300, WinObjectPickerBase.StartupPosition.Owner_BottomRight)
-            owner.Show()
-            picker.Show()
+    Public Sub ObjectPickers_BottomRightOfTheOwnerGivenToTheConstructor_WhenShownWithoutOwner()
+        For Each makePicker As Func(Of Form, Form) In New Func(Of Form, Form)() {
+                Function(o) New WinObjectPickerBase(o, 400, 300, WinObjectPickerBase.StartupPosition.Owner_BottomRight),
+                Function(o) New CERPObjectPickerBase(o, 400, 300, CERPObjectPickerBase.StartupPosition.Owner_BottomRight)}
+            Using owner As New Form With {.StartPosition = FormStartPosition.Manual, .Bounds = New Rectangle(100, 50, 900, 700)},
+                  picker As Form = makePicker(owner)
+                owner.Show()
+                picker.Show()
 
-            Assert.Equal(New Point(100 + 900 - 400 - 10, 50 + 700 - 300 - 10), picker.Location)
-        End Using
-    End Sub
-
-    <Fact>
-    Public Sub CERPObjectPickerBase_BottomRightOfTheOwnerGivenToTheConstructor_WhenShownWithoutOwner()
-        Using owner As New Form With {.StartPosition = FormStartPosition.Manual, .Bounds = New Rectangle(100, 50, 900, 700)},
-              picker As New CERPObjectPickerBase(owner, 400, 300, CERPObjectPickerBase.StartupPosition.Owner_BottomRight)
-            owner.Show()
-            picker.Show()
-
-            Assert.Equal(New Point(100 + 900 - 400 - 10, 50 + 700 - 300 - 10), picker.Location)
-        End Using
+                Assert.Equal(New Point(100 + 900 - 400 - 10, 50 + 700 - 300 - 10), picker.Location)
+            End Using
+        Next
     End Sub
 
     ''' <summary>Its link asks the host for older posts.</summary>

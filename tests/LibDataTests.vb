@@ -64,17 +64,17 @@ Public Class LibDataTests
     End Function
 
     ' the mail connector's settings, as the program has them from its content database
-    Private Sub SetMailSettings()
+    Friend Shared Sub SetMailSettings(db As CERPSqlDatabase)
         For Each k In {"smsserver", "smsserver_port", "useglobalcredentials", "usedefaultcredentials", "global_username", "global_password", "enablessl"}
-            m_db.PreloadedSettings("system.mailconnector." & k) = ""
+            db.PreloadedSettings("system.mailconnector." & k) = ""
         Next
-        m_db.PreloadedSettings("system.mailconnector.server") = Env("MAIL_HOST")
-        m_db.PreloadedSettings("system.mailconnector.server_port") = Env("MAIL_SMTP_PORT")
+        db.PreloadedSettings("system.mailconnector.server") = Env("MAIL_HOST")
+        db.PreloadedSettings("system.mailconnector.server_port") = Env("MAIL_SMTP_PORT")
     End Sub
 
     <Fact>
     Public Sub MailConnector_DeliversNetMailMessageOnce()
-        SetMailSettings()
+        SetMailSettings(m_db)
         Dim rcpt As String = "n" & Guid.NewGuid.ToString("N")
         Dim done As New Threading.ManualResetEventSlim, err As Exception = Nothing
         Call New ApplicationMailMessage(ApplicationMailMessage.BaseMailTypes.DotNetMailMessage, New Net.Mail.MailMessage("dispocalc@localhost", rcpt & "@localhost", "Einmal", "Inhalt")).Send(MailConnector.Modes.Background_Silent,
@@ -90,7 +90,7 @@ Public Class LibDataTests
     ''' <summary>In Foreground mode an error shows in the status window, and the call returns once it is closed.</summary>
     <Fact>
     Public Sub MailConnector_ForegroundErrorReturnsWhenStatusWindowIsClosed()
-        SetMailSettings()
+        SetMailSettings(m_db)
         Dim shown As String = Nothing
         Using t As New Timer With {.Interval = 500, .Enabled = True}
             AddHandler t.Tick, Sub()

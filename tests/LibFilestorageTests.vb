@@ -46,13 +46,39 @@ Public Class LibFilestorageTests
     <InlineData("\Post\Briefe", "Briefe")>
     <InlineData("", "Basisordner")>
     Public Sub CreateDocFromTemplate_ChecksTheFilledDocumentIntoTheTargetFolder(targetPath As String, folder As String)
+        Dim id As Integer = New Random().Next(100000, 999999)
+        CreateDocWithoutWizard(targetPath, Function(db, repo) New FilestorageDataProvider(id, "order", db, repo, repo, FilestorageDataProvider.FileStorageStructureTypes.EncryptedFolders))
+        Dim r As DataTable = Sql("select f.name, f.data from cerp_userconf.filestorage f join cerp_userconf.filestorage p on p.id = f.parentid " &
+                                 "where f.objectid = @p0 and f.type = 'file' and p.name = @p1", id, folder)
+        Assert.Equal("Brief.docx", r.Rows.Cast(Of DataRow).Single()("name"))
+        Using w = WordprocessingDocument.Open(New MemoryStream(CType(r.Rows(0)("data"), Byte())), False)
+            Assert.Equal("An Müller GmbH", w.MainDocumentPart.Document.Body.InnerText)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Without a provider (no file storage) the manager reads the template from its own database and template folder
+    ''' and fills it into the document's file; a target path has no storage to route into, so nothing is checked in.
+    ''' </summary>
+    <Fact>
+    Public Sub CreateDocFromTemplate_WithoutProviderFillsTheDocument()
+        Dim doc As DocumentManagerDocument = CreateDocWithoutWizard("\Post\Briefe", Function(db, repo) Nothing)
+        Using w = WordprocessingDocument.Open(doc.TargetFile, False)
+            Assert.Equal("An Müller GmbH", w.MainDocumentPart.Document.Body.InnerText)
+        End Using
+    End Sub
+
+    ' Stores a template with the given target path and lets a manager on its own repository make its document without
+    ' the wizard, with the provider that makeProvider gives for the manager's database and repository; fails when the
+    ' manager shows an error.
+    Private Shared Function CreateDocWithoutWizard(targetPath As String, makeProvider As Func(Of CERPSqlDatabase, String, FilestorageDataProvider)) As DocumentManagerDocument
         If Not CERPTracing.IsInitialized Then CERPTracing.Initialize("libfilestoragetests", TempDirs.CreateLocalTempDir())
         Dim csb As New SqlConnectionStringBuilder(Environment.GetEnvironmentVariable("CERP_TEST_SQLSERVER"))
         ' Connected as the program does. Its server check is a BackgroundWorker that xunit waits for (an open async
         ' operation) until Dispose ends it: the manager disposes the database.
         Dim db As New CERPSqlDatabase With {.IgnoreVersionConflict = True, .DatabaseIsIntegratedSecurity = False, .DatabaseUser = csb.UserID, .DatabasePassword = csb.Password, .ServerName = csb.DataSource, .DatabaseName = csb.InitialCatalog}
-        Dim repo As String = TempDirs.CreateLocalTempDir(), tpl As String = Guid.NewGuid.ToString, id As Integer = New Random().Next(100000, 999999)
-        Dim shown As Exception = Nothing
+        Dim repo As String = TempDirs.CreateLocalTempDir(), tpl As String = Guid.NewGuid.ToString
+        Dim shown As Exception = Nothing, doc As DocumentManagerDocument
         Using dm As New DocumentManagerBase(repo, "order", Nothing, Sub(d) d.AddField("kunde_name", "Müller GmbH"), db, Nothing, Nothing, Nothing),
               t As New Timer With {.Interval = 1000, .Enabled = True}
             ' An error would be shown in a modal dialog: the timer closes it, so the test fails instead of waiting.
@@ -73,48 +99,9 @@ Public Class LibFilestorageTests
                     New Ox.SimpleField With {.Instruction = " PAGE "})))
             End Using
             Sql("insert into global.documents_templates (template_guid, template_name, template_type, template_target_path) values (@p0, 'Brief', 'docx', @p1)", tpl, targetPath)
-            dm.CreateDocFromTemplate(tpl, New FilestorageDataProvider(id, "order", db, repo, repo, FilestorageDataProvider.FileStorageStructureTypes.EncryptedFolders), hasDialog:=False)
+            doc = dm.CreateDocFromTemplate(tpl, makeProvider(db, repo), hasDialog:=False)
         End Using
         Assert.Null(shown)
-        Dim r As DataTable = Sql("select f.name, f.data from cerp_userconf.filestorage f join cerp_userconf.filestorage p on p.id = f.parentid " &
-                                 "where f.objectid = @p0 and f.type = 'file' and p.name = @p1", id, folder)
-        Assert.Equal("Brief.docx", r.Rows.Cast(Of DataRow).Single()("name"))
-        Using w = WordprocessingDocument.Open(New MemoryStream(CType(r.Rows(0)("data"), Byte())), False)
-            Assert.Equal("An Müller GmbH", w.MainDocumentPart.Document.Body.InnerText)
-        End Using
-    End Sub
-
-    ''' <summary>
-    ''' Without a provider (no file storage) the manager reads the template from its own database and template folder
-    ''' and fills it into the document's file; a target path has no storage to route into, so nothing is checked in.
-    ''' </summary>
-    <Fact>
-    Public Sub CreateDocFromTemplate_WithoutProviderFillsTheDocument()
-        If Not CERPTracing.IsInitialized Then CERPTracing.Initialize("libfilestoragetests", TempDirs.CreateLocalTempDir())
-        Dim csb As New SqlConnectionStringBuilder(Environment.GetEnvironmentVariable("CERP_TEST_SQLSERVER"))
-        Dim db As New CERPSqlDatabase With {.IgnoreVersionConflict = True, .DatabaseIsIntegratedSecurity = False, .DatabaseUser = csb.UserID, .DatabasePassword = csb.Password, .ServerName = csb.DataSource, .DatabaseName = csb.InitialCatalog}
-        Dim tpl As String = Guid.NewGuid.ToString, shown As Exception = Nothing, doc As DocumentManagerDocument
-        Using dm As New DocumentManagerBase(TempDirs.CreateLocalTempDir(), "order", Nothing, Sub(d) d.AddField("kunde_name", "Müller GmbH"), db, Nothing, Nothing, Nothing),
-              t As New Timer With {.Interval = 1000, .Enabled = True}
-            AddHandler t.Tick, Sub()
-                                   For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
-                                       shown = CObj(f).CurrentException
-                                       f.Close()
-                                   Next
-                               End Sub
-            Dim until As Date = Date.Now.AddSeconds(15)
-            Do While db.ServerStatus <> CERPSqlDatabase.ServerState.Connected AndAlso Date.Now < until
-                Threading.Thread.Sleep(100)
-            Loop
-            Using w = WordprocessingDocument.Create(dm.TemplatePath & tpl & "_Brief.docx", DocumentFormat.OpenXml.WordprocessingDocumentType.Document)
-                w.AddMainDocumentPart().Document = New Ox.Document(New Ox.Body(New Ox.Paragraph(New Ox.SimpleField(New Ox.Run(New Ox.Text("«kunde_name»"))) With {.Instruction = " MERGEFIELD kunde_name "})))
-            End Using
-            Sql("insert into global.documents_templates (template_guid, template_name, template_type, template_target_path) values (@p0, 'Brief', 'docx', @p1)", tpl, "\Post\Briefe")
-            doc = dm.CreateDocFromTemplate(tpl, hasDialog:=False)
-        End Using
-        Assert.Null(shown)
-        Using w = WordprocessingDocument.Open(doc.TargetFile, False)
-            Assert.Equal("Müller GmbH", w.MainDocumentPart.Document.Body.InnerText)
-        End Using
-    End Sub
+        Return doc
+    End Function
 End Class

@@ -43,15 +43,6 @@ Public Class MailTests
         End Function
     End Class
 
-    ' the mail connector's settings, as the program has them from its content database
-    Private Shared Sub SetMailSettings(db As CERPSqlDatabase)
-        For Each k In {"smsserver", "smsserver_port", "useglobalcredentials", "usedefaultcredentials", "global_username", "global_password", "enablessl"}
-            db.PreloadedSettings("system.mailconnector." & k) = ""
-        Next
-        db.PreloadedSettings("system.mailconnector.server") = Env("MAIL_HOST")
-        db.PreloadedSettings("system.mailconnector.server_port") = Env("MAIL_SMTP_PORT")
-    End Sub
-
     ' sends the mail as the program does in the background, waits for the end of the list and gives the last error
     Private Shared Function SendInBackground(mail As ApplicationMailMessage) As Exception
         Dim done As New Threading.ManualResetEventSlim
@@ -77,7 +68,7 @@ Public Class MailTests
         Dim prev As ICERPApplication = CERPApplication.Instance
         Dim err As Exception = Nothing
         Using db As New CERPSqlDatabase
-            SetMailSettings(db)
+            LibDataTests.SetMailSettings(db)
             CERPApplication.Instance = CType(New TestApplication(db).GetTransparentProxy(), ICERPApplication)
             Try
                 err = SendInBackground(New ApplicationMailMessage(ApplicationMailMessage.BaseMailTypes.MailBeeMailMessage, msg))
@@ -102,7 +93,7 @@ Public Class MailTests
         Dim calls As New List(Of String)
         Dim prev As ICERPApplication = CERPApplication.Instance
         Using db As New CERPSqlDatabase
-            SetMailSettings(db)
+            LibDataTests.SetMailSettings(db)
             CERPApplication.Instance = CType(New TestApplication(db).GetTransparentProxy(), ICERPApplication)
             Try
                 ' sent as the program sends in the foreground: on its UI thread
@@ -134,7 +125,7 @@ Public Class MailTests
         Dim prev As ICERPApplication = CERPApplication.Instance
         Dim err As Exception = Nothing
         Using db As CERPSqlDatabase = Connect()
-            SetMailSettings(db)
+            LibDataTests.SetMailSettings(db)
             Dim app As New TestApplication(db)
             app.PasswordNotice = db.GetData("select 1 as id, 'encryptedmail_passwordnotify' as template_key, 'Kennwort' as template_name, 'Kennwort zur Mail: {PASSWORD}' as template_subject, '<p>Kennwort: {PASSWORD}</p>' as template_body, 0 as is_dontusesubject").Dataset.Tables(0).Rows(0)
             CERPApplication.Instance = CType(app.GetTransparentProxy(), ICERPApplication)
